@@ -1,0 +1,4 @@
+Partial Class pnlMain
+    Inherits System.Windows.Forms.UserControl
+
+End Class

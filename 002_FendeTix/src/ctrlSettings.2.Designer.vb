@@ -1,0 +1,66 @@
+Partial Class ctrlSettings
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents DockControl10 As TD.SandDock.DockControl
+    Friend WithEvents txtIDAssets As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtIDKnowledgebase As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents txtIDWorkOrders As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents CtrlTextSeparator4 As FendeTix.ctrlTextSeparator
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents pnlServiceManagement As TD.SandDock.DockContainer
+    Friend WithEvents DockControl11 As TD.SandDock.DockControl
+    Friend WithEvents Panel13 As System.Windows.Forms.Panel
+    Friend WithEvents Panel14 As System.Windows.Forms.Panel
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents btnBrowse As System.Windows.Forms.Button
+    Friend WithEvents txtApplicationPath As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents CtrlTextSeparator7 As FendeTix.ctrlTextSeparator
+    Friend WithEvents pnlStartStop As System.Windows.Forms.Panel
+    Friend WithEvents btnStop As System.Windows.Forms.Button
+    Friend WithEvents btnStart As System.Windows.Forms.Button
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
+    Friend WithEvents btnUninstall As System.Windows.Forms.Button
+    Friend WithEvents btnInstall As System.Windows.Forms.Button
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents CtrlTextSeparator8 As FendeTix.ctrlTextSeparator
+    Friend WithEvents CtrlTextSeparator12 As FendeTix.ctrlTextSeparator
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblAutomationRun As System.Windows.Forms.Label
+    Friend WithEvents timerStat As System.Windows.Forms.Timer
+    Friend WithEvents btnExport As System.Windows.Forms.Button
+    Friend WithEvents btnImport As System.Windows.Forms.Button
+    Friend WithEvents DockControl12 As TD.SandDock.DockControl
+    Friend WithEvents PictureBox9 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents CtrlTextSeparator13 As FendeTix.ctrlTextSeparator
+    Friend WithEvents btnBrowseAttachments As System.Windows.Forms.Button
+    Friend WithEvents txtAttachmentsPath As System.Windows.Forms.TextBox
+    Friend WithEvents PictureBox10 As System.Windows.Forms.PictureBox
+    Friend WithEvents chkForUpdates As System.Windows.Forms.CheckBox
+    Friend WithEvents CtrlTextSeparator16 As FendeTix.ctrlTextSeparator
+    Friend WithEvents btnPluginUpdates As System.Windows.Forms.Button
+    Friend WithEvents SettingsWebClientControl As FendeTix.SettingsWebClientControl
+    Friend WithEvents btnCheckForUpdates As System.Windows.Forms.Button
+    Friend WithEvents chkDontRemindPluginExpiry As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPluginRegister As System.Windows.Forms.Button
+    Friend WithEvents pnlDatabaseViewer As TD.SandDock.DockContainer
+    Friend WithEvents DockControl13 As TD.SandDock.DockControl
+    Friend WithEvents Panel15 As System.Windows.Forms.Panel
+    Friend WithEvents Panel16 As System.Windows.Forms.Panel
+    Public WithEvents DataExplorer As FendeTix.ctrlDataExplorer
+    Friend WithEvents DraderelRenderer9 As FendeTix.DraderelRenderer
+    Friend WithEvents DraderelRenderer10 As FendeTix.DraderelRenderer
+    Friend WithEvents chkEventLog As System.Windows.Forms.CheckBox
+    Friend WithEvents CtrlTextSeparator3 As FendeTix.ctrlTextSeparator
+    Friend WithEvents DraderelRenderer11 As FendeTix.DraderelRenderer
+    Friend WithEvents DraderelRenderer12 As FendeTix.DraderelRenderer
+    Friend WithEvents pnlAutomationTip As System.Windows.Forms.Panel
+
+End Class
