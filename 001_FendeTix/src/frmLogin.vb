@@ -159,7 +159,7 @@ Public Class frmLogin
     End Sub
 
     Public Sub SetInitialLabel()
-        If RegistrationManagement.GetRegistered(RegistrationManagement.RegisteredProduct.DranoTro) = False Then 'User has not registered
+        If RegistrationManagement.GetRegistered(RegistrationManagement.RegisteredProduct.DesktopClient) = False Then 'User has not registered
             lblDescription.Text = "For this evaluation, the default username is 'Administrator' and the password is blank."
         Else
             lblDescription.Text = "Please enter your username and password to connect to " + ModSettings.Host + "."
@@ -408,7 +408,7 @@ Public Class frmLogin
 
     Private Sub btnCheckForUpdates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCheckForUpdates.Click
         Cursor.Current = Cursors.WaitCursor
-        Dim f As New frmUpdate With {.CurrentWebService = Services.MagnoService, .CurrentProductName = Application.ProductName, .CurrentProductVersion = Application.ProductVersion, .CurrentUpdateGUID = AssemblyGUID}
+        Dim f As New frmUpdate With {.CurrentWebService = Services.DraderelService, .CurrentProductName = Application.ProductName, .CurrentProductVersion = Application.ProductVersion, .CurrentUpdateGUID = AssemblyGUID}
         f.CurrentProductInstallationHistory = ModSettings.CurrentInstallationHistory
         Dim Result = f.ShowDialog
 

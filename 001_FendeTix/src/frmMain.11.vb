@@ -72,7 +72,7 @@ Partial Public Class frmMain
 #Region " Window List Menu Item Clicked "
 
     Public Sub WindowListItem_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim theItem As DraderelBarItem = sender
+        Dim theItem As MagnoBarItem = sender
         If theItem IsNot Nothing Then CenterDocumentContainer.ActiveDocument = theItem.Tag
     End Sub
 
@@ -383,7 +383,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuSendToItemClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim thisItem As DraderelBarItem = sender
+        Dim thisItem As MagnoBarItem = sender
         If thisItem.Enabled Then
             If CenterListViewPanel.lstMain.SelectedItems.Count > 0 Then
                 WorkOrder_SendTo(thisItem.Tag)
@@ -570,7 +570,7 @@ Partial Public Class frmMain
         Application.DoEvents()
         Cursor.Current = Cursors.WaitCursor
 
-        Dim theItem As DraderelBarItem = sender
+        Dim theItem As MagnoBarItem = sender
         If sender IsNot Nothing Then
             If theItem.Checked Then
                 CenterListViewPanel.lstMain.Sorting = SortOrder.None
@@ -594,7 +594,7 @@ Partial Public Class frmMain
 
         Application.DoEvents()
 
-        SetCurrentDirectory(CType(sender, DraderelBarItem).Tag)
+        SetCurrentDirectory(CType(sender, MagnoBarItem).Tag)
 
         Cursor.Current = Cursors.Default
 

@@ -778,14 +778,14 @@ Partial Public Class frmMain
 
         Dim MagoForm As New ProductRegistrationDialog
         MagoForm.CurrentProductGUID = FendeTix.DranoTro.Forms.modForms.AssemblyGUID
-        MagoForm.CurrentRegisteredProduct = RegistrationManagement.RegisteredProduct.DT
+        MagoForm.CurrentRegisteredProduct = RegistrationManagement.RegisteredProduct.DesktopClient
         MagoForm.ShowDialog()
 
         'Check Registration Data
-        If RegistrationManagement.GetRegistered(RegistrationManagement.RegisteredProduct.DT) Then
+        If RegistrationManagement.GetRegistered(RegistrationManagement.RegisteredProduct.DesktopClient) Then
             notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.ICON_INFO, "You have successfully registered the " & Application.ProductName & ".", "Registration Successful", 15000)
         Else
-            RegistrationManagement.CheckRegistration(RegistrationManagement.RegisteredProduct.DT)
+            RegistrationManagement.CheckRegistration(RegistrationManagement.RegisteredProduct.DesktopClient)
         End If
 
         'Restore the Cursor

@@ -536,4 +536,11 @@ Partial Public Class frmMain
         Abort()
     End Sub
 
+    ''' <summary>
+    ''' The menu bar is built once the form is shown, when modForms.frmMain already holds this form.
+    ''' </summary>
+    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        InitializeMenus()
+    End Sub
+
 End Class

@@ -70,7 +70,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' The main bar is created in Menu style. The legacy MainMenu below is a separate object.
     ''' </summary>
-    Public WithEvents mnubar As New Components.Toolbar.MagnoBar(Components.Toolbar.MagnoBarStyle.Menu)
+    Public WithEvents mnubar As New Components.Toolbar.MagnoBar(Global.FendeTix.Components.Toolbar.MagnoBarStyle.Menu)
 
 #End Region
 
@@ -82,7 +82,7 @@ Partial Public Class frmMain
 
 #Region " Separators "
 
-    Private mnuSep As New Components.Toolbar.MagnoBarItem(Components.Toolbar.MagnoBarItemStyle.Separator)
+    Private mnuSep As New Components.Toolbar.MagnoBarItem(Global.FendeTix.Components.Toolbar.MagnoBarItemStyle.Separator)
 
 #End Region
 
@@ -126,19 +126,19 @@ Partial Public Class frmMain
 
 #Region " Base "
 
-    Private mnuCtxtMenu As New Components.Toolbar.MagnoBarItem("Context Menu")
+    Public WithEvents mnuCtxtMenu As New Components.Toolbar.MagnoBarItem("Context Menu")
 
 #End Region
 
 #Region " Panel/Tray "
 
-    Private mnuCtxtTrayMenu As New Components.Toolbar.MagnoBarItem("Context Menu")
+    Public WithEvents mnuCtxtTrayMenu As New Components.Toolbar.MagnoBarItem("Context Menu")
 
 #End Region
 
 #Region " Node "
 
-    Private mnuCtxtTreeViewMenu As New Components.Toolbar.MagnoBarItem("Context Menu")
+    Public WithEvents mnuCtxtTreeViewMenu As New Components.Toolbar.MagnoBarItem("Context Menu")
 
 #End Region
 
@@ -152,43 +152,43 @@ Partial Public Class frmMain
 
 #Region " File "
 
-    Private mnuFile As New Components.Toolbar.MagnoBarItem("&File")
+    Public WithEvents mnuFile As New Components.Toolbar.MagnoBarItem("&File")
 
 #Region " New... "
 
-    Private mnuNew As New Components.Toolbar.MagnoBarItem("&New...")
+    Public WithEvents mnuNew As New Components.Toolbar.MagnoBarItem("&New...")
     ''' <summary>
     ''' Work Order and User share Ctrl+N.
     ''' </summary>
-    Private mnuNewWorkOrder As New Components.Toolbar.MagnoBarItem("&Work Order...", Nothing, Nothing, Keys.Control Or Keys.N)
-    Private mnuNewUser As New Components.Toolbar.MagnoBarItem("&User...", Nothing, Nothing, Keys.Control Or Keys.N)
-    Private mnuNewCompany As New Components.Toolbar.MagnoBarItem("Company...")
-    Private mnuNewKnowledgeBaseArticle As New Components.Toolbar.MagnoBarItem("Knowledge Base Article...")
-    Private mnuNewAsset As New Components.Toolbar.MagnoBarItem("Asset...")
-    Private mnuNewNote As New Components.Toolbar.MagnoBarItem("Note...")
+    Public WithEvents mnuNewWorkOrder As New Components.Toolbar.MagnoBarItem("&Work Order...", Nothing, Nothing, Keys.Control Or Keys.N)
+    Public WithEvents mnuNewUser As New Components.Toolbar.MagnoBarItem("&User...", Nothing, Nothing, Keys.Control Or Keys.N)
+    Public WithEvents mnuNewCompany As New Components.Toolbar.MagnoBarItem("Company...")
+    Public WithEvents mnuNewKnowledgeBaseArticle As New Components.Toolbar.MagnoBarItem("Knowledge Base Article...")
+    Public WithEvents mnuNewAsset As New Components.Toolbar.MagnoBarItem("Asset...")
+    Public WithEvents mnuNewNote As New Components.Toolbar.MagnoBarItem("Note...")
 
 #End Region
 
 #Region " Open... "
 
-    Private mnuOpenSelected As New Components.Toolbar.MagnoBarItem("Open &Selected Work Order(s)")
-    Private mnuOpenSelectedAs As New Components.Toolbar.MagnoBarItem("Op&en Selected Work Order(s) As...")
-    Private mnuOpenSelectedUserAs As New Components.Toolbar.MagnoBarItem("Op&en Selected User(s) As...")
-    Private mnuOpenItem As New Components.Toolbar.MagnoBarItem("Open Selected Item(s)...", Nothing, Nothing, Keys.None, True)
+    Public WithEvents mnuOpenSelected As New Components.Toolbar.MagnoBarItem("Open &Selected Work Order(s)")
+    Public WithEvents mnuOpenSelectedAs As New Components.Toolbar.MagnoBarItem("Op&en Selected Work Order(s) As...")
+    Public WithEvents mnuOpenSelectedUserAs As New Components.Toolbar.MagnoBarItem("Op&en Selected User(s) As...")
+    Public WithEvents mnuOpenItem As New Components.Toolbar.MagnoBarItem("Open Selected Item(s)...", Nothing, Nothing, Keys.None, True)
 
 #End Region
 
 #Region " Open Folder... "
 
-    Private mnuOpenFolder As New Components.Toolbar.MagnoBarItem("Open", Nothing, Nothing, Keys.None, True)
-    Private mnuOpenFolderTreeView As New Components.Toolbar.MagnoBarItem("Open", Nothing, Nothing, Keys.None, True)
+    Public WithEvents mnuOpenFolder As New Components.Toolbar.MagnoBarItem("Open", Nothing, Nothing, Keys.None, True)
+    Public WithEvents mnuOpenFolderTreeView As New Components.Toolbar.MagnoBarItem("Open", Nothing, Nothing, Keys.None, True)
 
 #End Region
 
 #Region " Change... "
 
-    Private mnuChangeSecurityRestrictions As New Components.Toolbar.MagnoBarItem("Batch-Edit Selected User(s) Restrictions...")
-    Private mnuBatchChange As New Components.Toolbar.MagnoBarItem("Batch-Edit Selected Item(s)...")
+    Public WithEvents mnuChangeSecurityRestrictions As New Components.Toolbar.MagnoBarItem("Batch-Edit Selected User(s) Restrictions...")
+    Public WithEvents mnuBatchChange As New Components.Toolbar.MagnoBarItem("Batch-Edit Selected Item(s)...")
 
 #End Region
 
@@ -197,14 +197,14 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Both Open Selected items use Ctrl+O.
     ''' </summary>
-    Private mnuOpenSelectedUser As New Components.Toolbar.MagnoBarItem("&Open Selected User(s)", Nothing, Nothing, Keys.Control Or Keys.O)
-    Private mnuOpenSelectedItem As New Components.Toolbar.MagnoBarItem("&Open Selected Item", Nothing, Nothing, Keys.Control Or Keys.O)
+    Public WithEvents mnuOpenSelectedUser As New Components.Toolbar.MagnoBarItem("&Open Selected User(s)", Nothing, Nothing, Keys.Control Or Keys.O)
+    Public WithEvents mnuOpenSelectedItem As New Components.Toolbar.MagnoBarItem("&Open Selected Item", Nothing, Nothing, Keys.Control Or Keys.O)
 
 #End Region
 
 #Region " Close "
 
-    Private mnuClose As New Components.Toolbar.MagnoBarItem("&Close", Nothing, Nothing, Keys.None, False)
+    Public WithEvents mnuClose As New Components.Toolbar.MagnoBarItem("&Close", Nothing, Nothing, Keys.None, False)
 
 #End Region
 
@@ -213,64 +213,64 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Save Work Order and Save User both use Ctrl+S.
     ''' </summary>
-    Private mnuSave As New Components.Toolbar.MagnoBarItem("Sa&ve Work Order", Nothing, Nothing, Keys.Control Or Keys.S)
-    Private mnuSaveAs As New Components.Toolbar.MagnoBarItem("Save Work Order As...")
-    Private mnuSaveUser As New Components.Toolbar.MagnoBarItem("Save User", Nothing, Nothing, Keys.Control Or Keys.S)
-    Private mnuSaveUserAs As New Components.Toolbar.MagnoBarItem("Save User As...")
+    Public WithEvents mnuSave As New Components.Toolbar.MagnoBarItem("Sa&ve Work Order", Nothing, Nothing, Keys.Control Or Keys.S)
+    Public WithEvents mnuSaveAs As New Components.Toolbar.MagnoBarItem("Save Work Order As...")
+    Public WithEvents mnuSaveUser As New Components.Toolbar.MagnoBarItem("Save User", Nothing, Nothing, Keys.Control Or Keys.S)
+    Public WithEvents mnuSaveUserAs As New Components.Toolbar.MagnoBarItem("Save User As...")
 
 #End Region
 
 #Region " Import/Export... "
 
-    Private mnuImportExport As New Components.Toolbar.MagnoBarItem("&Import and Export", Nothing, Nothing, Keys.None)
-    Private mnuImport As New Components.Toolbar.MagnoBarItem("&Import Item(s)...", Nothing, Nothing, Keys.None)
-    Private mnuExport As New Components.Toolbar.MagnoBarItem("&Export Item(s)...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuImportExport As New Components.Toolbar.MagnoBarItem("&Import and Export", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuImport As New Components.Toolbar.MagnoBarItem("&Import Item(s)...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuExport As New Components.Toolbar.MagnoBarItem("&Export Item(s)...", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Send To... "
 
-    Private mnuSendTo As New Components.Toolbar.MagnoBarItem("Se&nd To", Nothing, Nothing, Keys.None)
-    Private mnuSendEmailRecipient As New Components.Toolbar.MagnoBarItem("Send to Email Recipient...", Nothing, Nothing, Keys.None)
-    Private mnuSendToCustomize As New Components.Toolbar.MagnoBarItem("Customize Send To Menu...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuSendTo As New Components.Toolbar.MagnoBarItem("Se&nd To", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuSendEmailRecipient As New Components.Toolbar.MagnoBarItem("Send to Email Recipient...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuSendToCustomize As New Components.Toolbar.MagnoBarItem("Customize Send To Menu...", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Print... "
 
-    Private mnuPrint As New Components.Toolbar.MagnoBarItem("Print...", Nothing, Nothing, Keys.None)
-    Private mnuPrintReport As New Components.Toolbar.MagnoBarItem("Print Report...", Nothing, Nothing, Keys.None)
-    Private mnuPrintCurrentListing As New Components.Toolbar.MagnoBarItem("Print Current Listing...", Nothing, Nothing, Keys.None)
-    Private mnuPrintSelectedItem As New Components.Toolbar.MagnoBarItem("Print...", Nothing, Nothing, Keys.None)
-    Private mnuPrintSelectedListing As New Components.Toolbar.MagnoBarItem("Print Selected Item(s) as Listing...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuPrint As New Components.Toolbar.MagnoBarItem("Print...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuPrintReport As New Components.Toolbar.MagnoBarItem("Print Report...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuPrintCurrentListing As New Components.Toolbar.MagnoBarItem("Print Current Listing...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuPrintSelectedItem As New Components.Toolbar.MagnoBarItem("Print...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuPrintSelectedListing As New Components.Toolbar.MagnoBarItem("Print Selected Item(s) as Listing...", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Properties "
 
-    Private mnuProperties As New Components.Toolbar.MagnoBarItem("&Properties", Nothing, Nothing, Keys.None)
-    Private mnuFolderProperties As New Components.Toolbar.MagnoBarItem("&Properties", Nothing, Nothing, Keys.None)
-    Private mnuFolderPropertiesTreeView As New Components.Toolbar.MagnoBarItem("&Properties", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuProperties As New Components.Toolbar.MagnoBarItem("&Properties", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuFolderProperties As New Components.Toolbar.MagnoBarItem("&Properties", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuFolderPropertiesTreeView As New Components.Toolbar.MagnoBarItem("&Properties", Nothing, Nothing, Keys.None)
 
-    Private mnuTabProperties As New Components.Toolbar.MagnoBarItem("&Properties", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuTabProperties As New Components.Toolbar.MagnoBarItem("&Properties", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Recent Work Orders... "
 
-    Private mnuRecentWorkOrders As New Components.Toolbar.MagnoBarItem("Re&cent Work Orders...")
+    Public WithEvents mnuRecentWorkOrders As New Components.Toolbar.MagnoBarItem("Re&cent Work Orders...")
 
 #End Region
 
 #Region " Log Off "
 
-    Private mnuLogOff As New Components.Toolbar.MagnoBarItem("Lo&g Off", Nothing, Nothing, Keys.Control Or Keys.L)
+    Public WithEvents mnuLogOff As New Components.Toolbar.MagnoBarItem("Lo&g Off", Nothing, Nothing, Keys.Control Or Keys.L)
 
 #End Region
 
 #Region " Exit "
 
-    Public mnuExit As New Components.Toolbar.MagnoBarItem("E&xit")
+    Public WithEvents mnuExit As New Components.Toolbar.MagnoBarItem("E&xit")
 
 #End Region
 
@@ -278,34 +278,34 @@ Partial Public Class frmMain
 
 #Region " Edit "
 
-    Private mnuEdit As New Components.Toolbar.MagnoBarItem("&Edit")
+    Public WithEvents mnuEdit As New Components.Toolbar.MagnoBarItem("&Edit")
 
 #Region " Undo "
 
-    Private mnuUndo As New Components.Toolbar.MagnoBarItem("Undo", Nothing, Nothing, Keys.Control Or Keys.Z)
-    Private mnuRedo As New Components.Toolbar.MagnoBarItem("Redo", Nothing, Nothing, Keys.Control Or Keys.Y)
+    Public WithEvents mnuUndo As New Components.Toolbar.MagnoBarItem("Undo", Nothing, Nothing, Keys.Control Or Keys.Z)
+    Public WithEvents mnuRedo As New Components.Toolbar.MagnoBarItem("Redo", Nothing, Nothing, Keys.Control Or Keys.Y)
 
 #End Region
 
 #Region " Modification Items "
 
-    Private mnuCut As New Components.Toolbar.MagnoBarItem("Cu&t", Nothing, Nothing, Keys.Control Or Keys.X)
-    Private mnuCopy As New Components.Toolbar.MagnoBarItem("&Copy", Nothing, Nothing, Keys.Control Or Keys.C)
-    Private mnuPaste As New Components.Toolbar.MagnoBarItem("&Paste", Nothing, Nothing, Keys.Control Or Keys.V)
-    Private mnuDelete As New Components.Toolbar.MagnoBarItem("&Delete", Nothing, Nothing, Keys.Delete)
+    Public WithEvents mnuCut As New Components.Toolbar.MagnoBarItem("Cu&t", Nothing, Nothing, Keys.Control Or Keys.X)
+    Public WithEvents mnuCopy As New Components.Toolbar.MagnoBarItem("&Copy", Nothing, Nothing, Keys.Control Or Keys.C)
+    Public WithEvents mnuPaste As New Components.Toolbar.MagnoBarItem("&Paste", Nothing, Nothing, Keys.Control Or Keys.V)
+    Public WithEvents mnuDelete As New Components.Toolbar.MagnoBarItem("&Delete", Nothing, Nothing, Keys.Delete)
 
 #End Region
 
 #Region " Rename... "
 
-    Private mnuRename As New Components.Toolbar.MagnoBarItem("R&ename")
+    Public WithEvents mnuRename As New Components.Toolbar.MagnoBarItem("R&ename")
 
 #End Region
 
 #Region " Copy/Move Items to Folder... "
 
-    Private mnuCopyToFolder As New Components.Toolbar.MagnoBarItem("Copy to Fol&der...")
-    Private mnuMoveToFolder As New Components.Toolbar.MagnoBarItem("&Move to Folder...")
+    Public WithEvents mnuCopyToFolder As New Components.Toolbar.MagnoBarItem("Copy to Fol&der...")
+    Public WithEvents mnuMoveToFolder As New Components.Toolbar.MagnoBarItem("&Move to Folder...")
 
 #End Region
 
@@ -314,18 +314,18 @@ Partial Public Class frmMain
     ''' The trailing spaces are part of the caption, and trimming them changes the rendered menu
     ''' text.
     ''' </summary>
-    Private mnuSelectAll As New Components.Toolbar.MagnoBarItem("Se&lect All               ", Nothing, Nothing, Keys.Control Or Keys.A)
+    Public WithEvents mnuSelectAll As New Components.Toolbar.MagnoBarItem("Se&lect All               ", Nothing, Nothing, Keys.Control Or Keys.A)
 #End Region
 
 #Region " De-Select All "
-    Private mnuDeSelectAll As New Components.Toolbar.MagnoBarItem("De&select All", Nothing, Nothing, Keys.Control Or Keys.D)
+    Public WithEvents mnuDeSelectAll As New Components.Toolbar.MagnoBarItem("De&select All", Nothing, Nothing, Keys.Control Or Keys.D)
 #End Region
 
 #End Region
 
 #Region " View "
 
-    Private mnuView As New Components.Toolbar.MagnoBarItem("&View")
+    Public WithEvents mnuView As New Components.Toolbar.MagnoBarItem("&View")
 
 #Region " Browse History "
 
@@ -333,53 +333,53 @@ Partial Public Class frmMain
     ''' Up, Back and Forward use Alt with the digits 1 to 3. The Go directory items use Ctrl with
     ''' the digits 1 to 5, so the two sets do not share a key.
     ''' </summary>
-    Private mnuUp As New Components.Toolbar.MagnoBarItem("&Up", Nothing, Nothing, Keys.Alt Or Keys.D1)
-    Private mnuBack As New Components.Toolbar.MagnoBarItem("&Back", Nothing, Nothing, Keys.Alt Or Keys.D2)
-    Private mnuForward As New Components.Toolbar.MagnoBarItem("&Forward", Nothing, Nothing, Keys.Alt Or Keys.D3)
+    Public WithEvents mnuUp As New Components.Toolbar.MagnoBarItem("&Up", Nothing, Nothing, Keys.Alt Or Keys.D1)
+    Public WithEvents mnuBack As New Components.Toolbar.MagnoBarItem("&Back", Nothing, Nothing, Keys.Alt Or Keys.D2)
+    Public WithEvents mnuForward As New Components.Toolbar.MagnoBarItem("&Forward", Nothing, Nothing, Keys.Alt Or Keys.D3)
 
 #End Region
 
 #Region " Explorer Mode "
 
-    Private mnuSearch As New Components.Toolbar.MagnoBarItem("&Search                 ", Nothing, Nothing, Keys.Control Or Keys.F)
-    Private mnuFolders As New Components.Toolbar.MagnoBarItem("&Folders              ", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuSearch As New Components.Toolbar.MagnoBarItem("&Search                 ", Nothing, Nothing, Keys.Control Or Keys.F)
+    Public WithEvents mnuFolders As New Components.Toolbar.MagnoBarItem("&Folders              ", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Toolbar "
 
-    Private mnuEnableToolbar As New Components.Toolbar.MagnoBarItem("Enable &Toolbar")
-    Private mnuEnableStatusbar As New Components.Toolbar.MagnoBarItem("Enable &Statusbar")
+    Public WithEvents mnuEnableToolbar As New Components.Toolbar.MagnoBarItem("Enable &Toolbar")
+    Public WithEvents mnuEnableStatusbar As New Components.Toolbar.MagnoBarItem("Enable &Statusbar")
 
 #End Region
 
 #Region " Arrange By... "
 
-    Private mnuArrangeBy As New Components.Toolbar.MagnoBarItem("&Group By...")
+    Public WithEvents mnuArrangeBy As New Components.Toolbar.MagnoBarItem("&Group By...")
 
 #End Region
 
 #Region " Panels... "
 
-    Private mnuPanels As New Components.Toolbar.MagnoBarItem("Pa&nels...")
+    Public WithEvents mnuPanels As New Components.Toolbar.MagnoBarItem("Pa&nels...")
 
 #End Region
 
 #Region " Choose Details... "
 
-    Private mnuDetails As New Components.Toolbar.MagnoBarItem("Choose C&olumns...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuDetails As New Components.Toolbar.MagnoBarItem("Choose C&olumns...", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Reset Columns... "
 
-    Private mnuResetColumns As New Components.Toolbar.MagnoBarItem("Reset Colum&ns...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuResetColumns As New Components.Toolbar.MagnoBarItem("Reset Colum&ns...", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Refresh "
 
-    Private mnuRefresh As New Components.Toolbar.MagnoBarItem("Refres&h", Nothing, Nothing, Keys.F5)
+    Public WithEvents mnuRefresh As New Components.Toolbar.MagnoBarItem("Refres&h", Nothing, Nothing, Keys.F5)
 
 #End Region
 
@@ -387,7 +387,7 @@ Partial Public Class frmMain
 
 #Region " Go "
 
-    Private mnuGo As New Components.Toolbar.MagnoBarItem("&Go")
+    Public WithEvents mnuGo As New Components.Toolbar.MagnoBarItem("&Go")
 
 #Region " Directory "
 
@@ -395,17 +395,17 @@ Partial Public Class frmMain
     ''' The Go directory shortcuts run Ctrl+1 Work Orders, Ctrl+2 Users, Ctrl+3 Companies, Ctrl+4
     ''' Knowledge Base and Ctrl+5 Assets.
     ''' </summary>
-    Private mnuWorkOrders As New Components.Toolbar.MagnoBarItem("&Work Orders                         ", Nothing, Nothing, Keys.Control Or Keys.D1)
-    Private mnuUsers As New Components.Toolbar.MagnoBarItem("&Users", Nothing, Nothing, Keys.Control Or Keys.D2)
-    Private mnuCompanies As New Components.Toolbar.MagnoBarItem("&Companies", Nothing, Nothing, Keys.Control Or Keys.D3)
-    Private mnuKnowledgeBase As New Components.Toolbar.MagnoBarItem("&Knowledge Base", Nothing, Nothing, Keys.Control Or Keys.D4)
-    Private mnuAsset As New Components.Toolbar.MagnoBarItem("&Assets", Nothing, Nothing, Keys.Control Or Keys.D5)
+    Public WithEvents mnuWorkOrders As New Components.Toolbar.MagnoBarItem("&Work Orders                         ", Nothing, Nothing, Keys.Control Or Keys.D1)
+    Public WithEvents mnuUsers As New Components.Toolbar.MagnoBarItem("&Users", Nothing, Nothing, Keys.Control Or Keys.D2)
+    Public WithEvents mnuCompanies As New Components.Toolbar.MagnoBarItem("&Companies", Nothing, Nothing, Keys.Control Or Keys.D3)
+    Public WithEvents mnuKnowledgeBase As New Components.Toolbar.MagnoBarItem("&Knowledge Base", Nothing, Nothing, Keys.Control Or Keys.D4)
+    Public WithEvents mnuAsset As New Components.Toolbar.MagnoBarItem("&Assets", Nothing, Nothing, Keys.Control Or Keys.D5)
 
 #End Region
 
 #Region " Recent Folders "
 
-    Private mnuRecentDirectories As New Components.Toolbar.MagnoBarItem("Re&cent Folders...")
+    Public WithEvents mnuRecentDirectories As New Components.Toolbar.MagnoBarItem("Re&cent Folders...")
 
 #End Region
 
@@ -415,9 +415,9 @@ Partial Public Class frmMain
     ''' Escape is bound to aborting a transaction, so any other item given Escape would share that
     ''' key.
     ''' </summary>
-    Private mnuAbort As New Components.Toolbar.MagnoBarItem("A&bort Transaction", Nothing, Nothing, Keys.Escape)
-    Private mnuGoToFolder As New Components.Toolbar.MagnoBarItem("Go to &Folder...")
-    Private mnuClearRecentDirectories As New Components.Toolbar.MagnoBarItem("&Clear this List...")
+    Public WithEvents mnuAbort As New Components.Toolbar.MagnoBarItem("A&bort Transaction", Nothing, Nothing, Keys.Escape)
+    Public WithEvents mnuGoToFolder As New Components.Toolbar.MagnoBarItem("Go to &Folder...")
+    Public WithEvents mnuClearRecentDirectories As New Components.Toolbar.MagnoBarItem("&Clear this List...")
 
 #End Region
 
@@ -425,17 +425,17 @@ Partial Public Class frmMain
 
 #Region " Favorites "
 
-    Private mnuFavorites As New Components.Toolbar.MagnoBarItem("Favo&rites")
+    Public WithEvents mnuFavorites As New Components.Toolbar.MagnoBarItem("Favo&rites")
 
 #Region " Add to Favorites "
 
-    Private mnuAddFavorite As New Components.Toolbar.MagnoBarItem("&Add to Favorites")
+    Public WithEvents mnuAddFavorite As New Components.Toolbar.MagnoBarItem("&Add to Favorites")
 
 #End Region
 
 #Region " Organize Favorites "
 
-    Private mnuOrganizeFavorites As New Components.Toolbar.MagnoBarItem("&Organize Favorites")
+    Public WithEvents mnuOrganizeFavorites As New Components.Toolbar.MagnoBarItem("&Organize Favorites")
 
 #End Region
 
@@ -443,70 +443,70 @@ Partial Public Class frmMain
 
 #Region " Tools "
 
-    Private mnuTools As New Components.Toolbar.MagnoBarItem("T&ools")
+    Public WithEvents mnuTools As New Components.Toolbar.MagnoBarItem("T&ools")
 
 #Region " Reports "
 
-    Private mnuReports As New Components.Toolbar.MagnoBarItem("Reports...", Nothing, Nothing, Keys.F10)
+    Public WithEvents mnuReports As New Components.Toolbar.MagnoBarItem("Reports...", Nothing, Nothing, Keys.F10)
 
 #End Region
 
 #Region " Statistics "
 
-    Private mnuStatistics As New Components.Toolbar.MagnoBarItem("Statistics...", Nothing, Nothing, Keys.F11)
+    Public WithEvents mnuStatistics As New Components.Toolbar.MagnoBarItem("Statistics...", Nothing, Nothing, Keys.F11)
 
 #End Region
 
 #Region " Quick Find "
 
-    Private mnuQuickFind As New Components.Toolbar.MagnoBarItem("Quick Find...", Nothing, Nothing, Keys.F12)
+    Public WithEvents mnuQuickFind As New Components.Toolbar.MagnoBarItem("Quick Find...", Nothing, Nothing, Keys.F12)
 
 #End Region
 
 #Region " View Host/Client Connections "
 
-    Private mnuCurrentConnections As New Components.Toolbar.MagnoBarItem("View Current Server/Client &Connections...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuCurrentConnections As New Components.Toolbar.MagnoBarItem("View Current Server/Client &Connections...", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " View Session Information "
 
-    Private mnuSessionInformation As New Components.Toolbar.MagnoBarItem("View Session &Information...        ", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuSessionInformation As New Components.Toolbar.MagnoBarItem("View Session &Information...        ", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " View SecurityClient Restrictions "
 
-    Private mnuSecurityRestrictions As New Components.Toolbar.MagnoBarItem("View S&ession Restrictions...           ", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuSecurityRestrictions As New Components.Toolbar.MagnoBarItem("View S&ession Restrictions...           ", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " View Identification "
 
-    Private mnuIdentification As New Components.Toolbar.MagnoBarItem("DranoTro Iden&tification...           ", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuIdentification As New Components.Toolbar.MagnoBarItem("DranoTro Iden&tification...           ", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " View DranoTro Web Client "
 
-    Private mnuWebClient As New Components.Toolbar.MagnoBarItem("&Launch DranoTro Web Client...           ", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuWebClient As New Components.Toolbar.MagnoBarItem("&Launch DranoTro Web Client...           ", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Managers "
 
-    Private mnuManageDepartments As New Components.Toolbar.MagnoBarItem("Configure Departments...", Nothing, Nothing, Keys.None)
-    Private mnuManageLocations As New Components.Toolbar.MagnoBarItem("Configure Locations...", Nothing, Nothing, Keys.None)
-    Private mnuManageCategories As New Components.Toolbar.MagnoBarItem("Configure Categories...", Nothing, Nothing, Keys.None)
-    Private mnuManageBulletins As New Components.Toolbar.MagnoBarItem("Configure Bulletins...", Nothing, Nothing, Keys.None)
-    Private mnuManageFollowUps As New Components.Toolbar.MagnoBarItem("Configure Follow-ups...", Nothing, Nothing, Keys.None)
-    Private mnuManageProducts As New Components.Toolbar.MagnoBarItem("Configure Products...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuManageDepartments As New Components.Toolbar.MagnoBarItem("Configure Departments...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuManageLocations As New Components.Toolbar.MagnoBarItem("Configure Locations...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuManageCategories As New Components.Toolbar.MagnoBarItem("Configure Categories...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuManageBulletins As New Components.Toolbar.MagnoBarItem("Configure Bulletins...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuManageFollowUps As New Components.Toolbar.MagnoBarItem("Configure Follow-ups...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuManageProducts As New Components.Toolbar.MagnoBarItem("Configure Products...", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Desktop Client Settings "
 
-    Private mnuSettings As New Components.Toolbar.MagnoBarItem("D&esktop Client Settings", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuSettings As New Components.Toolbar.MagnoBarItem("D&esktop Client Settings", Nothing, Nothing, Keys.None)
 
 #End Region
 
@@ -514,56 +514,56 @@ Partial Public Class frmMain
 
 #Region " Window "
 
-    Private mnuWindow As New Components.Toolbar.MagnoBarItem("&Window")
-    Private mnuCloseAll As New Components.Toolbar.MagnoBarItem("Close &All Tabs...")
+    Public WithEvents mnuWindow As New Components.Toolbar.MagnoBarItem("&Window")
+    Public WithEvents mnuCloseAll As New Components.Toolbar.MagnoBarItem("Close &All Tabs...")
 
 #End Region
 
 #Region " Help "
 
-    Private mnuHelp As New Components.Toolbar.MagnoBarItem("&Help")
+    Public WithEvents mnuHelp As New Components.Toolbar.MagnoBarItem("&Help")
 
 #Region " Manual "
 
-    Private mnuHelpCenter As New Components.Toolbar.MagnoBarItem("Help Center", Nothing, Nothing, Keys.None, False)
+    Public WithEvents mnuHelpCenter As New Components.Toolbar.MagnoBarItem("Help Center", Nothing, Nothing, Keys.None, False)
 
 #End Region
 
 #Region " Tip of the Day "
 
-    Private mnuTipOfTheDay As New Components.Toolbar.MagnoBarItem("Show Tip of the Day", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuTipOfTheDay As New Components.Toolbar.MagnoBarItem("Show Tip of the Day", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Fendetix Online "
 
-    Private mnuFenraNorOnline As New Components.Toolbar.MagnoBarItem("Visit &Fendetix Online...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuFenraNorOnline As New Components.Toolbar.MagnoBarItem("Visit &Fendetix Online...", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Registration "
 
-    Private mnuRegister As New Components.Toolbar.MagnoBarItem("Re&gister Product...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuRegister As New Components.Toolbar.MagnoBarItem("Re&gister Product...", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Contact Information "
 
-    Private mnuLicenseAgreement As New Components.Toolbar.MagnoBarItem("View &License Agreement...", Nothing, Nothing, Keys.None)
-    Private mnuPrivacyPolicy As New Components.Toolbar.MagnoBarItem("View &Privacy Policy...", Nothing, Nothing, Keys.None)
-    Private mnuViewContactInformation As New Components.Toolbar.MagnoBarItem("&View Contact Information...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuLicenseAgreement As New Components.Toolbar.MagnoBarItem("View &License Agreement...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuPrivacyPolicy As New Components.Toolbar.MagnoBarItem("View &Privacy Policy...", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuViewContactInformation As New Components.Toolbar.MagnoBarItem("&View Contact Information...", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Submit Feedback "
 
-    Private mnuSubmitFeedback As New Components.Toolbar.MagnoBarItem("&Submit Product Feedback", Nothing, Nothing, Keys.None)
+    Public WithEvents mnuSubmitFeedback As New Components.Toolbar.MagnoBarItem("&Submit Product Feedback", Nothing, Nothing, Keys.None)
 
 #End Region
 
 #Region " Check for Updates "
 
-    Private mnuCheckForUpdates As New Components.Toolbar.MagnoBarItem("Check for &Updates...")
+    Public WithEvents mnuCheckForUpdates As New Components.Toolbar.MagnoBarItem("Check for &Updates...")
 
 #End Region
 
@@ -573,7 +573,7 @@ Partial Public Class frmMain
     ''' The caption is built once, when the field is initialized, from Application.ProductName.
     ''' Later changes to the product name do not update it.
     ''' </summary>
-    Private mnuAbout As New Components.Toolbar.MagnoBarItem("&About " & Application.ProductName & "      ", Nothing, Nothing, False)
+    Public WithEvents mnuAbout As New Components.Toolbar.MagnoBarItem("&About " & Application.ProductName & "      ", Nothing, Nothing, False)
 
 #End Region
 
@@ -588,8 +588,8 @@ Partial Public Class frmMain
     ''' <summary>
     ''' The back and forward history are kept in two separate MagnoArray instances.
     ''' </summary>
-    Public Directories_Back As New MagnoArray
-    Public Directories_Forward As New MagnoArray
+    Public WithEvents Directories_Back As New MagnoArray
+    Public WithEvents Directories_Forward As New MagnoArray
 
     ''' <summary>
     ''' Navigation starts in the work-orders folder. Folder paths are written with a leading
@@ -652,7 +652,6 @@ Partial Public Class frmMain
     ''' The signature must stay in step with xRenderMenu, because the delegate is built from
     ''' AddressOf xRenderMenu.
     ''' </summary>
-    Public Delegate Sub RenderMenu_Delegate(ByVal FolderType As TheFolderType)
 
     Public Sub RenderMenu(ByVal FolderType As TheFolderType)
         ' The redraw happens only while the main form exists, is not disposed and
@@ -662,7 +661,7 @@ Partial Public Class frmMain
             ' Invoke runs xRenderMenu on the thread that owns the window handle and blocks the
             ' caller until it returns, so worker threads can ask for a menu redraw. The argument
             ' array must match RenderMenu_Delegate: one TheFolderType value.
-            frmMain.Invoke(New RenderMenu_Delegate(AddressOf xRenderMenu), New Object() {FolderType})
+            modForms.frmMain.Invoke(New RenderMenu_Delegate(AddressOf xRenderMenu), New Object() {FolderType})
         End If
     End Sub
 

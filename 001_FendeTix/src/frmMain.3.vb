@@ -177,7 +177,7 @@ Partial Public Class frmMain : Inherits Form
         m.Tag = ""
         AddHandler m.Click, AddressOf OnMnuArrangeByItemClick
         mnuArrangeBy.Items.Add(m)
-        mnuArrangeBy.Items.Add(New Components.Toolbar.MagnoBarItem(Components.Toolbar.MagnoBarItemStyle.SeparatorX))
+        mnuArrangeBy.Items.Add(New Components.Toolbar.MagnoBarItem(Global.FendeTix.Components.Toolbar.MagnoBarItemStyle.SeparatorX))
 
         Dim ch As ColumnHeader
         ' Every column yields one entry whose Tag is the ColumnHeader itself, so the click handler
@@ -460,26 +460,9 @@ Partial Public Class frmMain : Inherits Form
         End Select
     End Sub
 
-    Public WithEvents mnuCtxtMenu As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuCtxtTrayMenu As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuCtxtTreeViewMenu As FendeTix.Components.Toolbar.MagnoBarItem
 
-    Public WithEvents mnuFile As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuNew As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuNewWorkOrder As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuNewUser As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuNewCompany As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuNewKnowledgeBaseArticle As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuNewAsset As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuNewNote As FendeTix.Components.Toolbar.MagnoBarItem
 
-    Public WithEvents mnuOpenSelected As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuOpenSelectedAs As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuOpenSelectedUserAs As FendeTix.Components.Toolbar.MagnoBarItem
 
-    Public WithEvents mnuOpenItem As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuOpenFolder As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuOpenFolderTreeView As FendeTix.Components.Toolbar.MagnoBarItem
 #End Region
 
 End Class

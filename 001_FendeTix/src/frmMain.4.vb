@@ -46,54 +46,15 @@ Partial Public Class frmMain
 
 #Region " Menu "
 
-    Public WithEvents mnuAsset As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuRecentDirectories As Components.Toolbar.MagnoBarItem
 
-    Public WithEvents mnuAbort As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuGoToFolder As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuClearRecentDirectories As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuFavorites As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuAddFavorite As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuOrganizeFavorites As Components.Toolbar.MagnoBarItem
 
-    Public WithEvents mnuTools As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuReports As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuStatistics As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuQuickFind As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuCurrentConnections As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuSessionInformation As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuSecurityRestrictions As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuIdentification As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuWebClient As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuManageDepartments As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuManageLocations As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuManageCategories As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuManageBulletins As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuManageFollowUps As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuManageProducts As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuSettings As Components.Toolbar.MagnoBarItem
 
-    Public WithEvents mnuWindow As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuCloseAll As Components.Toolbar.MagnoBarItem
 
-    Public WithEvents mnuHelp As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuHelpCenter As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuTipOfTheDay As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuFenraNorOnline As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuRegister As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuLicenseAgreement As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuPrivacyPolicy As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuViewContactInformation As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuSubmitFeedback As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuCheckForUpdates As Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuAbout As Components.Toolbar.MagnoBarItem
 
 #End Region
 
 #Region " Directories "
 
-    Public WithEvents Directories_Back As MagnoArray
-    Public WithEvents Directories_Forward As MagnoArray
 
 #End Region
 

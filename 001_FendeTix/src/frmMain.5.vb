@@ -13,8 +13,6 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 #Region " Windows Form Designer generated code "
 
-    Friend WithEvents pnlSelection As System.Windows.Forms.StatusBarPanel
-    Friend WithEvents CenterListViewPanel As ctrlMain
 
 #End Region
 
@@ -295,7 +293,6 @@ Partial Public Class frmMain
 
 #Region " Misc "
 
-    Delegate Sub del_DetermineObjectCount()
     Public Sub DetermineObjectCount()
         If modForms.frmMain IsNot Nothing Then
             If modForms.frmMain.IsDisposed = False Then

@@ -8,10 +8,7 @@ Partial Public Class frmMain
 
     Public GetWorkOrdersThread As Threading.Thread 'this thread is used to retrieve the work orders
 
-    Friend WithEvents pnlFenraNor As FendeTix.DranoTro.Components.pnlMain
-    Public WithEvents mnuSendTo As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuSendEmailRecipient As FendeTix.Components.Toolbar.MagnoBarItem
-    Public WithEvents mnuSendToCustomize As FendeTix.Components.Toolbar.MagnoBarItem
+    Friend WithEvents pnlFenraNor As FendeTix.pnlMain
     Public WithEvents notificationIcon As NotifyIcon
 
 #Region " Form Interface "

@@ -29,7 +29,6 @@ Partial Public Class frmMain
 #End Region
 
 
-    Public WithEvents mnuArrangeBy As Components.Toolbar.MagnoBarItem
 
     Public Function Group_GenerateMonthValue(ByVal DateValue As Date) As String
         ' The long-date default is kept only if no month case matches, which a valid Date never
@@ -315,7 +314,7 @@ Partial Public Class frmMain
             Dim Counter As Integer = 0
             Dim NewDocument As New DockControl
             NewDocument.BackColor = Color_SubColor
-            Dim CurrentArticle As New DranoTro.ctrlArticle(NewDocument, TheCurrentMode.Add)
+            Dim CurrentArticle As New ctrlArticle(NewDocument, TheCurrentMode.Add)
             NewDocument.Controls.Add(CurrentArticle)
             CurrentArticle.Dock = DockStyle.Fill
 
@@ -369,7 +368,7 @@ StartOver:
             Dim Counter As Integer = 0
             Dim NewDocument As New DockControl
             NewDocument.BackColor = Color_SubColor
-            Dim CurrentArticle As New DranoTro.ctrlArticle(NewDocument, TheCurrentMode.Add)
+            Dim CurrentArticle As New ctrlArticle(NewDocument, TheCurrentMode.Add)
             NewDocument.Controls.Add(CurrentArticle)
             CurrentArticle.Dock = DockStyle.Fill
 
@@ -419,13 +418,13 @@ StartOver:
                 ' With the audit box checked, the audit form opens instead of an asset tab. A
                 ' result other than OK opens nothing.
                 If AssetEntry.chkCreateAudit.Checked Then
-                    Dim AuditView As New DranoTro.frmAssetAudit
+                    Dim AuditView As New frmAssetAudit
                     AuditView.ShowDialog()
                 Else
                     Dim Counter As Integer = 0
                     Dim NewDocument As New DockControl
                     NewDocument.BackColor = Color_SubColor
-                    Dim CurrentArticle As New DranoTro.ctrlAsset(NewDocument, TheCurrentMode.Add)
+                    Dim CurrentArticle As New ctrlAsset(NewDocument, TheCurrentMode.Add)
                     NewDocument.Controls.Add(CurrentArticle)
                     CurrentArticle.Dock = DockStyle.Fill
 
@@ -475,7 +474,7 @@ StartOver:
 
             ' The control is built first but added to the document only after the title is chosen.
             ' The summary box gets focus once the tab is active.
-            Dim CurrentWorkOrderWindow As New DranoTro.ctrlWorkOrder(NewDocument)
+            Dim CurrentWorkOrderWindow As New ctrlWorkOrder(NewDocument)
             Dim CurrentControl As DockControl
 StartOver:
             ' Same naming scan, using "New Work Order" and then "New Work Order (n)".
@@ -650,7 +649,7 @@ StartOver:
 
         Dim NewWoWindow As New DockControl
         NewWoWindow.BackColor = Color_SubColor
-        Dim CenterViewPanel As New DranoTro.ctrlWorkOrder(NewWoWindow, WoID, DranoTro.Management.CurrentSession.modCurrentSession.CurrentUser)
+        Dim CenterViewPanel As New ctrlWorkOrder(NewWoWindow, WoID, DranoTro.Management.CurrentSession.modCurrentSession.CurrentUser)
 
         NewWoWindow.Text = "Work Order " & WoID
         ' The tab is added, filled and activated, and pending messages are processed, all before

@@ -514,7 +514,7 @@ NextItem:
                     Dim ndr As DialogResult = MessageBox.Show("Are you sure you'd like to delete the selected item(s)?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                     If ndr = Windows.Forms.DialogResult.Yes Then
                         Dim frmDel As New frmOperations()
-                        frmDel.OperationMode = frmOperations.TheOperationMode.DeleteAsset
+                        frmDel.OperationMode = TheOperationMode.DeleteAsset
                         frmDel.ShowDialog()
                     End If
                 Else
@@ -528,7 +528,7 @@ NextItem:
                     Dim ndr As DialogResult = MessageBox.Show("Are you sure you'd like to delete the selected item(s)?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                     If ndr = Windows.Forms.DialogResult.Yes Then
                         Dim frmDel As New frmOperations()
-                        frmDel.OperationMode = frmOperations.TheOperationMode.DeleteArticle
+                        frmDel.OperationMode = TheOperationMode.DeleteArticle
                         frmDel.ShowDialog()
                     End If
                 Else
@@ -541,7 +541,7 @@ NextItem:
                     Dim ndr As DialogResult = MessageBox.Show("Are you sure you'd like to delete the selected item(s)?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                     If ndr = Windows.Forms.DialogResult.Yes Then
                         Dim frmDel As New frmOperations()
-                        frmDel.OperationMode = frmOperations.TheOperationMode.DeleteCompany
+                        frmDel.OperationMode = TheOperationMode.DeleteCompany
                         frmDel.ShowDialog()
                     End If
                 Else
@@ -554,7 +554,7 @@ NextItem:
                     Dim ndr As DialogResult = MessageBox.Show("Are you sure you'd like to delete the selected user(s)?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                     If ndr = Windows.Forms.DialogResult.Yes Then
                         Dim frmDel As New frmOperations()
-                        frmDel.OperationMode = frmOperations.TheOperationMode.DeleteUser
+                        frmDel.OperationMode = TheOperationMode.DeleteUser
                         frmDel.ShowDialog()
                     End If
                 Else
@@ -569,7 +569,7 @@ NextItem:
                         ' Only work order deletes set UndoRedoItems. Assets, articles, companies
                         ' and users are deleted with the flag left unset.
                         frmDel.UndoRedoItems = True
-                        frmDel.OperationMode = frmOperations.TheOperationMode.DeleteWorkOrder
+                        frmDel.OperationMode = TheOperationMode.DeleteWorkOrder
                         frmDel.ShowDialog()
                     End If
                 Else
@@ -614,7 +614,7 @@ NextItem:
 
             'Set The Clipboard Var Type
             Me.ClipBoard = New ClipBoard(CurrentDirectory)
-            Me.ClipBoard.ClipBoardType = ClipBoard.TheClipBoardType.Cut
+            Me.ClipBoard.ClipBoardType = TheClipBoardType.Cut
 
             'Loop Through Folder Items
             For Each litem As ListViewItem In Me.CenterListViewPanel.lstMain.SelectedItems
@@ -653,7 +653,7 @@ NextItem:
             'Set The Clipboard Var Type
             Me.ClipBoard = New ClipBoard(CurrentDirectory)
 
-            Me.ClipBoard.ClipBoardType = ClipBoard.TheClipBoardType.Copy
+            Me.ClipBoard.ClipBoardType = TheClipBoardType.Copy
 
             'Loop Through Folder Items
             For Each litem As ListViewItem In Me.CenterListViewPanel.lstMain.SelectedItems
@@ -689,15 +689,15 @@ NextItem:
             ' Only Cut and Copy open an operation dialog. Any other clipboard type leaves nothing
             ' pasted.
             Select Case Me.ClipBoard.ClipBoardType
-                Case ClipBoard.TheClipBoardType.Cut
+                Case TheClipBoardType.Cut
                     Dim frmCut As New frmOperations()
                     frmCut.UndoRedoItems = UndoRedoItems
-                    frmCut.OperationMode = frmOperations.TheOperationMode.CutItem
+                    frmCut.OperationMode = TheOperationMode.CutItem
                     frmCut.ShowDialog()
-                Case ClipBoard.TheClipBoardType.Copy
+                Case TheClipBoardType.Copy
                     Dim frmCopy As New frmOperations()
                     frmCopy.UndoRedoItems = UndoRedoItems
-                    frmCopy.OperationMode = frmOperations.TheOperationMode.CopyItem
+                    frmCopy.OperationMode = TheOperationMode.CopyItem
                     frmCopy.ShowDialog()
             End Select
         Else

@@ -16,7 +16,7 @@ Partial Class frmSaveChanges
     Friend WithEvents btnYes As System.Windows.Forms.Button
     Friend WithEvents btnNo As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
-    Friend WithEvents lstItems As FendeTix.DranoTro.Forms.ListViewDoubleBuffered
+    Friend WithEvents lstItems As FendeTix.ListViewDoubleBuffered
     Friend WithEvents colMain As System.Windows.Forms.ColumnHeader
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
@@ -33,7 +33,7 @@ Partial Class frmSaveChanges
         Me.btnYes = New System.Windows.Forms.Button
         Me.btnNo = New System.Windows.Forms.Button
         Me.Label2 = New System.Windows.Forms.Label
-        Me.lstItems = New FendeTix.DranoTro.Forms.ListViewDoubleBuffered(Me.components)
+        Me.lstItems = New FendeTix.ListViewDoubleBuffered(Me.components)
         Me.colMain = New System.Windows.Forms.ColumnHeader
         Me.SuspendLayout()
         '

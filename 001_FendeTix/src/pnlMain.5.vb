@@ -6,7 +6,6 @@ Imports FendeTix.ColorScheme
 Partial Public Class pnlMain
     Inherits System.Windows.Forms.UserControl
 
-    Friend WithEvents DraderelSearchPanel As FendeTix.DraderelSearchPanel
 
 
     Public Delegate Sub del_RenderPanel(ByVal Panel As Panel)
@@ -69,8 +68,8 @@ Partial Public Class pnlMain
         GoSearch()
         ' Set before the menu handler runs so the search starts from the work orders folder; the
         ' handler is given Nothing for both sender and event arguments.
-        Me.DraderelSearchPanel.txtDirectory.Text = "\Work Orders"
-        Me.DraderelSearchPanel.mnuRecentlySubmitted_Click(Nothing, Nothing)
+        Me.MagnoSearchPanel.txtDirectory.Text = "\Work Orders"
+        Me.MagnoSearchPanel.mnuRecentlySubmitted_Click(Nothing, Nothing)
     End Sub
 
     Private Sub chkWorkOrderExcludeAutomation_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkWorkOrderExcludeAutomation.CheckedChanged
@@ -91,14 +90,14 @@ Partial Public Class pnlMain
 
     Private Sub lnkModifiedItems_LinkClicked(ByVal Sender As Object) Handles lnkModifiedItems.LinkClicked
         GoSearch()
-        Me.DraderelSearchPanel.txtDirectory.Text = "\Work Orders"
-        Me.DraderelSearchPanel.mnuRecentlyModified_Click(Nothing, Nothing)
+        Me.MagnoSearchPanel.txtDirectory.Text = "\Work Orders"
+        Me.MagnoSearchPanel.mnuRecentlyModified_Click(Nothing, Nothing)
     End Sub
 
     Private Sub lnkOverdueItems_LinkClicked(ByVal Sender As Object) Handles lnkOverdueItems.LinkClicked
         GoSearch()
-        Me.DraderelSearchPanel.txtDirectory.Text = "\Work Orders"
-        Me.DraderelSearchPanel.mnuOverdue_Click(Nothing, Nothing)
+        Me.MagnoSearchPanel.txtDirectory.Text = "\Work Orders"
+        Me.MagnoSearchPanel.mnuOverdue_Click(Nothing, Nothing)
     End Sub
 
     Private Sub chkApproved_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkApproved.CheckedChanged

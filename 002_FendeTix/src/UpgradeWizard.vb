@@ -1177,7 +1177,7 @@ Public Class UpgradeWizard
                     Next
                 Catch ex As Exception
                 End Try
-                Records.Add(New Object() {"user_notes", RecordCollection.ToArray})
+                Records.Add(New Object() {"users_notes", RecordCollection.ToArray})
             Next
         Catch ex As Exception
         End Try

@@ -386,10 +386,10 @@ Partial Public Class ctrlSettings
     ''' either direction. Non-numeric, non-empty text is left unchanged. Any conversion error is
     ''' ignored.
     ''' </summary>
-    Private Sub DraderelUp1_OnValueChanged(ByVal UpDown As DraderelUp.UpDown) Handles DraderelUp1.OnValueChanged
+    Private Sub DraderelUp1_OnValueChanged(ByVal UpDown As MagnoUp.UpDown) Handles MagnoUp1.OnValueChanged
         Try
             Select Case UpDown
-                Case DraderelUp.UpDown.Up
+                Case MagnoUp.UpDown.Up
                     If IsNumeric(Me.txtAutoBackupMax.Text) Then
                         Me.txtAutoBackupMax.Text = CType(CType(Me.txtAutoBackupMax.Text, Double) + 1, String)
                     Else
@@ -398,7 +398,7 @@ Partial Public Class ctrlSettings
                             Me.txtAutoBackupMax.Text = 1
                         End If
                     End If
-                Case DraderelUp.UpDown.Down
+                Case MagnoUp.UpDown.Down
                     If IsNumeric(Me.txtAutoBackupMax.Text) Then
                         ' Values under 2 go straight to 1 rather than being decremented, so the
                         ' count stays at least 1.

@@ -78,7 +78,7 @@ Module modMain
         ' Handlers are attached before database and plugin code runs so events raised during
         ' startup are caught.
         AddHandler Application.ThreadException, AddressOf OnApplicationThreadError
-        AddHandler FendeTix.DranoTro.Forms.FieldControl.OnLookupFieldInvoked, AddressOf OnLookupFieldInvoked
+        AddHandler FendeTix.FieldControl.OnLookupFieldInvoked, AddressOf OnLookupFieldInvoked
         AddHandler FendeTix.DranoTro.Components.RegistrationManagement.OnRegistrationEvent, AddressOf OnRegistrationEvent
         AddHandler FendeTix.DranoTro.Components.Data.DataManagement.OnEventInvoked, AddressOf FendeTix.DranoTro.Session.ManagementService.ServerManagement_OnEventInvoked
 
@@ -96,14 +96,14 @@ Module modMain
         If Not args Is Nothing Then
             If args.Length > 0 Then
                 Select Case args(0)
-                    ' Service mode is accepted only for a SQL Server Express or Access
-                    ' configuration; any other type, or no configuration, ends the process without
-                    ' showing anything.
+                    ' Service mode is accepted for a SQL Server Express, MySQL or Access
+                    ' configuration, the types the rest of the start runs on; any other type, or
+                    ' no configuration, ends the process without showing anything.
                     Case "service"
-                        Dim Database As New Components.Data.DatabaseManagement
+                        Dim Database As New DranoTro.Components.Data.DatabaseManagement
 
                         If Database.ConfigurationLoad = True Then
-                            If Database.DatabaseType = Components.Data.DbType.SQLServerExpress Or Database.DatabaseType = Components.Data.DbType.Access Then
+                            If Database.DatabaseType = DranoTro.Components.Data.DbType.SQLServerExpress Or Database.DatabaseType = DranoTro.Components.Data.DbType.MySql Or Database.DatabaseType = DranoTro.Components.Data.DbType.Access Then
                                 FendeTix.DranoTro.Session.Server.IsServiceMode = True
                             Else
                                 Application.Exit() : End
@@ -180,7 +180,7 @@ Module modMain
         If Not FendeTix.DranoTro.Session.Server.IsSafeMode = True Then
             Plugins.Plugins.Plugin_LoadPlugins(OnlyLoadEDC)
 
-            Components.RegistrationManagement.CurrentVersion_Write()
+            DranoTro.Components.RegistrationManagement.CurrentVersion_Write()
             ' The connector check shows dialogs, which a service has no desktop to show.
             If Not FendeTix.DranoTro.Session.Server.IsServiceMode Then CheckForExpiredEDC()
         End If
@@ -216,7 +216,7 @@ Module modMain
     ''' </summary>
     Public Sub CheckForDatabase(ByVal LoadPlugins As Boolean, ByVal args() As String)
 
-        Dim Database As New Components.Data.DatabaseManagement
+        Dim Database As New DranoTro.Components.Data.DatabaseManagement
         If Database.ConfigurationLoad() = False Then
 
             If LoadPlugins = True Then
@@ -253,7 +253,7 @@ Module modMain
 
             ' A failed connection is not handled here; InitializeConsoleStartup tests again and
             ' offers the settings.
-            If Components.Data.DataManagement.TestConnection(Exception) = TheRequestResponse.Completed Then
+            If DranoTro.Components.Data.DataManagement.TestConnection(Exception) = TheRequestResponse.Completed Then
 
                 ' The auto-restart count is cleared after a good connection, and saved only when
                 ' it was non-zero.
@@ -282,10 +282,10 @@ Module modMain
     ''' </summary>
     Public Sub CheckForExpiredEDC()
         If FendeTix.DranoTro.Session.Server.IsServiceMode = True Then GoTo ExitMe
-        Dim DatabaseWorker As New Components.Data.DatabaseManagement
+        Dim DatabaseWorker As New DranoTro.Components.Data.DatabaseManagement
         If DatabaseWorker.ConfigurationLoad = True Then
-            If DatabaseWorker.DatabaseType = Components.Data.DbType.SQLServerExpress Or DatabaseWorker.DatabaseType = Components.Data.DbType.Access Then
-                If RegistrationComplete(Components.RegistrationManagement.RegisteredProduct.EnterpriseDatabaseConnectorPlugin) = True Then
+            If DatabaseWorker.DatabaseType = DranoTro.Components.Data.DbType.SQLServerExpress Or DatabaseWorker.DatabaseType = DranoTro.Components.Data.DbType.Access Then
+                If RegistrationComplete(DranoTro.Components.RegistrationManagement.RegisteredProduct.EnterpriseDatabaseConnectorPlugin) = True Then
                     If Not FendeTix.DranoTro.Forms.modForms.frmSplash Is Nothing Then FendeTix.DranoTro.Forms.modForms.frmSplash.Hide()
                     Dim Pioneer As New frmPluginEdcExpired
                     Select Case Pioneer.ShowDialog()
@@ -302,7 +302,7 @@ Module modMain
                         ' OK asks for a registration key and ends the process unless the plugin is
                         ' then registered.
                         Case DialogResult.OK
-                            Dim XPlugin As Components.Plugin = Plugins.Plugins.Plugin_GetPlugin("FendeTix.DranoTro.Plugins.EnterpriseDatabaseConnector.PluginEnterpriseDatabaseConnector")
+                            Dim XPlugin As DranoTro.Components.Plugin = Plugins.Plugins.Plugin_GetPlugin("FendeTix.DranoTro.Plugins.EnterpriseDatabaseConnector.PluginEnterpriseDatabaseConnector")
                             If Not XPlugin Is Nothing Then
                                 Dim DataKeyDialog As New ProductRegistrationDialog
                                 DataKeyDialog.CurrentProductGUID = XPlugin.PluginGUID
@@ -372,7 +372,7 @@ ExitMe:
     Public Sub InitializeConsoleStartup(ByVal StartupCommand As String)
         Dim Exception As Exception = Nothing
 
-        If Components.Data.DataManagement.TestConnection(Exception) <> TheRequestResponse.Completed Then
+        If DranoTro.Components.Data.DataManagement.TestConnection(Exception) <> TheRequestResponse.Completed Then
             If MessageBox.Show("A connection to the database couldn't be established." & System.Environment.NewLine & System.Environment.NewLine & "Would you like to check your database settings?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 FendeTix.DranoTro.Forms.modForms.frmSplash.Hide()
                 Dim DatabaseConfig As New frmDatabaseConfig
@@ -382,18 +382,18 @@ ExitMe:
                 Exception = Nothing
 
                 ' The connection is retried only once after the settings dialog.
-                If Components.Data.DataManagement.TestConnection(Exception) <> TheRequestResponse.Completed Then
+                If DranoTro.Components.Data.DataManagement.TestConnection(Exception) <> TheRequestResponse.Completed Then
                     Application.Exit() : End
                 End If
             Else
                 Application.Exit() : End
             End If
         Else
-            Dim CurrentSession As Components.Session = Components.Data.DataManagement.Session
+            Dim CurrentSession As DranoTro.Components.Session = DranoTro.Components.Data.DataManagement.Session
             If Not CurrentSession Is Nothing Then
                 ' Any difference from the stored platform version, older or newer, shows the
                 ' upgrade dialog; declining it exits.
-                If Not System.Windows.Forms.Application.ProductVersion = Components.Data.DataManagement.Session.Settings_PlatformVersion Then
+                If Not System.Windows.Forms.Application.ProductVersion = DranoTro.Components.Data.DataManagement.Session.Settings_PlatformVersion Then
                     FendeTix.DranoTro.Forms.modForms.frmSplash.Hide()
 
                     Dim CheckUpgrade As New UpgradeDatabaseStructureDialog
@@ -412,14 +412,14 @@ ExitMe:
 
         ' The first run is recorded once: the flag is cleared and the registration date set, so
         ' the date comes from the first console start that passes the checks above.
-        If Components.RegistrationManagement.GetFirstRun(RegisteredProduct.Platform) = True Then
-            Components.RegistrationManagement.SetFirstRun(False, RegisteredProduct.Platform)
-            Components.RegistrationManagement.SetRegistrationDate(RegisteredProduct.Platform)
+        If DranoTro.Components.RegistrationManagement.GetFirstRun(RegisteredProduct.Platform) = True Then
+            DranoTro.Components.RegistrationManagement.SetFirstRun(False, RegisteredProduct.Platform)
+            DranoTro.Components.RegistrationManagement.SetRegistrationDate(RegisteredProduct.Platform)
         End If
 
         ' frmMain is still Nothing here, so an expiring notice raised during this call shows no
         ' balloon, while an expiry can end the process.
-        Components.RegistrationManagement.CheckRegistration(RegisteredProduct.Platform)
+        DranoTro.Components.RegistrationManagement.CheckRegistration(RegisteredProduct.Platform)
 
         ' Assigned before Application.Run so handlers that read modForms.frmMain can reach it.
         FendeTix.DranoTro.Forms.modForms.frmMain = New frmMain
@@ -459,7 +459,7 @@ ExitMe:
     ''' Folders are chosen with the browse dialog and every other object type with quick search; any
     ''' error is swallowed, leaving the field unchanged.
     ''' </summary>
-    Public Sub OnLookupFieldInvoked(ByVal ObjectType As Enumerations.TheObjectType, ByVal FieldControl As Forms.FieldControl)
+    Public Sub OnLookupFieldInvoked(ByVal ObjectType As TheObjectType, ByVal FieldControl As FendeTix.FieldControl)
 
         Try
             Cursor.Current = Cursors.WaitCursor
@@ -489,7 +489,7 @@ ExitMe:
                     If Not LookupForm.CurrentVariable = "" Then
                         FieldControl.SetValueFromVariable(LookupForm.CurrentVariable)
                     Else
-                        Dim Response As Components.Response = Components.ObjectManagement.Objects_RetrieveObject(New Components.Fields.Field("Identifier", LookupForm.CurrentObjectIdentifier), ObjectType)
+                        Dim Response As DranoTro.Components.Response = DranoTro.Components.ObjectManagement.Objects_RetrieveObject(New DranoTro.Components.Fields.Field("Identifier", LookupForm.CurrentObjectIdentifier), ObjectType)
                         ' A failed retrieval leaves the field unchanged.
                         If Response.Response = TheRequestResponse.Completed Then
                             Dim Variables() As Object = {Response.ReturnObject}

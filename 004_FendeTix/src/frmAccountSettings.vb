@@ -98,18 +98,24 @@ Partial Public Class frmAccountSettings
         ' Two check boxes encode four protocol values, and GenerateAccount maps them back the same
         ' way. For None, both boxes keep their unchecked state from the designer.
         Select Case Me.CurrentAccount.MailTLSProtocol
-            Case MailServer.AccountTLSProtocol.All
+            Case MailServer.AccountTLSProtocol.Any
                 Me.chkTLS1.Checked = True
                 Me.chkSSL3.Checked = True
             Case MailServer.AccountTLSProtocol.None
 
-            Case MailServer.AccountTLSProtocol.SSL3
+            Case MailServer.AccountTLSProtocol.SSL
                 Me.chkSSL3.Checked = True
-            Case MailServer.AccountTLSProtocol.TLS1
+            Case MailServer.AccountTLSProtocol.TLS
                 Me.chkTLS1.Checked = True
         End Select
 
         Me.txtDefaultIncomingFolder.Text = Me.CurrentAccount.MailIncomingFolder
+
+        ' Each saved rule gets a condition row, added the way Add Condition adds one (in front).
+        For Each MailRule As DranoTro.Plugins.Receiver.Accounts.Rule In Me.CurrentAccount.MailRules
+            Me.btnAddCondition_Click(Nothing, Nothing)
+            CType(Me.pnlConditions.Controls(0), ctrlCondition).RenderRule(MailRule)
+        Next
     End Sub
 
     Public Sub RenderLabels()
@@ -131,7 +137,7 @@ Partial Public Class frmAccountSettings
                 Me.chkConvertWithinLast.Enabled = True
                 Me.chkConvertWithinLast.Checked = True
                 Me.lstDateConversion.Enabled = True
-            Case MailServer.AccountType.POP
+            Case MailServer.AccountType.POP3
                 Me.lblMailServer.Text = "POP3 mail server IP address or host name:"
                 Me.lblMailServerPort.Text = "Mail server port (POP3):"
                 Me.txtRootFolderPath.Enabled = False
@@ -234,13 +240,17 @@ Partial Public Class frmAccountSettings
 
         theAccount.MailSecurity = CType(lstSecurity.SelectedIndex, MailServer.AccountSecurity)
         theAccount.MailTLSCipherSuite = CType(lstCipher.SelectedIndex, MailServer.AccountTLSCipherSuite)
+        theAccount.MailRules.Clear()
+        For Each Condition As ctrlCondition In Me.pnlConditions.Controls.OfType(Of ctrlCondition)()
+            theAccount.MailRules.Add(Condition.GenerateRule())
+        Next
         ' Both boxes checked gives All, one box gives that protocol, neither gives None.
         If chkSSL3.Checked = True And chkTLS1.Checked = True Then
-            theAccount.MailTLSProtocol = MailServer.AccountTLSProtocol.All
+            theAccount.MailTLSProtocol = MailServer.AccountTLSProtocol.Any
         ElseIf chkTLS1.Checked = True Then
-            theAccount.MailTLSProtocol = MailServer.AccountTLSProtocol.TLS1
+            theAccount.MailTLSProtocol = MailServer.AccountTLSProtocol.TLS
         ElseIf chkSSL3.Checked = True Then
-            theAccount.MailTLSProtocol = MailServer.AccountTLSProtocol.SSL3
+            theAccount.MailTLSProtocol = MailServer.AccountTLSProtocol.SSL
         Else
             theAccount.MailTLSProtocol = MailServer.AccountTLSProtocol.None
         End If
@@ -280,7 +290,7 @@ Partial Public Class frmAccountSettings
             Case MailServer.AccountType.IMAP
                 'Default port is 143
                 Me.txtServerPort.Text = 143
-            Case MailServer.AccountType.POP
+            Case MailServer.AccountType.POP3
                 'Default port is 110
                 Me.txtServerPort.Text = 110
         End Select

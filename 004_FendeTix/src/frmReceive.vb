@@ -62,7 +62,7 @@ Public Class frmReceive
     Private Sub btnAccountAdd_LinkClicked(ByVal Sender As Object) Handles btnAccountAdd.LinkClicked
         Cursor.Current = Cursors.WaitCursor
         Dim frm As New frmAccountSettings
-        frm.CurrentMode = TheCurrentMode.ModeAdd
+        frm.CurrentMode = TheCurrentMode.Create
         Dim result As DialogResult = frm.ShowDialog
         If result = DialogResult.OK Then
             Plugin.Settings.PluginEmailAccounts.Add(frm.CurrentAccount)
@@ -122,7 +122,7 @@ Public Class frmReceive
             Dim Item As DraderelListBoxItem = lstEmailAccounts.SelectedItems.Item(0)
 
             Dim frm As New frmAccountSettings
-            frm.CurrentMode = TheCurrentMode.ModeEdit
+            frm.CurrentMode = TheCurrentMode.Edit
             ' The dialog edits the stored instance directly, so an edited account is not added to
             ' the list again.
             frm.CurrentAccount = Item.Tag
@@ -170,7 +170,7 @@ Public Class frmReceive
             Dim Item As DraderelListBoxItem = lstEmailAccounts.SelectedItems.Item(0)
 
             Dim frm As New frmAccountSettings
-            frm.CurrentMode = TheCurrentMode.ModeEdit
+            frm.CurrentMode = TheCurrentMode.Edit
             frm.CurrentAccount = Item.Tag
 
             Dim result As DialogResult = frm.ShowDialog

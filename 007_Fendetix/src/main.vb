@@ -1,6 +1,6 @@
 Public Class Main
 
-    Private Shared varCurrentServiceName As String = "DranoTro Server Windows Service"
+    Private Shared varCurrentServiceName As String = "DranoTro Server Service"
 
     Public Shared Property CurrentServiceName As String
         Get

@@ -75,7 +75,7 @@ Public Class frmConfig
 
         Dim objAddEdit As New frmNetworkAddEdit
         objAddEdit.CurrentPlugin = Me.CurrentPlugin
-        objAddEdit.CurrentMode = TheCurrentMode.DesignMode
+        objAddEdit.CurrentMode = TheCurrentMode.AddNew
 
         Dim frmResult As DialogResult = objAddEdit.ShowDialog
         If frmResult = DialogResult.OK Then
@@ -123,7 +123,7 @@ Public Class frmConfig
         If Me.lstNetworks.SelectedItems.Count = 1 Then
             Dim objAddEdit As New frmNetworkAddEdit
             objAddEdit.CurrentPlugin = Me.CurrentPlugin
-            objAddEdit.CurrentMode = TheCurrentMode.EditMode
+            objAddEdit.CurrentMode = TheCurrentMode.Edit
 
             'get selected network from listbox
             Dim objItem As DraderelListBoxItem = CType(Me.lstNetworks.SelectedItems(0), DraderelListBoxItem)

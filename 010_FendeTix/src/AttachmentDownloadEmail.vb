@@ -36,7 +36,7 @@ Public Class AttachmentDownloadEmail
             UpdateStatus("Retrieving work order information...")
 
             Dim Response As Response = WorkOrder_Retrieve(CurrentWorkOrderID)
-            If Response.i = TheRequestResponse.True Then
+            If Response.Response = TheRequestResponse.True Then
                 Dim CurrentWorkOrder As WorkOrder = Response.ReturnObject
                 If CurrentWorkOrder IsNot Nothing Then
                     varCurrentSubject = CurrentWorkOrder.WoSummary
@@ -55,7 +55,7 @@ Public Class AttachmentDownloadEmail
                     Me.Invoke(New GenerateErrorMessage_Delegate(AddressOf GenerateErrorMessage), ErrorGenerator(TheRequestResponse.Unknown))
                 End If
             Else
-                Me.Invoke(New GenerateErrorMessage_Delegate(AddressOf GenerateErrorMessage), ErrorGenerator(Response.i))
+                Me.Invoke(New GenerateErrorMessage_Delegate(AddressOf GenerateErrorMessage), ErrorGenerator(Response.Response))
             End If
         Catch ex As Exception
 
@@ -78,7 +78,7 @@ Public Class AttachmentDownloadEmail
     End Function
     Public Sub RetrieveFile(ByVal Attachment As Attachment)
         Try
-            Dim AttachmentData() As Byte = Attachment_RetrieveData(Attachment)
+            Dim AttachmentData() As Byte = AttachmentManagement.Attachment_RetrieveData(Attachment)
             If AttachmentData IsNot Nothing Then
 
                 Dim AttachmentPath As String

@@ -9,7 +9,7 @@ Partial Class AttachmentLinkDialog
         Me.lstLinkType = New System.Windows.Forms.ComboBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.txtLinkLocation = New System.Windows.Forms.TextBox
-        Me.btnGetLink = New MagnoButton
+        Me.btnGetLink = New DraderelButton
         Me.Label3 = New System.Windows.Forms.Label
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.btnAdd = New System.Windows.Forms.Button
@@ -152,6 +152,6 @@ Partial Class AttachmentLinkDialog
     Friend WithEvents btnAdd As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents txtLinkLocation As System.Windows.Forms.TextBox
-    Friend WithEvents btnGetLink As MagnoButton
+    Friend WithEvents btnGetLink As DraderelButton
 
 End Class

@@ -111,7 +111,7 @@ Public Class AttachmentUpload
                             Dim varReturn As Response = AttachmentManagement.Attachment_Upload(varNewAttachment)
                             ' Only successful uploads, with their returned GUID, reach
                             ' Attachments; every failure is recorded as "path|message" instead.
-                            If varReturn.i = TheRequestResponse.True Then
+                            If varReturn.Response = TheRequestResponse.True Then
                                 varNewAttachment.Attachment_GUID = varReturn.ReturnGUID 'get back guid
                                 Me.Attachments.Add(varNewAttachment)
                             Else

@@ -16,6 +16,20 @@ Public Class DraderelProgressCool
 
 #Region " Properties "
 
+    ''' <summary>The ten steps of the animation cycle that CurrentStep holds.</summary>
+    Public Enum TheSteps
+        Step1 = 1
+        Step2
+        Step3
+        Step4
+        Step5
+        Step6
+        Step7
+        Step8
+        Step9
+        Step10
+    End Enum
+
     ''' <summary>
     ''' Starting at 1 makes the first tick light the first item.
     ''' </summary>

@@ -7,7 +7,7 @@ Imports FendeTix.DranoTro.Components.Fields
 ''' <summary>
 ''' Designer double-clicks on this control create a handler for OnFieldUpdateMade.
 ''' </summary>
-<DefaultEvent("OnFieldUpdateMade")> _
+<System.ComponentModel.DefaultEvent("OnFieldUpdateMade")> _
 Public Class FieldControlCollection
     Inherits UserControl
     Dim varCurrentObjectType As TheObjectType = TheObjectType.WorkOrder

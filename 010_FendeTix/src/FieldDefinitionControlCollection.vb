@@ -4,7 +4,7 @@ Imports FendeTix.DranoTro.Components.Fields
 ''' <summary>
 ''' Designer double-clicks on this control create a handler for OnFieldUpdateMade.
 ''' </summary>
-<DefaultEvent("OnFieldUpdateMade")> _
+<System.ComponentModel.DefaultEvent("OnFieldUpdateMade")> _
 Public Class FieldDefinitionControlCollection
     Inherits UserControl
     Event OnFieldUpdateMade()

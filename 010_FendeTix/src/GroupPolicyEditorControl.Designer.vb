@@ -18,7 +18,7 @@ Partial Class GroupPolicyEditorControl
     Friend WithEvents btnCreate As System.Windows.Forms.Button
     Friend WithEvents btnModify As System.Windows.Forms.Button
     Friend WithEvents btnDelete As System.Windows.Forms.Button
-    Friend WithEvents lstPolicies As DraderelListBox
+    Friend WithEvents lstPolicies As MagnoListBox
     Friend WithEvents btnSelect As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator5 As FendeTix.ctrlTextSeparator
@@ -33,7 +33,7 @@ Partial Class GroupPolicyEditorControl
         Me.btnCreate = New System.Windows.Forms.Button
         Me.btnModify = New System.Windows.Forms.Button
         Me.btnDelete = New System.Windows.Forms.Button
-        Me.lstPolicies = New FendeTix.DraderelListBox
+        Me.lstPolicies = New FendeTix.MagnoListBox
         Me.btnSelect = New System.Windows.Forms.Button
         Me.Label2 = New System.Windows.Forms.Label
         Me.CtrlTextSeparator5 = New FendeTix.ctrlTextSeparator

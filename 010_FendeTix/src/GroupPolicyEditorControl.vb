@@ -34,7 +34,7 @@ Public Class GroupPolicyEditorControl
     Public ReadOnly Property CurrentSelectedPolicy() As UserSecurityPolicy
         Get
             If lstPolicies.SelectedIndex > -1 Then
-                Return DirectCast(CType(lstPolicies.SelectedItem, DraderelListBoxItem).Tag, UserSecurityPolicy)
+                Return DirectCast(CType(lstPolicies.SelectedItem, MagnoListBoxItem).Tag, UserSecurityPolicy)
             End If
             Return Nothing
         End Get
@@ -63,7 +63,7 @@ Public Class GroupPolicyEditorControl
     End Sub
 
     Public Sub AddToListBox(ByVal Policy As UserSecurityPolicy, ByVal Selected As Boolean)
-        lstPolicies.Items.Add(New DraderelListBoxItem(Policy.PolicyName, Policy))
+        lstPolicies.Items.Add(New MagnoListBoxItem(Policy.PolicyName, Policy))
         ' Setting SelectedIndex raises SelectedIndexChanged, which enables Select, Modify and
         ' Delete.
         If Selected Then lstPolicies.SelectedIndex = lstPolicies.Items.Count - 1
@@ -72,8 +72,8 @@ Public Class GroupPolicyEditorControl
     Public Sub EditToListBox(ByVal SelectedIndex As Integer, ByVal Policy As UserSecurityPolicy)
         ' Indices past the last item are ignored.
         If lstPolicies.Items.Count - 1 >= SelectedIndex Then
-            DirectCast(lstPolicies.Items.Item(SelectedIndex), DraderelListBoxItem).Tag = Policy
-            DirectCast(lstPolicies.Items.Item(SelectedIndex), DraderelListBoxItem).Text = Policy.PolicyName
+            DirectCast(lstPolicies.Items.Item(SelectedIndex), MagnoListBoxItem).Tag = Policy
+            DirectCast(lstPolicies.Items.Item(SelectedIndex), MagnoListBoxItem).Text = Policy.PolicyName
             lstPolicies.Refresh()
         End If
     End Sub
@@ -116,7 +116,7 @@ Public Class GroupPolicyEditorControl
         If lstPolicies.SelectedIndex > -1 Then
             Dim NewRestrictionsDialog As New RestrictionsDialog
             NewRestrictionsDialog.CurrentMode = RestrictionsDialog.TheCurrentPolicyMode.GroupPolicyEditor
-            NewRestrictionsDialog.CurrentSecurityPolicy = DirectCast(DirectCast(lstPolicies.SelectedItem, DraderelListBoxItem).Tag, UserSecurityPolicy)
+            NewRestrictionsDialog.CurrentSecurityPolicy = DirectCast(DirectCast(lstPolicies.SelectedItem, MagnoListBoxItem).Tag, UserSecurityPolicy)
             NewRestrictionsDialog.CurrentUserName = "Group"
             Dim Result = NewRestrictionsDialog.ShowDialog
             If Result = Windows.Forms.DialogResult.OK Then
@@ -124,7 +124,7 @@ Public Class GroupPolicyEditorControl
                 Cursor.Current = Cursors.WaitCursor
                 ' The update is keyed by the old name from the list text, because the dialog may
                 ' have renamed the policy. Apply then uses the new name.
-                If PolicyManagement.Policy_Update(DirectCast(lstPolicies.SelectedItem, DraderelListBoxItem).Text, NewRestrictionsDialog.CurrentSecurityPolicy) Then
+                If PolicyManagement.Policy_Update(DirectCast(lstPolicies.SelectedItem, MagnoListBoxItem).Text, NewRestrictionsDialog.CurrentSecurityPolicy) Then
                     PolicyManagement.Policy_Apply(NewRestrictionsDialog.CurrentSecurityPolicy.PolicyName)
                     EditToListBox(lstPolicies.SelectedIndex, NewRestrictionsDialog.CurrentSecurityPolicy)
                 Else
@@ -175,7 +175,7 @@ Public Class GroupPolicyEditorControl
             If dlgResult = Windows.Forms.DialogResult.OK Then
                 ' Removal is keyed by the list text, and the item is removed only on success,
                 ' keeping the list in step with the store.
-                If PolicyManagement.Policy_Remove(DirectCast(lstPolicies.SelectedItem, DraderelListBoxItem).Text) Then
+                If PolicyManagement.Policy_Remove(DirectCast(lstPolicies.SelectedItem, MagnoListBoxItem).Text) Then
 
                     lstPolicies.Items.Remove(lstPolicies.SelectedItem)
                 End If

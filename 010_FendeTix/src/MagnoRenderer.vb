@@ -163,7 +163,7 @@ Public Class MagnoRenderer
         End Sub
 
         Protected Overrides Function MeasureDocumentStripTab(ByVal graphics As System.Drawing.Graphics, ByVal image As System.Drawing.Image, ByVal text As String, ByVal font As System.Drawing.Font, ByVal state As System.Windows.Forms.DrawItemState) As System.Drawing.Size
-            MyBase.MeasureDocumentStripTab(graphics, image, text, font, state)
+            Return MyBase.MeasureDocumentStripTab(graphics, image, text, font, state)
         End Function
 
         Protected Overrides Sub StartRenderSession()

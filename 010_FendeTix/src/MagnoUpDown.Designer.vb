@@ -15,7 +15,7 @@ Partial Class MagnoUpDown
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents txtData As System.Windows.Forms.TextBox
-    Friend MagnoBalloon As MagnoBalloon._MagnoBalloon
+    Friend MagnoBalloon As MagnoBalloon.MagnoBalloon
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -23,7 +23,7 @@ Partial Class MagnoUpDown
     Private Sub InitializeComponent()
         Me.txtData = New System.Windows.Forms.TextBox
         Me.MagnoUp1 = New FendeTix.MagnoUp
-        Me.MagnoBalloon = New MagnoBalloon._MagnoBalloon
+        Me.MagnoBalloon = New MagnoBalloon.MagnoBalloon
         Me.SuspendLayout()
         '
         'txtData

@@ -49,7 +49,7 @@ Partial Class ProductRegistrationDialog
         Me.PictureBox2 = New System.Windows.Forms.PictureBox
         Me.pnlValidating = New MagnoPanel
         Me.lblStat = New System.Windows.Forms.Label
-        Me.MagnoProgressCool2 = New MagnoProgressCool
+        Me.MagnoProgressCool2 = New DraderelProgressCool
         Me.lblPurchase = New MagnoWebLabel
         Me.pnlRegister.SuspendLayout()
         Me.pnlRegisterFile.SuspendLayout()
@@ -509,7 +509,7 @@ Partial Class ProductRegistrationDialog
     Friend WithEvents pnlRegistrationComplete As MagnoPanel
     Friend WithEvents pnlValidating As MagnoPanel
     Friend WithEvents lblStat As System.Windows.Forms.Label
-    Friend WithEvents MagnoProgressCool2 As MagnoProgressCool
+    Friend WithEvents MagnoProgressCool2 As DraderelProgressCool
     Friend WithEvents lblRegistrationInformation As System.Windows.Forms.Label
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents pnlRegisterFile As System.Windows.Forms.Panel

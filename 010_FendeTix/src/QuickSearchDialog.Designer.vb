@@ -42,7 +42,7 @@ Partial Class QuickSearchDialog
         Me.lblSearchStatus = New System.Windows.Forms.Label
         Me.DraderelProgress1 = New FendeTix.DraderelProgress
         Me.btnFind = New FendeTix.DraderelButton
-        Me.lstSearchResults = New FendeTix.DraderelListBox
+        Me.lstSearchResults = New FendeTix.MagnoListBox
         Me.DraderelPanel4 = New FendeTix.DraderelPanel
         Me.btnClose = New System.Windows.Forms.Button
         Me.DraderelPanel5 = New FendeTix.DraderelPanel
@@ -52,7 +52,7 @@ Partial Class QuickSearchDialog
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.DraderelPanel6 = New FendeTix.DraderelPanel
         Me.ImageContainerDranoTro = New FendeTix.ImageContainerDranoTro(Me.components)
-        Me.DraderelRenderer1 = New FendeTix.DraderelRenderer(Me.components)
+        Me.DraderelRenderer1 = New FendeTix.MagnoRenderer(Me.components)
         Me.DraderelPanel1.SuspendLayout()
         Me.rightSandDock.SuspendLayout()
         Me.tbPolicyInheritance.SuspendLayout()
@@ -111,7 +111,7 @@ Partial Class QuickSearchDialog
         Me.rightSandDock.Location = New System.Drawing.Point(12, 6)
         Me.rightSandDock.Manager = Nothing
         Me.rightSandDock.Name = "rightSandDock"
-        Me.rightSandDock.Renderer = New FendeTix.DraderelRenderer.CustomRenderer
+        Me.rightSandDock.Renderer = New FendeTix.MagnoRenderer.CustomRenderer
         Me.rightSandDock.Sizable = False
         Me.rightSandDock.Size = New System.Drawing.Size(515, 371)
         Me.rightSandDock.TabIndex = 919
@@ -499,7 +499,7 @@ Partial Class QuickSearchDialog
         'DraderelRenderer1
         '
         Me.DraderelRenderer1.CurrentDockContainer = Me.rightSandDock
-        Me.DraderelRenderer1.CurrentRenderer = New FendeTix.DraderelRenderer.CustomRenderer
+        Me.DraderelRenderer1.CurrentRenderer = New FendeTix.MagnoRenderer.CustomRenderer
         '
         'QuickSearchDialog
         '
@@ -549,7 +549,7 @@ Partial Class QuickSearchDialog
     Friend WithEvents lstFindType As System.Windows.Forms.ComboBox
     Friend WithEvents btnLink As System.Windows.Forms.Button
     Friend WithEvents btnOpen As System.Windows.Forms.Button
-    Friend WithEvents lstSearchResults As DraderelListBox
+    Friend WithEvents lstSearchResults As MagnoListBox
     Friend WithEvents txtFindCriteria As System.Windows.Forms.TextBox
     Friend WithEvents pnlSearchStatus As DraderelPanel
     Friend WithEvents lblSearchStatus As System.Windows.Forms.Label
@@ -568,6 +568,6 @@ Partial Class QuickSearchDialog
     Friend WithEvents tbGroupPolicy As TD.SandDock.DockControl
     Friend WithEvents pnlCommandText As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents DraderelRenderer1 As FendeTix.DraderelRenderer
+    Friend WithEvents DraderelRenderer1 As FendeTix.MagnoRenderer
     Friend WithEvents lblSearch As System.Windows.Forms.Label
 End Class

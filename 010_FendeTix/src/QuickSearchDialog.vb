@@ -32,7 +32,7 @@ Public Class QuickSearchDialog
         pnlCommandText.Controls.Clear()
         For Each fld As FendeTix.DranoTro.Components.Fields.FieldDefinition In FendeTix.DranoTro.Components.FieldManagement.CachedObjects(TheObjectType.User)
             If fld.Field_DefinitionQueryPolicy(FendeTix.DranoTro.Components.Fields.FieldQueryPolicy.ContentListing) Then
-                Dim newlink As New DraderelWebLabel
+                Dim newlink As New MagnoWebLabel
                 newlink.LinkText = "[" & fld.Field_ReferenceName & "]"
                 newlink.Dock = DockStyle.Top
                 pnlCommandText.Controls.Add(newlink)
@@ -48,7 +48,7 @@ Public Class QuickSearchDialog
     Private Sub CommandField_LinkClicked(ByVal Sender As Object)
         ' A field with reference name User_Company yields "[User_Company]", the form the Label1
         ' text tells users to type in a policy.
-        CurrentVariable = CType(Sender, DraderelWebLabel).LinkText
+        CurrentVariable = CType(Sender, MagnoWebLabel).LinkText
         ' Setting DialogResult closes the dialog when it was shown modally.
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
@@ -259,8 +259,8 @@ Public Class QuickSearchDialog
     ''' columns 3 to 5, and other types read columns 1 to 3. The last of these goes to Tag, which
     ''' InvokeSelectionEvent uses as the identifier.
     ''' </summary>
-    Function GenerateContentListItem(ByVal Result() As Object) As DraderelListBoxItem
-        Dim newItem As New DraderelListBoxItem
+    Function GenerateContentListItem(ByVal Result() As Object) As MagnoListBoxItem
+        Dim newItem As New MagnoListBoxItem
         newItem.Image = ImageContainerDranoTro.GetImageFromTypeString(CStr(Result(0)), Result(1))
         Select Case Result(0).ToString
             Case "Work Order"
@@ -290,7 +290,7 @@ Public Class QuickSearchDialog
         Dim ObjectIdentifier As Integer
         Dim ObjectType As TheObjectType
         If lstSearchResults.SelectedItems.Count > -1 Then
-            Dim lstItem As DraderelListBoxItem = lstSearchResults.SelectedItem
+            Dim lstItem As MagnoListBoxItem = lstSearchResults.SelectedItem
             Select Case lstItem.Tag2
                 Case "Work Order"
                     ObjectType = TheObjectType.WorkOrder
@@ -383,7 +383,7 @@ Public Class QuickSearchDialog
         ' button, so Enter acts on that result. txtFindCriteria_GotFocus points Enter back at
         ' Find.
         If lstSearchResults.Items.Count > 0 Then
-            For Each item As DraderelListBoxItem In lstSearchResults.Items
+            For Each item As MagnoListBoxItem In lstSearchResults.Items
                 If item.IsGroupHeader = False Then
                     lstSearchResults.SelectedItem = item
                     If btnLink.Visible Then
@@ -416,23 +416,23 @@ Public Class QuickSearchDialog
             Dim ObjectType As String = arrContent(0).ToString
             Dim obj As Object() = arrContent(1)
 
-            lstSearchResults.Items.Add(New DraderelListBoxItem(arrContent(0).ToString, True))
+            lstSearchResults.Items.Add(New MagnoListBoxItem(arrContent(0).ToString, True))
 
             If obj IsNot Nothing Then
                 For Each Result As Object() In obj
-                    Dim lstItem As DraderelListBoxItem = GenerateContentListItem(Result)
+                    Dim lstItem As MagnoListBoxItem = GenerateContentListItem(Result)
                     lstSearchResults.Items.Add(lstItem)
                 Next
 
                 If obj.Length = 0 Then
-                    Dim objNone As New DraderelListBoxItem("No results found")
+                    Dim objNone As New MagnoListBoxItem("No results found")
                     objNone.IsEnabled = False
                     lstSearchResults.Items.Add(objNone)
                 Else
                     boolHasContent = True
                 End If
             Else
-                Dim objNone As New DraderelListBoxItem("No results found")
+                Dim objNone As New MagnoListBoxItem("No results found")
                 objNone.IsEnabled = False
                 lstSearchResults.Items.Add(objNone)
             End If
@@ -441,8 +441,8 @@ Public Class QuickSearchDialog
 
         If boolHasContent = False Then
             lstSearchResults.Items.Clear()
-            lstSearchResults.Items.Add(New DraderelListBoxItem("Results", True))
-            Dim objNone As New DraderelListBoxItem("No results were found")
+            lstSearchResults.Items.Add(New MagnoListBoxItem("Results", True))
+            Dim objNone As New MagnoListBoxItem("No results were found")
             objNone.IsEnabled = False
             lstSearchResults.Items.Add(objNone)
         End If
@@ -468,7 +468,7 @@ Public Class QuickSearchDialog
     End Sub
 
     Private Sub QuickSearchDialog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim newItem As New DraderelListBoxItem("Specify your search criteria and then click Find.")
+        Dim newItem As New MagnoListBoxItem("Specify your search criteria and then click Find.")
         newItem.IsEnabled = False
         lstSearchResults.Items.Add(newItem)
 
@@ -492,7 +492,7 @@ Public Class QuickSearchDialog
             PerformSearch()
         Else
             lstSearchResults.Items.Clear()
-            Dim newItem As New DraderelListBoxItem("Search canceled.")
+            Dim newItem As New MagnoListBoxItem("Search canceled.")
             newItem.IsEnabled = False
             lstSearchResults.Items.Add(newItem)
             CompleteSearch()

@@ -22,7 +22,7 @@ Partial Class RestrictionsDataAccessPolicyControl
     Friend WithEvents CtrlTextSeparator1 As FendeTix.ctrlTextSeparator
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents btnAddCondition As System.Windows.Forms.PictureBox
-    Friend WithEvents lblAddCondition As FendeTix.DraderelWebLabel
+    Friend WithEvents lblAddCondition As FendeTix.MagnoWebLabel
     Friend WithEvents lblType As FendeTix.ctrlTextSeparator
     Friend WithEvents chkEnableDataAccessPolicy As System.Windows.Forms.CheckBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
@@ -49,7 +49,7 @@ Partial Class RestrictionsDataAccessPolicyControl
         Me.ConditionControlCollection = New FendeTix.ConditionControlCollection
         Me.CtrlTextSeparator1 = New FendeTix.ctrlTextSeparator
         Me.btnAddCondition = New System.Windows.Forms.PictureBox
-        Me.lblAddCondition = New FendeTix.DraderelWebLabel
+        Me.lblAddCondition = New FendeTix.MagnoWebLabel
         Me.Panel1.SuspendLayout()
         CType(Me.btnAddCondition, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()

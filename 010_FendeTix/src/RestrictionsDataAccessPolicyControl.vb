@@ -32,10 +32,10 @@ Public Class RestrictionsDataAccessPolicyControl
         End Set
     End Property
     Public Sub SetRule(ByVal Rule As Rule)
-        Me.ConditionControlCollection.ConditionObjectType = Rule.RuleAppliesTo()
+        Me.ConditionControlCollection.ConditionObjectType = Rule.RuleAppliesTo
         Me.ConditionControlCollection.Conditions() = Rule.RuleConditions
-        lstRuleType.SelectedIndex = Rule.RuleType()
-        lstAccessType.SelectedIndex = Rule.RuleGrantOrDeny()
+        lstRuleType.SelectedIndex = Rule.RuleType
+        lstAccessType.SelectedIndex = Rule.RuleGrantOrDeny
         ' Object types not listed leave the heading unchanged.
         Select Case Rule.RuleAppliesTo
             Case TheObjectType.WorkOrder
@@ -55,10 +55,10 @@ Public Class RestrictionsDataAccessPolicyControl
     ''' leaves the heading unchanged.
     ''' </summary>
     Public Sub SetRule()
-        Me.ConditionControlCollection.ConditionObjectType = Me.CurrentRule.RuleAppliesTo()
+        Me.ConditionControlCollection.ConditionObjectType = Me.CurrentRule.RuleAppliesTo
         Me.ConditionControlCollection.Conditions() = Me.CurrentRule.RuleConditions
-        lstRuleType.SelectedIndex = Me.CurrentRule.RuleType()
-        lstAccessType.SelectedIndex = Me.CurrentRule.RuleGrantOrDeny()
+        lstRuleType.SelectedIndex = Me.CurrentRule.RuleType
+        lstAccessType.SelectedIndex = Me.CurrentRule.RuleGrantOrDeny
     End Sub
     Public Sub New()
         InitializeComponent()

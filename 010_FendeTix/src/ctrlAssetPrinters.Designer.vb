@@ -20,7 +20,7 @@ Partial Class ctrlAssetPrinters
     'Do not modify it using the code editor.
     Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
     Friend WithEvents colName As System.Windows.Forms.ColumnHeader
-    Friend WithEvents lstPrinters As FendeTix.DraderelListView
+    Friend WithEvents lstPrinters As FendeTix.MagnoListView
     Friend WithEvents SelectionItem1 As FendeTix.SelectionItem
     Friend WithEvents SelectionItem2 As FendeTix.SelectionItem
     Friend WithEvents SelectionItem3 As FendeTix.SelectionItem
@@ -32,7 +32,7 @@ Partial Class ctrlAssetPrinters
         Me.components = New System.ComponentModel.Container
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.colName = New System.Windows.Forms.ColumnHeader
-        Me.lstPrinters = New FendeTix.DraderelListView
+        Me.lstPrinters = New FendeTix.MagnoListView
         Me.colPort = New System.Windows.Forms.ColumnHeader
         Me.colDefault = New System.Windows.Forms.ColumnHeader
         Me.SelectionItem1 = New FendeTix.SelectionItem

@@ -19,7 +19,7 @@ Partial Class ctrlAssetProcessors
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     Friend WithEvents CtrlAssetDivider1 As FendeTix.ctrlAssetDivider
-    Friend WithEvents lstProcessors As FendeTix.DraderelListView
+    Friend WithEvents lstProcessors As FendeTix.MagnoListView
     Friend WithEvents colName As System.Windows.Forms.ColumnHeader
     Friend WithEvents colArchitecture As System.Windows.Forms.ColumnHeader
     Friend WithEvents colClockSpeed As System.Windows.Forms.ColumnHeader
@@ -31,7 +31,7 @@ Partial Class ctrlAssetProcessors
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Me.CtrlAssetDivider1 = New FendeTix.ctrlAssetDivider
-        Me.lstProcessors = New FendeTix.DraderelListView
+        Me.lstProcessors = New FendeTix.MagnoListView
         Me.colName = New System.Windows.Forms.ColumnHeader
         Me.colArchitecture = New System.Windows.Forms.ColumnHeader
         Me.colClockSpeed = New System.Windows.Forms.ColumnHeader

@@ -26,7 +26,7 @@ Imports FendeTix.DranoTro.Components.Data
     Friend WithEvents Label7 As Label
     Friend WithEvents Label1 As Label
     Friend WithEvents pnlConfig As Panel
-    Friend WithEvents btnDatabaseSetupWizard As MagnoButton
+    Friend WithEvents btnDatabaseSetupWizard As DraderelButton
     Friend WithEvents btnConfigure As Button
     Friend WithEvents lnkDatabaseSetupWizard As FendeTix.MagnoWebLabel
     Friend WithEvents lnkDatabaseUpgradeMigrate As FendeTix.MagnoWebLabel
@@ -48,7 +48,7 @@ Imports FendeTix.DranoTro.Components.Data
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ctrlDatabaseConfig))
         Me.pnlBackup = New System.Windows.Forms.Panel
-        Me.btnDatabaseSetupWizard = New FendeTix.MagnoButton
+        Me.btnDatabaseSetupWizard = New FendeTix.DraderelButton
         Me.PictureBox5 = New System.Windows.Forms.PictureBox
         Me.Label7 = New System.Windows.Forms.Label
         Me.PictureBox1 = New System.Windows.Forms.PictureBox

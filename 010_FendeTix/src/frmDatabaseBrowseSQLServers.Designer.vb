@@ -30,7 +30,7 @@ Partial Class frmDatabaseBrowseSQLServers
     Friend WithEvents lblSearchSqlServersStatus As System.Windows.Forms.Label
     Friend WithEvents progSearchingSqlServers As DraderelProgressCool
     Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents lstSQLServers As DraderelListBox
+    Friend WithEvents lstSQLServers As MagnoListBox
     Friend WithEvents btnSelect As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
@@ -39,7 +39,7 @@ Partial Class frmDatabaseBrowseSQLServers
         Me.lblSearchSqlServersStatus = New System.Windows.Forms.Label
         Me.progSearchingSqlServers = New DraderelProgressCool
         Me.Label11 = New System.Windows.Forms.Label
-        Me.lstSQLServers = New DraderelListBox
+        Me.lstSQLServers = New MagnoListBox
         Me.btnSelect = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
         Me.pnlSearchingSqlServersStatus.SuspendLayout()

@@ -13,7 +13,7 @@ Partial Class frmDatabaseTestingConnection
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents MagnoLabel1 As FendeTix.MagnoLabel
     Friend WithEvents btnCancel As System.Windows.Forms.Button
-    Friend WithEvents progStatus As FendeTix.MagnoProgressCool
+    Friend WithEvents progStatus As FendeTix.DraderelProgressCool
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
@@ -26,7 +26,7 @@ Partial Class frmDatabaseTestingConnection
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmDatabaseTestingConnection))
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.MagnoLabel1 = New FendeTix.MagnoLabel
-        Me.progStatus = New FendeTix.MagnoProgressCool
+        Me.progStatus = New FendeTix.DraderelProgressCool
         Me.btnCancel = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '

@@ -34,7 +34,7 @@ Partial Class frmDatabaseUseExistingDatabase
         Me.btnTestConnection = New System.Windows.Forms.Button
         Me.MagnoPanel1 = New FendeTix.MagnoPanel
         Me.CtrlDatabaseIncompatibleX641 = New FendeTix.ctrlDatabaseIncompatibleX64
-        Me.btnBrowseObject = New FendeTix.MagnoButton
+        Me.btnBrowseObject = New FendeTix.DraderelButton
         Me.pnlAuthenticationCredentials = New System.Windows.Forms.GroupBox
         Me.pnlSubAuthentication = New System.Windows.Forms.Panel
         Me.MagnoPanel2 = New FendeTix.MagnoPanel
@@ -419,7 +419,7 @@ Partial Class frmDatabaseUseExistingDatabase
     Friend WithEvents MagnoPanel5 As FendeTix.MagnoPanel
     Friend WithEvents pnlAuthenticationCredentials As System.Windows.Forms.GroupBox
     Friend WithEvents pnlSubAuthentication As System.Windows.Forms.Panel
-    Friend WithEvents btnBrowseObject As FendeTix.MagnoButton
+    Friend WithEvents btnBrowseObject As FendeTix.DraderelButton
     Friend WithEvents chkUseWindowsAuthentication As System.Windows.Forms.RadioButton
     Friend WithEvents chkUseDatabaseAuthentication As System.Windows.Forms.RadioButton
     Friend WithEvents DatabaseManager As FendeTix.DranoTro.Components.Data.DatabaseManagement

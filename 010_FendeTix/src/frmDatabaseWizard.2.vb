@@ -371,7 +371,7 @@ Partial Public Class frmDatabaseWizard
     Public Sub RetrieveSqlServers_Thread()
         Try
 
-            Dim sqlinfo As New FendeTix.Components.SQLInfoEnumerator()
+            Dim sqlinfo As New SQLInfoEnumerator()
             Dim arr As String()
             ' Enumerate All Local SQL Server Instances
             arr = sqlinfo.EnumerateSQLServers()

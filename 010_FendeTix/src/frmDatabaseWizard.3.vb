@@ -12,9 +12,10 @@ Partial Public Class frmDatabaseWizard
 #End Region
 
     ''' <summary>
-    ''' Only UpgradeMigrate is assigned in this file.
+    ''' Only UpgradeMigrate is assigned in this file. None (-1) means no mode was given.
     ''' </summary>
     Public Enum TheCurrentMode
+        None = -1
         CreateDatabase
         UpgradeMigrate
         UseExisting

@@ -3,7 +3,7 @@ Partial Class frmDatabaseWizard
 
     Friend WithEvents lstSQLServers As FendeTix.MagnoListBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents progSearchingSqlServers As FendeTix.MagnoProgressCool
+    Friend WithEvents progSearchingSqlServers As FendeTix.DraderelProgressCool
     Friend WithEvents pnlSearchingSqlServers As System.Windows.Forms.Panel
     Friend WithEvents pnlSearchingSqlServersStatus As System.Windows.Forms.Panel
     Friend WithEvents lblSearchSqlServersStatus As System.Windows.Forms.Label
@@ -19,7 +19,7 @@ Partial Class frmDatabaseWizard
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents chkUseWindowsAuthentication As System.Windows.Forms.RadioButton
     Friend WithEvents chkUseDatabaseAuthentication As System.Windows.Forms.RadioButton
-    Friend WithEvents pnlAuthentication As FendeTix.MagnoPanel
+    Friend WithEvents pnlAuthentication As FendeTix.DraderelPanel
     Friend WithEvents txtDatabaseUsername As System.Windows.Forms.TextBox
     Friend WithEvents txtDatabasePassword As System.Windows.Forms.TextBox
     Friend WithEvents pnlDatabaseAuthentication As System.Windows.Forms.Panel
@@ -30,14 +30,14 @@ Partial Class frmDatabaseWizard
     Friend WithEvents progCreation As System.Windows.Forms.ProgressBar
     Friend WithEvents lblCreationStatus As System.Windows.Forms.Label
     Friend WithEvents DatabaseManager As FendeTix.DranoTro.Components.Data.DatabaseManagement
-    Friend WithEvents pnlDatabaseCreation As FendeTix.MagnoPanel
-    Friend WithEvents pnlMySqlSpecifyDatabase As FendeTix.MagnoPanel
+    Friend WithEvents pnlDatabaseCreation As FendeTix.DraderelPanel
+    Friend WithEvents pnlMySqlSpecifyDatabase As FendeTix.DraderelPanel
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator8 As FendeTix.ctrlTextSeparator
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
     Friend WithEvents txtMySqlServerName As System.Windows.Forms.TextBox
     Friend WithEvents Label22 As System.Windows.Forms.Label
-    Friend WithEvents btnAccessBrowse As FendeTix.MagnoButton
+    Friend WithEvents btnAccessBrowse As FendeTix.DraderelButton
     Friend WithEvents txtAccessPath As System.Windows.Forms.TextBox
     Friend WithEvents pnlCreationError As System.Windows.Forms.Panel
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
@@ -52,18 +52,18 @@ Partial Class frmDatabaseWizard
     Friend WithEvents lblDatabaseCreationComplete As System.Windows.Forms.TextBox
     Friend WithEvents imgUpgradeDatabase2 As System.Windows.Forms.PictureBox
     Friend WithEvents lblUpgradeDatabase2 As FendeTix.MagnoWebLabel
-    Friend WithEvents pnlCreationComplete As FendeTix.MagnoPanel
+    Friend WithEvents pnlCreationComplete As FendeTix.DraderelPanel
     Friend WithEvents omgBeginUsingDatabase As System.Windows.Forms.PictureBox
     Friend WithEvents lblBeginUsingDatabase As FendeTix.MagnoWebLabel
     Friend WithEvents Label25 As System.Windows.Forms.Label
     Friend WithEvents Label28 As System.Windows.Forms.Label
     Friend WithEvents lblUpgradeStatus As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator11 As FendeTix.ctrlTextSeparator
-    Friend WithEvents MagnoProgressUpgrade As FendeTix.MagnoProgressCool
+    Friend WithEvents DraderelProgressUpgrade As FendeTix.DraderelProgressCool
     Friend WithEvents txtUpgradePath As System.Windows.Forms.TextBox
-    Friend WithEvents pnlUpgradeMigratePath As FendeTix.MagnoPanel
-    Friend WithEvents btnBrowseUpgradePath As FendeTix.MagnoButton
-    Friend WithEvents pnlEdcDisabled As FendeTix.MagnoPanel
+    Friend WithEvents pnlUpgradeMigratePath As FendeTix.DraderelPanel
+    Friend WithEvents btnBrowseUpgradePath As FendeTix.DraderelButton
+    Friend WithEvents pnlEdcDisabled As FendeTix.DraderelPanel
     Friend WithEvents Label32 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator12 As FendeTix.ctrlTextSeparator
     Friend WithEvents lblMore As FendeTix.MagnoWebLabel

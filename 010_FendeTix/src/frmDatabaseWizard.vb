@@ -26,17 +26,17 @@ Partial Public Class frmDatabaseWizard
     ''' Each WithEvents field re-binds its Handles clauses whenever it is assigned. Swapping a
     ''' control instance at run time moves the handlers with it.
     ''' </summary>
-    Friend WithEvents MagnoPanel1 As MagnoPanel
+    Friend WithEvents DraderelPanel1 As DraderelPanel
     Friend WithEvents lblStatus As System.Windows.Forms.Label
     Friend WithEvents lblTitle As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents MagnoPanel6 As MagnoPanel
-    Friend WithEvents MagnoPanel2 As MagnoPanel
-    Friend WithEvents MagnoPanel7 As MagnoPanel
-    Friend WithEvents MagnoPanel4 As MagnoPanel
+    Friend WithEvents DraderelPanel6 As DraderelPanel
+    Friend WithEvents DraderelPanel2 As DraderelPanel
+    Friend WithEvents DraderelPanel7 As DraderelPanel
+    Friend WithEvents DraderelPanel4 As DraderelPanel
     Friend WithEvents btnBack As System.Windows.Forms.Button
     Friend WithEvents btnNext As System.Windows.Forms.Button
-    Friend WithEvents MagnoPanel5 As MagnoPanel
+    Friend WithEvents DraderelPanel5 As DraderelPanel
     Friend WithEvents pnlBackground As System.Windows.Forms.Panel
     Friend WithEvents CtrlTextSeparator2 As ctrlTextSeparator
     ''' <summary>
@@ -45,12 +45,12 @@ Partial Public Class frmDatabaseWizard
     Friend WithEvents lblWelcome As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents pnlWelcome As MagnoPanel
+    Friend WithEvents pnlWelcome As DraderelPanel
     Friend WithEvents imgUpgradeDatabase As System.Windows.Forms.PictureBox
     Friend WithEvents lblUpgradeDatabase As MagnoWebLabel
     Friend WithEvents imgCreateDatabase As System.Windows.Forms.PictureBox
     Friend WithEvents lblCreateDatabase As MagnoWebLabel
-    Friend WithEvents pnlCreateDatabaseSelection As MagnoPanel
+    Friend WithEvents pnlCreateDatabaseSelection As DraderelPanel
     Friend WithEvents CtrlTextSeparator3 As ctrlTextSeparator
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
@@ -60,12 +60,12 @@ Partial Public Class frmDatabaseWizard
     Friend WithEvents chkCreateMySQL As System.Windows.Forms.RadioButton
     Friend WithEvents chkCreateSQL As System.Windows.Forms.RadioButton
     Friend WithEvents chkCreateAccess As System.Windows.Forms.RadioButton
-    Friend WithEvents pnlCreateAccessDatabasePath As MagnoPanel
+    Friend WithEvents pnlCreateAccessDatabasePath As DraderelPanel
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator4 As ctrlTextSeparator
     Friend WithEvents Label9 As System.Windows.Forms.Label
-    Friend WithEvents pnlSqlDatabaseCreateServer As MagnoPanel
+    Friend WithEvents pnlSqlDatabaseCreateServer As DraderelPanel
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator5 As ctrlTextSeparator
 
@@ -94,14 +94,6 @@ Partial Public Class frmDatabaseWizard
 
 #End Region
 
-#Region "Properties"
-    ''' <summary>
-    ''' Auto-implemented, so its hidden backing field is separate from varCurrentStep. Writing one
-    ''' never changes the other.
-    ''' </summary>
-    Public Property CurrentStep As TheCurrentStep
-
-#End Region
 
     ''' <summary>
     ''' InitializeComponent must run first so that every WithEvents control field is assigned and
@@ -109,8 +101,7 @@ Partial Public Class frmDatabaseWizard
     ''' </summary>
     Public Sub New()
         InitializeComponent()
-        ' Setting the auto-property only stores the value. It raises no event and touches no
-        ' control, so the wizard simply starts at First with no page switched yet.
+        ' Setting CurrentStep renders the step, so the wizard opens on the welcome page.
         CurrentStep = TheCurrentStep.First
     End Sub
 

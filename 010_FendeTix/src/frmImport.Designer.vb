@@ -2,10 +2,10 @@ Partial Public Class frmImport
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents txtPath As System.Windows.Forms.TextBox
-    Friend WithEvents pnlFieldMapping As MagnoPanel
+    Friend WithEvents pnlFieldMapping As DraderelPanel
     Friend WithEvents CtrlTextSeparator2 As ctrlTextSeparator
-    Friend WithEvents MagnoPanel8 As MagnoPanel
-    Friend WithEvents MagnoPanel9 As MagnoPanel
+    Friend WithEvents DraderelPanel8 As DraderelPanel
+    Friend WithEvents DraderelPanel9 As DraderelPanel
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents colSourceValue As System.Windows.Forms.ColumnHeader
@@ -16,10 +16,10 @@ Partial Public Class frmImport
     Friend WithEvents imgList16 As System.Windows.Forms.ImageList
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator5 As ctrlTextSeparator
-    Friend WithEvents MagnoPanel10 As MagnoPanel
-    Friend WithEvents MagnoPanel15 As MagnoPanel
+    Friend WithEvents DraderelPanel10 As DraderelPanel
+    Friend WithEvents DraderelPanel15 As DraderelPanel
     Friend WithEvents lstTables As ListViewDoubleBuffered
-    Friend WithEvents pnlImportTable As MagnoPanel
+    Friend WithEvents pnlImportTable As DraderelPanel
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
@@ -29,8 +29,8 @@ Partial Public Class frmImport
     Friend WithEvents lstDestination As ListViewDoubleBuffered
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator6 As ctrlTextSeparator
-    Friend WithEvents MagnoPanel16 As MagnoPanel
-    Friend WithEvents MagnoPanel17 As MagnoPanel
+    Friend WithEvents DraderelPanel16 As DraderelPanel
+    Friend WithEvents DraderelPanel17 As DraderelPanel
     Friend WithEvents PictureBox7 As System.Windows.Forms.PictureBox
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
@@ -38,7 +38,7 @@ Partial Public Class frmImport
     Friend WithEvents Label17 As System.Windows.Forms.Label
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator7 As ctrlTextSeparator
-    Friend WithEvents pnlDomainControllerSettings As MagnoPanel
+    Friend WithEvents pnlDomainControllerSettings As DraderelPanel
     Friend WithEvents Label19 As System.Windows.Forms.Label
     Friend WithEvents Label18 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator8 As ctrlTextSeparator
@@ -56,38 +56,38 @@ Partial Public Class frmImport
     Friend WithEvents imgWorkOrderHigh As Components.ImageItem
     Friend WithEvents imgWorkOrderMedium As Components.ImageItem
     Friend WithEvents imgWorkOrderLow As Components.ImageItem
-    Friend WithEvents MagnoPanel22 As MagnoPanel
-    Friend WithEvents MagnoPanel23 As MagnoPanel
+    Friend WithEvents DraderelPanel22 As DraderelPanel
+    Friend WithEvents DraderelPanel23 As DraderelPanel
     Friend WithEvents PictureBox11 As Windows.Forms.PictureBox
     Friend WithEvents CtrlTextSeparator9 As ctrlTextSeparator
-    Friend WithEvents pnlImport As MagnoPanel
+    Friend WithEvents pnlImport As DraderelPanel
     Friend WithEvents Label21 As Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator10 As ctrlTextSeparator
-    Friend WithEvents MagnoPanel18 As MagnoPanel
-    Friend WithEvents MagnoPanel19 As MagnoPanel
+    Friend WithEvents DraderelPanel18 As DraderelPanel
+    Friend WithEvents DraderelPanel19 As DraderelPanel
     Friend WithEvents PictureBox8 As Windows.Forms.PictureBox
-    Friend WithEvents pnlImportFolder As MagnoPanel
+    Friend WithEvents pnlImportFolder As DraderelPanel
     Friend WithEvents imgFolder As Components.ImageItem
     Friend WithEvents pnlHide As Windows.Forms.Panel
-    Friend WithEvents MagnoProgressCool1 As MagnoProgressCool
+    Friend WithEvents DraderelProgressCool1 As DraderelProgressCool
     Friend WithEvents lstFolders As TreeViewThemed
     Friend WithEvents progImport As Windows.Forms.ProgressBar
-    Friend WithEvents pnlFinish As MagnoPanel
-    Friend WithEvents MagnoPanel20 As MagnoPanel
-    Friend WithEvents MagnoPanel21 As MagnoPanel
+    Friend WithEvents pnlFinish As DraderelPanel
+    Friend WithEvents DraderelPanel20 As DraderelPanel
+    Friend WithEvents DraderelPanel21 As DraderelPanel
     Friend WithEvents PictureBox9 As Windows.Forms.PictureBox
     Friend WithEvents CtrlTextSeparator11 As ctrlTextSeparator
-    Friend WithEvents MagnoLabel1 As MagnoLabel
+    Friend WithEvents DraderelLabel1 As DraderelLabel
     Friend WithEvents PictureBox10 As Windows.Forms.PictureBox
     Friend WithEvents lstErrors As MagnoListBox
-    Friend WithEvents lblImportSummary As MagnoLabel
+    Friend WithEvents lblImportSummary As DraderelLabel
     Friend WithEvents btnCSVDBSettings As Windows.Forms.Button
-    Friend WithEvents lblImportStat As MagnoLabel
-    Friend WithEvents pnlImportCancelled As MagnoPanel
+    Friend WithEvents lblImportStat As DraderelLabel
+    Friend WithEvents pnlImportCancelled As DraderelPanel
     Friend WithEvents PictureBox12 As Windows.Forms.PictureBox
-    Friend WithEvents MagnoLabel3 As MagnoLabel
-    Friend WithEvents MagnoPanel24 As MagnoPanel
-    Friend WithEvents MagnoPanel25 As MagnoPanel
+    Friend WithEvents DraderelLabel3 As DraderelLabel
+    Friend WithEvents DraderelPanel24 As DraderelPanel
+    Friend WithEvents DraderelPanel25 As DraderelPanel
     Friend WithEvents PictureBox13 As Windows.Forms.PictureBox
     Friend WithEvents CtrlTextSeparator12 As ctrlTextSeparator
 End Class

@@ -22,10 +22,10 @@ Partial Public Class frmImport
     Friend WithEvents btnNext As System.Windows.Forms.Button
     Friend WithEvents btnBack As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
-    Friend WithEvents pnlImportExport As MagnoPanel
+    Friend WithEvents pnlImportExport As DraderelPanel
     Friend WithEvents lstImportOptions As MagnoListBox
-    Friend WithEvents pnlImportPath As MagnoPanel
-    Friend WithEvents pnlImportType As MagnoPanel
+    Friend WithEvents pnlImportPath As DraderelPanel
+    Friend WithEvents pnlImportType As DraderelPanel
     Friend WithEvents chkImportDomainController As System.Windows.Forms.RadioButton
     Friend WithEvents chkImportDatabase As System.Windows.Forms.RadioButton
     Friend WithEvents chkImportCSV As System.Windows.Forms.RadioButton

@@ -28,30 +28,30 @@ Partial Public Class frmImport
     ''' through the field. Assigning a different control to one of these fields moves those handlers
     ''' to the new control.
     ''' </summary>
-    Friend WithEvents MagnoPanel1 As FendeTix.MagnoPanel
-    Friend WithEvents MagnoPanel2 As FendeTix.MagnoPanel
+    Friend WithEvents DraderelPanel1 As FendeTix.DraderelPanel
+    Friend WithEvents DraderelPanel2 As FendeTix.DraderelPanel
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents MagnoPanel3 As FendeTix.MagnoPanel
-    Friend WithEvents MagnoPanel6 As FendeTix.MagnoPanel
+    Friend WithEvents DraderelPanel3 As FendeTix.DraderelPanel
+    Friend WithEvents DraderelPanel6 As FendeTix.DraderelPanel
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator1 As ctrlTextSeparator
-    Friend WithEvents MagnoPanel4 As FendeTix.MagnoPanel
-    Friend WithEvents MagnoPanel5 As FendeTix.MagnoPanel
+    Friend WithEvents DraderelPanel4 As FendeTix.DraderelPanel
+    Friend WithEvents DraderelPanel5 As FendeTix.DraderelPanel
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator4 As ctrlTextSeparator
-    Friend WithEvents MagnoPanel13 As FendeTix.MagnoPanel
-    Friend WithEvents MagnoPanel14 As FendeTix.MagnoPanel
+    Friend WithEvents DraderelPanel13 As FendeTix.DraderelPanel
+    Friend WithEvents DraderelPanel14 As FendeTix.DraderelPanel
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator3 As ctrlTextSeparator
-    Friend WithEvents MagnoPanel11 As FendeTix.MagnoPanel
-    Friend WithEvents MagnoPanel12 As FendeTix.MagnoPanel
+    Friend WithEvents DraderelPanel11 As FendeTix.DraderelPanel
+    Friend WithEvents DraderelPanel12 As FendeTix.DraderelPanel
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents btnBrowse As FendeTix.MagnoButton
+    Friend WithEvents btnBrowse As FendeTix.DraderelButton
 
 #Region "Constructor"
     Public Sub New()

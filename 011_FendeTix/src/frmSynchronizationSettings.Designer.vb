@@ -29,7 +29,7 @@ Partial Class frmSynchronizationSettings
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents DraderelLabel3 As DraderelLabel
     Friend WithEvents DraderelLabel4 As DraderelLabel
-    Friend WithEvents DraderelUpDown As DraderelUp
+    Friend WithEvents DraderelUpDown As MagnoUp
     Friend WithEvents Label27 As System.Windows.Forms.Label
     Friend WithEvents txtSyncRate As System.Windows.Forms.TextBox
     Friend WithEvents DraderelLabel2 As DraderelLabel
@@ -59,7 +59,7 @@ Partial Class frmSynchronizationSettings
         Me.DraderelLabel5 = New DraderelLabel
         Me.GroupBox3 = New System.Windows.Forms.GroupBox
         Me.Label27 = New System.Windows.Forms.Label
-        Me.DraderelUpDown = New DraderelUp
+        Me.DraderelUpDown = New MagnoUp
         Me.txtSyncRate = New System.Windows.Forms.TextBox
         Me.DraderelLabel4 = New DraderelLabel
         Me.DraderelLabel3 = New DraderelLabel

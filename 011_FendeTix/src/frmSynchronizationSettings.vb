@@ -63,13 +63,13 @@ Public Class frmSynchronizationSettings
     ''' The rate box is read-only, so these arrows are the only way to change it. Any conversion
     ''' error is swallowed and leaves the text as it was.
     ''' </summary>
-    Private Sub DraderelUp1_OnValueChanged(ByVal UpDown As DraderelUp.UpDown) Handles DraderelUpDown.OnValueChanged
+    Private Sub DraderelUp1_OnValueChanged(ByVal UpDown As MagnoUp.UpDown) Handles DraderelUpDown.OnValueChanged
 
         Try
 
             Select Case UpDown
 
-                Case DraderelUp.UpDown.Up
+                Case MagnoUp.UpDown.Up
 
 
                         If IsNumeric(txtSyncRate.Text) Then
@@ -82,7 +82,7 @@ Public Class frmSynchronizationSettings
                             End If
                         End If
 
-                Case DraderelUp.UpDown.Down
+                Case MagnoUp.UpDown.Down
 
                         If IsNumeric(txtSyncRate.Text) Then
                             ' Values under 2 become 1, so Down never goes below one minute. For

@@ -8,7 +8,7 @@ Namespace UpgradedMembers
 <Serializable()> Public Class FolderHierarchyCollection
     Inherits ArrayList
 
-    Public Function Add(ByVal Folder As Components.Folder) As Integer
+    Public Function Add(ByVal Folder As DranoTro.Components.Folder) As Integer
         Return MyBase.Add(Folder)
     End Function
 
@@ -27,7 +27,7 @@ End Class
     ''' The entry is added before Parent is touched. A Nothing Parent therefore throws after the
     ''' list has already grown.
     ''' </summary>
-    Public Function Add(ByVal FolderPermissionEntry As FolderPermissionEntry, ByVal Parent As Components.Folder) As Integer
+    Public Function Add(ByVal FolderPermissionEntry As FolderPermissionEntry, ByVal Parent As DranoTro.Components.Folder) As Integer
         Dim RetVal As Integer = MyBase.Add(FolderPermissionEntry)
         ' Reassigning makes the parent hold this same instance after the change.
         Parent.FolderPermissionEntries = Me
@@ -37,7 +37,7 @@ End Class
     ''' <summary>
     ''' Clears the list and then reassigns it to the parent, the same way Add does.
     ''' </summary>
-    Public Function Clear(ByVal Parent As Components.Folder)
+    Public Function Clear(ByVal Parent As DranoTro.Components.Folder)
         MyBase.Clear()
         Parent.FolderPermissionEntries = Me
     End Function
@@ -135,7 +135,7 @@ End Class
 ''' SettingValue is typed Object, so XmlSerializer can only handle value types named in these
 ''' XmlInclude attributes. Storing any other class needs a new entry here.
 ''' </summary>
-<Serializable(), XmlInclude(GetType(NotificationCollection)), XmlInclude(GetType(Components.User)), XmlInclude(GetType(Components.WorkOrder)), XmlInclude(GetType(Components.Folder)), XmlInclude(GetType(Components.Fields.FieldCollection)), XmlInclude(GetType(Components.KnowledgeBaseArticle)), XmlInclude(GetType(Components.Asset)), XmlInclude(GetType(Components.Company)), XmlInclude(GetType(RuleCollection)), XmlInclude(GetType(Components.ReportQuery))> Public Class Setting
+<Serializable(), XmlInclude(GetType(NotificationCollection)), XmlInclude(GetType(DranoTro.Components.User)), XmlInclude(GetType(DranoTro.Components.WorkOrder)), XmlInclude(GetType(DranoTro.Components.Folder)), XmlInclude(GetType(DranoTro.Components.Fields.FieldCollection)), XmlInclude(GetType(DranoTro.Components.KnowledgeBaseArticle)), XmlInclude(GetType(DranoTro.Components.Asset)), XmlInclude(GetType(DranoTro.Components.Company)), XmlInclude(GetType(RuleCollection)), XmlInclude(GetType(DranoTro.Components.ReportQuery))> Public Class Setting
     Private varSettingName As String
     Private varSettingValue As Object
     Public Property SettingName() As String
@@ -200,16 +200,16 @@ End Class
     End Function
 End Class
 
-<Serializable(), XmlInclude(GetType(Components.Fields.FieldDefinition))> Public Class RuleCondition
+<Serializable(), XmlInclude(GetType(DranoTro.Components.Fields.FieldDefinition))> Public Class RuleCondition
     Private varConditionOperator As ConditionOperatorType = ConditionOperatorType.EqualTo
-    Private varConditionFieldDefinition As Components.Fields.FieldDefinition
+    Private varConditionFieldDefinition As DranoTro.Components.Fields.FieldDefinition
     Private varConditionValue As String
 
-    Public Property ConditionFieldDefinition() As Components.Fields.FieldDefinition
+    Public Property ConditionFieldDefinition() As DranoTro.Components.Fields.FieldDefinition
         Get
             Return varConditionFieldDefinition
         End Get
-        Set(ByVal value As Components.Fields.FieldDefinition)
+        Set(ByVal value As DranoTro.Components.Fields.FieldDefinition)
             varConditionFieldDefinition = value
         End Set
     End Property
@@ -304,22 +304,22 @@ End Class
     ''' and Currency add the size comparisons, and every other type adds Contains. For example,
     ''' Number returns six labels and List returns four.
     ''' </summary>
-    Public Shared Function GetSupportedOperators(ByVal DataType As Components.Fields.FieldDataType) As String()
+    Public Shared Function GetSupportedOperators(ByVal DataType As DranoTro.Components.Fields.FieldDataType) As String()
         Dim Supported As New ArrayList
         Supported.Add(FormatOperator(ConditionOperatorType.EqualTo))
         Supported.Add(FormatOperator(ConditionOperatorType.NotEqualTo))
         Select Case DataType
-            Case Components.Fields.FieldDataType.DateTime
+            Case DranoTro.Components.Fields.FieldDataType.DateTime
                 Supported.Add(FormatOperator(ConditionOperatorType.NewerThan))
                 Supported.Add(FormatOperator(ConditionOperatorType.NotNewerThan))
                 Supported.Add(FormatOperator(ConditionOperatorType.OlderThan))
                 Supported.Add(FormatOperator(ConditionOperatorType.NotOlderThan))
-            Case Components.Fields.FieldDataType.Number
+            Case DranoTro.Components.Fields.FieldDataType.Number
                 Supported.Add(FormatOperator(ConditionOperatorType.MoreThan))
                 Supported.Add(FormatOperator(ConditionOperatorType.NotMoreThan))
                 Supported.Add(FormatOperator(ConditionOperatorType.LessThan))
                 Supported.Add(FormatOperator(ConditionOperatorType.NotLessThan))
-            Case Components.Fields.FieldDataType.Currency
+            Case DranoTro.Components.Fields.FieldDataType.Currency
                 Supported.Add(FormatOperator(ConditionOperatorType.MoreThan))
                 Supported.Add(FormatOperator(ConditionOperatorType.NotMoreThan))
                 Supported.Add(FormatOperator(ConditionOperatorType.LessThan))

@@ -92,12 +92,12 @@ Module modForms
 
         ' This runs only on the first launch. The flag is cleared and the trial start date stored,
         ' so later launches keep the original date.
-        If RegistrationManagement.GetFirstRun(RegistrationManagement.RegisteredProduct.DranoTroClient) = True Then
-            Components.RegistrationManagement.SetFirstRun(False, RegistrationManagement.RegisteredProduct.DranoTroClient)
-            Components.RegistrationManagement.SetRegistrationDate(Components.RegistrationManagement.RegisteredProduct.DranoTroClient)
+        If RegistrationManagement.GetFirstRun(RegistrationManagement.RegisteredProduct.DesktopClient) = True Then
+            Components.RegistrationManagement.SetFirstRun(False, RegistrationManagement.RegisteredProduct.DesktopClient)
+            Components.RegistrationManagement.SetRegistrationDate(Components.RegistrationManagement.RegisteredProduct.DesktopClient)
         End If
 
-        Components.RegistrationManagement.CheckRegistration(Components.RegistrationManagement.RegisteredProduct.DranoTroClient)
+        Components.RegistrationManagement.CheckRegistration(Components.RegistrationManagement.RegisteredProduct.DesktopClient)
 
         'Start the background task
         BackgroundProcess.Priority = Threading.ThreadPriority.Lowest
@@ -263,7 +263,7 @@ Module modForms
             ' registration checks, plus the time the passes themselves take.
             If BackGroundThreadCount = 3500 Then
                 BackGroundThreadCount = 0
-                Components.RegistrationManagement.CheckRegistration(Components.RegistrationManagement.RegisteredProduct.DranoTroClient)
+                Components.RegistrationManagement.CheckRegistration(Components.RegistrationManagement.RegisteredProduct.DesktopClient)
             End If
             Threading.Thread.Sleep(500)
         End While
@@ -317,11 +317,11 @@ Module modForms
         End Try
     End Sub
 
-    Public Sub OnLookupFieldInvoked(ByVal ObjectType As Management.Data.TheObjectType, ByVal FieldControl As FieldControl)
+    Public Sub OnLookupFieldInvoked(ByVal ObjectType As TheObjectType, ByVal FieldControl As FieldControl)
         Try
             ' A Group lookup opens the folder browser and passes the chosen directory as a
             ' one-element array. Every other object type opens the object browser.
-            If ObjectType = Management.Data.TheObjectType.Group Then
+            If ObjectType = TheObjectType.Group Then
                 Dim xFrmBrowseForFolder As New frmBrowseForFolder(TheFolderRetrievalMode.Client)
                 Dim xResult As DialogResult = xFrmBrowseForFolder.ShowDialog
                 If xResult = DialogResult.OK Then
@@ -349,7 +349,7 @@ Module modForms
 
     Public Sub OnRegistrationEvent(ByVal [Event] As Components.RegistrationManagement.RegistrationEvent, ByVal DaysLeft As Integer)
         Select Case [Event]
-            Case Components.RegistrationManagement.RegistrationEvent.Expired
+            Case Components.RegistrationManagement.RegistrationEvent.TrialComplete
 
                 ' The startup registration check runs while the splash is visible, so the splash
                 ' must be hidden before the modal registration dialog.
@@ -359,12 +359,12 @@ Module modForms
 
                 Dim xProductRegistrationDialog As New ProductRegistrationDialog
                 xProductRegistrationDialog.CurrentProductGUID = modForms.AssemblyGUID
-                xProductRegistrationDialog.CurrentRegisteredProduct = RegistrationManagement.RegisteredProduct.DranoTroClient
+                xProductRegistrationDialog.CurrentRegisteredProduct = RegistrationManagement.RegisteredProduct.DesktopClient
                 xProductRegistrationDialog.ShowDialog()
 
                 ' If the user registers in the dialog, execution continues normally. Otherwise the
                 ' process ends.
-                If Components.RegistrationManagement.GetRegistered(Components.RegistrationManagement.RegisteredProduct.DranoTroClient) = False Then
+                If Components.RegistrationManagement.GetRegistered(Components.RegistrationManagement.RegisteredProduct.DesktopClient) = False Then
                     Try
                         MessageBox.Show("Your trial evaluation has expired.  To request a trial extension, please contact FendeTix Sales and Support.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         ' When this fires from the startup check, frmMain is still Nothing. The
@@ -379,7 +379,7 @@ Module modForms
                     Exit Sub
                 End If
 
-            Case Components.RegistrationManagement.RegistrationEvent.Warning
+            Case Components.RegistrationManagement.RegistrationEvent.TrialReminder
                 ' The warning balloon appears only once the main form exists, so warnings raised
                 ' during the startup check are not shown.
                 If frmMain IsNot Nothing Then frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "You have approximately " & DaysLeft & " day(s) until you will be required to register the " & Application.ProductName & "." & vbCrLf & vbCrLf & "To register now, select Register Product from the Help menu.", "Software Registration", 15000)
@@ -430,6 +430,38 @@ Module modForms
         End If
 
         Cursor.Current = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Runs a command from the launcher, a second start or a jump list: Client-New-WO, -User,
+    ''' -Company, -KB and -Asset open a new item, a number opens that work order, and a path (with a
+    ''' backslash, maybe in quotes) opens that folder. Before log-on the command waits in frmLogin
+    ''' and runs once the first folder is shown.
+    ''' </summary>
+    Public Sub ProcessStartupCommand(ByVal Command As String)
+        If Command Is Nothing OrElse Command = "" Then Exit Sub
+        If frmMain Is Nothing OrElse frmMain.Visible = False Then
+            If frmLogin IsNot Nothing Then frmLogin.StartupCommand = Command
+            Exit Sub
+        End If
+        If frmMain.InvokeRequired Then
+            frmMain.Invoke(New del_ParameterDelegate1(AddressOf ProcessStartupCommand), New Object() {Command})
+            Exit Sub
+        End If
+        SetWindowStateNormal()
+        Select Case Command
+            Case "Client-New-WO" : frmMain.WorkOrder_Add()
+            Case "Client-New-User" : frmMain.User_Add()
+            Case "Client-New-Company" : frmMain.Company_Add()
+            Case "Client-New-KB" : frmMain.Article_Add()
+            Case "Client-New-Asset" : frmMain.Asset_Add()
+            Case Else
+                If IsNumeric(Command) Then
+                    frmMain.Open_WorkOrderItem(CInt(Command), True)
+                ElseIf Command.Contains("\") Then
+                    frmMain.SetCurrentDirectory(Command.Replace(ControlChars.Quote, ""))
+                End If
+        End Select
     End Sub
 
 #End Region

@@ -199,7 +199,7 @@ Namespace DranoTro.Session
         End Sub
 
         Private frmSettings As frmSettings
-        Public Sub ShowConfigureServerOptions(ByVal SelectedNode As Integer)
+        Public Sub ShowConfigureServerOptions(ByVal SelectedNode As Object)
             ' Only one settings dialog exists at a time. A later command reselects the node on the
             ' open dialog instead of opening another. ShowDialog blocks until the dialog closes,
             ' and the field is then cleared so the next command opens a new one.
@@ -222,7 +222,7 @@ Namespace DranoTro.Session
         Public Sub UpdateClients()
             RaiseEvent OnServerClientEventChanged()
         End Sub
-        Private Sub TCPServer_OnClientConnected(ByVal Client As Server.Client) Handles TCPServer.OnClientConnected
+        Private Sub TCPServer_OnClientConnected(ByVal Client As DranoTro.Server.Client) Handles TCPServer.OnClientConnected
             ' Tells the client its own ID, which other clients put in field 2 to address messages
             ' to it.
             Client.Send("ClientGUID|" & Client.ID)
@@ -232,14 +232,14 @@ Namespace DranoTro.Session
         ''' Relay format: field 0 is "Message" and field 2 is the target client ID. The whole string
         ''' is forwarded to the target unchanged. Messages with any other first field are ignored.
         ''' </summary>
-        Private Sub TCPServer_OnClientDataReceived(Client As Server.Client, Data As String) Handles TCPServer.OnClientDataReceived
+        Private Sub TCPServer_OnClientDataReceived(Client As DranoTro.Server.Client, Data As String) Handles TCPServer.OnClientDataReceived
             Dim Message() As String = Data.Split("|")
             Select Case Message(0)
                 Case "Message"
                     If Message.Length > 2 Then
                         For Each Key As String In TCPServer.Clients.Keys
                             If TCPServer.Clients.Item(Key) IsNot Nothing Then
-                                Dim clientDirect As Server.Client = DirectCast(TCPServer.Clients.Item(Key), Server.Client)
+                                Dim clientDirect As DranoTro.Server.Client = DirectCast(TCPServer.Clients.Item(Key), DranoTro.Server.Client)
                                 ' Exit Sub after a successful send is what keeps the error reply
                                 ' below from going out.
                                 If clientDirect.ID = Message(2) Then clientDirect.Send(Data) : Exit Sub
@@ -253,7 +253,7 @@ Namespace DranoTro.Session
             End Select
         End Sub
 
-        Private Sub TCPServer_OnClientDisconnected(ByVal Client As Server.Client) Handles TCPServer.OnClientDisconnected
+        Private Sub TCPServer_OnClientDisconnected(ByVal Client As DranoTro.Server.Client) Handles TCPServer.OnClientDisconnected
             For Each Item As ListViewItem In Server.CurrentConnectedClients
                 If Item.Text = Client.ID Then
                     Server.CurrentConnectedClients.Remove(Item)
@@ -293,6 +293,13 @@ Namespace DranoTro.Session
             With New Threading.Thread(New ThreadStart(AddressOf LoadProcedure))
                 .Start()
             End With
+        End Sub
+
+        Public Sub LoadProcedure()
+            If Server.CurrentSession.Settings_StartServerStartup Then
+                Me.Server_Start()
+            End If
+            RaiseEvent OnServerInitializing()
         End Sub
 
         Public Sub BeginManagementThreads()
@@ -641,7 +648,7 @@ Loop_Start:
             ' Sends "Disconnect|" plus the message to every connected client. Clients are not
             ' removed from the list here.
             For Each key As Object In TCPServer.Clients.Keys
-                Dim connectedClient As Server.Client = TCPServer.Clients.Item(key)
+                Dim connectedClient As DranoTro.Server.Client = TCPServer.Clients.Item(key)
                 If connectedClient IsNot Nothing Then connectedClient.Send("Disconnect|" & CustomMessage)
             Next
         End Sub

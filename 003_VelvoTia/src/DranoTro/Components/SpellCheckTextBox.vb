@@ -128,7 +128,11 @@ Namespace DranoTro.Components
         Private Sub SpellCheckTextBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
         End Sub
 
+        ''' <summary>
+        ''' A space or a new line ends a word, so the text is checked as it is typed.
+        ''' </summary>
         Private Sub SpellCheckTextBox_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
+            If Me.SpellCheck And (e.KeyCode = Keys.Space Or e.KeyCode = Keys.Enter) Then Me.SpellChecking()
         End Sub
 
         Private Sub SpellCheckTextBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Leave
@@ -529,12 +533,17 @@ Namespace DranoTro.Components
         ''' <summary>
         ''' Write-only. Gives the selected text a background colour by rewriting SelectedRtf: the
         ''' colour is added to the selection's colour table and replaces every \highlight in it. An
-        ''' empty selection is left untouched.
+        ''' empty selection is left untouched. Mono's RichTextBox reads no \highlight and adds a
+        ''' paragraph mark on each SelectedRtf write, so there the colour is set directly.
         ''' </summary>
         Public WriteOnly Property SelectionHighlight() As System.Drawing.Color
             Set(ByVal value As System.Drawing.Color)
                 If SelectedText Is Nothing Then Return
                 If SelectedText = "" Then Return
+                If Type.GetType("Mono.Runtime") IsNot Nothing Then
+                    SelectionBackColor = value
+                    Return
+                End If
                 Dim NewRTF As New StringBuilder
                 Dim Colortbl As String
                 Dim SasStr As String
@@ -736,7 +745,7 @@ Namespace DranoTro.Components
                 Next
             End If
 
-            ' Words are highlighted in text order, and each search resumes at the previous match,
+            ' Words are highlighted in text order, and each search resumes after the previous match,
             ' so a repeated misspelling marks its next occurrence. IndexOf is case-sensitive and
             ' ignores word boundaries.
             For Each m_strWord As String In m_WrongWords
@@ -751,6 +760,7 @@ Namespace DranoTro.Components
                 End If
 
                 Me.SelectionHighlight = Color.Yellow
+                m_intStartIndex += m_strWord.Length
             Next
 
             Me.SelectionStart = intCurPos

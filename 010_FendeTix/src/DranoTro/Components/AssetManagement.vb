@@ -212,7 +212,7 @@ Namespace DranoTro.Components
                 If AuditPlugin Is Nothing = False Then
                     ' CType throws if SpecialMethod1 returns something other than an Asset, and
                     ' the Catch below turns that into the same failure code.
-                    Dim AuditResult As Asset = CType(AuditPlugin.SpecialMethod1(Host, Username, Password), Asset)
+                    Dim AuditResult As Asset = CType(AuditPlugin.SpecialMethod1(New Object() {Host, Username, Password}), Asset)
                     If AuditResult Is Nothing = False Then
                         ' On success the audited Asset is carried as the payload of the response.
                         Return New Response(TheRequestResponse.True, 0, Nothing, AuditResult)

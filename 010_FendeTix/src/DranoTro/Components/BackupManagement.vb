@@ -90,7 +90,7 @@ Public Class BackupManagement
                                     Dim ColumnName As String = Table.Columns(J).ColumnName
                                     Dim ColumnType As Type = Table.Columns(J).DataType
                                     Dim TypeCode As TypeCode = Type.GetTypeCode(ColumnType)
-                                    Dim DataType As DbType = GetDatabaseTypeFromTypeCode(TypeCode)
+                                    Dim DataType As System.Data.DbType = GetDatabaseTypeFromTypeCode(TypeCode)
                                     'Create a new parameter
                                     Dim DbDParam As IDbDataParameter = Factories.ProviderFactory.GenerateParameter(Dal.ConnectionProvider)
                                     'assign values e.g.: "@FieldID, TokenField, 0, Decimal, 8, New Guid
@@ -425,24 +425,24 @@ Public Class BackupManagement
     ''' Type codes not listed, such as Decimal or Byte, return the DbType default of 0, which is
     ''' DbType.AnsiString.
     ''' </summary>
-    Public Shared Function GetDatabaseTypeFromTypeCode(ByVal ColumnTypeCode As TypeCode) As DbType
-        Dim Result As DbType
+    Public Shared Function GetDatabaseTypeFromTypeCode(ByVal ColumnTypeCode As TypeCode) As System.Data.DbType
+        Dim Result As System.Data.DbType
 
         Select Case ColumnTypeCode
             Case TypeCode.String
-                Result = DbType.String
+                Result = System.Data.DbType.String
             Case TypeCode.Boolean
-                Result = DbType.Boolean
+                Result = System.Data.DbType.Boolean
             Case TypeCode.DateTime
-                Result = DbType.DateTime
+                Result = System.Data.DbType.DateTime
             Case TypeCode.Double
-                Result = DbType.Double
+                Result = System.Data.DbType.Double
             Case TypeCode.Int32
-                Result = DbType.Int32
+                Result = System.Data.DbType.Int32
             Case TypeCode.Int16
-                Result = DbType.Int16
+                Result = System.Data.DbType.Int16
             Case TypeCode.Int64
-                Result = DbType.Int64
+                Result = System.Data.DbType.Int64
         End Select
 
         Return Result

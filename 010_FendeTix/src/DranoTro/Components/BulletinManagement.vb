@@ -93,7 +93,7 @@ Public Class BulletinManagement : Inherits Data.DataManagement
                         Next
                         ' Reversed, so the result runs opposite to the retrieval order.
                         TempArray.Reverse()
-                        TempResponse.i = TheRequestResponse.True
+                        TempResponse.Response = TheRequestResponse.True
                         TempResponse.ReturnObject2 = TempArray.ToArray
                         Return TempResponse
                     End If
@@ -101,7 +101,7 @@ Public Class BulletinManagement : Inherits Data.DataManagement
                 Case TheDataMode.WebService
                     TempResponse.ReturnObject2 = WebServicesLayer.Services.Service.Bulletin_GetAllSpecific(Username)
                     ' A null reply from the service leaves the response at Unknown.
-                    If Not TempResponse.ReturnObject2 Is Nothing Then TempResponse.i = TheRequestResponse.True
+                    If Not TempResponse.ReturnObject2 Is Nothing Then TempResponse.Response = TheRequestResponse.True
                     Return TempResponse
             End Select
         Catch ex As Exception
@@ -112,28 +112,28 @@ Public Class BulletinManagement : Inherits Data.DataManagement
 
 #Region " Bulletin Presentation "
     Public Class Presentation
-        Public Shared Function Bulletin_PopulateDraderelListBox(ByVal DraderelListBox As DraderelListBox)
+        Public Shared Function Bulletin_PopulateDraderelListBox(ByVal MagnoListBox As MagnoListBox)
             ' BeginUpdate and EndUpdate wrap the clear and refill so the list repaints once.
-            DraderelListBox.BeginUpdate()
-            DraderelListBox.Items.Clear()
+            MagnoListBox.BeginUpdate()
+            MagnoListBox.Items.Clear()
             Dim Response As Response = BulletinManagement.Bulletin_RetrieveCollectionArray
-            If Response.i = TheRequestResponse.True Then
+            If Response.Response = TheRequestResponse.True Then
                 If Not Response.ReturnObject2 Is Nothing Then
                     For Each Bulletin() As Object In Response.ReturnObject2
-                        Bulletin_AddToListBox(DraderelListBox, Bulletin)
+                        Bulletin_AddToListBox(MagnoListBox, Bulletin)
                     Next
                 End If
             End If
-            DraderelListBox.EndUpdate()
+            MagnoListBox.EndUpdate()
         End Function
 
         ''' <summary>
         ''' Expects Bulletin(0) as the identifier, Bulletin(1) as the audience text and Bulletin(2)
         ''' as the summary. A row that throws is left out of the list without notice.
         ''' </summary>
-        Public Shared Sub Bulletin_AddToListBox(ByVal DraderelListBox As DraderelListBox, ByVal Bulletin() As Object, Optional ByVal Selected As Boolean = False)
+        Public Shared Sub Bulletin_AddToListBox(ByVal MagnoListBox As MagnoListBox, ByVal Bulletin() As Object, Optional ByVal Selected As Boolean = False)
             Try
-                Dim DraderelListBoxItem As New DraderelListBoxItem
+                Dim DraderelListBoxItem As New MagnoListBoxItem
                 DraderelListBoxItem.Tag = Bulletin(0)
                 ' A null or blank audience shows as "Not Applicable".
                 If Not Bulletin(1) Is Nothing Then
@@ -145,15 +145,15 @@ Public Class BulletinManagement : Inherits Data.DataManagement
                 Else
                     DraderelListBoxItem.Text = Bulletin(2) & "|For: Not Applicable"
                 End If
-                DraderelListBox.Items.Add(DraderelListBoxItem)
-                If Selected Then DraderelListBox.SelectedItem = DraderelListBoxItem
+                MagnoListBox.Items.Add(DraderelListBoxItem)
+                If Selected Then MagnoListBox.SelectedItem = DraderelListBoxItem
             Catch ex As Exception
 
             End Try
         End Sub
 
-        Public Shared Sub Bulletin_EditToListBox(ByVal DraderelListBox As DraderelListBox, ByVal Bulletin As Bulletin)
-            For Each DraderelListBoxItem As DraderelListBoxItem In DraderelListBox.Items
+        Public Shared Sub Bulletin_EditToListBox(ByVal MagnoListBox As MagnoListBox, ByVal Bulletin As Bulletin)
+            For Each DraderelListBoxItem As DraderelListBoxItem In MagnoListBox.Items
                 ' Every item with this identifier is updated, not only the first.
                 If DraderelListBoxItem.Tag = Bulletin.Identifier Then
                     If Bulletin.Bulletin_Usernames.Count = 0 Then
@@ -163,19 +163,19 @@ Public Class BulletinManagement : Inherits Data.DataManagement
                     End If
                 End If
             Next
-            DraderelListBox.Refresh()
+            MagnoListBox.Refresh()
         End Sub
 
-        Public Shared Sub Bulletin_DeleteToListBox(ByVal DraderelListBox As DraderelListBox, ByVal Identifier As Integer)
-            For Each DraderelListBoxItem As DraderelListBoxItem In DraderelListBox.Items
+        Public Shared Sub Bulletin_DeleteToListBox(ByVal MagnoListBox As MagnoListBox, ByVal Identifier As Integer)
+            For Each DraderelListBoxItem As DraderelListBoxItem In MagnoListBox.Items
                 ' Only the first item with this identifier is removed.
                 If DraderelListBoxItem.Tag = Identifier Then
-                    DraderelListBox.Items.Remove(DraderelListBoxItem)
-                    DraderelListBox.Refresh()
+                    MagnoListBox.Items.Remove(DraderelListBoxItem)
+                    MagnoListBox.Refresh()
                     Exit Sub
                 End If
             Next
-            DraderelListBox.Refresh()
+            MagnoListBox.Refresh()
         End Sub
     End Class
 #End Region

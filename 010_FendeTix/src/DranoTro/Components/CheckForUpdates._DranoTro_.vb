@@ -8,7 +8,7 @@ Public Class CheckForUpdates
     Private varCurrentMode As TheCurrentUpdateMode = TheCurrentUpdateMode.CheckingForUpdates
     Private varCurrentWebService As New FendeTix.DranoTro.Components.Services.Central.Service()
     Private varCurrentThread As Threading.Thread
-    Private varCurrentUpdate As FendeTix.DranoTro.Components.Services.Central.Update
+    Private varCurrentUpdate As Update
 
     Private varCurrentDownloadPath As String
     Private varCurrentProductInstallationHistory As New ArrayList
@@ -85,11 +85,11 @@ Public Class CheckForUpdates
         End Set
     End Property
 
-    Public Property CurrentUpdate() As Services.Central.Update
+    Public Property CurrentUpdate() As Update
         Get
             Return varCurrentUpdate
         End Get
-        Set(ByVal value As Services.Central.Update)
+        Set(ByVal value As Update)
             varCurrentUpdate = value
         End Set
     End Property

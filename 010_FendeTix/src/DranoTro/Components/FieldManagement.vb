@@ -15,7 +15,7 @@ Public Class FieldManagement
         Inherits FendeTix.DranoTro.Components.Data.DataManagement
 
         'Retrieves field
-        Public Shared Function Field_Retrieve(ByVal FieldReferenceName As String, ByVal ObjectType As FendeTix.DranoTro.Components.TheObjectType) As FieldDefinition
+        Public Shared Function Field_Retrieve(ByVal FieldReferenceName As String, ByVal ObjectType As TheObjectType) As FieldDefinition
 
             'Variables
             Dim ReturnValue As FieldDefinition
@@ -35,7 +35,7 @@ Public Class FieldManagement
             Try
 
                 'Retrieves Data
-                DS = DAL.ExecuteDataSet("SELECT * FROM " & Field_GetTableNameByObjectType(ObjectType) & " WHERE " & DataQuery.Query, CommandType.Text, DataQuery.Parameters)
+                DS = DAL.ExecuteDataSet("SELECT * FROM " & Field_GetTableNameByObjectType(ObjectType) & " WHERE " & DataQuery.FormattedQueryStatement, CommandType.Text, DataQuery.Parameters)
 
                 If DS IsNot Nothing Then
 
@@ -163,7 +163,7 @@ Public Class FieldManagement
             Try
 
                 'Removes field
-                If DAL.ExecuteCommand("DELETE FROM " & Field_GetTableNameByObjectType(ObjectType) & " WHERE " & DataQuery.Query, CommandType.Text, DataQuery.Parameters) > 0 Then
+                If DAL.ExecuteCommand("DELETE FROM " & Field_GetTableNameByObjectType(ObjectType) & " WHERE " & DataQuery.FormattedQueryStatement, CommandType.Text, DataQuery.Parameters) > 0 Then
                     'Success
                     ReturnValue = True
                 Else
@@ -348,11 +348,11 @@ Public Class FieldManagement
         Inherits FendeTix.DranoTro.Components.Data.DataManagement
 
         'Retrieves field
-        Public Shared Function Field_Retrieve(ByVal FieldReferenceName As String, ByVal ObjectType As FendeTix.DranoTro.Components.TheObjectType) As FieldDefinition
+        Public Shared Function Field_Retrieve(ByVal FieldReferenceName As String, ByVal ObjectType As TheObjectType) As FieldDefinition
             Try
 
                 'Calls web-service
-                Return CType(GetDeserializedClass(Service.Field_Retrieve(FieldReferenceName, CType(ObjectType, Services.Server.TheObjectType)), GetType(FieldDefinition)), FieldDefinition)
+                Return CType(GetDeserializedClass(WebServicesLayer.Services.Service.Field_Retrieve(FieldReferenceName, CType(ObjectType, Services.Server.TheObjectType)), GetType(FieldDefinition)), FieldDefinition)
 
             Catch ex As Exception
                 Return Nothing
@@ -363,7 +363,7 @@ Public Class FieldManagement
         Public Shared Function Field_RetrieveFields(ByVal ObjectType As TheObjectType) As FieldDefinitionCollection
             Try
 
-                Dim DataCollection As [Object]() = CType(Service.Field_RetrieveFields(CType(ObjectType, Services.Server.TheObjectType)), [Object]())
+                Dim DataCollection As [Object]() = CType(WebServicesLayer.Services.Service.Field_RetrieveFields(CType(ObjectType, Services.Server.TheObjectType)), [Object]())
                 If DataCollection IsNot Nothing Then
 
                     'Initializes new collection
@@ -395,7 +395,7 @@ Public Class FieldManagement
             Try
 
                 'Calls web-service
-                Dim ReturnValue As Boolean = Service.Field_Remove(FieldReferenceName, CType(ObjectType, Services.Server.TheObjectType))
+                Dim ReturnValue As Boolean = WebServicesLayer.Services.Service.Field_Remove(FieldReferenceName, CType(ObjectType, Services.Server.TheObjectType))
 
                 'Updates Cache
                 UpdateCacheField(ObjectType)
@@ -412,7 +412,7 @@ Public Class FieldManagement
             Try
 
                 'Calls web-service
-                Dim ReturnValue As Boolean = Service.Field_Add(GetSerializedClass(FieldDefinition, FieldDefinition.GetType))
+                Dim ReturnValue As Boolean = WebServicesLayer.Services.Service.Field_Add(GetSerializedClass(FieldDefinition, FieldDefinition.GetType))
 
                 'Updates Cache
                 UpdateCacheField(FieldDefinition.Field_ObjectType)
@@ -429,7 +429,7 @@ Public Class FieldManagement
             Try
 
                 'Calls web-service
-                Dim ReturnValue As Boolean = Service.Field_Update(PreviousReferenceName, GetSerializedClass(FieldDefinition, FieldDefinition.GetType))
+                Dim ReturnValue As Boolean = WebServicesLayer.Services.Service.Field_Update(PreviousReferenceName, GetSerializedClass(FieldDefinition, FieldDefinition.GetType))
 
                 'Updates Cache
                 UpdateCacheField(FieldDefinition.Field_ObjectType)
@@ -618,7 +618,7 @@ Public Class FieldManagement
                 Return Nothing
         End Select
     End Function
-    Public Shared Function Field_Retrieve(ByVal FieldReferenceName As String, ByVal ObjectType As FendeTix.DranoTro.Components.TheObjectType) As FieldDefinition
+    Public Shared Function Field_Retrieve(ByVal FieldReferenceName As String, ByVal ObjectType As TheObjectType) As FieldDefinition
         Select Case DataManagement.CurrentDataMode
 
             'Database Layer
@@ -633,7 +633,7 @@ Public Class FieldManagement
                 Return Nothing
         End Select
     End Function
-    Public Shared Function Field_RetrieveFields(ByVal ObjectType As FendeTix.DranoTro.Components.TheObjectType) As FieldDefinitionCollection
+    Public Shared Function Field_RetrieveFields(ByVal ObjectType As TheObjectType) As FieldDefinitionCollection
         Select Case DataManagement.CurrentDataMode
 
             'Database Layer

@@ -139,18 +139,18 @@ Namespace DranoTro.Components
             ' An empty field is seeded with a serialized empty collection so the deserialize below
             ' always has input.
             If Me.GetFieldByReference("Folder_PermissionEntries").Field_Value = "" Then
-                Me.GetFieldByReference("Folder_PermissionEntries").Field_Value = DranoTro.Components.dtFunctions.GetSerializedClass(New FolderPermissionEntryCollection, GetType(FolderPermissionEntryCollection))
+                Me.GetFieldByReference("Folder_PermissionEntries").Field_Value = dtFunctions.GetSerializedClass(New FolderPermissionEntryCollection, GetType(FolderPermissionEntryCollection))
             End If
 
             ' The cache is filled only here. The setter writes the field but leaves the cached
             ' instance as it is.
             If FolderPermissionEntriesCache Is Nothing Then
-                FolderPermissionEntriesCache = CType(DranoTro.Components.dtFunctions.GetDeserializedClass(CStr(Me.GetFieldByReference("Folder_PermissionEntries").Field_Value), GetType(FolderPermissionEntryCollection)), FolderPermissionEntryCollection)
+                FolderPermissionEntriesCache = CType(dtFunctions.GetDeserializedClass(CStr(Me.GetFieldByReference("Folder_PermissionEntries").Field_Value), GetType(FolderPermissionEntryCollection)), FolderPermissionEntryCollection)
             End If
             Return FolderPermissionEntriesCache
         End Get
         Set(ByVal value As FolderPermissionEntryCollection)
-            Me.GetFieldByReference("Folder_PermissionEntries").Field_Value = DranoTro.Components.dtFunctions.GetSerializedClass(value, value.GetType)
+            Me.GetFieldByReference("Folder_PermissionEntries").Field_Value = dtFunctions.GetSerializedClass(value, value.GetType)
         End Set
     End Property
 

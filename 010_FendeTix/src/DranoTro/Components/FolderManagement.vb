@@ -106,7 +106,7 @@ Namespace DranoTro.Components
                 End If
 
                 ' An exception falls through and returns the default TheRequestResponse value.
-                Return Objects_Save("folders", Folder, "Path=""" & Folder.Path & """").i
+                Return Objects_Save("folders", Folder, "Path=""" & Folder.Path & """").Response
             Catch ex As Exception
 
             End Try
@@ -119,7 +119,7 @@ Namespace DranoTro.Components
             Try
                 If Not IsNothing(Folder) Then
                     If IsNothing(Folder_Retrieve(Folder.Path)) Then
-                        Return Objects_Create("folders", Folder).i
+                        Return Objects_Create("folders", Folder).Response
                     Else
                         Return TheRequestResponse.Folder_AlreadyExists
                     End If
@@ -145,13 +145,13 @@ Namespace DranoTro.Components
                     ' Folder_AlreadyExists.
                     If IsNothing(Folder_Retrieve(NewFolder.Rename(NewName))) Or NewFolder.Rename(NewName) = NewFolder.Path Then
                         'rename subfolders
-                        Folder_UpdateSubFolders(NewFolder.Rename(NewName), NewFolder.SubFolders(True, False))
+                        Folder_UpdateSubFolders(NewFolder.Rename(NewName), NewFolder.Folders(True, False))
 
                         ' Subfolders are rewritten before the parent's Path changes. Each of those
                         ' saves is keyed on the record's old path, and the parent's own save below
                         ' filters on the original Path argument, not on the new value.
                         NewFolder.Path = NewFolder.Rename(NewName)
-                        Return Objects_Save("folders", NewFolder, "Path=""" & Path & """").i
+                        Return Objects_Save("folders", NewFolder, "Path=""" & Path & """").Response
                     Else
                         Return TheRequestResponse.Folder_AlreadyExists
                     End If
@@ -173,13 +173,13 @@ Namespace DranoTro.Components
                 ' by its old path, e.g. "\A\B\C", so OriginalPath must be captured before this
                 ' assignment.
                 TempFolder.Path = NewPath & "\" & FolderName
-                Dim SaveResponse As TheRequestResponse = Objects_Save("folders", TempFolder, "Path=""" & OriginalPath & """").i
+                Dim SaveResponse As TheRequestResponse = Objects_Save("folders", TempFolder, "Path=""" & OriginalPath & """").Response
 
                 ' Descendants are repathed only beneath a child whose save returned True. Under a
                 ' failed child they keep their old paths. The walk is depth first, and a child is
                 ' saved before its own children, so they are placed under its new path.
                 If SaveResponse = TheRequestResponse.True Then
-                    Folder_UpdateSubFolders(TempFolder.Path, TempFolder.SubFolders)
+                    Folder_UpdateSubFolders(TempFolder.Path, TempFolder.Folders)
                 End If
             Next
         End Function
@@ -220,10 +220,10 @@ Namespace DranoTro.Components
                             ' Same order as Folder_Rename: descendants first, then the source
                             ' saved under its captured OriginalPath. The source is not reloaded,
                             ' so only the subfolders the passed object supplies are repathed.
-                            Folder_UpdateSubFolders(SourceFolder.Move(DestinationPath), SourceFolder.SubFolders(True, False))
+                            Folder_UpdateSubFolders(SourceFolder.Move(DestinationPath), SourceFolder.Folders(True, False))
                             SourceFolder.Path = SourceFolder.Move(DestinationPath)
 
-                            Return Objects_Save("folders", SourceFolder, "Path=""" & OriginalPath & """").i
+                            Return Objects_Save("folders", SourceFolder, "Path=""" & OriginalPath & """").Response
                         Else
                             Return TheRequestResponse.Folder_NotFound
                         End If
@@ -244,7 +244,7 @@ Namespace DranoTro.Components
                 ' Only the record matching this exact Path is passed for deletion; nothing here
                 ' walks or removes subfolder records.
                 Dim TheResponse As Response = Objects_Delete(New Fields.Field("Path", Path), TheObjectType.Folder)
-                Return TheResponse.i
+                Return TheResponse.Response
             Catch ex As Exception
                 Return TheRequestResponse.False
             End Try
@@ -296,7 +296,7 @@ Namespace DranoTro.Components
                         Folder_GetFolderHierarchy(FolderObjectBaseCollection, TempFolder)
                     End If
 
-                    CurrentFolder.SubFolders.Add(TempFolder)
+                    CurrentFolder.Folders.Add(TempFolder)
                 End If
             Next
 
@@ -312,7 +312,7 @@ Namespace DranoTro.Components
             For Each TempFolder In FolderObjectBaseCollection
                 If CurrentFolder.IsSubFolder(TempFolder.Path) Then
                     Folder_GetFolderHierarchy(FolderObjectBaseCollection, TempFolder)
-                    CurrentFolder.SubFolders.Add(TempFolder)
+                    CurrentFolder.Folders.Add(TempFolder)
                 End If
             Next
 
@@ -331,7 +331,7 @@ Namespace DranoTro.Components
         End Function
 
         ''' <summary>
-        ''' Returns one slot per entry of Folder.SubFolders, indexed by IndexOf, each {FolderName,
+        ''' Returns one slot per entry of Folder.Folders, indexed by IndexOf, each {FolderName,
         ''' Path, type as Integer, child array}. Slots for Bulletins, folders hidden from the user
         ''' and filtered-out types stay Nothing, so consumers must skip Nothing entries. Folder must
         ''' not be Nothing.
@@ -340,12 +340,12 @@ Namespace DranoTro.Components
             Const ShowSpecialFolders As Boolean = True
 
             If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.True Then
-                Dim TempFolderComponent(Folder.SubFolders.Count - 1) As Object
+                Dim TempFolderComponent(Folder.Folders.Count - 1) As Object
                 ' When folder restrictions are disabled, the per-folder ViewInHierarchy check is
                 ' skipped entirely.
                 Dim DAP As Boolean = Session.DisableFolderRestrictions
 
-                For Each TempFolder As Folder In Folder.SubFolders
+                For Each TempFolder As Folder In Folder.Folders
                     'this is part of the hidden folder support
                     If TempFolder.FolderType <> TheFolderType.Bulletins Then
                         If Not DAP Then
@@ -369,14 +369,14 @@ Namespace DranoTro.Components
                             If TempFolder.FolderType = TheFolderType.Folder Or TempFolder.FolderType = TheFolderType.WorkOrders Then
                                 ' Each level authenticates the user again: once per call, plus
                                 ' once per folder when restrictions apply.
-                                TempFolderComponent(Folder.SubFolders.IndexOf(TempFolder)) = {TempFolder.FolderName, TempFolder.Path, CInt(TempFolder.FolderType), Folder_RetrieveTreeView(UserName, Password, TempFolder, SpecialFolders)}
+                                TempFolderComponent(Folder.Folders.IndexOf(TempFolder)) = {TempFolder.FolderName, TempFolder.Path, CInt(TempFolder.FolderType), Folder_RetrieveTreeView(UserName, Password, TempFolder, SpecialFolders)}
                             End If
                         ElseIf SpecialFolders = ShowSpecialFolders Then
                             If TempFolder Is Nothing Then
                                 Continue For
                             End If
 
-                            TempFolderComponent(Folder.SubFolders.IndexOf(TempFolder)) = {TempFolder.FolderName, TempFolder.Path, CInt(TempFolder.FolderType), Folder_RetrieveTreeView(UserName, Password, TempFolder, SpecialFolders)}
+                            TempFolderComponent(Folder.Folders.IndexOf(TempFolder)) = {TempFolder.FolderName, TempFolder.Path, CInt(TempFolder.FolderType), Folder_RetrieveTreeView(UserName, Password, TempFolder, SpecialFolders)}
                         End If
                     End If
                 Next
@@ -414,7 +414,7 @@ Namespace DranoTro.Components
                 FolderItem = Folder
             End If
 
-            For Each Item As Folder In FolderItem.SubFolders
+            For Each Item As Folder In FolderItem.Folders
                 ' A node is built for every subfolder, but with ShowAdvanced False only Folder and
                 ' WorkOrders nodes survive the Select below.
                 Node = New System.Windows.Forms.TreeNode
@@ -537,7 +537,7 @@ Namespace DranoTro.Components
         Public Shared Sub Folder_RetrieveContentsListSub(Folder As Folder, ByRef FolderCollection As ArrayList, Username As String, Password As String, FieldNames() As String, ByRef FolderResponseRequest As TheRequestResponse, DisableFolderPermissionsSystem As Boolean)
             'retrieve subfolders
 
-            For Each TempFolder As Folder In Folder.SubFolders(True, True)
+            For Each TempFolder As Folder In Folder.Folders(True, True)
                 If DisableFolderPermissionsSystem Then
                     FolderCollection.Add(TempFolder.GenerateCollectionData)
                 Else
@@ -593,7 +593,7 @@ Namespace DranoTro.Components
                 If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.True Then
                     ' Nothing starts from the whole stored hierarchy.
                     If Folder Is Nothing Then Folder = Folder_GetFolderHierarchy
-                    For Each TempFolder As Folder In Folder.SubFolders
+                    For Each TempFolder As Folder In Folder.Folders
                         Dim TempFolderPermissions As FolderPermissionEntry
                         UserManagement.UserAuthenticated(UserName, Password, TempFolder, TempFolderPermissions)
 
@@ -930,7 +930,7 @@ Namespace DranoTro.Components
             ''' </summary>
             Public Shared Function Folder_SearchSub(Search As Search, Folder As Folder, ByRef SearchResultsCollection As ArrayList, User As User, Password As String, FieldNames() As String, ConvertToStringArray As Boolean)
                 If Search.Search_SubFolders Then
-                    For Each TempSubFolder As Folder In Folder.SubFolders(True, False)
+                    For Each TempSubFolder As Folder In Folder.Folders(True, False)
                         Dim ResultCollection() As Object = Folder_Search(User, Password, Search, TempSubFolder, FieldNames, ConvertToStringArray)
 
                         If Not ResultCollection Is Nothing Then
@@ -1047,7 +1047,7 @@ Namespace DranoTro.Components
                 Dim SearchResultsCollection As New ArrayList
 
                 If Search.Search_SubFolders Then
-                    For Each TempSubFolder As Folder In Folder.SubFolders(True, False)
+                    For Each TempSubFolder As Folder In Folder.Folders(True, False)
                         Dim ResultCollection() As Object = Folder_QuickSearch(Search, TempSubFolder, FieldNames)
 
                         If Not ResultCollection Is Nothing Then
@@ -1107,7 +1107,7 @@ Namespace DranoTro.Components
             ''' </summary>
             Public Shared Function Folder_DashboardRecentItems(Username As String, Password As String, Search As Search, FieldNames() As String) As Integer
                 Try
-                    Return Services.Service.Folder_DashboardRecentItems(Username, Password, dtFunctions.GetSerializedClass(Search, Search.GetType), FieldNames)
+                    Return WebServicesLayer.Services.Service.Folder_DashboardRecentItems(Username, Password, dtFunctions.GetSerializedClass(Search, Search.GetType), FieldNames)
                 Catch ex As Exception
                     Return Nothing
                 End Try
@@ -1118,7 +1118,7 @@ Namespace DranoTro.Components
             ''' </summary>
             Public Shared Function Folder_Search(Username As String, Password As String, Search As Search, FieldNames() As String) As Object()
                 Try
-                    Return Services.Service.Folders_Search(Username, Password, dtFunctions.GetSerializedClass(Search, Search.GetType), FieldNames)
+                    Return WebServicesLayer.Services.Service.Folders_Search(Username, Password, dtFunctions.GetSerializedClass(Search, Search.GetType), FieldNames)
                 Catch ex As Exception
                     Return Nothing
                 End Try
@@ -1127,7 +1127,7 @@ Namespace DranoTro.Components
             Public Shared Function Folder_Search(Search As Search, FieldNames() As String) As Object()
                 Try
                     ' Signs in with Services.CurrentUser, not with caller-supplied credentials.
-                    Return Services.Service.Folders_Search(Services.CurrentUser.User_Name, Services.CurrentUser.User_Password, dtFunctions.GetSerializedClass(Search, Search.GetType), FieldNames)
+                    Return WebServicesLayer.Services.Service.Folders_Search(WebServicesLayer.Services.CurrentUser.User_Name, WebServicesLayer.Services.CurrentUser.User_Password, dtFunctions.GetSerializedClass(Search, Search.GetType), FieldNames)
                 Catch ex As Exception
                     Return Nothing
                 End Try

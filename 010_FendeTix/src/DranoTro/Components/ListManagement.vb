@@ -41,7 +41,7 @@ Public Class ListManagement
                                            " WHERE " & List_GetTableColumnName(ObjectType) & "=""" & ItemName & """" _
                                         )
 
-                Dim Result As Integer = DAL.ExecuteDataSet(Query.ReadyState_Value, CommandType.Text, Query.Parameters()).Tables(0).Rows.Count
+                Dim Result As Integer = DAL.ExecuteDataSet(Query.FormattedQueryStatement, CommandType.Text, Query.Parameters()).Tables(0).Rows.Count
 
                 If Result > 0 Then
                     Success = True
@@ -126,7 +126,7 @@ Public Class ListManagement
                                        " WHERE " & List_GetTableColumnName(ObjectType) & "=""" & ItemName & """" _
                                     )
 
-            Dim Result As Integer = CInt(DAL.ExecuteCommand(Query.ReadyState_Value, CommandType.Text, Query.Parameters))
+            Dim Result As Integer = CInt(DAL.ExecuteCommand(Query.FormattedQueryStatement, CommandType.Text, Query.Parameters))
 
             If Result > 0 Then
 

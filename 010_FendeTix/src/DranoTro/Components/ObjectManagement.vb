@@ -100,7 +100,7 @@ Public Class ObjectManagement
             Case TheDataMode.WebService
                 Objects_Delete = WebServiceAccess.Objects_Delete(Username, Password, FieldToDeleteBy, ObjectType)
         End Select
-        If Objects_Delete.ResponseNumber = TheRequestResponse.True Then
+        If Objects_Delete.Response = TheRequestResponse.True Then
             InvokeEvent(TheDataEvent.Delete, Objects_Delete.ObjectParent, Objects_Delete.OnDiskObjectParent, Username)
         End If
 
@@ -112,7 +112,7 @@ Public Class ObjectManagement
             Case TheDataMode.WebService
                 Objects_Delete = WebServiceAccess.Objects_Delete(WebServicesLayer.Services.CurrentUser.User_Name, WebServicesLayer.Services.CurrentUser.User_Password, FieldToDeleteBy, ObjectType)
         End Select
-        If Objects_Delete.ResponseNumber = TheRequestResponse.True Then
+        If Objects_Delete.Response = TheRequestResponse.True Then
             InvokeEvent(TheDataEvent.Delete, Objects_Delete.ObjectParent, Objects_Delete.OnDiskObjectParent, "Server user")
         End If
     End Function
@@ -128,7 +128,7 @@ Public Class ObjectManagement
             Case TheDataMode.WebService
                 Objects_Copy = WebServiceAccess.Objects_Copy(WebServicesLayer.Services.CurrentUser.User_Name, WebServicesLayer.Services.CurrentUser.User_Password, FieldToCopyBy, ObjectType, DestinationPath)
         End Select
-        If Objects_Copy.ResponseNumber = TheRequestResponse.True Then
+        If Objects_Copy.Response = TheRequestResponse.True Then
             InvokeEvent(TheDataEvent.Copy, Objects_Copy.ObjectParent, Objects_Copy.OnDiskObjectParent, "Server user")
         End If
     End Function
@@ -140,7 +140,7 @@ Public Class ObjectManagement
             Case TheDataMode.WebService
                 Objects_Copy = WebServiceAccess.Objects_Copy(Username, Password, FieldToCopyBy, ObjectType, DestinationPath)
         End Select
-        If Objects_Copy.ResponseNumber = TheRequestResponse.True Then
+        If Objects_Copy.Response = TheRequestResponse.True Then
             InvokeEvent(TheDataEvent.Copy, Objects_Copy.ObjectParent, Objects_Copy.OnDiskObjectParent, Username)
         End If
     End Function
@@ -156,7 +156,7 @@ Public Class ObjectManagement
             Case TheDataMode.WebService
                 Objects_Move = WebServiceAccess.Objects_Move(Username, Password, FieldToFindBy, ObjectType, DestinationPath)
         End Select
-        If Objects_Move.ResponseNumber = TheRequestResponse.True Then
+        If Objects_Move.Response = TheRequestResponse.True Then
             InvokeEvent(TheDataEvent.Move, Objects_Move.ObjectParent, Objects_Move.OnDiskObjectParent, Username)
         End If
     End Function
@@ -168,7 +168,7 @@ Public Class ObjectManagement
             Case TheDataMode.WebService
                 Objects_Move = WebServiceAccess.Objects_Move(WebServicesLayer.Services.CurrentUser.User_Name, WebServicesLayer.Services.CurrentUser.User_Password, FieldToFindBy, ObjectType, DestinationPath)
         End Select
-        If Objects_Move.ResponseNumber = TheRequestResponse.True Then
+        If Objects_Move.Response = TheRequestResponse.True Then
             InvokeEvent(TheDataEvent.Move, Objects_Move.ObjectParent, Objects_Move.OnDiskObjectParent, "Server user")
         End If
     End Function
@@ -267,7 +267,7 @@ Public Class ObjectManagement
             Case TheDataMode.WebService
                 Objects_Save = WebServiceAccess.Objects_Save(Username, Password, ObjectParent, FieldToSaveBy, ObjectType)
         End Select
-        If Objects_Save.ResponseNumber = TheRequestResponse.True Then
+        If Objects_Save.Response = TheRequestResponse.True Then
             InvokeEvent(TheDataEvent.Update, Objects_Save.ObjectParent, Objects_Save.OnDiskObjectParent, Username)
         End If
     End Function
@@ -279,7 +279,7 @@ Public Class ObjectManagement
             Case TheDataMode.WebService
                 Objects_Save = WebServiceAccess.Objects_Save(WebServicesLayer.Services.CurrentUser.User_Name, WebServicesLayer.Services.CurrentUser.User_Password, ObjectParent, FieldToSaveBy, ObjectType)
         End Select
-        If Objects_Save.ResponseNumber = TheRequestResponse.True Then
+        If Objects_Save.Response = TheRequestResponse.True Then
             InvokeEvent(TheDataEvent.Update, Objects_Save.ObjectParent, Objects_Save.OnDiskObjectParent, "Server user")
         End If
     End Function
@@ -327,7 +327,7 @@ Public Class ObjectManagement
             Case TheDataMode.WebService
                 Objects_Create = WebServiceAccess.Objects_Create(WebServicesLayer.Services.CurrentUser.User_Name, WebServicesLayer.Services.CurrentUser.User_Password, ObjectParent, ObjectType)
         End Select
-        If Objects_Create.ResponseNumber = TheRequestResponse.True Then
+        If Objects_Create.Response = TheRequestResponse.True Then
             InvokeEvent(TheDataEvent.Create, Objects_Create.ObjectParent, Objects_Create.OnDiskObjectParent, "Server user")
         End If
     End Function
@@ -339,7 +339,7 @@ Public Class ObjectManagement
             Case TheDataMode.WebService
                 Objects_Create = WebServiceAccess.Objects_Create(Username, Password, ObjectParent, ObjectType)
         End Select
-        If Objects_Create.ResponseNumber = TheRequestResponse.True Then
+        If Objects_Create.Response = TheRequestResponse.True Then
             InvokeEvent(TheDataEvent.Create, Objects_Create.ObjectParent, Objects_Create.OnDiskObjectParent, Username)
         End If
     End Function
@@ -369,22 +369,22 @@ Public Class ObjectManagement
                         If FolderAuth = TheRequestResponse.True Then
                             If PathPermissions.Delete = True Then
                                 Objects_Delete = DataManagement.Objects_Delete(FieldToDeleteBy, ObjectType)
-                                If Objects_Delete.ResponseNumber = TheRequestResponse.True Then
+                                If Objects_Delete.Response = TheRequestResponse.True Then
                                     AttachmentManagement.Attachment_DeleteData(ObjectParent.Attachments)
                                     Objects_Delete.ObjectParent = ObjectParent
                                 End If
                             Else
-                                Objects_Delete.ResponseNumber = TheRequestResponse.Permissions_DeleteRestriction
+                                Objects_Delete.Response = TheRequestResponse.Permissions_DeleteRestriction
                             End If
                         Else
-                            Objects_Delete.ResponseNumber = TheRequestResponse.Restricted
+                            Objects_Delete.Response = TheRequestResponse.Restricted
                         End If
                     Else
-                        Objects_Delete.ResponseNumber = TheRequestResponse.Folder_NotFound
+                        Objects_Delete.Response = TheRequestResponse.Folder_NotFound
                     End If
                 End If
             Catch ex As Exception
-                Objects_Delete.ResponseNumber = TheRequestResponse.Unknown
+                Objects_Delete.Response = TheRequestResponse.Unknown
             End Try
         End Function
         Public Shared Function Objects_Delete(ByVal FieldToDeleteBy As Field, ByVal ObjectType As TheObjectType) As Response
@@ -393,13 +393,13 @@ Public Class ObjectManagement
                 Dim ObjectParent As ObjectParent = Objects_RetrieveObject(FieldToDeleteBy, ObjectType).ReturnObject
                 If ObjectParent Is Nothing = False Then
                     Objects_Delete = DataManagement.Objects_Delete(FieldToDeleteBy, ObjectType)
-                    If Objects_Delete.ResponseNumber = TheRequestResponse.True Then
+                    If Objects_Delete.Response = TheRequestResponse.True Then
                         AttachmentManagement.Attachment_DeleteData(ObjectParent.Attachments)
                         Objects_Delete.ObjectParent = ObjectParent
                     End If
                 End If
             Catch ex As Exception
-                Objects_Delete.ResponseNumber = TheRequestResponse.Unknown
+                Objects_Delete.Response = TheRequestResponse.Unknown
             End Try
         End Function
         Public Shared Function Objects_Copy(ByVal FieldToCopyBy As Field, ByVal ObjectType As TheObjectType, ByVal DestinationPath As String) As Response
@@ -411,13 +411,13 @@ Public Class ObjectManagement
                     If DestFolder Is Nothing = False Then
                         Objects_Copy = Objects_Copy(ObjectParent, DestinationPath)
                     Else
-                        Objects_Copy.ResponseNumber = TheRequestResponse.Folder_NotFound
+                        Objects_Copy.Response = TheRequestResponse.Folder_NotFound
                     End If
                 Else
-                    Objects_Copy.ResponseNumber = TheRequestResponse.WorkOrder_NotFound
+                    Objects_Copy.Response = TheRequestResponse.WorkOrder_NotFound
                 End If
             Catch ex As Exception
-                Objects_Copy.ResponseNumber = TheRequestResponse.Unknown
+                Objects_Copy.Response = TheRequestResponse.Unknown
             End Try
         End Function
         Public Shared Function Objects_Copy(ByVal ObjectParentOriginal As ObjectParent, ByVal DestinationPath As String) As Response
@@ -434,7 +434,7 @@ Public Class ObjectManagement
                 Objects_Copy = ObjectParent.Create()
                 Objects_Copy.ObjectParent = ObjectParentOriginal
             Catch ex As Exception
-                Objects_Copy.ResponseNumber = TheRequestResponse.Unknown
+                Objects_Copy.Response = TheRequestResponse.Unknown
             End Try
 
         End Function
@@ -466,28 +466,28 @@ Public Class ObjectManagement
                                         If SrcPathPermissions.Read = True Then
                                             Objects_Copy = Objects_Copy(ObjectParent, DestinationPath)
                                         Else
-                                            Objects_Copy.ResponseNumber = TheRequestResponse.Permissions_ReadRestriction
+                                            Objects_Copy.Response = TheRequestResponse.Permissions_ReadRestriction
                                         End If
                                     Else
-                                        Objects_Copy.ResponseNumber = TheRequestResponse.Restricted
+                                        Objects_Copy.Response = TheRequestResponse.Restricted
                                     End If
                                 Else
-                                    Objects_Copy.ResponseNumber = TheRequestResponse.Folder_NotFound
+                                    Objects_Copy.Response = TheRequestResponse.Folder_NotFound
                                 End If
                             Else
-                                Objects_Copy.ResponseNumber = TheRequestResponse.WorkOrder_NotFound
+                                Objects_Copy.Response = TheRequestResponse.WorkOrder_NotFound
                             End If
                         Else
-                            Objects_Copy.ResponseNumber = TheRequestResponse.Permissions_WriteRestriction
+                            Objects_Copy.Response = TheRequestResponse.Permissions_WriteRestriction
                         End If
                     Else
-                        Objects_Copy.ResponseNumber = TheRequestResponse.Restricted
+                        Objects_Copy.Response = TheRequestResponse.Restricted
                     End If
                 Else
-                    Objects_Copy.ResponseNumber = TheRequestResponse.Folder_NotFound
+                    Objects_Copy.Response = TheRequestResponse.Folder_NotFound
                 End If
             Catch ex As Exception
-                Objects_Copy.ResponseNumber = TheRequestResponse.Unknown
+                Objects_Copy.Response = TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -516,36 +516,36 @@ Public Class ObjectManagement
                                     FolderAuthDest = UserManagement.UserAuthenticated(Username, Password, FolderDest, PathPermissionsDest)
                                     If FolderAuthDest = TheRequestResponse.True Then
                                         If PathPermissionsDest.Write = True Then
-                                            Objects_Move.ResponseNumber = DatabaseAccess.Objects_Move(FieldToFindBy, ObjectType, DestinationPath).ResponseNumber
+                                            Objects_Move.Response = DatabaseAccess.Objects_Move(FieldToFindBy, ObjectType, DestinationPath).Response
                                             Objects_Move.ObjectParent = ObjectParent
-                                            If Objects_Move.ResponseNumber = TheRequestResponse.True Then
+                                            If Objects_Move.Response = TheRequestResponse.True Then
                                                 ObjectParent.Path = DestinationPath
                                             End If
                                         Else
-                                            Objects_Move.ResponseNumber = TheRequestResponse.Permissions_WriteRestriction
+                                            Objects_Move.Response = TheRequestResponse.Permissions_WriteRestriction
                                         End If
                                     Else
-                                        Objects_Move.ResponseNumber = TheRequestResponse.Restricted
+                                        Objects_Move.Response = TheRequestResponse.Restricted
                                     End If
                                 Else
-                                    Objects_Move.ResponseNumber = TheRequestResponse.Folder_NotFound
+                                    Objects_Move.Response = TheRequestResponse.Folder_NotFound
                                 End If
                             Else
                                 If PathPermissions.Modify = False Then
-                                    Objects_Move.ResponseNumber = TheRequestResponse.Permissions_ModifyRestriction
+                                    Objects_Move.Response = TheRequestResponse.Permissions_ModifyRestriction
                                 ElseIf PathPermissions.Read = False Then
-                                    Objects_Move.ResponseNumber = TheRequestResponse.Permissions_ReadRestriction
+                                    Objects_Move.Response = TheRequestResponse.Permissions_ReadRestriction
                                 End If
                             End If
                         Else
-                            Objects_Move.ResponseNumber = TheRequestResponse.Restricted
+                            Objects_Move.Response = TheRequestResponse.Restricted
                         End If
                     Else
-                        Objects_Move.ResponseNumber = TheRequestResponse.Folder_NotFound
+                        Objects_Move.Response = TheRequestResponse.Folder_NotFound
                     End If
                 End If
             Catch ex As Exception
-                Objects_Move.ResponseNumber = TheRequestResponse.Unknown
+                Objects_Move.Response = TheRequestResponse.Unknown
             End Try
         End Function
         Public Shared Function Objects_Move(ByVal FieldToFindBy As Field, ByVal ObjectType As TheObjectType, ByVal DestinationPath As String) As Response
@@ -557,19 +557,19 @@ Public Class ObjectManagement
                     If DestFolder Is Nothing = False Then
                         ObjectParent.Path = DestinationPath
                         ObjectParent.DateModified = Now
-                        Objects_Move.ResponseNumber = ObjectParent.Save.ResponseNumber
+                        Objects_Move.Response = ObjectParent.Save.Response
                         Objects_Move.ObjectParent = ObjectParent
-                        If Objects_Move.ResponseNumber = TheRequestResponse.True Then
+                        If Objects_Move.Response = TheRequestResponse.True Then
                             ObjectParent.Path = DestinationPath
                         End If
                     Else
-                        Objects_Move.ResponseNumber = TheRequestResponse.Folder_NotFound
+                        Objects_Move.Response = TheRequestResponse.Folder_NotFound
                     End If
                 Else
-                    Objects_Move.ResponseNumber = TheRequestResponse.WorkOrder_NotFound
+                    Objects_Move.Response = TheRequestResponse.WorkOrder_NotFound
                 End If
             Catch ex As Exception
-                Objects_Move.ResponseNumber = TheRequestResponse.Unknown
+                Objects_Move.Response = TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -623,19 +623,19 @@ Public Class ObjectManagement
                         Try
                             Dim FieldValue As Object = ObjectBase.GetFieldByReference(Field.Field_ReferenceName).Field_Value
                             If FieldValue = Field.Field_Value Then
-                                Objects_RetrieveObject.ResponseNumber = TheRequestResponse.True
+                                Objects_RetrieveObject.Response = TheRequestResponse.True
                                 Objects_RetrieveObject.ReturnObject = ObjectBase
                                 Exit Function
                             End If
                         Catch ex As Exception
                         End Try
                     Next
-                    Objects_RetrieveObject.ResponseNumber = TheRequestResponse.WorkOrder_NotFound
+                    Objects_RetrieveObject.Response = TheRequestResponse.WorkOrder_NotFound
                 Else
-                    Objects_RetrieveObject.ResponseNumber = TheRequestResponse.WorkOrder_NotFound
+                    Objects_RetrieveObject.Response = TheRequestResponse.WorkOrder_NotFound
                 End If
             Catch ex As Exception
-                Objects_RetrieveObject.ResponseNumber = TheRequestResponse.WorkOrder_NotFound
+                Objects_RetrieveObject.Response = TheRequestResponse.WorkOrder_NotFound
             End Try
         End Function
 
@@ -646,7 +646,7 @@ Public Class ObjectManagement
                 If ObjectParent Is Nothing = False Then
                     Dim SecurityOverride As Boolean = Session.DisableFolderRestrictions
                     If SecurityOverride = True Then
-                        Objects_RetrieveObject.ResponseNumber = TheRequestResponse.True
+                        Objects_RetrieveObject.Response = TheRequestResponse.True
                         Objects_RetrieveObject.ReturnObject = ObjectParent
                         Exit Function
                     End If
@@ -657,22 +657,22 @@ Public Class ObjectManagement
                         FolderAuth = UserManagement.UserAuthenticated(Username, Password, ObjectFolder, PathPermissions)
                         If FolderAuth = TheRequestResponse.True Then
                             If PathPermissions.Read = True Then
-                                Objects_RetrieveObject.ResponseNumber = TheRequestResponse.True
+                                Objects_RetrieveObject.Response = TheRequestResponse.True
                                 Objects_RetrieveObject.ReturnObject = ObjectParent
                             Else
-                                Objects_RetrieveObject.ResponseNumber = TheRequestResponse.Permissions_ReadRestriction
+                                Objects_RetrieveObject.Response = TheRequestResponse.Permissions_ReadRestriction
                             End If
                         Else
-                            Objects_RetrieveObject.ResponseNumber = TheRequestResponse.Restricted
+                            Objects_RetrieveObject.Response = TheRequestResponse.Restricted
                         End If
                     Else
-                        Objects_RetrieveObject.ResponseNumber = TheRequestResponse.Folder_NotFound
+                        Objects_RetrieveObject.Response = TheRequestResponse.Folder_NotFound
                     End If
                 Else
-                    Objects_RetrieveObject.ResponseNumber = TheRequestResponse.WorkOrder_NotFound
+                    Objects_RetrieveObject.Response = TheRequestResponse.WorkOrder_NotFound
                 End If
             Catch ex As Exception
-                Objects_RetrieveObject.ResponseNumber = TheRequestResponse.Unknown
+                Objects_RetrieveObject.Response = TheRequestResponse.Unknown
             End Try
         End Function
         Public Shared Function Objects_RetrieveObject_CaseInSensitive(ByVal Field As Field, ByVal ObjectType As TheObjectType) As Response
@@ -688,19 +688,19 @@ Public Class ObjectManagement
                         Try
                             Dim FieldValue As Object = ObjectBase.GetFieldByReference(Field.Field_ReferenceName).Field_Value
                             If FieldValue.ToString.ToLower = Field.Field_Value.ToString.ToLower Then
-                                Objects_RetrieveObject_CaseInSensitive.ResponseNumber = TheRequestResponse.True
+                                Objects_RetrieveObject_CaseInSensitive.Response = TheRequestResponse.True
                                 Objects_RetrieveObject_CaseInSensitive.ReturnObject = ObjectBase
                                 Exit Function
                             End If
                         Catch ex As Exception
                         End Try
                     Next
-                    Objects_RetrieveObject_CaseInSensitive.ResponseNumber = TheRequestResponse.WorkOrder_NotFound
+                    Objects_RetrieveObject_CaseInSensitive.Response = TheRequestResponse.WorkOrder_NotFound
                 Else
-                    Objects_RetrieveObject_CaseInSensitive.ResponseNumber = TheRequestResponse.WorkOrder_NotFound
+                    Objects_RetrieveObject_CaseInSensitive.Response = TheRequestResponse.WorkOrder_NotFound
                 End If
             Catch ex As Exception
-                Objects_RetrieveObject_CaseInSensitive.ResponseNumber = TheRequestResponse.WorkOrder_NotFound
+                Objects_RetrieveObject_CaseInSensitive.Response = TheRequestResponse.WorkOrder_NotFound
             End Try
         End Function
 
@@ -730,10 +730,10 @@ Public Class ObjectManagement
                     ObjectParent = ObjectParent.Merge(ObjectParentOriginal)
 
                     If ObjectParentOriginal.Path <> ObjectParent.Path Then
-                        Objects_Save.ResponseNumber = Objects_Move(Username, Password, FieldToSaveBy, ObjectType, ObjectParent.Path).ResponseNumber
+                        Objects_Save.Response = Objects_Move(Username, Password, FieldToSaveBy, ObjectType, ObjectParent.Path).Response
                     End If
 
-                    If Objects_Save.ResponseNumber = TheRequestResponse.True Then
+                    If Objects_Save.Response = TheRequestResponse.True Then
                         Dim ObjectFolder As Folder = FolderManagement.Folder_Retrieve(ObjectParentOriginal.Path)
                         If ObjectFolder Is Nothing = False Then
                             Dim FolderAuth As TheRequestResponse
@@ -745,9 +745,9 @@ Public Class ObjectManagement
                                     ObjectParent.DateModified = Now
                                     ObjectParent.ActivityLog = ObjectParentOriginal.ActivityLog
                                     ObjectParent.ActivityLog_CreateEntry("UPDATE BY " & Username, ObjectParentOriginal)
-                                    Objects_Save.ResponseNumber = ObjectParent.Save.ResponseNumber
+                                    Objects_Save.Response = ObjectParent.Save.Response
                                     Objects_Save.ReturnObject2 = ObjectParent.ActivityLog
-                                    If Objects_Save.ResponseNumber = TheRequestResponse.True Then
+                                    If Objects_Save.Response = TheRequestResponse.True Then
                                         AttachmentManagement.Attachment_ProcessObjectParent(ObjectParentOriginal, ObjectParent)
 
                                         Objects_CheckLinks(ObjectParent, ObjectParentOriginal)
@@ -756,18 +756,18 @@ Public Class ObjectManagement
                                         Objects_Save.OnDiskObjectParent = ObjectParentOriginal
                                     End If
                                 Else
-                                    Objects_Save.ResponseNumber = TheRequestResponse.Permissions_ModifyRestriction
+                                    Objects_Save.Response = TheRequestResponse.Permissions_ModifyRestriction
                                 End If
                             Else
-                                Objects_Save.ResponseNumber = TheRequestResponse.Restricted
+                                Objects_Save.Response = TheRequestResponse.Restricted
                             End If
                         Else
-                            Objects_Save.ResponseNumber = TheRequestResponse.Folder_NotFound
+                            Objects_Save.Response = TheRequestResponse.Folder_NotFound
                         End If
                     End If
                 End If
             Catch ex As Exception
-                Objects_Save.ResponseNumber = TheRequestResponse.Unknown
+                Objects_Save.Response = TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -779,18 +779,18 @@ Public Class ObjectManagement
                 If ObjectParentOriginal Is Nothing = False Then
 
                     If ObjectParentOriginal.Path <> ObjectParent.Path Then
-                        Objects_Save.ResponseNumber = Objects_Move(FieldToSaveBy, ObjectType, ObjectParent.Path).ResponseNumber
+                        Objects_Save.Response = Objects_Move(FieldToSaveBy, ObjectType, ObjectParent.Path).Response
                     End If
 
-                    If Objects_Save.ResponseNumber = TheRequestResponse.True Then
+                    If Objects_Save.Response = TheRequestResponse.True Then
                         Dim ObjectFolder As Folder = FolderManagement.Folder_Retrieve(ObjectParentOriginal.Path)
                         If ObjectFolder Is Nothing = False Then
                             ObjectParent.DateModified = Now
                             ObjectParent.ActivityLog = ObjectParentOriginal.ActivityLog
                             ObjectParent.ActivityLog_CreateEntry("UPDATE BY Server user", ObjectParentOriginal)
-                            Objects_Save.ResponseNumber = ObjectParent.Save.ResponseNumber
+                            Objects_Save.Response = ObjectParent.Save.Response
                             Objects_Save.ReturnObject2 = ObjectParent.ActivityLog
-                            If Objects_Save.ResponseNumber = TheRequestResponse.True Then
+                            If Objects_Save.Response = TheRequestResponse.True Then
                                 AttachmentManagement.Attachment_ProcessObjectParent(ObjectParentOriginal, ObjectParent)
 
                                 Objects_CheckLinks(ObjectParent, ObjectParentOriginal)
@@ -799,12 +799,12 @@ Public Class ObjectManagement
                                 Objects_Save.OnDiskObjectParent = ObjectParentOriginal
                             End If
                         Else
-                            Objects_Save.ResponseNumber = TheRequestResponse.Folder_NotFound
+                            Objects_Save.Response = TheRequestResponse.Folder_NotFound
                         End If
                     End If
                 End If
             Catch ex As Exception
-                Objects_Save.ResponseNumber = TheRequestResponse.Unknown
+                Objects_Save.Response = TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -819,11 +819,11 @@ Public Class ObjectManagement
                    Objects_GetTableName(ObjectType), _
                    ObjectParent _
                    )
-                If Objects_Create.ResponseNumber = TheRequestResponse.True Then
+                If Objects_Create.Response = TheRequestResponse.True Then
                     Objects_Create.ObjectParent = ObjectParent
                 End If
             Catch ex As Exception
-                Objects_Create.ResponseNumber = TheRequestResponse.Unknown
+                Objects_Create.Response = TheRequestResponse.Unknown
             End Try
 
         End Function
@@ -845,20 +845,20 @@ Public Class ObjectManagement
                             Objects_Create = Objects_Create(ObjectParent, ObjectType)
                             Objects_Create.ReturnObject2 = ObjectParent.ActivityLog
                             Objects_CheckLinks(ObjectParent)
-                            If Objects_Create.ResponseNumber = TheRequestResponse.True Then
+                            If Objects_Create.Response = TheRequestResponse.True Then
                                 Objects_Create.ObjectParent = ObjectParent
                             End If
                         Else
-                            Objects_Create.ResponseNumber = TheRequestResponse.Permissions_WriteRestriction
+                            Objects_Create.Response = TheRequestResponse.Permissions_WriteRestriction
                         End If
                     Else
-                        Objects_Create.ResponseNumber = TheRequestResponse.Restricted
+                        Objects_Create.Response = TheRequestResponse.Restricted
                     End If
                 Else
-                    Objects_Create.ResponseNumber = TheRequestResponse.Folder_NotFound
+                    Objects_Create.Response = TheRequestResponse.Folder_NotFound
                 End If
             Catch ex As Exception
-                Objects_Create.ResponseNumber = TheRequestResponse.Unknown
+                Objects_Create.Response = TheRequestResponse.Unknown
             End Try
         End Function
 

@@ -123,7 +123,7 @@ Public Class PolicyManagement
             Dim dal As Data.DataAccessLayer = DAL_Open("Retrieving policy [" & PolicyName & "]", ReferenceID)
             Try
                 Dim q As New Data.DataQuery("Policy_Name=" & Chr(34) & PolicyName & Chr(34))
-                Dim dSet As DataSet = dal.ExecuteDataSet("SELECT * FROM " & Policy_TableName() & " WHERE " & q.Query(), CommandType.Text, q.Parameters())
+                Dim dSet As DataSet = dal.ExecuteDataSet("SELECT * FROM " & Policy_TableName() & " WHERE " & q.FormattedQueryStatement(), CommandType.Text, q.Parameters())
                 If dSet IsNot Nothing Then
                     For Each row As DataRow In dSet.Tables(0).Rows
                         ThisPolicy = New UserSecurityPolicy
@@ -185,7 +185,7 @@ Public Class PolicyManagement
             Try
                 Dim q As New Data.DataQuery("Policy_Name=" & Chr(34) & PolicyName & Chr(34))
 
-                If dal.ExecuteCommand("DELETE FROM " & Policy_TableName() & " WHERE " & q.Query(), CommandType.Text, q.Parameters()) > 0 Then
+                If dal.ExecuteCommand("DELETE FROM " & Policy_TableName() & " WHERE " & q.FormattedQueryStatement(), CommandType.Text, q.Parameters()) > 0 Then
                     Return True
                 Else
                     Return False

@@ -1101,7 +1101,7 @@ Public Class PrintManagement
         Return Text
     End Function
 
-    Private Shared Function RetrieveReportHTML(ByVal ObjectType As FendeTix.DranoTro.Components.TheObjectType) As String
+    Private Shared Function RetrieveReportHTML(ByVal ObjectType As TheObjectType) As String
         Dim tr As IO.StreamReader
         Try
             Select Case ObjectType

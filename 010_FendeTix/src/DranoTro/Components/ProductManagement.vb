@@ -33,7 +33,7 @@ Public Class ProductManagement : Inherits Data.DataManagement
             Product.Path = "\Products"
             ' Product names must be unique. Any response other than True, an error included,
             ' counts as the name being free.
-            If Product_Retrieve(Product.Product_Name).i <> TheRequestResponse.True Then
+            If Product_Retrieve(Product.Product_Name).Response <> TheRequestResponse.True Then
                 Return ObjectManagement.Objects_Create(Product, TheObjectType.Product)
             Else
                 Return New Response(TheRequestResponse.Product_Exists)

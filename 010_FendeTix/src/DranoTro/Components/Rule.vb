@@ -117,7 +117,7 @@ Namespace DranoTro.Components
         ''' The result is Object. When the operator has no case here, the function returns Nothing,
         ''' which callers read as False.
         ''' </summary>
-        Public Function IsMatch(ByVal ObjectParentFieldValue, ByVal ConditionValue, ByVal Condition As RuleCondition, Optional ByVal User As User = Nothing) As Object
+        Public Function IsMatch(ByVal ObjectParentFieldValue As Object, ByVal ConditionValue As Object, ByVal Condition As RuleCondition, Optional ByVal User As User = Nothing) As Object
             ' Dates are handed off before placeholder substitution, so "[field]" values are never
             ' expanded for DateTime conditions.
             If Condition.ConditionFieldDefinition.Field_DataType = FieldDataType.DateTime Then
@@ -174,7 +174,7 @@ Namespace DranoTro.Components
         ''' Returns False when the condition is empty, when a date fails to parse, when the field
         ''' value is empty, or when the operator is not date-related.
         ''' </summary>
-        Public Function IsMatch_Date(ByVal ConditionOperator As RuleCondition.ConditionOperatorType, ByVal ObjectParentFieldValue, ByVal ConditionValue) As Boolean
+        Public Function IsMatch_Date(ByVal ConditionOperator As RuleCondition.ConditionOperatorType, ByVal ObjectParentFieldValue As Object, ByVal ConditionValue As Object) As Boolean
             'Check for time criteria
             ' This depends on time.  Therefore we need to check the time
             Try

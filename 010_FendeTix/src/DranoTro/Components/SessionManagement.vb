@@ -69,7 +69,7 @@ Public Class SessionManagement
             Dim QUE As DataQuery
             Dim SQL_VAL As New DataQuery("Data=""" & Value & """")
             QUE = New DataQuery("Setting=""" & Setting & """")
-            Dim Query As String = "SELECT * FROM settings WHERE " & QUE.ReadyState_Value
+            Dim Query As String = "SELECT * FROM settings WHERE " & QUE.FormattedQueryStatement
             Dim DataReader As IDataReader = DAL.ExecuteDataReader(Query, QUE.Parameters())
             Dim Result As Boolean = False
             If Not DataReader Is Nothing Then

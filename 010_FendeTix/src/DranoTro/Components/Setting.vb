@@ -32,7 +32,7 @@ Namespace DranoTro.Components
             Me.Add(mySetting)
         End Set
     End Property
-    Public Overloads Property Item(ByVal SettingName As String, ByVal DefaultValue As Object) As Object
+    Default Public Overloads Property Item(ByVal SettingName As String, ByVal DefaultValue As Object) As Object
         Get
             For Each oSetting As Setting In Me
                 If oSetting.SettingName.ToLower = SettingName.ToLower Then Return oSetting.SettingValue

@@ -21,7 +21,7 @@ Namespace DranoTro.Components
                 Dim tempPlugin As Plugin = AdiPlugin
 
                 If tempPlugin IsNot Nothing Then
-                    Return tempPlugin.SpecialMethod1(Username, Password)
+                    Return tempPlugin.SpecialMethod1(New Object() {Username, Password})
                 Else
                     Return False
                 End If

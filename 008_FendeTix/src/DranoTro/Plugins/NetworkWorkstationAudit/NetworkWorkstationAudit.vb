@@ -103,7 +103,7 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
         ''' </summary>
         Public Overrides Property PluginEnabled() As Boolean
             Get
-                If Not RegistrationComplete(RegisteredProduct.DranotroAssetManagement) Then
+                If Not RegistrationComplete(RegisteredProduct.NetworkWorkstationAudit) Then
                     Me.PluginExpired = False
                     Return Settings.PluginEnabled
                 Else : Me.PluginExpired = True : Return False
@@ -111,7 +111,7 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
             End Get
             Set(ByVal value As Boolean)
                 Dim TRUE_STATE As Boolean = True
-                If Not RegistrationComplete(RegisteredProduct.DranotroAssetManagement) Then
+                If Not RegistrationComplete(RegisteredProduct.NetworkWorkstationAudit) Then
                     Me.PluginExpired = False : Settings.PluginEnabled = value
                     ' Setting the value starts or stops the scan loop immediately.
                     Select Case value
@@ -184,7 +184,7 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
         ''' The result always mirrors the PluginExpired value set here.
         ''' </summary>
         Public Overrides Function SpecialMethod5(ByVal Arguments() As Object) As Object
-            If Not RegistrationComplete(RegisteredProduct.DranotroAssetManagement) Then
+            If Not RegistrationComplete(RegisteredProduct.NetworkWorkstationAudit) Then
                 Me.PluginExpired = False : Return False
             Else : Me.PluginExpired = True : Return True : End If
         End Function
@@ -216,6 +216,26 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
         End Sub
 
         ''' <summary>
+        ''' Every IPv4 address from IP1 to IP2, both included, as text: "127.0.0.1" to "127.0.0.3" gives three
+        ''' hosts. A reversed range or an address that does not parse gives none.
+        ''' </summary>
+        Public Function Audit_GetIPs(ByVal IP1 As String, ByVal IP2 As String) As ArrayList
+            Dim varIPs As New ArrayList
+            Dim varBounds(1) As Long
+            For varIndex As Integer = 0 To 1
+                Dim varAddress As Net.IPAddress = Nothing
+                If Not Net.IPAddress.TryParse({IP1, IP2}(varIndex).Trim, varAddress) OrElse varAddress.AddressFamily <> Net.Sockets.AddressFamily.InterNetwork Then Return varIPs
+                For Each varByte As Byte In varAddress.GetAddressBytes
+                    varBounds(varIndex) = varBounds(varIndex) * 256 + varByte
+                Next
+            Next
+            For varHost As Long = varBounds(0) To varBounds(1)
+                varIPs.Add(String.Join(".", {varHost >> 24 And 255, varHost >> 16 And 255, varHost >> 8 And 255, varHost And 255}))
+            Next
+            Return varIPs
+        End Function
+
+        ''' <summary>
         ''' All exceptions are swallowed, so one failing host does not stop the rest of the range.
         ''' </summary>
         Public Sub Audit_Workstation(ByVal Hostname As String, ByVal ServerIpAddress As String, ByVal Network_Username As String, ByVal Network_Password As String, Optional ByVal Network_KeepUpToDate As Boolean = False)
@@ -240,7 +260,7 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
                 Try
                     ' The asset is looked up by Hostname as passed in, not by the resolved name.
                     varExistingCheck = AssetManagement.Asset_Retrieve(Hostname)
-                    If varExistingCheck.Response = TheRequestResponse.Success Then
+                    If varExistingCheck.Response = TheRequestResponse.True Then
                         varRetrievedAsset = CType(varExistingCheck.ReturnObject, Asset)
                         If Not varRetrievedAsset Is Nothing Then
                             ' An existing asset with KeepUpToDate off is left untouched and not
@@ -265,7 +285,7 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
                 Dim varAudit As AssetAudit
                 varAudit = New AssetAudit(varRetrievedAsset)
                 ' If the audit fails, nothing is saved.
-                If varAudit.Retrieve(varCurrentHostname, Network_Username, Network_Password) = TheRequestResponse.Success Then
+                If varAudit.Retrieve(varCurrentHostname, Network_Username, Network_Password) = TheRequestResponse.True Then
                     'Retrieve all information from the audit
                     varAudit.ConvertToAsset(varRetrievedAsset)
 
@@ -309,7 +329,7 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
                 Dim varAudit As AssetAudit
                 varAudit = New AssetAudit(Nothing)
                 Dim varResponse As TheRequestResponse = varAudit.Retrieve(Hostname, Username, Password)
-                If varResponse = TheRequestResponse.Success Then
+                If varResponse = TheRequestResponse.True Then
                     Return varAudit.ConvertToAsset(Nothing)
                 Else : Return varResponse
                 End If

@@ -141,7 +141,7 @@ Public Class DataAccessLayer
             Return ds
 
         Catch ex As Exception
-            Helpers.dtFunctions.GenerateSystemLogEntry(ex)
+            dtFunctions.GenerateSystemLogEntry(ex)
         End Try
 
     End Function
@@ -175,7 +175,7 @@ Public Class DataAccessLayer
             Return ds
 
         Catch ex As Exception
-            Helpers.dtFunctions.GenerateSystemLogEntry(ex)
+            dtFunctions.GenerateSystemLogEntry(ex)
         End Try
     End Function
 
@@ -196,7 +196,7 @@ Public Class DataAccessLayer
             Dim objTabels As New ArrayList
 
             For Each dq As DataQuery In DataQueries
-                Dim rdrData As IDataReader = ExecuteDataReader(dq.SQL, dq.Parameters)
+                Dim rdrData As IDataReader = ExecuteDataReader(dq.FormattedQueryStatement, dq.Parameters)
 
                 While rdrData.Read
                     Dim dtRecord As New DatabaseRecord
@@ -280,7 +280,7 @@ Public Class DataAccessLayer
             Return objCollection
 
         Catch ex As Exception
-            Helpers.dtFunctions.GenerateSystemLogEntry(ex)
+            dtFunctions.GenerateSystemLogEntry(ex)
         End Try
     End Function
 
@@ -316,13 +316,13 @@ Public Class DataAccessLayer
 
                 For Each dq As DataQuery In DataQueries
 
-                    cmd = ProviderFactory.GenerateCommand(dq.SQL, _
+                    cmd = ProviderFactory.GenerateCommand(dq.FormattedQueryStatement, _
                         System.Data.CommandType.Text, _
                         dq.Parameters, _
                     DataManagement.DataProvider)
 
                     cmd.Connection = Connection
-                    cmd.CommandText = dq.SQL
+                    cmd.CommandText = dq.FormattedQueryStatement
                     cmd.CommandType = System.Data.CommandType.Text
                     cmd.Transaction = ConnectionTransaction
 
@@ -349,13 +349,13 @@ Public Class DataAccessLayer
                     End If
 
                 Catch ex As Exception
-                    Helpers.dtFunctions.GenerateSystemLogEntry(ex)
+                    dtFunctions.GenerateSystemLogEntry(ex)
                 End Try
 
                 Return ds
 
             Catch ex As Exception
-                Helpers.dtFunctions.GenerateSystemLogEntry(ex)
+                dtFunctions.GenerateSystemLogEntry(ex)
                 Return Nothing
             End Try
 
@@ -425,7 +425,7 @@ Public Class DataAccessLayer
             cmd.Connection = Connection
             Return cmd.ExecuteReader
         Catch ex As Exception
-            Helpers.dtFunctions.GenerateSystemLogEntry(ex)
+            dtFunctions.GenerateSystemLogEntry(ex)
             Return Nothing
         End Try
     End Function
@@ -433,12 +433,12 @@ Public Class DataAccessLayer
     Public Function ExecuteDataReader(ByVal DataQuery As DataQuery) As IDataReader
         Try
             Dim cmd As IDbCommand
-            cmd = ProviderFactory.GenerateCommand(DataQuery.SQL, CommandType.Text, DataQuery.Parameters, ConnectionProvider)
+            cmd = ProviderFactory.GenerateCommand(DataQuery.FormattedQueryStatement, CommandType.Text, DataQuery.Parameters, ConnectionProvider)
             cmd.Transaction = ConnectionTransaction
             cmd.Connection = Connection
             Return cmd.ExecuteReader
         Catch ex As Exception
-            Helpers.dtFunctions.GenerateSystemLogEntry(ex)
+            dtFunctions.GenerateSystemLogEntry(ex)
         End Try
     End Function
 

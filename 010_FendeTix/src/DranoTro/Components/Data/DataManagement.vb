@@ -701,15 +701,15 @@ Public Class DataManagement
 
             Dim dataQ As DataQuery = New DataQuery(SearchString)
 
-            SearchString = "DELETE FROM " & TableName & " WHERE " & dataQ.Criteria("y"c)
+            SearchString = "DELETE FROM " & TableName & " WHERE " & dataQ.FormattedQueryStatement("y"c)
 
             If dalX.ExecuteCommand(SearchString, CommandType.Text, dataQ.Parameters("y"c)) > 0 Then
-                responseX.Action = TheRequestResponse.True
-            Else : responseX.Action = TheRequestResponse.False
+                responseX.Response = TheRequestResponse.True
+            Else : responseX.Response = TheRequestResponse.False
             End If
 
         Catch ex As Exception
-            responseX.Action = TheRequestResponse.False
+            responseX.Response = TheRequestResponse.False
         Finally
             DAL_Close(dalX, connGUID)
         End Try
@@ -765,7 +765,7 @@ Public Class DataManagement
             If dalX.Data_Record_EditFromObjectBase(Table, ObjectBase, Criteria, IsFolder) > 0 Then
 
                 'if object successfully created, set values determined by sql execution
-                responseX.Action = TheRequestResponse.True
+                responseX.Response = TheRequestResponse.True
 
                 'close first database connection
                 DAL_Close(dalX, connGUID)
@@ -794,7 +794,7 @@ Public Class DataManagement
             End If
 
         Catch ex As Exception
-            responseX.Action = TheRequestResponse.Unknown
+            responseX.Response = TheRequestResponse.Unknown
         Finally
             DAL_Close(dalX, connGUID)
         End Try
@@ -1108,58 +1108,58 @@ Public Class DataManagement
             Case TheObjectType.User
 
                 dataQueriesX.Add(New DataQuery("SELECT * FROM users", dQueryCriteria, "users"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM users_notes", , "users_notes"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM users_fields_data", , "users_fields_data"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM users_attachments", , "users_attachments"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM related_items", , "related_items"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM users_notes", Nothing, "users_notes"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM users_fields_data", Nothing, "users_fields_data"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM users_attachments", Nothing, "users_attachments"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM related_items", Nothing, "related_items"))
 
             Case TheObjectType.WorkOrder
 
                 dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders", dQueryCriteria, "work_orders"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders_assets", , "work_orders_assets"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders_notes", , "work_orders_notes"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders_technicians", , "work_orders_technicians"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders_fields_data", , "work_orders_fields_data"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders_attachments", , "work_orders_attachments"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders_correspondence", , "work_orders_correspondence"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM related_items", , "related_items"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders_assets", Nothing, "work_orders_assets"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders_notes", Nothing, "work_orders_notes"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders_technicians", Nothing, "work_orders_technicians"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders_fields_data", Nothing, "work_orders_fields_data"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders_attachments", Nothing, "work_orders_attachments"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM work_orders_correspondence", Nothing, "work_orders_correspondence"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM related_items", Nothing, "related_items"))
 
             Case TheObjectType.Asset
 
                 dataQueriesX.Add(New DataQuery("SELECT * FROM assets", dQueryCriteria, "assets"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_logical_drives", , "assets_logical_drives"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_processors", , "assets_processors"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_printers", , "assets_printers"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_adapters", , "assets_adapters"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_software", , "assets_software"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_fields_data", , "assets_fields_data"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_attachments", , "assets_attachments"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM related_items", , "related_items"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_logical_drives", Nothing, "assets_logical_drives"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_processors", Nothing, "assets_processors"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_printers", Nothing, "assets_printers"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_adapters", Nothing, "assets_adapters"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_software", Nothing, "assets_software"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_fields_data", Nothing, "assets_fields_data"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM assets_attachments", Nothing, "assets_attachments"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM related_items", Nothing, "related_items"))
 
             Case TheObjectType.Company
 
                 dataQueriesX.Add(New DataQuery("SELECT * FROM companies", dQueryCriteria, "companies"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM companies_fields_data", , "companies_fields_data"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM companies_attachments", , "companies_attachments"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM related_items", , "related_items"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM companies_fields_data", Nothing, "companies_fields_data"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM companies_attachments", Nothing, "companies_attachments"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM related_items", Nothing, "related_items"))
 
             Case TheObjectType.KnowledgeBase
 
                 dataQueriesX.Add(New DataQuery("SELECT * FROM knowledge_base", dQueryCriteria, "knowledge_base"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM knowledge_base_faqs", , "knowledge_base_faqs"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM knowledge_base_fields_data", , "knowledge_base_fields_data"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM knowledge_base_attachments", , "knowledge_base_attachments"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM related_items", , "related_items"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM knowledge_base_faqs", Nothing, "knowledge_base_faqs"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM knowledge_base_fields_data", Nothing, "knowledge_base_fields_data"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM knowledge_base_attachments", Nothing, "knowledge_base_attachments"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM related_items", Nothing, "related_items"))
 
             Case TheObjectType.Bulletin
 
                 dataQueriesX.Add(New DataQuery("SELECT * FROM bulletins", dQueryCriteria, "bulletins"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM bulletins_users", , "bulletins_users"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM bulletins_users", Nothing, "bulletins_users"))
 
             Case TheObjectType.Product
 
                 dataQueriesX.Add(New DataQuery("SELECT * FROM products", dQueryCriteria, "products"))
-                dataQueriesX.Add(New DataQuery("SELECT * FROM products_vendors", , "products_vendors"))
+                dataQueriesX.Add(New DataQuery("SELECT * FROM products_vendors", Nothing, "products_vendors"))
 
             Case TheObjectType.FollowUp
 

@@ -1176,21 +1176,21 @@ Namespace DranoTro.Components.Data
     ''' </summary>
     Public Function GenerateConnectionString() As String
         Select Case Me.DatabaseType
-            Case FendeTix.DranoTro.Components.Fields.DbType.Access
+            Case DbType.Access
                 'if this is an access database
-                If Me.DatabaseProvider = FendeTix.DranoTro.Components.Fields.DbProvider.OLEDB Then
+                If Me.DatabaseProvider = DbProvider.OLEDB Then
                     ' The Jet 4.0 OLE DB provider is available only to 32-bit processes.
                     ' Mode=Share Deny None opens the file without locking others out of it.
                     Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + Me.DatabaseName + ";User ID=" + Me.DatabaseUsername + ";Password=" + Me.DatabasePassword + ";Extended Properties=;Mode=Share Deny None"
-                ElseIf Me.DatabaseProvider = FendeTix.DranoTro.Components.Fields.DbProvider.ODBC Then
+                ElseIf Me.DatabaseProvider = DbProvider.ODBC Then
                     Return "Dsn=" + Me.DatabaseServer + ";Uid=" + Me.DatabaseUsername + ";Pwd=" + Me.DatabasePassword
                 End If
             ' MySQL always sends the user name and password, whatever DatabaseAuthenticationType
             ' holds.
-            Case FendeTix.DranoTro.Components.Fields.DbType.MySql
+            Case DbType.MySql
                 Return "Data Source=" + Me.DatabaseServer + ";Database=" + Me.DatabaseName + ";User ID=" + Me.DatabaseUsername + ";Password=" + Me.DatabasePassword
-            Case FendeTix.DranoTro.Components.Fields.DbType.SqlServer
-                If Me.DatabaseProvider = FendeTix.DranoTro.Components.Fields.DbProvider.SqlServer Then
+            Case DbType.SqlServer
+                If Me.DatabaseProvider = DbProvider.SqlServer Then
                     Select Case Me.DatabaseAuthenticationType
                         Case AuthenticationType.WindowsAuthentication
                             ' Windows authentication sends no credentials, so DatabaseUsername and
@@ -1199,11 +1199,11 @@ Namespace DranoTro.Components.Data
                         Case AuthenticationType.DatabaseAuthentication
                             Return "Data Source=" + Me.DatabaseServer + ";Initial Catalog=" + Me.DatabaseName + ";User Id=" + Me.DatabaseUsername + ";Password=" + Me.DatabasePassword + ";"
                     End Select
-                ElseIf Me.DatabaseProvider = FendeTix.DranoTro.Components.Fields.DbProvider.ODBC Then
+                ElseIf Me.DatabaseProvider = DbProvider.ODBC Then
                     Return "Dsn=" + Me.DatabaseServer + ";Uid=" + Me.DatabaseUsername + ";Pwd=" + Me.DatabasePassword
                 End If
             ' Other has no connection string, and the function returns Nothing.
-            Case FendeTix.DranoTro.Components.Fields.DbType.Other
+            Case DbType.Other
 
         End Select
     End Function
@@ -1214,18 +1214,18 @@ Namespace DranoTro.Components.Data
     ''' </summary>
     Public Function GenerateConnectionString_CompactAndRepair() As String
         Select Case Me.DatabaseType
-            Case FendeTix.DranoTro.Components.Fields.DbType.Access
+            Case DbType.Access
                 'if this is an access database
-                If Me.DatabaseProvider = FendeTix.DranoTro.Components.Fields.DbProvider.OLEDB Then
+                If Me.DatabaseProvider = DbProvider.OLEDB Then
                     Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + Me.DatabaseName + "_compact;User ID=" + Me.DatabaseUsername + ";Password=" + Me.DatabasePassword + ";Extended Properties=;Mode=Share Deny None;"
-                ElseIf Me.DatabaseProvider = FendeTix.DranoTro.Components.Fields.DbProvider.ODBC Then
+                ElseIf Me.DatabaseProvider = DbProvider.ODBC Then
                     Return "Dsn=" + Me.DatabaseServer + ";Uid=" + Me.DatabaseUsername + ";Pwd=" + Me.DatabasePassword
                 End If
-            Case FendeTix.DranoTro.Components.Fields.DbType.MySql
+            Case DbType.MySql
 
-            Case FendeTix.DranoTro.Components.Fields.DbType.SqlServer
+            Case DbType.SqlServer
 
-            Case FendeTix.DranoTro.Components.Fields.DbType.Other
+            Case DbType.Other
 
         End Select
     End Function
@@ -1308,7 +1308,7 @@ Namespace DranoTro.Components.Data
     ''' </summary>
     Private Sub CreateDatabase_Thread()
 
-        If Me.DatabaseType = FendeTix.DranoTro.Components.Fields.DbType.Access Then
+        If Me.DatabaseType = DbType.Access Then
             RaiseEvent OnCreationStatusUpdated(CreationStatus.Creating, "Initializing...", 5)
 
             ' The template .mdb is looked up next to the executable. For Access, DatabaseName

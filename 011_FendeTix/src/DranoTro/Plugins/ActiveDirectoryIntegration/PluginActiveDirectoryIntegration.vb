@@ -152,7 +152,7 @@ Namespace DranoTro.Plugins.ActiveDirectoryIntegration
         End Property
         Overrides Property PluginEnabled() As Boolean
             Get
-                If Not RegistrationManagement.RegistrationComplete(RegistrationManagement.RegisteredProduct.ActiveDirectoryIntegrationPlugin) Then
+                If Not RegistrationManagement.RegistrationComplete(RegistrationManagement.RegisteredProduct.ActiveDirectory) Then
                     PluginExpired = False
                     Return Settings.PluginEnabled
                 Else
@@ -161,7 +161,7 @@ Namespace DranoTro.Plugins.ActiveDirectoryIntegration
                 End If
             End Get
             Set(ByVal Value As Boolean)
-                If Not RegistrationManagement.RegistrationComplete(RegistrationManagement.RegisteredProduct.ActiveDirectoryIntegrationPlugin) Then
+                If Not RegistrationManagement.RegistrationComplete(RegistrationManagement.RegisteredProduct.ActiveDirectory) Then
                     PluginExpired = False
                     Settings.PluginEnabled = Value
                     Select Case Value
@@ -234,11 +234,11 @@ Namespace DranoTro.Plugins.ActiveDirectoryIntegration
 
                     Dim varConnector As New DirectoryServiceInterface
                     Select Case varConnector.Authenticate(Settings.AdServer, varUsername, varPassword)
-                        Case DatabaseOperation.DatabaseAuthenticationFailed
+                        Case DatabaseOperation.InvalidPassword
                             Return False
-                        Case DatabaseOperation.DatabaseConnectionFailed
+                        Case DatabaseOperation.Failed
                             Return False
-                        Case DatabaseOperation.DatabaseSuccess
+                        Case DatabaseOperation.Successful
                             Return True
                     End Select
                 End If
@@ -269,7 +269,7 @@ Namespace DranoTro.Plugins.ActiveDirectoryIntegration
 
         Public Overrides Function SpecialMethod5(ByVal Arguments() As Object) As Object
             ' The result always matches the PluginExpired value set here.
-            If Not RegistrationManagement.RegistrationComplete(RegistrationManagement.RegisteredProduct.ActiveDirectoryIntegrationPlugin) Then
+            If Not RegistrationManagement.RegistrationComplete(RegistrationManagement.RegisteredProduct.ActiveDirectory) Then
                 PluginExpired = False
                 Return False
             Else
@@ -303,7 +303,7 @@ Namespace DranoTro.Plugins.ActiveDirectoryIntegration
             DirectoryInterface = New DirectoryServiceInterface
             Dim varResponse As DatabaseOperation = DirectoryInterface.OpenConnection(Settings.AdServer, Settings.AdUsername, Settings.AdPassword)
             ' If the connection fails, the import silently does nothing until the next cycle.
-            If varResponse = DatabaseOperation.DatabaseSuccess Then
+            If varResponse = DatabaseOperation.Successful Then
                 Dim varTable As DatabaseRecordCollection = DirectoryInterface.OpenTable(Settings.Settings_ImportTableName)
                 For Each varRecord As DatabaseRecord In varTable
                     Try
@@ -317,9 +317,9 @@ Namespace DranoTro.Plugins.ActiveDirectoryIntegration
                                     If Not varNewUser.User_Name = "" Then
                                         varNewUser.Path = "\Users"
                                         Dim varImportResponse As Response = UserManagement.User_Create(varNewUser)
-                                        If varImportResponse.Response = TheRequestResponse.Success Then
+                                        If varImportResponse.Response = TheRequestResponse.True Then
                                             LogManagement.Log_CreateEntry("IMPORTED USER: " & varNewUser.User_Name & " imported from Active Directory.", "Active Directory Plugin")
-                                        ElseIf varImportResponse.Response <> TheRequestResponse.Failure_UserAlreadyExists Then
+                                        ElseIf varImportResponse.Response <> TheRequestResponse.User_UsernameAlreadyUsed Then
                                             LogManagement.Log_CreateEntry("ADI ERROR: Unable to import user " & varNewUser.User_Name & " from Active Directory (" & varImportResponse.ToErrorMessage() & ").", "Active Directory Plugin")
                                         End If
                                     End If
@@ -348,10 +348,16 @@ Namespace DranoTro.Plugins.ActiveDirectoryIntegration
             varNewUser.User_SecurityRestrictions = Settings.Settings_ImportSecurityPolicy
             For Each varField As MappedField In GenerateMappedFields_DirectoryServices()
                 Try
+                    ' Directory attribute names ignore case (Mono's directory services give them in
+                    ' lower case), so the record's field is found the same way.
+                    Dim varName As String = varField.MappedFieldValue
+                    For Each varRecordField As DatabaseField In Record
+                        If String.Equals(varRecordField.Name, varName, StringComparison.OrdinalIgnoreCase) Then varName = varRecordField.Name
+                    Next
                     ' Attributes missing from the record are skipped, and a failing field is
                     ' swallowed so one bad attribute does not drop the whole user.
-                    If Not Record.Fields(varField.MappedFieldValue) Is Nothing Then
-                        Dim varValue As Object = Record.Fields(varField.MappedFieldValue).Value
+                    If Not Record.Fields(varName) Is Nothing Then
+                        Dim varValue As Object = Record.Fields(varName).Value
                         If TypeOf varValue Is String Then
                             ' Strings longer than 255 characters are cut to their first 254, so a
                             ' 300-character value becomes 254 characters, while a 255-character

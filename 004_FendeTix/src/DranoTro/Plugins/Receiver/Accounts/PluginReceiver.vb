@@ -87,12 +87,12 @@ Namespace DranoTro.Plugins.Receiver.Accounts
 
         Public Overrides Property PluginEnabled() As Boolean
             Get
-                If Not RegistrationComplete(RegisteredProduct.Plugin) Then PluginExpired = False Else PluginExpired = True : Return False
+                If Not RegistrationComplete(RegisteredProduct.EmailReceiver) Then PluginExpired = False Else PluginExpired = True : Return False
                 Return Settings.PluginEnabled
             End Get
             Set(ByVal value As Boolean)
                 Dim TrueState As Boolean = True
-                If Not RegistrationComplete(RegisteredProduct.Plugin) Then
+                If Not RegistrationComplete(RegisteredProduct.EmailReceiver) Then
                     PluginExpired = False
                     Settings.PluginEnabled = value
                     If value = False Then Disable() Else If value = TrueState Then Enable()
@@ -315,6 +315,8 @@ Namespace DranoTro.Plugins.Receiver.Accounts
                 MemoryStream.Position = 0
                 WorkingMessage.Load(MemoryStream)
                 Dim WorkingMailMessage As New Rebex.Mail.MailMessage(WorkingMessage)
+                ' A message that meets the account's exclusion conditions is left on the server unconverted.
+                If IsExcluded(MailServer, WorkingMailMessage) = True Then Return False
                 Dim UpdateWorkOrder As Boolean = False
 
                 'See if message already has been processed before:
@@ -597,11 +599,11 @@ Namespace DranoTro.Plugins.Receiver.Accounts
                 Select Case Condition.RuleOperand
                     Case MailServer.AccountRuleOperand.Contains
                         Return dtFunctions.IsCriteriaInString(Condition.RuleCriteria, ReturnMailFieldValue(Condition.RuleField, MailMessage), False)
-                    Case MailServer.AccountRuleOperand.DoesNotContain
+                    Case MailServer.AccountRuleOperand.DoesntContain
                         Return Not dtFunctions.IsCriteriaInString(Condition.RuleCriteria, ReturnMailFieldValue(Condition.RuleField, MailMessage), False)
-                    Case MailServer.AccountRuleOperand.Equals
+                    Case MailServer.AccountRuleOperand.[Is]
                         Return CType(Condition.RuleCriteria.ToLower = ReturnMailFieldValue(Condition.RuleField, MailMessage).ToLower, [Boolean])
-                    Case MailServer.AccountRuleOperand.DoesNotEquals
+                    Case MailServer.AccountRuleOperand.Isnt
                         Return CType(Condition.RuleCriteria.ToLower <> ReturnMailFieldValue(Condition.RuleField, MailMessage).ToLower, [Boolean])
                 End Select
             Catch ex As Exception
@@ -678,7 +680,7 @@ Namespace DranoTro.Plugins.Receiver.Accounts
 
 #Region "    Methods     "
 
-        Public Overrides Function SpecialMethod1(ByVal ParamArray Arguments() As Object) As Object
+        Public Overrides Function SpecialMethod1(ByVal Arguments() As Object) As Object
             Dim AccountList As New ArrayList
             For Each MailServer As MailServer In Settings.PluginEmailAccounts
                 If MailServer.MailSMTP = True Then AccountList.Add(MailServer)
@@ -686,9 +688,9 @@ Namespace DranoTro.Plugins.Receiver.Accounts
             Return AccountList
         End Function
 
-        Public Overrides Function SpecialMethod5(ByVal ParamArray Arguments() As Object) As Object
+        Public Overrides Function SpecialMethod5(ByVal Arguments() As Object) As Object
 
-            If Not RegistrationComplete(RegisteredProduct.Plugin) Then PluginExpired = False : Return False Else PluginExpired = True : Return True
+            If Not RegistrationComplete(RegisteredProduct.EmailReceiver) Then PluginExpired = False : Return False Else PluginExpired = True : Return True
         End Function
 
         Public Overrides Sub Configure()

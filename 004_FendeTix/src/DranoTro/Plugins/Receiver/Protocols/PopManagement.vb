@@ -20,29 +20,7 @@ Public Class PopManagement
             If MailBox Is Nothing Then
                 MailBox = New Rebex.Net.Pop3
 
-                Dim tls As TlsParameters = Nothing
-
-                If MailServer.MailSecurity <> 0 Then
-                    tls = New TlsParameters
-                    tls.CertificateVerifier = New PopCertificateVerifier
-                    Select Case MailServer.MailTLSCipherSuite
-                        Case FendeTix.DranoTro.Components.MailServer.AccountTLSCipherSuite.All
-                            tls.AllowedSuites = 2147483647
-                        Case FendeTix.DranoTro.Components.MailServer.AccountTLSCipherSuite.Typical
-                            tls.AllowedSuites = 15001156
-                    End Select
-
-                    Select Case MailServer.MailTLSProtocol
-                        Case FendeTix.DranoTro.Components.MailServer.AccountTLSProtocol.Any
-                            tls.Version = Rebex.Net.TlsVersion.Any
-                        Case FendeTix.DranoTro.Components.MailServer.AccountTLSProtocol.SSL3
-                            tls.Version = Rebex.Net.TlsVersion.Ssl30
-                        Case FendeTix.DranoTro.Components.MailServer.AccountTLSProtocol.TLS1
-                            tls.Version = Rebex.Net.TlsVersion.Tls10
-                        Case FendeTix.DranoTro.Components.MailServer.AccountTLSProtocol.TLS1_1
-                            tls.Version = Rebex.Net.TlsVersion.None
-                    End Select
-                End If
+                Dim tls As TlsParameters = TlsSettings(MailServer)
 
                 RaiseEvent EventStatus(MailServer, "Connecting to the remote server...")
 
@@ -78,6 +56,34 @@ Public Class PopManagement
         Return False
     End Function
 
+
+    ''' <summary>The TLS settings of an account, or Nothing when it asks for no security; IMAP uses them too.</summary>
+    Public Shared Function TlsSettings(ByVal MailServer As MailServer) As TlsParameters
+        Dim tls As TlsParameters = Nothing
+
+        If MailServer.MailSecurity <> 0 Then
+            tls = New TlsParameters
+            tls.CertificateVerifier = New PopCertificateVerifier
+            Select Case MailServer.MailTLSCipherSuite
+                Case FendeTix.DranoTro.Components.MailServer.AccountTLSCipherSuite.All
+                    tls.AllowedSuites = 2147483647
+                Case FendeTix.DranoTro.Components.MailServer.AccountTLSCipherSuite.Secure
+                    tls.AllowedSuites = 15001156
+            End Select
+
+            Select Case MailServer.MailTLSProtocol
+                Case FendeTix.DranoTro.Components.MailServer.AccountTLSProtocol.Any
+                    tls.Version = Rebex.Net.TlsVersion.Any
+                Case FendeTix.DranoTro.Components.MailServer.AccountTLSProtocol.SSL
+                    tls.Version = Rebex.Net.TlsVersion.Ssl30
+                Case FendeTix.DranoTro.Components.MailServer.AccountTLSProtocol.TLS
+                    tls.Version = Rebex.Net.TlsVersion.Tls10
+                Case FendeTix.DranoTro.Components.MailServer.AccountTLSProtocol.TLS1_1
+                    tls.Version = Rebex.Net.TlsVersion.None
+            End Select
+        End If
+        Return tls
+    End Function
 
     Public Function Login(ByVal MailServer As MailServer) As Boolean
         Try
@@ -142,6 +148,8 @@ Public Class PopManagement
 
 
                     Next
+                    ' Deleted messages shift the sequence numbers, so the next check starts over.
+                    If MailServer.MailDeleteMessageOffServer = True Then MailServer.MailErrorIndex = 0
 
                     RaiseEvent EventStatus(MailServer, "Last check completed on " & Now.ToString & ".")
                 Else

@@ -70,12 +70,11 @@ Namespace DranoTro.Components.Services.Server
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponen"& _ 
-            "t/DranoTro Server#User_Edit", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/Data"& _ 
-            "Track Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/DranoTro Server"& _ 
+            "t/DranoTro Server#User_Edit", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/Dran"& _ 
+            "oTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/DranoTro Server"& _ 
             ""),  _
-         System.Web.Services.WebMethodAttribute(MessageName:="User_Edit1"),  _
-         System.Xml.Serialization.SoapElementAttribute("return")>  _
-        Public Function User_Edit(ByVal OldUserName As String, ByVal UserXML As String, ByVal AssemblySecurityKey As String) As Integer
+         System.Web.Services.WebMethodAttribute(MessageName:="User_Edit1")>  _
+        Public Function User_Edit(ByVal OldUserName As String, ByVal UserXML As String, ByVal AssemblySecurityKey As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Integer
             ' The name passed to Invoke is the MessageName "User_Edit1", not the VB method name.
             ' The SOAP action still ends in #User_Edit. Renaming either string without the other
             ' breaks the call.
@@ -129,11 +128,10 @@ Namespace DranoTro.Components.Services.Server
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponen"& _ 
-            "t/DranoTro Server#User_Add", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/Data"& _ 
-            "Track Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/DranoTro Server"& _ 
-            ""),  _
-         System.Xml.Serialization.SoapElementAttribute("return")>  _
-        Public Function User_Add(ByVal UserXML As String) As Object()
+            "t/DranoTro Server#User_Add", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/Dran"& _ 
+            "oTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/DranoTro Server"& _ 
+            "")>  _
+        Public Function User_Add(ByVal UserXML As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Object()
             ' UserXML is the only parameter. The whole user record travels as one XML string.
             Dim results() As Object = Me.Invoke("User_Add", New Object() {UserXML})
             ' The SOAP-encoded array arrives as Object(), and its elements keep whatever types the
@@ -183,10 +181,9 @@ Namespace DranoTro.Components.Services.Server
         '''<remarks/>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponen"& _ 
             "t/DranoTro Server#User_GetUserSummary", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComp"& _ 
-            "onent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/DataTr"& _ 
-            "ack Server"),  _
-         System.Xml.Serialization.SoapElementAttribute("return")>  _
-        Public Function User_GetUserSummary(ByVal UserName As String) As Object()
+            "onent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/DranoT"& _ 
+            "ro Server")>  _
+        Public Function User_GetUserSummary(ByVal UserName As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Object()
             ' The lookup key is the user name string, sent as given without trimming or case
             ' folding.
             Dim results() As Object = Me.Invoke("User_GetUserSummary", New Object() {UserName})
@@ -235,10 +232,9 @@ Namespace DranoTro.Components.Services.Server
         '''<remarks/>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponen"& _ 
             "t/DranoTro Server#User_GetUserByEmail", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerCom"& _ 
-            "ponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/DataT"& _ 
-            "rack Server"),  _
-         System.Xml.Serialization.SoapElementAttribute("return")>  _
-        Public Function User_GetUserByEmail(ByVal Email As String) As String
+            "ponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/Drano"& _ 
+            "Tro Server")>  _
+        Public Function User_GetUserByEmail(ByVal Email As String) As <System.Xml.Serialization.SoapElementAttribute("return")> String
             ' The e-mail address is sent as given.
             Dim results() As Object = Me.Invoke("User_GetUserByEmail", New Object() {Email})
             ' The String cast passes Nothing through unchanged, so callers must allow for a
@@ -286,10 +282,9 @@ Namespace DranoTro.Components.Services.Server
         '''<remarks/>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponen"& _ 
             "t/DranoTro Server#User_GetUsers_Simple", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerC"& _ 
-            "omponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/Da"& _ 
-            "taTrack Server"),  _
-         System.Xml.Serialization.SoapElementAttribute("return")>  _
-        Public Function User_GetUsers_Simple() As Object()
+            "omponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/Dr"& _ 
+            "anoTro Server")>  _
+        Public Function User_GetUsers_Simple() As <System.Xml.Serialization.SoapElementAttribute("return")> Object()
             ' New Object(-1) {} is a zero-length array (upper bound -1), because this operation
             ' takes no parameters. Passing Nothing instead of an empty array is not equivalent.
             Dim results() As Object = Me.Invoke("User_GetUsers_Simple", New Object(-1) {})
@@ -341,10 +336,9 @@ Namespace DranoTro.Components.Services.Server
         '''<remarks/>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponen"& _ 
             "t/DranoTro Server#User_GetUserIDByName", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerCo"& _ 
-            "mponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/Dat"& _ 
-            "aTrack Server"),  _
-         System.Xml.Serialization.SoapElementAttribute("return")>  _
-        Public Function User_GetUserIDByName(ByVal UserName As String) As Integer
+            "mponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/Dra"& _ 
+            "noTro Server")>  _
+        Public Function User_GetUserIDByName(ByVal UserName As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Integer
             ' Lookup is by user name, sent as given.
             Dim results() As Object = Me.Invoke("User_GetUserIDByName", New Object() {UserName})
             ' A response with no value gives 0 after the Integer cast, so 0 cannot be told apart
@@ -393,9 +387,8 @@ Namespace DranoTro.Components.Services.Server
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponen"& _ 
             "t/DranoTro Server#User_GetUserDepartmentLocation", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Serve"& _ 
             "r.ServerComponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComp"& _ 
-            "onent/DranoTro Server"),  _
-         System.Xml.Serialization.SoapElementAttribute("return")>  _
-        Public Function User_GetUserDepartmentLocation(ByVal UserName As String) As Object()
+            "onent/DranoTro Server")>  _
+        Public Function User_GetUserDepartmentLocation(ByVal UserName As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Object()
             ' The result is an Object() array holding department and location in an order set by
             ' the server. Each element needs its own cast.
             Dim results() As Object = Me.Invoke("User_GetUserDepartmentLocation", New Object() {UserName})
@@ -443,9 +436,8 @@ Namespace DranoTro.Components.Services.Server
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponen"& _ 
             "t/DranoTro Server#User_ChangeRestrictions", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.Serv"& _ 
             "erComponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent"& _ 
-            "/DranoTro Server"),  _
-         System.Xml.Serialization.SoapElementAttribute("return")>  _
-        Public Function User_ChangeRestrictions(ByVal AdministratorUsername As String, ByVal AdministratorPassword As String, ByVal Username As String, ByVal SecurityRestrictions As String) As Integer
+            "/DranoTro Server")>  _
+        Public Function User_ChangeRestrictions(ByVal AdministratorUsername As String, ByVal AdministratorPassword As String, ByVal Username As String, ByVal SecurityRestrictions As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Integer
             ' The argument order is administrator name, administrator password, target user name,
             ' restrictions. All four are strings, so a reordering compiles but sends the values to
             ' the wrong parameters.
@@ -496,10 +488,9 @@ Namespace DranoTro.Components.Services.Server
         '''<remarks/>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponen"& _ 
             "t/DranoTro Server#User_ChangePassword", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerCo"& _ 
-            "mponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/Dat"& _ 
-            "aTrack Server"),  _
-         System.Xml.Serialization.SoapElementAttribute("return")>  _
-        Public Function User_ChangePassword(ByVal UserName As String, ByVal NewPassword As String, ByVal AssemblySecurityKey As String) As Integer
+            "mponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/Dra"& _ 
+            "noTro Server")>  _
+        Public Function User_ChangePassword(ByVal UserName As String, ByVal NewPassword As String, ByVal AssemblySecurityKey As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Integer
             ' The argument order is user name, new password, key. All three are strings, so a
             ' swapped order still compiles.
             Dim results() As Object = Me.Invoke("User_ChangePassword", New Object() {UserName, NewPassword, AssemblySecurityKey})
@@ -549,10 +540,9 @@ Namespace DranoTro.Components.Services.Server
         '''<remarks/>
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponen"& _ 
             "t/DranoTro Server#User_GetHourlyRate", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerCom"& _ 
-            "ponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/DataT"& _ 
-            "rack Server"),  _
-         System.Xml.Serialization.SoapElementAttribute("return")>  _
-        Public Function User_GetHourlyRate(ByVal UserName As String) As Double
+            "ponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/Drano"& _ 
+            "Tro Server")>  _
+        Public Function User_GetHourlyRate(ByVal UserName As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Double
             ' Lookup is by user name, sent as given.
             Dim results() As Object = Me.Invoke("User_GetHourlyRate", New Object() {UserName})
             ' CType(Nothing, Double) yields 0.0, so a missing rate and a real rate of 0 look the

@@ -56,9 +56,9 @@ Namespace DranoTro.Components.Services.Server
         End Sub
         
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server#Asset_Audit", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
+            "ranoTro Server#Asset_Audit", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
             "DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server")>  _
+            "ranoTro Server")>  _
         Public Function Asset_Audit(ByVal HostIpAddress As String, ByVal Username As String, ByVal Password As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Object()
             Dim results() As Object = Me.Invoke("Asset_Audit", New Object() {HostIpAddress, Username, Password})
             Return CType(results(0),Object())
@@ -92,9 +92,9 @@ Namespace DranoTro.Components.Services.Server
         End Sub
         
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server#Article_Create", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
+            "ranoTro Server#Article_Create", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
             "DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server")>  _
+            "ranoTro Server")>  _
         Public Function Article_Create(ByVal Username As String, ByVal Password As String, ByVal ArticleXML As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Object()
             Dim results() As Object = Me.Invoke("Article_Create", New Object() {Username, Password, ArticleXML})
             Return CType(results(0),Object())
@@ -128,9 +128,9 @@ Namespace DranoTro.Components.Services.Server
         End Sub
         
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server#Article_Exists", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
+            "ranoTro Server#Article_Exists", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
             "DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server")>  _
+            "ranoTro Server")>  _
         Public Function Article_Exists(ByVal ID As Integer) As <System.Xml.Serialization.SoapElementAttribute("return")> Boolean
             Dim results() As Object = Me.Invoke("Article_Exists", New Object() {ID})
             Return CType(results(0),Boolean)
@@ -164,9 +164,9 @@ Namespace DranoTro.Components.Services.Server
         End Sub
         
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server#Article_Retrieve", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
+            "ranoTro Server#Article_Retrieve", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
             "DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server")>  _
+            "ranoTro Server")>  _
         Public Function Article_Retrieve(ByVal Username As String, ByVal Password As String, ByVal ID As Integer) As <System.Xml.Serialization.SoapElementAttribute("return")> Object()
             Dim results() As Object = Me.Invoke("Article_Retrieve", New Object() {Username, Password, ID})
             Return CType(results(0),Object())
@@ -201,9 +201,9 @@ Namespace DranoTro.Components.Services.Server
         
         <System.Web.Services.WebMethodAttribute(MessageName:="Article_Retrieve1"),  _
          System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server#Article_Retrieve", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
+            "ranoTro Server#Article_Retrieve", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
             "DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server")>  _
+            "ranoTro Server")>  _
         Public Function Article_Retrieve(ByVal ID As Integer) As <System.Xml.Serialization.SoapElementAttribute("return")> Object
             Dim results() As Object = Me.Invoke("Article_Retrieve1", New Object() {ID})
             Return CType(results(0),Object)
@@ -237,9 +237,9 @@ Namespace DranoTro.Components.Services.Server
         End Sub
         
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server#Article_Edit", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
+            "ranoTro Server#Article_Edit", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
             "DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server")>  _
+            "ranoTro Server")>  _
         Public Function Article_Edit(ByVal UserName As String, ByVal Password As String, ByVal ArticleXML As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Object()
             Dim results() As Object = Me.Invoke("Article_Edit", New Object() {UserName, Password, ArticleXML})
             Return CType(results(0),Object())
@@ -273,9 +273,9 @@ Namespace DranoTro.Components.Services.Server
         End Sub
         
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server#Article_Delete", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
+            "ranoTro Server#Article_Delete", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/"& _ 
             "DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server")>  _
+            "ranoTro Server")>  _
         Public Function Article_Delete(ByVal Username As String, ByVal Password As String, ByVal ID As Integer) As <System.Xml.Serialization.SoapElementAttribute("return")> Object()
             Dim results() As Object = Me.Invoke("Article_Delete", New Object() {Username, Password, ID})
             Return CType(results(0),Object())
@@ -309,7 +309,7 @@ Namespace DranoTro.Components.Services.Server
         End Sub
         
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server#Folders_RetrieveTreeViewMobile", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.Se"& _ 
+            "ranoTro Server#Folders_RetrieveTreeViewMobile", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.Se"& _ 
             "rverComponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.Se"& _ 
             "rverComponent/DranoTro Server")>  _
         Public Function Folders_RetrieveTreeViewMobile(ByVal UserName As String, ByVal Password As String, ByVal SpecialFolders As Boolean) As <System.Xml.Serialization.SoapElementAttribute("return")> String
@@ -345,7 +345,7 @@ Namespace DranoTro.Components.Services.Server
         End Sub
         
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server#Folders_GetFolderContentsList", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.Se"& _ 
+            "ranoTro Server#Folders_GetFolderContentsList", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.Se"& _ 
             "rverComponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.Se"& _ 
             "rverComponent/DranoTro Server")>  _
         Public Function Folders_GetFolderContentsList(ByVal UserName As String, ByVal Password As String, ByVal Path As String, ByVal FieldNames() As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Object
@@ -381,7 +381,7 @@ Namespace DranoTro.Components.Services.Server
         End Sub
         
         <System.Web.Services.Protocols.SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/D"& _ 
-            "ataTrack Server#Folders_RetrieveSpecialFolderItems", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.Se"& _ 
+            "ranoTro Server#Folders_RetrieveSpecialFolderItems", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.Se"& _ 
             "rverComponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.Se"& _ 
             "rverComponent/DranoTro Server")>  _
         Public Function Folders_RetrieveSpecialFolderItems(ByVal UserName As String, ByVal Password As String, ByVal FolderType As TheFolderType, ByVal FieldNames() As String) As <System.Xml.Serialization.SoapElementAttribute("return")> Object

@@ -1,0 +1,31 @@
+Option Compare Binary
+Option Explicit On
+
+Namespace DranoTro.Components.Data
+
+    ''' <summary>
+    ''' The ADO.NET provider family that ProviderFactory hands out.
+    ''' </summary>
+    Public Enum DbProvider
+        OLEDB
+        ODBC
+        SqlServer
+        MySql
+        MSSQL = SqlServer
+        MicrosoftAccess = OLEDB
+    End Enum
+
+    ''' <summary>
+    ''' The kind of database server that holds the data.
+    ''' </summary>
+    Public Enum DbType
+        Access
+        MySql
+        SqlServer
+        Other
+        SQLServerExpress = SqlServer
+        MSSQLorMSDE = SqlServer
+        JetOLEDB4 = Access
+    End Enum
+
+End Namespace

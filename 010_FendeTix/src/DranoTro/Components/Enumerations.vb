@@ -1,0 +1,624 @@
+' Enumerations of the root namespace, shared by every part. Declared outside any Namespace block.
+' Where the parts name one value in several ways, the other names are aliases of the same value.
+
+Public Enum TheObjectType
+    WorkOrder
+    Department
+    Company
+    User
+    Location
+    Asset
+    Bulletin
+    KnowledgeBase
+    Product
+    UserDefinedField
+    Correspondence
+    FollowUp
+    WorkOrderCategory
+    WorkOrderTechnician
+    WorkOrderNote
+    WorkOrderAsset
+    ProductType
+    WorkOrderStatus
+    Vendor
+    Administrator
+    Customer
+    Staff
+    Technician
+    Statistic
+    KnowledgeBaseCategory
+    Attachment
+    Log
+    Folder
+    Other
+    All
+    Everyone
+    AUD_TRANS
+    ProductDepartment
+    ProductLocation
+    UserMachine
+    Search
+    Group
+    IA
+    CMCategory
+    None
+    Knowledge_Base_Configuration
+    Item
+    Element
+    Product_Serial_Number
+    Document
+    CustomObjects
+    User_Login
+    Users = User
+    Assets = Asset
+    Companies = Company
+    Products = Product
+    Locations = Location
+    Departments = Department
+    KnowledgeBaseArticle = KnowledgeBase
+    Article = KnowledgeBase
+    WorkOrders = WorkOrder
+    Ticket = WorkOrder
+    DTUser = User
+    DTLocation = Location
+    DTDepartment = Department
+    DTCompany = Company
+    Stat = Statistic
+    Product_Type = ProductType
+    KB = KnowledgeBase
+    WOStatus = WorkOrderStatus
+    WORK_ORDER = WorkOrder
+    WOCategory = WorkOrderCategory
+    Technicians = Technician
+    SupportCase = WorkOrder
+    SupportCaseProgressStatus = WorkOrderStatus
+    Request = WorkOrder
+    Person = User
+    KnowledgebaseEntry = KnowledgeBase
+    KNOWLEDGE_BASE = KnowledgeBase
+    KNOWLEDGEBASE_ARTICLE = KnowledgeBase
+    KBArticle = KnowledgeBase
+    InventoryEntry = Asset
+    INDIVIDUAL = User
+    Components_Department = Department
+    Account = User
+    WorkOrderHeader = WorkOrder
+    Category = WorkOrderCategory
+End Enum
+
+Public Enum TheRequestResponse
+    [True]
+    [False]
+    Unknown
+    Restricted
+    Connection_Failed
+    AttachmentExists
+    AttachmentUploadError
+    FieldDefinitionExists
+    FieldDefinitionError
+    Folder_AlreadyExists
+    Folder_NotFound
+    Folder_DestinationSourceTheSame
+    Permissions_ReadRestriction
+    Permissions_WriteRestriction
+    Permissions_ModifyRestriction
+    Permissions_DeleteRestriction
+    Product_Exists
+    User_UsernameAlreadyUsed
+    User_UsernameRestrictedCharacters
+    WorkOrder_NotFound
+    WmiAudit_Failure_Authentication
+    WmiAudit_Failure_RpcUnavailable
+    WmiAudit_Failure_Unauthorized
+    BadData
+    AuditingError
+    NoSuchUserExists
+    Error_Processing_Data
+    Product_NotFound
+    CompanyNameAlreadyInUse
+    CompanyNotFound
+    RuleAlreadyExists
+    RuleUnknown
+    AssetNotFound
+    ITEM_DOESNT_EXIST
+    NAME_ALREADY_EXISTS
+    OBJECT_NOTEXIST
+    UserDefinedField_NotFound
+    InvalidUsernameOrPassword
+    OutdatedResponce
+    Object_Already_Exsists
+    Object_Not_Found
+    ObjectDoesNotExist
+    CancelledErrorServerMismatch
+    ItemNotFound
+    LastWriteTimeChanged
+    Failed_NotFound
+    File_NotAdded
+    NotIntegralEnough
+    DuplicateData
+    InvalidData
+    InvalidUser
+    InvalidPassword
+    Success = [True]
+    OK = [True]
+    Successful = [True]
+    Sucessful = [True]
+    Complete = [True]
+    Accepted = [True]
+    Completed = [True]
+    Okay = [True]
+    cSuccess = [True]
+    Successfull = [True]
+    Request_Successful = [True]
+    Result_Success = [True]
+    RequestSuccessful = [True]
+    CreateSucceeded = [True]
+    AuthenticationSucceeded = [True]
+    Approved = [True]
+    Yes = [True]
+    SucessfullyCompleted = [True]
+    Request_Approved = [True]
+    RequestSuccess = [True]
+    AllOK = [True]
+    Affirmative = [True]
+    Action_completed_successfully = [True]
+    UnspecifiedError = Unknown
+    UnhandledError = Unknown
+    UnknownError = Unknown
+    UnhandledException = Unknown
+    INTERNAL_SERVER_ERROR = Unknown
+    FolderNotFound = Folder_NotFound
+    FOLDER_DOESNT_EXIST = Folder_NotFound
+    PathNotFound = Folder_NotFound
+    NOPERMISSION = Restricted
+    RequestDenied = Restricted
+    Access_Denied = Restricted
+    Denied = Restricted
+    Unauthorized = Restricted
+    Auth_InsufficientPermissions = Restricted
+    SecurityPrivlages = Restricted
+    WritePermissionDenied = Permissions_WriteRestriction
+    InsufficientWriteRights = Permissions_WriteRestriction
+    NO_WRITE_PERMISSIONS = Permissions_WriteRestriction
+    ReadPermissionDenied = Permissions_ReadRestriction
+    InsufficientReadRights = Permissions_ReadRestriction
+    NO_READ_PERMISSION = Permissions_ReadRestriction
+    ModifyPermissionDenied = Permissions_ModifyRestriction
+    InsufficientModifyRights = Permissions_ModifyRestriction
+    NO_MODIFY_PERMISSION = Permissions_ModifyRestriction
+    DeletePermissionDenied = Permissions_DeleteRestriction
+    InsufficientDeleteRights = Permissions_DeleteRestriction
+    NO_DELETE_PERMISSION = Permissions_DeleteRestriction
+    WorkOrderNotFound = WorkOrder_NotFound
+    Product_AlreadyExsists = Product_Exists
+    Failure_UserAlreadyExists = User_UsernameAlreadyUsed
+    ERROR_CHARACTERS = User_UsernameRestrictedCharacters
+    UserDefinedField_AlreadyExists = FieldDefinitionExists
+    UserDefinedField_ErrorAdding = FieldDefinitionError
+    UserDefinedField_AddSuccess = [True]
+    WMIServiceAuthenticationError = WmiAudit_Failure_Authentication
+    WMIServiceAccessDenied = WmiAudit_Failure_Unauthorized
+    UnableToGetWMIConnection = WmiAudit_Failure_RpcUnavailable
+    AuthenticationFailed = InvalidUsernameOrPassword
+    AUTHENTICATION_FAILURE = InvalidUsernameOrPassword
+    UserNamePasswordInvalid = InvalidUsernameOrPassword
+End Enum
+
+Public Enum TheFolderType
+    Folder
+    Users
+    WorkOrders
+    Asset
+    Company
+    KnowledgeBase
+    Bulletins
+    FollowUps
+    Products
+    None
+    Custom
+    ROOT
+    Invoice
+    cFolder_Clients
+    cOutputQueue
+    FileFolder
+    HomeFolder
+    SearchFolder
+    WorkOrder_Assigned
+    WorkOrder_Unassigned
+    WorkOrder_Overdue
+    WorkOrder_Completed
+    WorkOrder_Open
+    RosettaStone
+    Search
+    PDFOutput
+    Schedule
+    Trash
+    Database
+    PublicFolder
+    MainFolder
+    AssetInformation
+    Assets = Asset
+    Companies = Company
+    WorkOrder = WorkOrders
+    User = Users
+    KB = KnowledgeBase
+    UserFolder = Users
+    cFolder_Users = Users
+    cSimpleFolder = Folder
+    cKnowledge_Base = KnowledgeBase
+    cCompanies = Company
+    cAssets = Asset
+    KBFolder = KnowledgeBase
+    CompanyFolder = Company
+    AssetFolder = Asset
+    Standard = Folder
+    Normal = Folder
+    Article = KnowledgeBase
+    WorkOrderFolder = WorkOrders
+    UsersFolder = Users
+    Knowledge_Base = KnowledgeBase
+    KnowledgeBaseArticles = KnowledgeBase
+    [Default] = Folder
+    RequestFolder = WorkOrders
+    AllUsers = Users
+    AllKB = KnowledgeBase
+    AllCompanies = Company
+    AllAssets = Asset
+    MyWorkOrders = WorkOrders
+End Enum
+
+Public Enum TheNotificationType
+    WorkOrderAssignment
+    WorkOrderCompletion
+    WorkOrderOverdue
+    WorkOrderSubmission
+    WorkOrderFollowUp
+    WorkOrderSubmissionReceipt
+    WorkOrderUpdate
+    PasswordRecoveryNotification
+    BulletinNotification
+    RuleNotification
+    RuleNotificationCustom
+    AutomationAction
+    WebNotifications
+    WorkOrder_Submission = WorkOrderSubmission
+    WorkOrder_Overdue = WorkOrderOverdue
+    PasswordRecovery = PasswordRecoveryNotification
+    Bulletin = BulletinNotification
+    WorkOrder_Update = WorkOrderUpdate
+    WorkOrder_Receipt = WorkOrderSubmissionReceipt
+    WorkOrder_FollowUp = WorkOrderFollowUp
+    WorkOrder_Completion = WorkOrderCompletion
+    WorkOrder_Assignment = WorkOrderAssignment
+    Rule = RuleNotification
+    FollowUp = WorkOrderFollowUp
+    EmailForgottenPassword = PasswordRecoveryNotification
+    Automation = AutomationAction
+End Enum
+
+Public Enum TheDataMode
+    Database
+    WebService
+    Operations
+    Client
+    WebMode = WebService
+End Enum
+
+Public Enum TheUserType
+    Administrator
+    Customer
+    Staff
+    Technician
+    AllUsers
+    Manager
+    None
+    User
+    All = AllUsers
+    Any = AllUsers
+    ALL_USERS = AllUsers
+    Requester = Customer
+    Submitter = Customer
+    Contact = Customer
+    InternalUser = Staff
+End Enum
+
+Public Enum TheObjectBaseType
+    BaseObject
+    SubObject
+    ParentObject
+    BackupObject
+End Enum
+
+Public Enum TheDataEvent
+    Create
+    Update
+    Delete
+    Copy
+    Move
+    Created = Create
+    Updated = Update
+    Deleted = Delete
+    Copied = Copy
+    Moved = Move
+End Enum
+
+Public Enum TheCurrentUpdateMode
+    CheckingForUpdates
+    NoUpdatesFound
+    UpdatesFound
+    DownloadingUpdates
+    InstallUpdates
+    [Error]
+End Enum
+
+Public Enum TheWorkOrderPriority
+    Low
+    Medium
+    High
+    Normal = Medium
+End Enum
+
+Public Enum TheSecurityOperation
+    Users_List
+    Asset_Fields
+    Companies_Fields
+    KB_Fields
+    Products_Fields
+    Users_Fields
+    WorkOrders_Fields
+    UserLockedOut
+    Manage_User_Accounts
+    RemoveRestrictionsFromUser
+    User_Create
+    User_Delete
+    User_Modify
+    AddWorkOrders
+    EditWorkOrders
+    DeleteWorkOrders
+    WebInterface
+    ModifyDirectories
+    ClientInterface
+    AccessUserManager
+    UserAccessOtherAccounts
+    UsersAdd
+    UsersModify
+    UsersDelete
+    UsersModifySelfAccount
+    WorkOrders_Modify
+    EnterClientInterface
+    SettingsAllowed
+    Product_Add
+    Product_Edit
+    View_User
+    View_Article
+    View_Asset
+    Delete_Asset
+    Delete_Article
+    Delete_Company
+    Delete_User
+    Delete_WorkOrders
+    CopyCut_WorkOrders
+    WorkOrder_Edit
+    User_Edit
+    Company_Edit
+    KnowledgeBase_Edit
+    Asset_Edit
+    Edit_WorkOrders
+    Modify_WorkOrderDirectory
+    CopyCutPaste_Files
+    Request_Companies_Edit
+    Request_Companies_Manage_Departments
+    Request_Companies_Manage_Locations
+    EditUsers
+    PostBulletins
+    ScheduleActions
+    MoveObject
+    EditSelfRestriction
+    EditRestrictions
+    Edit_Categories
+    Edit_Departments
+    Edit_Locations
+    AssetAdd
+    AssetEdit
+    KnowledgeBaseCreate
+    InventoryAddItems
+    WorkOrdersModify
+    UserAdministration
+    CompaniesModify
+    WorkOrdersRead
+    CompaniesRead
+    WorkOrder_Modifying
+    Company_Add
+    User_Add
+    Department_Add
+    Location_Add
+    Company_Delete
+    Product_Delete
+    CanIChangeMyOwnDetails
+    KbAdd
+    KbEdit
+    Read
+    work_orders_edit
+    work_orders_read
+    WebClientAccessEnabled
+End Enum
+
+Public Enum TheTableType
+    PrimaryTable
+    AttachmentsTable
+    AttachmentsTableData
+    RelatedItemsTable
+    CorrespondenceTable
+    UserDefinedFieldsTable
+    FieldDefinitionsTable
+End Enum
+
+Public Enum TheDateSearch
+    DontRemember
+    PastWeek
+    PastMonth
+    PastYear
+    Specify
+    [String]
+    Past_Week = PastWeek
+    Past_Month = PastMonth
+    Past_Year = PastYear
+    Any = DontRemember
+End Enum
+
+Public Enum TheAttachmentType
+    File
+    Link
+    LinkToFolder
+    ProblemNotice
+End Enum
+
+Public Enum TheAttachmentsManagementType
+    SaveToDB
+    SaveToHDD
+End Enum
+
+Public Enum TheSearchType
+    Any
+    All
+    MatchAll = All
+End Enum
+
+Public Enum TheGrantOrDeny
+    Grant
+    Deny
+End Enum
+
+Public Enum TheCurrentReportType
+    WorkOrderList
+    Statistics
+    WorkOrder
+    WorkOrderReport
+    WorkOrderTaskNoteReport
+    UsersReport
+    CompaniesReport
+    KnowledgeBaseArticleReport
+    AssetsReport
+    AllWorkOrders
+    AssetReport
+    CompanyReport
+    KnowledgeBaseReport
+    UserReport
+    WorkOrderHistoryReport
+    WorkOrderSearchResult
+    UserSearchResult
+    WorkOrderItem
+    AssetListing
+    CompanyListing
+    KnowledgebaseArticleListing
+    UsersListing
+    WorkOrderTaskListing
+    SearchKnowledgeBase
+    SearchWorkOrder
+    SearchAsset
+    SearchCompany
+    SearchRequester
+    SearchUser
+    SearchPendingWorkOrders
+    SearchUnAssignedWorkOrders
+    None
+    UserReportByWorkOrders
+    WorkOrderListing = WorkOrderList
+    WorkOrdersStatistics = Statistics
+End Enum
+
+Public Enum TheAutomationOperator
+    IsEqualTo
+    Contains
+    NewerThan
+    OlderThan
+    MoreThan
+    LessThan
+    EqualTo = IsEqualTo
+    Equals = IsEqualTo
+    GreaterThan = MoreThan
+End Enum
+
+Public Enum TheCurrentSelectionMode
+    [Select]
+    Manage
+    SelectPolicy
+    User
+    SingleItemMode
+    IdentifierBased
+    [Single]
+    Single_Item
+    SingleSelection
+    Param_Selection
+    SingleSelect
+    Multiselect
+    Single_Select
+    Multi_Select
+    ExpectingResults
+    MultipleObjects
+    MultiSingle
+    [Default]
+    None
+    SelectMulti
+    CheckMulti
+    Normal
+End Enum
+
+Public Enum TimeUnit
+    Minute
+    Hour
+    Day
+End Enum
+
+Public Enum TheAutomationAction
+    DeleteWorkOrder
+    TakeAction
+    MoveWorkOrder
+    NotifyPersonnel
+    Delete
+    ModifyValue
+    ChangePath
+    CreateNotification
+End Enum
+
+Public Enum TheUndoRedoOperationType
+    MoveSpecificObjects
+    Undelete
+    Delete_Or_Permanent_Delete
+    OperationType_Move
+    OperationType_Rename
+    OperationType_Modify
+    Copy
+    Delete
+    Move
+End Enum
+
+Public Enum TheApplicationType
+    DesktopClient
+    Server
+End Enum
+
+Public Enum TheDataType
+    FileAttachment = DranoTro.Components.Fields.FieldDataType.Attachment
+    Text_Single_Line = DranoTro.Components.Fields.FieldDataType.Text
+    Text_Multiple_Line = DranoTro.Components.Fields.FieldDataType.Memo
+    Text_YesNo = DranoTro.Components.Fields.FieldDataType.[Boolean]
+    Number = DranoTro.Components.Fields.FieldDataType.Number
+    TheDropDownField = DranoTro.Components.Fields.FieldDataType.List
+    TheBoolField = DranoTro.Components.Fields.FieldDataType.[Boolean]
+    TheRichMemoField = DranoTro.Components.Fields.FieldDataType.Memo
+    TheDateTimeField = DranoTro.Components.Fields.FieldDataType.DateTime
+    TheDirectoryField = DranoTro.Components.Fields.FieldDataType.FolderLookup
+    TheAssetField = DranoTro.Components.Fields.FieldDataType.AssetLookup
+    Node_Variable = 100
+    TheMultiObjectField
+    TheSingleObjectField
+    TheObjectDefinitionField
+End Enum
+Public Enum ReferenceDataType
+    ListType = DranoTro.Components.Fields.FieldDataType.List
+End Enum
+
+Public Enum DataType
+    htmLtext = DranoTro.Components.Fields.FieldDataType.Memo
+End Enum

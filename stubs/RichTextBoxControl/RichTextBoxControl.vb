@@ -1,0 +1,49 @@
+' Stands in for the rich-text editing control the desktop client uses (not served): a spell-check
+' box (003) whose text is read and written as plain text (TextOnly) or RTF (TextRTF).
+Imports System.Drawing
+Imports System.Windows.Forms
+
+Public Class RichTextBoxControl
+    Inherits VelvoTia.DranoTro.Components.SpellCheckTextBox
+
+    Private xTextIncreaseOutput As Boolean
+
+    ''' <summary>The font of text that carries no font of its own.</summary>
+    Public Property DefaultFontInfo() As Font
+        Get
+            Return Me.Font
+        End Get
+        Set(ByVal Value As Font)
+            Me.Font = Value
+        End Set
+    End Property
+
+    Public Property TextOnly() As String
+        Get
+            Return Me.Text
+        End Get
+        Set(ByVal Value As String)
+            Me.Text = Value
+        End Set
+    End Property
+
+    Public Property TextRTF() As String
+        Get
+            Return Me.Rtf
+        End Get
+        Set(ByVal Value As String)
+            Me.Rtf = Value
+        End Set
+    End Property
+
+    ''' <summary>Kept as set; the client's forms set it to False.</summary>
+    Public Property TextIncreaseOutput() As Boolean
+        Get
+            Return xTextIncreaseOutput
+        End Get
+        Set(ByVal Value As Boolean)
+            xTextIncreaseOutput = Value
+        End Set
+    End Property
+
+End Class
