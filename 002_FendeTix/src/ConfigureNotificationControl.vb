@@ -21,7 +21,7 @@ Partial Public Class ConfigureNotificationControl
             If d.Field_DefinitionQueryPolicy.IsPolicy(FendeTix.DranoTro.Components.Fields.FieldQueryPolicy.NotificationTagSubstitution) Then
 
                 'Add a cmat reference label
-                Dim cmatLabel As New DraderelWebLabel
+                Dim cmatLabel As New MagnoWebLabel
                 ' A reference name of Total is shown as [Total].
                 cmatLabel.LinkText = String.Concat("[", d.Field_ReferenceName, "]")
                 ' Top-docked controls stack in reverse add order, so the last field added shows

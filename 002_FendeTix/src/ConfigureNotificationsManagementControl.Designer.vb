@@ -10,7 +10,7 @@ Partial Class ConfigureNotificationsManagementControl
         End If
         MyBase.Dispose(disposing)
     End Sub
-    Friend WithEvents lstNotifications As DraderelListBox
+    Friend WithEvents lstNotifications As MagnoListBox
     Friend WithEvents pnlCreateNew As System.Windows.Forms.Panel
     Friend WithEvents btnNotificationSetup As DraderelButton
     'Required by the Windows Form Designer
@@ -20,7 +20,7 @@ Partial Class ConfigureNotificationsManagementControl
     Friend WithEvents btnNotificationDisable As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents lblSetup As DraderelWebLabel
+    Friend WithEvents lblSetup As MagnoWebLabel
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -29,13 +29,13 @@ Partial Class ConfigureNotificationsManagementControl
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ConfigureNotificationsManagementControl))
         Me.pnlCreateNew = New System.Windows.Forms.Panel
-        Me.lblSetup = New FendeTix.DraderelWebLabel
+        Me.lblSetup = New FendeTix.MagnoWebLabel
         Me.btnNotificationConfig = New System.Windows.Forms.Button
         Me.btnNotificationDisable = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.btnNotificationSetup = New FendeTix.DraderelButton
-        Me.lstNotifications = New FendeTix.DraderelListBox
+        Me.lstNotifications = New FendeTix.MagnoListBox
         Me.pnlCreateNew.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()

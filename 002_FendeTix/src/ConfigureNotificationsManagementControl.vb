@@ -11,17 +11,17 @@ Public Class ConfigureNotificationsManagementControl
     Public Sub RenderGroupHeaders()
         pnlCreateNew.Visible = True
         lstNotifications.Items.Clear()
-        lstNotifications.Items.Add(New DraderelListBoxItem("Automated Notifications", True))
+        lstNotifications.Items.Add(New MagnoListBoxItem("Automated Notifications", True))
         ' These two rows have empty text, so the selection handler refuses them and they can never
         ' be configured or disabled.
-        lstNotifications.Items.Add(New DraderelListBoxItem("", Nothing, New Bitmap(16, 16), False))
-        lstNotifications.Items.Add(New DraderelListBoxItem("", Nothing, New Bitmap(16, 16), False))
+        lstNotifications.Items.Add(New MagnoListBoxItem("", Nothing, New Bitmap(16, 16), False))
+        lstNotifications.Items.Add(New MagnoListBoxItem("", Nothing, New Bitmap(16, 16), False))
 
-        lstNotifications.Items.Add(New DraderelListBoxItem("Event-Triggered or Manual Notifications", True))
-        lstNotifications.Items.Add(New DraderelListBoxItem("Password Recovery Notification", TheNotificationType.PasswordRecovery))
+        lstNotifications.Items.Add(New MagnoListBoxItem("Event-Triggered or Manual Notifications", True))
+        lstNotifications.Items.Add(New MagnoListBoxItem("Password Recovery Notification", TheNotificationType.PasswordRecovery))
 
-        lstNotifications.Items.Add(New DraderelListBoxItem("Bulletin Notification", TheNotificationType.Bulletin))
-        lstNotifications.Items.Add(New DraderelListBoxItem("Rule Notification", TheNotificationType.Rule))
+        lstNotifications.Items.Add(New MagnoListBoxItem("Bulletin Notification", TheNotificationType.Bulletin))
+        lstNotifications.Items.Add(New MagnoListBoxItem("Rule Notification", TheNotificationType.Rule))
     End Sub
 
     ''' <summary>
@@ -39,7 +39,7 @@ Public Class ConfigureNotificationsManagementControl
             Dim CurrentNotification As Notification = Data.DataManagement.Session.Notifications.Item(o)
             If Not CurrentNotification Is Nothing Then
                 If CurrentNotification.NotificationEnabled And Notification.IsAutomatedNotification(CurrentNotification.NotificationType) Then
-                    Dim Item As New DraderelListBoxItem(Notification.GetNotificationName(CurrentNotification.NotificationType) & " (Running)", CurrentNotification.NotificationType)
+                    Dim Item As New MagnoListBoxItem(Notification.GetNotificationName(CurrentNotification.NotificationType) & " (Running)", CurrentNotification.NotificationType)
                     ' Automation and Rule share one label, but each item keeps its own type in
                     ' Tag, so Configure and Disable still act on the right one.
                     If CurrentNotification.NotificationType = TheNotificationType.Automation Or CurrentNotification.NotificationType = TheNotificationType.Rule Then
@@ -98,7 +98,7 @@ Public Class ConfigureNotificationsManagementControl
             btnNotificationConfig.Enabled = False
             btnNotificationDisable.Enabled = False
         Else
-            Dim item As DraderelListBoxItem = lstNotifications.ConvertToDraderelListBoxItem(lstNotifications.SelectedItem)
+            Dim item As MagnoListBoxItem = lstNotifications.ConvertToDraderelListBoxItem(lstNotifications.SelectedItem)
             ' Clearing the selection raises this event again, which takes the first branch and
             ' disables both buttons.
             If item.Text = "" Or item.IsGroupHeader Then
@@ -113,7 +113,7 @@ Public Class ConfigureNotificationsManagementControl
     Private Sub btnNotificationConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNotificationConfig.Click
         Cursor.Current = Cursors.WaitCursor
         If lstNotifications.SelectedIndex > -1 Then
-            Dim item As DraderelListBoxItem = lstNotifications.ConvertToDraderelListBoxItem(lstNotifications.SelectedItem)
+            Dim item As MagnoListBoxItem = lstNotifications.ConvertToDraderelListBoxItem(lstNotifications.SelectedItem)
 
             Dim f As New NotificationSetupWizard
             ' Tag holds the notification type given when the item was built; headers and blank
@@ -134,7 +134,7 @@ Public Class ConfigureNotificationsManagementControl
 
         If lstNotifications.SelectedIndex > -1 Then
             If MessageBox.Show("Are you sure you would like to disable the selected notification?  If in the future you would like to re-enable the selected notification, simply click Setup and follow the onscreen instructions.", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
-                Dim item As DraderelListBoxItem = lstNotifications.ConvertToDraderelListBoxItem(lstNotifications.SelectedItem)
+                Dim item As MagnoListBoxItem = lstNotifications.ConvertToDraderelListBoxItem(lstNotifications.SelectedItem)
                 For Each Notification As Notification In Data.DataManagement.Session.Notifications.Items
                     ' Every notification of the selected type is disabled, not just the first
                     ' match.

@@ -14,7 +14,7 @@ Partial Class SettingsWebClientControl
 
     Friend WithEvents rightSandDock As TD.SandDock.DockContainer
     Friend WithEvents tbGeneral As TD.SandDock.DockControl
-    Friend WithEvents DraderelRenderer1 As FendeTix.DraderelRenderer
+    Friend WithEvents DraderelRenderer1 As FendeTix.MagnoRenderer
     Friend WithEvents CtrlTextSeparator3 As FendeTix.ctrlTextSeparator
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents btnChange2 As System.Windows.Forms.Button
@@ -22,7 +22,7 @@ Partial Class SettingsWebClientControl
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator1 As FendeTix.ctrlTextSeparator
-    Friend WithEvents lblConfigPasswordRecoveryNotification As FendeTix.DraderelWebLabel
+    Friend WithEvents lblConfigPasswordRecoveryNotification As FendeTix.MagnoWebLabel
     Friend WithEvents chkForgottenPasswordNotificationEnabled As System.Windows.Forms.CheckBox
     Friend WithEvents imgDefaultLogo As System.Windows.Forms.PictureBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
@@ -84,7 +84,7 @@ Partial Class SettingsWebClientControl
         Me.Label4 = New System.Windows.Forms.Label()
         Me.CtrlTextSeparator3 = New FendeTix.ctrlTextSeparator()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.lblConfigPasswordRecoveryNotification = New FendeTix.DraderelWebLabel()
+        Me.lblConfigPasswordRecoveryNotification = New FendeTix.MagnoWebLabel()
         Me.chkForgottenPasswordNotificationEnabled = New System.Windows.Forms.CheckBox()
         Me.CtrlTextSeparator1 = New FendeTix.ctrlTextSeparator()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
@@ -122,7 +122,7 @@ Partial Class SettingsWebClientControl
         Me.imgCustomLogo = New System.Windows.Forms.PictureBox()
         Me.tbFormsFields = New TD.SandDock.DockControl()
         Me.WebClientFieldEditor = New FendeTix.WebClientFieldEditor()
-        Me.DraderelRenderer1 = New FendeTix.DraderelRenderer(Me.components)
+        Me.DraderelRenderer1 = New FendeTix.MagnoRenderer(Me.components)
         Me.rightSandDock.SuspendLayout()
         Me.tbGeneral.SuspendLayout()
         DirectCast(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -148,7 +148,7 @@ Partial Class SettingsWebClientControl
         Me.rightSandDock.Location = New System.Drawing.Point(0, 0)
         Me.rightSandDock.Manager = Nothing
         Me.rightSandDock.Name = "rightSandDock"
-        Me.rightSandDock.Renderer = New FendeTix.DraderelRenderer.CustomRenderer()
+        Me.rightSandDock.Renderer = New FendeTix.MagnoRenderer.CustomRenderer()
         Me.rightSandDock.Sizable = False
         Me.rightSandDock.Size = New System.Drawing.Size(622, 470)
         Me.rightSandDock.TabIndex = 918
@@ -762,7 +762,7 @@ Partial Class SettingsWebClientControl
         'DraderelRenderer1
         '
         Me.DraderelRenderer1.CurrentDockContainer = Me.rightSandDock
-        Me.DraderelRenderer1.CurrentRenderer = New FendeTix.DraderelRenderer.CustomRenderer()
+        Me.DraderelRenderer1.CurrentRenderer = New FendeTix.MagnoRenderer.CustomRenderer()
         '
         'SettingsWebClientControl
         '

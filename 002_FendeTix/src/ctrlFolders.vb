@@ -26,7 +26,7 @@ Public Class ctrlFolders
         If lstFolders.SelectedNode Is Nothing = False Then
             Me.btnFolderNew.Enabled = True
 
-            Dim theFolder As Components.Folder = e.Node.Tag
+            Dim theFolder As DranoTro.Components.Folder = e.Node.Tag
             Select Case theFolder.FolderType
                 Case TheFolderType.cSimpleFolder
                     Me.btnFolderNew.Enabled = True
@@ -91,7 +91,7 @@ Public Class ctrlFolders
 
             ' Node.Text still holds the old name during AfterLabelEdit, so this is the path before
             ' the rename. Open property windows also hold that path.
-            Dim theFolder As Components.Folder = FolderManagement.Folder_Retrieve(GetFolderPath(e.Node))
+            Dim theFolder As DranoTro.Components.Folder = FolderManagement.Folder_Retrieve(GetFolderPath(e.Node))
             If theFolder Is Nothing = False Then
                 Dim tReply As TheRequestResponse = FolderManagement.Folder_Rename(theFolder, e.Label)
                 If tReply = TheRequestResponse.cSuccess Then
@@ -165,8 +165,8 @@ Public Class ctrlFolders
                     ' non-simple source folder too.
                     If IsSubNode(SourceNode, DestinationNode) = False Then
 
-                        Dim _parentFolderType As TheFolderType = CType(DestinationNode.Tag, Components.Folder).FolderType
-                        Select Case CType(DestinationNode.Tag, Components.Folder).FolderType
+                        Dim _parentFolderType As TheFolderType = CType(DestinationNode.Tag, DranoTro.Components.Folder).FolderType
+                        Select Case CType(DestinationNode.Tag, DranoTro.Components.Folder).FolderType
                             Case TheFolderType.cAssets
                                 Dim strMessage As String = "You may not place folders into the Assets folder."
                                 MessageBox.Show(strMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -180,7 +180,7 @@ Public Class ctrlFolders
                                 Dim strMessage As String = "You may not place folders into the Users folder."
                                 MessageBox.Show(strMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             Case Else
-                                Dim sFolder As Components.Folder = SourceNode.Tag
+                                Dim sFolder As DranoTro.Components.Folder = SourceNode.Tag
                                 If FolderManagement.Folder_Move(sFolder, GetFolderPath(DestinationNode)) = TheRequestResponse.cSuccess Then
                                     ' A node cannot sit in two collections, so a clone carries the
                                     ' subtree and Tag to the new parent before the original is
@@ -212,7 +212,7 @@ Public Class ctrlFolders
     Private Sub lstFolders_BeforeLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.NodeLabelEditEventArgs) Handles lstFolders.BeforeLabelEdit
 
         'Test specific folder types
-        Dim itm As Components.Folder = e.Node.Tag
+        Dim itm As DranoTro.Components.Folder = e.Node.Tag
 
         Select Case itm.FolderType
             Case TheFolderType.cAssets
@@ -243,7 +243,7 @@ Public Class ctrlFolders
     Private Function IsSubNode(ByVal SourceNode As TreeNode, ByVal DestinationNode As TreeNode) As Boolean
 
         Try
-            If CType(SourceNode.Tag, Components.Folder).FolderType = TheFolderType.cSimpleFolder Then
+            If CType(SourceNode.Tag, DranoTro.Components.Folder).FolderType = TheFolderType.cSimpleFolder Then
                 If SourceNode.Parent Is DestinationNode.Parent Then
                     Return False
                 ElseIf DestinationNode.Parent Is Nothing Then
@@ -306,7 +306,7 @@ Public Class ctrlFolders
             Cursor.Current = Cursors.WaitCursor
             ' The folder is fetched again rather than taken from Tag, so a folder removed since
             ' the tree loaded is not opened.
-            Dim tFolder As Components.Folder = FolderManagement.Folder_Retrieve(Me.GetFolderPath(Me.lstFolders.SelectedNode))
+            Dim tFolder As DranoTro.Components.Folder = FolderManagement.Folder_Retrieve(Me.GetFolderPath(Me.lstFolders.SelectedNode))
             If tFolder Is Nothing = False Then
 
                 Dim pForm As frmFolderProperties
@@ -352,10 +352,10 @@ Public Class ctrlFolders
 
             If Me.lstFolders.SelectedNode Is Nothing = False Then
                 'Make sure the folder still exists
-                Dim tFolder As Components.Folder = CType(Me.lstFolders.SelectedNode.Tag, Components.Folder)
+                Dim tFolder As DranoTro.Components.Folder = CType(Me.lstFolders.SelectedNode.Tag, DranoTro.Components.Folder)
                 ' Checks the parent still exists using the Path stored in Tag, not the node's
                 ' FullPath.
-                Dim cFolder As Components.Folder = FolderManagement.Folder_Retrieve(tFolder.Path)
+                Dim cFolder As DranoTro.Components.Folder = FolderManagement.Folder_Retrieve(tFolder.Path)
                 If cFolder Is Nothing = False Then
                     'Create folder
                     Dim nFolder As New TreeNode
@@ -365,13 +365,13 @@ Public Class ctrlFolders
                     Do
                         If iX = 0 Then
                             'first pass
-                            Dim t As Components.Folder = FolderManagement.Folder_Retrieve(tFolder.Path & "\New Folder")
+                            Dim t As DranoTro.Components.Folder = FolderManagement.Folder_Retrieve(tFolder.Path & "\New Folder")
                             If t Is Nothing Then
                                 nFolder.Text = "New Folder"
                                 Exit Do
                             End If
                         Else
-                            Dim t As Components.Folder = FolderManagement.Folder_Retrieve(tFolder.Path & "\New Folder (" & iX & ")")
+                            Dim t As DranoTro.Components.Folder = FolderManagement.Folder_Retrieve(tFolder.Path & "\New Folder (" & iX & ")")
                             If t Is Nothing Then
                                 nFolder.Text = "New Folder (" & iX & ")"
                                 Exit Do
@@ -381,7 +381,7 @@ Public Class ctrlFolders
                         iX = iX + 1
                     Loop
 
-                    Dim subFolder As Components.Folder = cFolder.CreateSubFolder(nFolder.Text)
+                    Dim subFolder As DranoTro.Components.Folder = cFolder.CreateSubFolder(nFolder.Text)
                     If subFolder Is Nothing Then
                         nFolder.Remove()
                     Else
@@ -438,7 +438,7 @@ Public Class ctrlFolders
 
     Private Sub btnFolderDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFolderDelete.Click
 
-        Dim selectFolder As Components.Folder
+        Dim selectFolder As DranoTro.Components.Folder
         If Me.lstFolders.SelectedNode Is Nothing = False Then
 
             selectFolder = Me.lstFolders.SelectedNode.Tag

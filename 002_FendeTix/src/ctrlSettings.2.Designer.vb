@@ -55,12 +55,12 @@ Partial Class ctrlSettings
     Friend WithEvents Panel15 As System.Windows.Forms.Panel
     Friend WithEvents Panel16 As System.Windows.Forms.Panel
     Public WithEvents DataExplorer As FendeTix.ctrlDataExplorer
-    Friend WithEvents DraderelRenderer9 As FendeTix.DraderelRenderer
-    Friend WithEvents DraderelRenderer10 As FendeTix.DraderelRenderer
+    Friend WithEvents DraderelRenderer9 As FendeTix.MagnoRenderer
+    Friend WithEvents DraderelRenderer10 As FendeTix.MagnoRenderer
     Friend WithEvents chkEventLog As System.Windows.Forms.CheckBox
     Friend WithEvents CtrlTextSeparator3 As FendeTix.ctrlTextSeparator
-    Friend WithEvents DraderelRenderer11 As FendeTix.DraderelRenderer
-    Friend WithEvents DraderelRenderer12 As FendeTix.DraderelRenderer
+    Friend WithEvents DraderelRenderer11 As FendeTix.MagnoRenderer
+    Friend WithEvents DraderelRenderer12 As FendeTix.MagnoRenderer
     Friend WithEvents pnlAutomationTip As System.Windows.Forms.Panel
 
 End Class

@@ -63,14 +63,14 @@ Partial Public Class ctrlSettings
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.btnAutomationExport = New System.Windows.Forms.Button
         Me.btnAutomationImport = New System.Windows.Forms.Button
-        Me.btnAutomationRunNow = New FendeTix.MagnoButton
+        Me.btnAutomationRunNow = New FendeTix.DraderelButton
         Me.PictureBox7 = New System.Windows.Forms.PictureBox
         Me.Label29 = New System.Windows.Forms.Label
         Me.CtrlTextSeparator14 = New FendeTix.ctrlTextSeparator
         Me.chkAutomationEnable = New System.Windows.Forms.CheckBox
         Me.Label37 = New System.Windows.Forms.Label
-        Me.btnAutomationDown = New FendeTix.MagnoButton
-        Me.btnAutomationUp = New FendeTix.MagnoButton
+        Me.btnAutomationDown = New FendeTix.DraderelButton
+        Me.btnAutomationUp = New FendeTix.DraderelButton
         Me.lstAutomations = New FendeTix.MagnoListBox
         Me.btnAutomationAdd = New System.Windows.Forms.Button
         Me.btnAutomationDelete = New System.Windows.Forms.Button

@@ -162,7 +162,7 @@ Partial Public Class ctrlSettings
     Public Sub LoadAutomationEntries()
         'Retrieve a list of automation entries from the AutomationRules collection
         Dim objAutomation As Rule
-        Dim lstAuto As DraderelListBoxItem
+        Dim lstAuto As MagnoListBoxItem
 
         chkAutomationEnable.Checked = CurrentSession.Settings_AutomationEnabled
 
@@ -172,7 +172,7 @@ Partial Public Class ctrlSettings
         For Each objAutomation In CurrentSession.AutomationRules.Items
             ' The rule name serves as both the display text and the value, so rules are told apart
             ' only by name.
-            lstAuto = New DraderelListBoxItem(objAutomation.RuleName, objAutomation.RuleName)
+            lstAuto = New MagnoListBoxItem(objAutomation.RuleName, objAutomation.RuleName)
             lstAutomations.Items.Add(lstAuto)
         Next
 

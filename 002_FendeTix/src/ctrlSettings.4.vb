@@ -95,7 +95,7 @@ Partial Public Class ctrlSettings
         If (formResult = Windows.Forms.DialogResult.OK) Then
 
             ' Text and Tag are both set to the rule name; later lookups use one or the other.
-            Dim newItem As New DraderelListBoxItem(formAutomationAddEdit.CurrentAutomation.RuleName, formAutomationAddEdit.CurrentAutomation.RuleName)
+            Dim newItem As New MagnoListBoxItem(formAutomationAddEdit.CurrentAutomation.RuleName, formAutomationAddEdit.CurrentAutomation.RuleName)
             lstAutomations.Items.Add(newItem)
             lstAutomations.SelectedItem = newItem
 
@@ -118,13 +118,13 @@ Partial Public Class ctrlSettings
         If (lstAutomations.SelectedItems.Count = 1) Then
             Dim formAutomationAddEdit As New frmAutomationAddEdit
             ' The editor is opened with the rule's name and loads the rule from that name.
-            formAutomationAddEdit.CurrentAutomationName = CType(lstAutomations.SelectedItem, DraderelListBoxItem).Text
+            formAutomationAddEdit.CurrentAutomationName = CType(lstAutomations.SelectedItem, MagnoListBoxItem).Text
             Dim formResult As DialogResult = formAutomationAddEdit.ShowDialog
             If (formResult = Windows.Forms.DialogResult.OK) Then
                 ' The rule may have been renamed in the editor, so Text and Tag are both updated
                 ' to keep the lookup key matching the stored rule.
-                CType(lstAutomations.SelectedItem, DraderelListBoxItem).Text = formAutomationAddEdit.CurrentAutomation.RuleName
-                CType(lstAutomations.SelectedItem, DraderelListBoxItem).Tag = formAutomationAddEdit.CurrentAutomation.RuleName
+                CType(lstAutomations.SelectedItem, MagnoListBoxItem).Text = formAutomationAddEdit.CurrentAutomation.RuleName
+                CType(lstAutomations.SelectedItem, MagnoListBoxItem).Tag = formAutomationAddEdit.CurrentAutomation.RuleName
                 lstAutomations.Refresh()
                 Application.DoEvents()
                 SettingsManagement.Settings_SaveNow()
@@ -140,7 +140,7 @@ Partial Public Class ctrlSettings
             If (formResult = Windows.Forms.DialogResult.Yes) Then
                 ' Deletes by the displayed Text. The list item is removed only when the server
                 ' reports Success, so a failed delete leaves the list unchanged.
-                If AutomationManagement.Automation_Delete(CType(lstAutomations.SelectedItem, DraderelListBoxItem).Text) = TheRequestResponse.Success Then
+                If AutomationManagement.Automation_Delete(CType(lstAutomations.SelectedItem, MagnoListBoxItem).Text) = TheRequestResponse.Success Then
                     ' The index must be captured before RemoveAt, because removing the item
                     ' changes SelectedIndex.
                     Dim lastSelectedIndex As Integer = lstAutomations.SelectedIndex
@@ -182,7 +182,7 @@ Partial Public Class ctrlSettings
         If (lstAutomations.SelectedItems.Count = 1) Then
             If (lstAutomations.SelectedIndex <> 0) Then
 
-                Dim selectedItem As DraderelListBoxItem = CType(lstAutomations.SelectedItem, DraderelListBoxItem)
+                Dim selectedItem As MagnoListBoxItem = CType(lstAutomations.SelectedItem, MagnoListBoxItem)
                 ' The item's Tag holds the rule name (set on add, edit and import), and it is the
                 ' lookup key for the stored rule.
                 Dim automationRule As Rule = AutomationManagement.Automation_Retrieve(CType(selectedItem.Tag, String))
@@ -207,7 +207,7 @@ Partial Public Class ctrlSettings
 
         If (lstAutomations.SelectedItems.Count = 1) Then
             If (lstAutomations.SelectedIndex <> lstAutomations.Items.Count - 1) Then
-                Dim selectedItem As DraderelListBoxItem = CType(lstAutomations.SelectedItem, DraderelListBoxItem)
+                Dim selectedItem As MagnoListBoxItem = CType(lstAutomations.SelectedItem, MagnoListBoxItem)
                 Dim automationRule As Rule = AutomationManagement.Automation_Retrieve(CType(selectedItem.Tag, String))
 
                 If Not automationRule Is Nothing Then
@@ -488,10 +488,10 @@ Partial Public Class ctrlSettings
                 exportDialog.Filter = "Automation Rule|*.xml"
                 exportDialog.Title = "Export Automation Rule"
                 ' The default file name is the rule name, and the filter adds the .xml extension.
-                exportDialog.FileName = CType(Me.lstAutomations.SelectedItem, DraderelListBoxItem).Text
+                exportDialog.FileName = CType(Me.lstAutomations.SelectedItem, MagnoListBoxItem).Text
                 Dim dialogResult As DialogResult = exportDialog.ShowDialog
                 If dialogResult = Windows.Forms.DialogResult.OK Then
-                    Dim objText As String = CType(Me.lstAutomations.SelectedItem, DraderelListBoxItem).Text
+                    Dim objText As String = CType(Me.lstAutomations.SelectedItem, MagnoListBoxItem).Text
 
                     Dim automationExport As Rule = AutomationManagement.Automation_Retrieve(objText)
 
@@ -588,7 +588,7 @@ Partial Public Class ctrlSettings
             ' carries the final name.
             AutomationRule.RuleName = modifiedName
             AutomationManagement.Automation_Add(AutomationRule)
-            Dim newItem As New DraderelListBoxItem(AutomationRule.RuleName, AutomationRule.RuleName)
+            Dim newItem As New MagnoListBoxItem(AutomationRule.RuleName, AutomationRule.RuleName)
             lstAutomations.Items.Add(newItem)
             lstAutomations.SelectedItem = newItem
             Application.DoEvents()

@@ -1,7 +1,7 @@
 Partial Class ctrlSettings
     Inherits System.Windows.Forms.UserControl
 
-    Friend WithEvents btnAutomationUp As MagnoButton
+    Friend WithEvents btnAutomationUp As DraderelButton
     Friend WithEvents txtState As System.Windows.Forms.TextBox
     Friend WithEvents Label37 As System.Windows.Forms.Label
     Friend WithEvents chkAutomationEnable As System.Windows.Forms.CheckBox
@@ -82,7 +82,7 @@ Partial Class ctrlSettings
     Friend WithEvents ConfigureNotificationsManagementControl As FendeTix.ConfigureNotificationsManagementControl
     Friend WithEvents btnAutomationExport As System.Windows.Forms.Button
     Friend WithEvents btnAutomationImport As System.Windows.Forms.Button
-    Friend WithEvents btnAutomationRunNow As MagnoButton
+    Friend WithEvents btnAutomationRunNow As DraderelButton
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents pnlPluginsEnable As System.Windows.Forms.Panel

@@ -79,7 +79,7 @@ Partial Public Class ctrlSettings
     Friend WithEvents btnAutomationAdd As System.Windows.Forms.Button
     Friend WithEvents btnAdvanced As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents btnAutomationDown As FendeTix.MagnoButton
+    Friend WithEvents btnAutomationDown As FendeTix.DraderelButton
     Friend WithEvents MagnoRenderer9 As FendeTix.MagnoRenderer
     Friend WithEvents MagnoRenderer10 As FendeTix.MagnoRenderer
     Friend WithEvents MagnoRenderer11 As FendeTix.MagnoRenderer

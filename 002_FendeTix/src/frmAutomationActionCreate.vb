@@ -184,7 +184,7 @@ Partial Public Class frmAutomationActionCreate
 
         Cursor.Current = Cursors.WaitCursor
         Dim frm As New NotificationSetupWizard
-        Dim nt As New Components.Notification
+        Dim nt As New DranoTro.Components.Notification
 
         ' populate the current values
         If CurrentAction.ActionNotificationBody = Nothing Then

@@ -51,7 +51,7 @@ Partial Class frmConfigWebClient
     Friend WithEvents lstWorkOrderViewFields As System.Windows.Forms.ListView
     Friend WithEvents lstScope As System.Windows.Forms.ComboBox
     Friend WithEvents chkHistory As System.Windows.Forms.CheckBox
-    Friend WithEvents lblConfigPasswordRecoveryNotification As FendeTix.DraderelWebLabel
+    Friend WithEvents lblConfigPasswordRecoveryNotification As FendeTix.MagnoWebLabel
     Friend WithEvents chkForgottenPasswordNotificationEnabled As System.Windows.Forms.CheckBox
     Friend WithEvents chkAllowUsersTraverseWorkOrders As System.Windows.Forms.CheckBox
 
@@ -66,7 +66,7 @@ Partial Class frmConfigWebClient
         Me.tbEndUserSettings = New System.Windows.Forms.TabPage
         Me.DraderelPanel1 = New FendeTix.DraderelPanel
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
-        Me.lblConfigPasswordRecoveryNotification = New FendeTix.DraderelWebLabel
+        Me.lblConfigPasswordRecoveryNotification = New FendeTix.MagnoWebLabel
         Me.chkForgottenPasswordNotificationEnabled = New System.Windows.Forms.CheckBox
         Me.lstUserFields = New System.Windows.Forms.ListView
         Me.Label3 = New System.Windows.Forms.Label

@@ -42,13 +42,13 @@ Partial Class frmMain
     Friend WithEvents tbBulletins As System.Windows.Forms.TabPage
     Friend WithEvents CtrlTextSeparator2 As ctrlTextSeparator
     Friend WithEvents CtrlTextSeparator4 As ctrlTextSeparator
-    Friend WithEvents lstBulletins As DraderelListBox
+    Friend WithEvents lstBulletins As MagnoListBox
     Friend WithEvents btnBulletinDelete As System.Windows.Forms.Button
     Friend WithEvents btnBulletinEdit As System.Windows.Forms.Button
     Friend WithEvents btnBulletinNew As System.Windows.Forms.Button
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents btnLogRefresh As System.Windows.Forms.Button
-    Friend WithEvents DraderelRenderer1 As DraderelRenderer
+    Friend WithEvents DraderelRenderer1 As MagnoRenderer
     Friend WithEvents btnUserConfigurePolicies As DraderelButton
     Friend WithEvents DraderelPanel1 As DraderelPanel
     Friend WithEvents pnlStat2 As DraderelPanel
@@ -60,7 +60,7 @@ Partial Class frmMain
     Friend WithEvents lnkHelpCenter As System.Windows.Forms.PictureBox
     Friend WithEvents lnkAbout As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents lstDraderelUsers As DraderelListBox
+    Friend WithEvents lstDraderelUsers As MagnoListBox
 
     'Form overrides dispose to clean up the component list.
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -97,7 +97,7 @@ Partial Class frmMain
         Me.colClientName = New System.Windows.Forms.ColumnHeader
         Me.colClientUserName = New System.Windows.Forms.ColumnHeader
         Me.tbUsers = New System.Windows.Forms.TabPage
-        Me.lstDraderelUsers = New DraderelListBox
+        Me.lstDraderelUsers = New MagnoListBox
         Me.lstType = New System.Windows.Forms.ComboBox
         Me.btnUserDelete = New System.Windows.Forms.Button
         Me.btnUserEdit = New System.Windows.Forms.Button
@@ -109,7 +109,7 @@ Partial Class frmMain
         Me.btnBulletinDelete = New System.Windows.Forms.Button
         Me.btnBulletinEdit = New System.Windows.Forms.Button
         Me.btnBulletinNew = New System.Windows.Forms.Button
-        Me.lstBulletins = New DraderelListBox
+        Me.lstBulletins = New MagnoListBox
         Me.CtrlTextSeparator4 = New ctrlTextSeparator
         Me.mnuContext = New System.Windows.Forms.ContextMenu
         Me.mnuShow = New System.Windows.Forms.MenuItem
@@ -129,7 +129,7 @@ Partial Class frmMain
         Me.pnlConnection = New System.Windows.Forms.Label
         Me.pnlStat = New System.Windows.Forms.Label
         Me.notificationIcon = New NotifyIcon(Me.components)
-        Me.DraderelRenderer1 = New DraderelRenderer(Me.components)
+        Me.DraderelRenderer1 = New MagnoRenderer(Me.components)
         Me.tltip = New System.Windows.Forms.ToolTip(Me.components)
         Me.pnlMain = New pnlMain
         Me.pnlLock = New ctrlLock
@@ -692,7 +692,7 @@ Partial Class frmMain
         'DraderelRenderer1
         '
         Me.DraderelRenderer1.CurrentDockContainer = Nothing
-        Me.DraderelRenderer1.CurrentRenderer = New DraderelRenderer.CustomRenderer()
+        Me.DraderelRenderer1.CurrentRenderer = New MagnoRenderer.CustomRenderer()
         '
         'tltip
         '

@@ -215,7 +215,7 @@ Public Class frmMain
         If modForms.frmMain.lstType.SelectedIndex = 4 Then
             ' The combo index is cast straight to TheUserType, so the order of lstType's items
             ' must match that enum.
-            UserManagement.Presentation.User_PopulateDraderelListBox(lstDraderelUsers, CType(lstType.SelectedIndex, TheUserType))
+            UserManagement.Presentation.User_PopulateMagnoListBox(lstDraderelUsers, CType(lstType.SelectedIndex, TheUserType))
         Else
             modForms.frmMain.lstType.SelectedIndex = 4
         End If
@@ -444,7 +444,7 @@ Public Class frmMain
     Private Sub lstType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstType.SelectedIndexChanged
         'Populate Listbox based on current account mode selected
 
-        UserManagement.Presentation.User_PopulateDraderelListBox(lstDraderelUsers, CType(lstType.SelectedIndex, TheUserType))
+        UserManagement.Presentation.User_PopulateMagnoListBox(lstDraderelUsers, CType(lstType.SelectedIndex, TheUserType))
 
 
     End Sub
@@ -538,7 +538,7 @@ Public Class frmMain
             Cursor.Current = Cursors.WaitCursor
 
             Dim dlg As New frmUserAddEdit
-            dlg.CurrentUserName = CType(lstDraderelUsers.SelectedItem, DraderelListBoxItem).Tag
+            dlg.CurrentUserName = CType(lstDraderelUsers.SelectedItem, MagnoListBoxItem).Tag
             dlg.ShowDialog()
 
             Cursor.Current = Cursors.Default
@@ -777,7 +777,7 @@ Public Class frmMain
         Cursor.Current = Cursors.WaitCursor
 
         If lstBulletins.SelectedItems.Count = 1 Then
-            Dim item As DraderelListBoxItem = CType(lstBulletins.SelectedItems(0), DraderelListBoxItem)
+            Dim item As MagnoListBoxItem = CType(lstBulletins.SelectedItems(0), MagnoListBoxItem)
 
             Dim dlg As New frmBulletinAddEdit
             dlg.CurrentMode = TheCurrentMode.Edit
@@ -799,7 +799,7 @@ Public Class frmMain
 
         If lstBulletins.SelectedItems.Count = 1 Then
             If MessageBox.Show("Are you sure you'd like to delete the selected bulletin?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                Dim item As DraderelListBoxItem = CType(lstBulletins.SelectedItems(0), DraderelListBoxItem)
+                Dim item As MagnoListBoxItem = CType(lstBulletins.SelectedItems(0), MagnoListBoxItem)
                 If Bulletin_Delete(CInt(item.Tag)).Response = TheRequestResponse.Completed Then
 
 
@@ -815,7 +815,7 @@ Public Class frmMain
         Cursor.Current = Cursors.WaitCursor
 
         If lstBulletins.SelectedItems.Count = 1 Then
-            Dim item As DraderelListBoxItem = CType(lstBulletins.SelectedItems(0), DraderelListBoxItem)
+            Dim item As MagnoListBoxItem = CType(lstBulletins.SelectedItems(0), MagnoListBoxItem)
 
             Dim dlg As New frmBulletinAddEdit
             dlg.CurrentMode = TheCurrentMode.Edit

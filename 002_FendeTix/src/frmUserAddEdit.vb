@@ -152,7 +152,7 @@ Public Class frmUserAddEdit
 
     End Sub
 
-    Private Sub UserGenerator_OnCompanySelected(ByVal CompanyField As MagnoBoxCollection) Handles UserGenerator.OnCompanySelected
+    Private Sub UserGenerator_OnCompanySelected(ByVal CompanyField As DraderelBoxCollection) Handles UserGenerator.OnCompanySelected
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
         'raise the change company dialog
@@ -163,10 +163,10 @@ Public Class frmUserAddEdit
             'update company field with specified company
             If CompanyField.Items.Count > 0 Then
                 'update existing company field
-                CType(CompanyField.Items.Item(0), MagnoBoxSubItem).ItemText = collectiondialog.CurrentSelectedItem
+                CType(CompanyField.Items.Item(0), DraderelBoxSubItem).ItemText = collectiondialog.CurrentSelectedItem
             Else
                 'add new company field
-                CompanyField.Items.Add(New MagnoBoxSubItem(collectiondialog.CurrentSelectedItem))
+                CompanyField.Items.Add(New DraderelBoxSubItem(collectiondialog.CurrentSelectedItem))
             End If
         End If
 

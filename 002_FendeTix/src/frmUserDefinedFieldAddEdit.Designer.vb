@@ -47,7 +47,7 @@ Partial Class frmUserDefinedFieldAddEdit
         Me.pnlNotes = New System.Windows.Forms.Panel
         Me.pnlNotesSub = New System.Windows.Forms.Panel
         Me.FieldEditorControl = New FendeTix.FieldEditorControl
-        Me.DraderelRenderer1 = New FendeTix.DraderelRenderer(Me.components)
+        Me.DraderelRenderer1 = New FendeTix.MagnoRenderer(Me.components)
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.DraderelPanel1.SuspendLayout()
         Me.DraderelPanel3.SuspendLayout()
@@ -275,7 +275,7 @@ Partial Class frmUserDefinedFieldAddEdit
         Me.rightSandDock.Location = New System.Drawing.Point(10, 64)
         Me.rightSandDock.Manager = Nothing
         Me.rightSandDock.Name = "rightSandDock"
-        Me.rightSandDock.Renderer = New FendeTix.DraderelRenderer.CustomRenderer
+        Me.rightSandDock.Renderer = New FendeTix.MagnoRenderer.CustomRenderer
         Me.rightSandDock.Sizable = False
         Me.rightSandDock.Size = New System.Drawing.Size(340, 396)
         Me.rightSandDock.TabIndex = 918
@@ -398,7 +398,7 @@ Partial Class frmUserDefinedFieldAddEdit
         'DraderelRenderer1
         '
         Me.DraderelRenderer1.CurrentDockContainer = Me.rightSandDock
-        Me.DraderelRenderer1.CurrentRenderer = New FendeTix.DraderelRenderer.CustomRenderer
+        Me.DraderelRenderer1.CurrentRenderer = New FendeTix.MagnoRenderer.CustomRenderer
         '
         'frmUserDefinedFieldAddEdit
         '
@@ -457,5 +457,5 @@ Partial Class frmUserDefinedFieldAddEdit
     Friend WithEvents pnlNotes As System.Windows.Forms.Panel
     Friend WithEvents pnlNotesSub As System.Windows.Forms.Panel
     Friend WithEvents FieldEditorControl As FieldEditorControl
-    Friend WithEvents DraderelRenderer1 As DraderelRenderer
+    Friend WithEvents DraderelRenderer1 As MagnoRenderer
 End Class

@@ -10,7 +10,7 @@ Namespace DranoTro.Components
 
             Try
                 Dim rules As RuleCollection
-                rules = Session.Server.CurrentSession.AutomationRules
+                rules = DranoTro.Session.Server.CurrentSession.AutomationRules
 
                 ' Every stored rule is checked before Add, so names stay unique.
                 For Each i As Rule In rules.Items
@@ -18,7 +18,7 @@ Namespace DranoTro.Components
                         Return TheRequestResponse.RuleAlreadyExists
                     End If
                 Next
-                Session.Server.CurrentSession.AutomationRules.Add(Rule)
+                DranoTro.Session.Server.CurrentSession.AutomationRules.Add(Rule)
                 Return TheRequestResponse.OK
 
 
@@ -33,7 +33,7 @@ Namespace DranoTro.Components
         ''' </summary>
         Public Shared Function Automation_Retrieve(ByVal Name As String) As Rule
             Try
-                For Each i As Rule In Session.Server.CurrentSession.AutomationRules.Items
+                For Each i As Rule In DranoTro.Session.Server.CurrentSession.AutomationRules.Items
                     If i.RuleName = Name Then
                         Return i
                     End If
@@ -75,11 +75,11 @@ Namespace DranoTro.Components
         Public Shared Function Automation_Delete(ByVal Name As String) As TheRequestResponse
 
             Try
-                For Each i As Rule In Session.Server.CurrentSession.AutomationRules.Items
+                For Each i As Rule In DranoTro.Session.Server.CurrentSession.AutomationRules.Items
                     If i.RuleName = Name Then
                         ' Returning right after Remove means the For Each never advances over the
                         ' changed collection.
-                        Session.Server.CurrentSession.AutomationRules.Remove(Name)
+                        DranoTro.Session.Server.CurrentSession.AutomationRules.Remove(Name)
                         Return TheRequestResponse.OK
 
                     End If

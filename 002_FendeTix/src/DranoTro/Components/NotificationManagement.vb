@@ -9,7 +9,7 @@ Public Class NotificationManagement
         'Conduct automation
         Try
             If WorkOrder.RelatedItems("Automation_Exclude") <> "True" Then
-                Session.ManagementService.Rule_CheckConditions(WorkOrder, True)
+                DranoTro.Session.ManagementService.Rule_CheckConditions(WorkOrder, True)
             End If
         Catch ex As Exception
         End Try
@@ -18,8 +18,8 @@ Public Class NotificationManagement
         Try
             Dim Modified As Boolean = False
 
-            If Session.Server.CurrentSession.Notifications.IsEnabled(2) Then
-                If WorkOrder.WoStatus <> Session.Server.CurrentSession.Settings_ClosureStatus AndAlso WorkOrder.RelatedItems("WorkOrder_Overdue_Notification_Sent") <> "True" AndAlso WorkOrder.WoDateDue <> Nothing Then
+            If DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(2) Then
+                If WorkOrder.WoStatus <> DranoTro.Session.Server.CurrentSession.Settings_ClosureStatus AndAlso WorkOrder.RelatedItems("WorkOrder_Overdue_Notification_Sent") <> "True" AndAlso WorkOrder.WoDateDue <> Nothing Then
                     If IsDate(WorkOrder.WoDateDue) AndAlso CDate(WorkOrder.WoDateDue) < Now() Then
                         WorkOrder.RelatedItems("WorkOrder_Overdue_Notification_Sent") = "True"
 
@@ -30,7 +30,7 @@ Public Class NotificationManagement
                 End If
             End If
 
-            If Session.Server.CurrentSession.Notifications.IsEnabled(3) Then
+            If DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(3) Then
                 If WorkOrder.RelatedItems("WorkOrder_Submission_Notification_Sent") <> "True" AndAlso WorkOrder.DateCreated <> Nothing Then
                     Dim DailyWorkOrder As New Rule
                     Dim FoundWorkOrder As Boolean = DailyWorkOrder.IsMatch_Date(RuleCondition.ConditionOperatorType.IsMoreThan, WorkOrder.DateCreated, (Now.Subtract(New TimeSpan(7, 0, 0, 0))).ToString)
@@ -45,8 +45,8 @@ Public Class NotificationManagement
                 End If
             End If
 
-            If Session.Server.CurrentSession.Notifications.IsEnabled(4) Then
-                If WorkOrder.WoStatus = Session.Server.CurrentSession.Settings_ClosureStatus AndAlso WorkOrder.IsWorkOrderXDaysOldCompleted(Session.Server.CurrentSession.Settings_FollowUp_Days) AndAlso WorkOrder.RelatedItems("WorkOrder_FollowUp_Notification_Sent") <> "True" Then
+            If DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(4) Then
+                If WorkOrder.WoStatus = DranoTro.Session.Server.CurrentSession.Settings_ClosureStatus AndAlso WorkOrder.IsWorkOrderXDaysOldCompleted(DranoTro.Session.Server.CurrentSession.Settings_FollowUp_Days) AndAlso WorkOrder.RelatedItems("WorkOrder_FollowUp_Notification_Sent") <> "True" Then
                     WorkOrder.RelatedItems("WorkOrder_FollowUp_Notification_Sent") = "True"
 
                     TempCache_FollowUpItems.Add(WorkOrder)
@@ -73,14 +73,14 @@ Public Class NotificationManagement
             Dim WorkOrders() As String = Nothing
 
             Try
-                Dim DispatchDelay As Integer = 60000 * Session.Server.CurrentSession.Settings_Email_DispatchDelay
+                Dim DispatchDelay As Integer = 60000 * DranoTro.Session.Server.CurrentSession.Settings_Email_DispatchDelay
 
-                Session.Server.CurrentSession.SetSettings("Automation_Run", "Next automation run will occur on: " & Now.Add(New TimeSpan(0, 0, CInt(DispatchDelay / 1000))).ToString)
+                DranoTro.Session.Server.CurrentSession.SetSettings("Automation_Run", "Next automation run will occur on: " & Now.Add(New TimeSpan(0, 0, CInt(DispatchDelay / 1000))).ToString)
 
                 Threading.Thread.Sleep(DispatchDelay)
 
-                If Session.Server.CurrentSession.Settings_AutomationEnabled Then
-                    Session.Server.CurrentSession.SetSettings("Automation_Run", "Running automation...")
+                If DranoTro.Session.Server.CurrentSession.Settings_AutomationEnabled Then
+                    DranoTro.Session.Server.CurrentSession.SetSettings("Automation_Run", "Running automation...")
 
                     WorkOrders = Components.ObjectManagement.Objects_RetrieveIdentifiersOnly(TheObjectType.WorkOrder)
 
@@ -93,7 +93,7 @@ Public Class NotificationManagement
                     For Each SubmittedWorkOrder As String In WorkOrders
                         Dim WorkOrder As WorkOrder = CType(Components.ObjectManagement.Objects_RetrieveObject(New Fields.Field("Identifier", SubmittedWorkOrder), TheObjectType.WorkOrder).ReturnObject, WorkOrder)
 
-                        If Session.Server.CurrentSession.Settings_AutomationEnabled Then
+                        If DranoTro.Session.Server.CurrentSession.Settings_AutomationEnabled Then
                             If WorkOrder IsNot Nothing Then
                                 NotificationAndAutomationWorkSubroutine(WorkOrder, TempCache_OverdueItems, TempCache_NewSubmissionItems, TempCache_FollowUpItems)
                             End If
@@ -104,7 +104,7 @@ Public Class NotificationManagement
                                 Threading.Thread.Sleep(500)
                             End If
                         Else
-                            Session.Server.CurrentSession.SetSettings("Automation_Run", "Automation and notification subsystems disabled")
+                            DranoTro.Session.Server.CurrentSession.SetSettings("Automation_Run", "Automation and notification subsystems disabled")
                         End If
 
                         WorkOrder = Nothing
@@ -116,7 +116,7 @@ Public Class NotificationManagement
 
                     WorkOrders = Nothing
                 Else
-                    Session.Server.CurrentSession.SetSettings("Automation_Run", "Automation and notification subsystems disabled")
+                    DranoTro.Session.Server.CurrentSession.SetSettings("Automation_Run", "Automation and notification subsystems disabled")
                 End If
             Catch ex As Exception
                 GenerateSystemLogEntry(ex)
@@ -164,7 +164,7 @@ Public Class NotificationManagement
             Dim DeleteCache As New ArrayList
 
             Try
-                For Each NotificationMessage As Net.Mail.MailMessage In Session.Server.CurrentPendingNotifications.Clone
+                For Each NotificationMessage As Net.Mail.MailMessage In DranoTro.Session.Server.CurrentPendingNotifications.Clone
                     Try
                         Send_Message(NotificationMessage)
 
@@ -176,7 +176,7 @@ Public Class NotificationManagement
 
                 For Each NotificationMessage As Net.Mail.MailMessage In DeleteCache
                     Try
-                        Session.Server.CurrentPendingNotifications.Remove(NotificationMessage)
+                        DranoTro.Session.Server.CurrentPendingNotifications.Remove(NotificationMessage)
                     Catch ex As Exception
                     Finally
                         NotificationMessage.Dispose()
@@ -215,8 +215,8 @@ Public Class NotificationManagement
             End Select
         Next
 
-        WorkOrder.WoRequester = Session.Server.CurrentSession.Settings_Email_Email
-        WorkOrder.WoTechnician.Add(Session.Server.CurrentSession.Settings_Email_Email)
+        WorkOrder.WoRequester = DranoTro.Session.Server.CurrentSession.Settings_Email_Email
+        WorkOrder.WoTechnician.Add(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
         Dim TempNewItems As ObjectBaseCollection = New ObjectBaseCollection
         TempNewItems.Add(WorkOrder)
@@ -230,7 +230,7 @@ Public Class NotificationManagement
 
         Send_WorkOrderSubmissionReceipt(WorkOrder)
 
-        Send_PasswordRecoveryNotification(Session.Server.CurrentSession.Settings_Email_Email)
+        Send_PasswordRecoveryNotification(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
         Send_WorkOrderFollowUpNotification(WorkOrder)
 
@@ -243,7 +243,7 @@ Public Class NotificationManagement
 
 #Region "Helpers"
     Public Shared Function GenerateRuntimeSubject(ByVal NotificationType As TheNotificationType, ByVal WorkOrder As WorkOrder, Optional ByVal CustomSubject As String = Nothing) As String
-        Dim Notification As Notification = Session.Server.CurrentSession.Notifications.Item(NotificationType)
+        Dim Notification As Notification = DranoTro.Session.Server.CurrentSession.Notifications.Item(NotificationType)
 
         Dim GenSubject As String
 
@@ -263,7 +263,7 @@ Public Class NotificationManagement
     End Function
 
     Public Shared Function GenerateRuntimeBody(ByVal NotificationType As TheNotificationType, ByVal WorkOrder As WorkOrder, Optional ByVal CustomBody As String = Nothing) As String
-        Dim Notification As Notification = Session.Server.CurrentSession.Notifications.Item(NotificationType)
+        Dim Notification As Notification = DranoTro.Session.Server.CurrentSession.Notifications.Item(NotificationType)
         Dim GenBody As String
 
         If CustomBody = Nothing Then
@@ -297,39 +297,39 @@ Public Class NotificationManagement
     Public Shared Sub CheckForNotifications_UpdateMade(ByVal UpdatedWorkOrder As WorkOrder, ByVal PreviousWorkOrder As WorkOrder)
         On Error Resume Next
 
-        If Session.Server.CurrentSession.Notifications.IsEnabled(1) Then
+        If DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(1) Then
             If PreviousWorkOrder IsNot Nothing Then
-                If PreviousWorkOrder.WoStatus <> Session.Server.CurrentSession.Settings_ClosureStatus And UpdatedWorkOrder.WoStatus = Session.Server.CurrentSession.Settings_ClosureStatus And PreviousWorkOrder.WoRequester IsNot Nothing Then
+                If PreviousWorkOrder.WoStatus <> DranoTro.Session.Server.CurrentSession.Settings_ClosureStatus And UpdatedWorkOrder.WoStatus = DranoTro.Session.Server.CurrentSession.Settings_ClosureStatus And PreviousWorkOrder.WoRequester IsNot Nothing Then
 
                     Send_WorkOrderCompletionNotification(UpdatedWorkOrder)
                 End If
             End If
         End If
 
-        If Session.Server.CurrentSession.Notifications.IsEnabled(0) Then
+        If DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(0) Then
             Send_WorkOrderAssignmentNotification(UpdatedWorkOrder, PreviousWorkOrder)
         End If
 
-        If Session.Server.CurrentSession.Notifications.IsEnabled(6) Then
+        If DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(6) Then
             Send_WorkOrderUpdateNotification(UpdatedWorkOrder)
         End If
     End Sub
 
     Public Shared Sub CheckForNotifications(ByVal NewWorkOrder As WorkOrder)
-        If Session.Server.CurrentSession.Notifications.IsEnabled(5) Then
+        If DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(5) Then
             Send_WorkOrderSubmissionReceipt(NewWorkOrder)
         End If
 
-        If Session.Server.CurrentSession.Notifications.IsEnabled(1) Then
+        If DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(1) Then
             If NewWorkOrder IsNot Nothing Then
-                If NewWorkOrder.WoStatus = Session.Server.CurrentSession.Settings_ClosureStatus AndAlso NewWorkOrder.WoRequester IsNot Nothing Then
+                If NewWorkOrder.WoStatus = DranoTro.Session.Server.CurrentSession.Settings_ClosureStatus AndAlso NewWorkOrder.WoRequester IsNot Nothing Then
 
                     Send_WorkOrderCompletionNotification(NewWorkOrder)
                 End If
             End If
         End If
 
-        If Session.Server.CurrentSession.Notifications.IsEnabled(0) Then
+        If DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(0) Then
             Send_WorkOrderAssignmentNotification(NewWorkOrder)
         End If
     End Sub
@@ -344,7 +344,7 @@ Public Class NotificationManagement
 
                 Notification_Completion.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_Completion, WorkOrder)
                 Notification_Completion.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_Completion, WorkOrder)
-                Notification_Completion.From = New System.Net.Mail.MailAddress(Session.Server.CurrentSession.Settings_Email_Email)
+                Notification_Completion.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                 Dim Requester As User = CType(UserManagement.User_Retrieve(WorkOrder.WoRequester).ReturnObject, User)
 
@@ -372,7 +372,7 @@ Public Class NotificationManagement
 
                 Notification_Assignment.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_Assignment, WorkOrder)
                 Notification_Assignment.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_Assignment, WorkOrder)
-                Notification_Assignment.From = New System.Net.Mail.MailAddress(Session.Server.CurrentSession.Settings_Email_Email)
+                Notification_Assignment.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                 Dim Assignee As User = CType(UserManagement.User_Retrieve(Technician).ReturnObject, User)
 
@@ -398,7 +398,7 @@ Public Class NotificationManagement
 
                 Notification_Update.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_Update, WorkOrder)
                 Notification_Update.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_Update, WorkOrder)
-                Notification_Update.From = New System.Net.Mail.MailAddress(Session.Server.CurrentSession.Settings_Email_Email)
+                Notification_Update.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                 Dim Assignee As User = CType(UserManagement.User_Retrieve(Technician).ReturnObject, User)
 
@@ -425,7 +425,7 @@ Public Class NotificationManagement
 
                 Notification_Receipt.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_Receipt, WorkOrder)
                 Notification_Receipt.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_Receipt, WorkOrder)
-                Notification_Receipt.From = New System.Net.Mail.MailAddress(Session.Server.CurrentSession.Settings_Email_Email)
+                Notification_Receipt.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                 If WorkOrder.WoRequester <> Nothing Then
                     Dim User As User = CType(UserManagement.User_Retrieve(WorkOrder.WoRequester).ReturnObject, User)
@@ -476,7 +476,7 @@ Public Class NotificationManagement
                     Body = Body.Replace("[user]", User.User_Name)
 
                     Dim Notification_Message As New System.Net.Mail.MailMessage
-                    Notification_Message.From = New System.Net.Mail.MailAddress(Session.Server.CurrentSession.Settings_Email_Email)
+                    Notification_Message.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
                     Notification_Message.Body = Body
                     Notification_Message.Subject = Subject
 
@@ -497,7 +497,7 @@ Public Class NotificationManagement
 
                 Notification_FollowUp.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_FollowUp, WorkOrder)
                 Notification_FollowUp.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_FollowUp, WorkOrder)
-                Notification_FollowUp.From = New System.Net.Mail.MailAddress(Session.Server.CurrentSession.Settings_Email_Email)
+                Notification_FollowUp.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                 Dim Requester As User = CType(UserManagement.User_Retrieve(WorkOrder.WoRequester).ReturnObject, User)
 
@@ -518,7 +518,7 @@ Public Class NotificationManagement
             'Check for submissions
             If WorkOrderCollection IsNot Nothing AndAlso WorkOrderCollection.Count > 0 Then
 
-                Dim Notification As Notification = Session.Server.CurrentSession.Notifications.Item(TheNotificationType.WorkOrder_Submission)
+                Dim Notification As Notification = DranoTro.Session.Server.CurrentSession.Notifications.Item(TheNotificationType.WorkOrder_Submission)
 
                 If Notification IsNot Nothing Then
                     For Each NotificationRecipient As String In Notification.NotificationRecipients
@@ -532,7 +532,7 @@ Public Class NotificationManagement
 
                                 Notification_Submission.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_Submission, Nothing)
                                 Notification_Submission.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_Submission, Nothing)
-                                Notification_Submission.From = New System.Net.Mail.MailAddress(Session.Server.CurrentSession.Settings_Email_Email)
+                                Notification_Submission.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                                 Notification_Submission.Subject = Notification_Submission.Subject.Replace("[ADMINISTRATOR]", User.User_Name)
                                 Notification_Submission.Subject = Notification_Submission.Subject.Replace("[USER]", User.User_Name)
@@ -575,7 +575,7 @@ Public Class NotificationManagement
             'Check for overdues
             If WorkOrderCollection IsNot Nothing AndAlso WorkOrderCollection.Count > 0 Then
 
-                Dim Notification As Notification = Session.Server.CurrentSession.Notifications.Item(TheNotificationType.WorkOrder_Overdue)
+                Dim Notification As Notification = DranoTro.Session.Server.CurrentSession.Notifications.Item(TheNotificationType.WorkOrder_Overdue)
 
                 If Notification IsNot Nothing Then
                     For Each NotificationRecipient As String In Notification.NotificationRecipients
@@ -590,7 +590,7 @@ Public Class NotificationManagement
 
                                 Notification_Overdue.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_Overdue, Nothing)
                                 Notification_Overdue.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_Overdue, Nothing)
-                                Notification_Overdue.From = New System.Net.Mail.MailAddress(Session.Server.CurrentSession.Settings_Email_Email)
+                                Notification_Overdue.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                                 Notification_Overdue.Subject = Notification_Overdue.Subject.Replace("[ADMINISTRATOR]", User.User_Name)
                                 Notification_Overdue.Subject = Notification_Overdue.Subject.Replace("[USER]", User.User_Name)
@@ -629,7 +629,7 @@ Public Class NotificationManagement
 
                 Notification_Message.Subject = GenerateRuntimeSubject(TheNotificationType.Automation, WorkOrder, RuleAction.ActionNotificationSubject)
                 Notification_Message.Body = GenerateRuntimeBody(TheNotificationType.Automation, WorkOrder, RuleAction.ActionNotificationBody)
-                Notification_Message.From = New System.Net.Mail.MailAddress(Session.Server.CurrentSession.Settings_Email_Email)
+                Notification_Message.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                 Notification_Message.Subject = Notification_Message.Subject.Replace("[USER]", Username)
                 Notification_Message.Subject = Notification_Message.Subject.Replace("[user]", Username)
@@ -712,7 +712,7 @@ Public Class NotificationManagement
 
                             Notification_Message.Subject = GenerateRuntimeSubject(TheNotificationType.Bulletin, Nothing)
                             Notification_Message.Body = GenerateRuntimeBody(TheNotificationType.Bulletin, Nothing)
-                            Notification_Message.From = New System.Net.Mail.MailAddress(Session.Server.CurrentSession.Settings_Email_Email)
+                            Notification_Message.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                             Notification_Message.Subject = Notification_Message.Subject.Replace("[USER]", User.User_Name)
                             Notification_Message.Subject = Notification_Message.Subject.Replace("[user]", User.User_Name)
@@ -799,24 +799,24 @@ Public Class NotificationManagement
 
             LogManagement.Log_CreateEntry("Notification: " & MailMessage.Subject, Email)
 
-            Session.Server.CurrentPendingNotifications.Add(MailMessage)
+            DranoTro.Session.Server.CurrentPendingNotifications.Add(MailMessage)
         End If
     End Sub
 
     Public Shared Function Send_Message(ByVal MailMessage As System.Net.Mail.MailMessage)
-        Dim Client As New System.Net.Mail.SmtpClient(Session.Server.CurrentSession.Settings_Email_SMTP, CType(Session.Server.CurrentSession.Settings_Email_SMTP_Port, Integer))
+        Dim Client As New System.Net.Mail.SmtpClient(DranoTro.Session.Server.CurrentSession.Settings_Email_SMTP, CType(DranoTro.Session.Server.CurrentSession.Settings_Email_SMTP_Port, Integer))
 
         Try
-            If Session.Server.CurrentSession.Settings_SMTPAuthenticationEnable Then
+            If DranoTro.Session.Server.CurrentSession.Settings_SMTPAuthenticationEnable Then
                 Try
 
-                    Client.Credentials = New Net.NetworkCredential(Session.Server.CurrentSession.Settings_SMTPAuthenticationUsername, Session.Server.CurrentSession.Settings_SMTPAuthenticationPassword)
+                    Client.Credentials = New Net.NetworkCredential(DranoTro.Session.Server.CurrentSession.Settings_SMTPAuthenticationUsername, DranoTro.Session.Server.CurrentSession.Settings_SMTPAuthenticationPassword)
                 Catch ex As Exception
                     Return ex.Message
                 End Try
             End If
 
-            If Session.Server.CurrentSession.Settings_SMTPSPA Then
+            If DranoTro.Session.Server.CurrentSession.Settings_SMTPSPA Then
                 Client.EnableSsl = True
             Else
                 Client.EnableSsl = False

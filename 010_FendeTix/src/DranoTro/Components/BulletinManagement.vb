@@ -153,7 +153,7 @@ Public Class BulletinManagement : Inherits Data.DataManagement
         End Sub
 
         Public Shared Sub Bulletin_EditToListBox(ByVal MagnoListBox As MagnoListBox, ByVal Bulletin As Bulletin)
-            For Each DraderelListBoxItem As DraderelListBoxItem In MagnoListBox.Items
+            For Each DraderelListBoxItem As MagnoListBoxItem In MagnoListBox.Items
                 ' Every item with this identifier is updated, not only the first.
                 If DraderelListBoxItem.Tag = Bulletin.Identifier Then
                     If Bulletin.Bulletin_Usernames.Count = 0 Then
@@ -167,7 +167,7 @@ Public Class BulletinManagement : Inherits Data.DataManagement
         End Sub
 
         Public Shared Sub Bulletin_DeleteToListBox(ByVal MagnoListBox As MagnoListBox, ByVal Identifier As Integer)
-            For Each DraderelListBoxItem As DraderelListBoxItem In MagnoListBox.Items
+            For Each DraderelListBoxItem As MagnoListBoxItem In MagnoListBox.Items
                 ' Only the first item with this identifier is removed.
                 If DraderelListBoxItem.Tag = Identifier Then
                     MagnoListBox.Items.Remove(DraderelListBoxItem)

@@ -761,7 +761,7 @@ Public Class FieldManagement
         'Builds field reference name list
         For Each FieldDef As FieldDefinition In CachedFields
 
-            If FieldDef.Field_DefinitionQueryPolicy.Item(FieldQueryPolicy) Or FieldQueryPolicy = Fields.FieldQueryPolicy.All Then
+            If FieldDef.Field_DefinitionQueryPolicy.IsPolicy(FieldQueryPolicy) Or FieldQueryPolicy = Fields.FieldQueryPolicy.All Then
                 ReturnValue.Add(FieldDef.Field_Name)
             End If
 

@@ -270,7 +270,7 @@ Namespace DranoTro.Components
                 Text = ReplaceValue(Text, "[company]", WorkOrder.WoCompany)
                 Return ParseMessage(Text, WorkOrder)
             ElseIf CompareSource.IndexOf("[priority]") > -1 Then
-                Text = ReplaceValue(Text, "[priority]", CType(WorkOrder.WoPriority, Lists.ListItem.Priorities).ToString)
+                Text = ReplaceValue(Text, "[priority]", CType(WorkOrder.WoPriority, TheWorkOrderPriority).ToString)
                 Return ParseMessage(Text, WorkOrder)
             ElseIf CompareSource.IndexOf("[dateassigned]") > -1 Then
                 Text = ReplaceValue(Text, "[dateassigned]", WorkOrder.WoDateAssigned)
@@ -298,7 +298,7 @@ Namespace DranoTro.Components
                 Text = ReplaceValue(Text, "[REQUESTER]", WorkOrder.WoRequester)
                 Text = ReplaceValue(Text, "[LOCATION]", WorkOrder.WoLocation)
                 Text = ReplaceValue(Text, "[DEPARTMENT]", WorkOrder.WoDepartment)
-                Text = ReplaceValue(Text, "[PRIORITY]", CType(WorkOrder.WoPriority, Lists.ListItem.Priorities).ToString)
+                Text = ReplaceValue(Text, "[PRIORITY]", CType(WorkOrder.WoPriority, TheWorkOrderPriority).ToString)
                 Text = ReplaceValue(Text, "[DATEASSIGNED]", WorkOrder.WoDateAssigned)
 
                 Text = ReplaceValue(Text, "[ACTIONHISTORY]", DecodeString(WorkOrder.ActivityLog))

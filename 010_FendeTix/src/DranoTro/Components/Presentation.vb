@@ -14,7 +14,7 @@ Public Class Presentation
         Try
             Dim fCollection As New FieldCollection
             For Each fDefn As FieldDefinition In FieldManagement.CachedObjects(ObjectType)
-                If fDefn.Field_DefinitionCurrentPolicy.LookupQuery(FieldDefinitionQueryPolicy) Then
+                If fDefn.Field_DefinitionCurrentPolicy.IsPolicy(FieldDefinitionQueryPolicy) Then
                     fCollection.Add(fDefn.Field_ReferenceName, fDefn.Field_Name, fDefn)
                 End If
 

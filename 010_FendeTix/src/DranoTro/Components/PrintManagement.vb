@@ -89,7 +89,7 @@ Public Class PrintManagement
             ' Perform general substitution (Organization Name and Date and Time)
 
             If templateHtm IsNot Nothing Then
-                For Each fdef As FendeTix.DranoTro.Components.Fields.FieldDefinition In REF_FIELDS.CachedObjects(ObjectParent.ObjectType)
+                For Each fdef As FendeTix.DranoTro.Components.Fields.FieldDefinition In FieldManagement.CachedObjects(ObjectParent.ObjectType)
                     Dim FieldValue As Object = dtFunctions.DecodeString(ObjectParent.GetValue(fdef))
                     If fdef.Field_DataType = TheDataType.FileAttachment Then
                         FieldValue = ObjectParent.GetValue(fdef)
@@ -765,7 +765,7 @@ Public Class PrintManagement
             For Each UDF As UserDefinedField In ObjectParent.UserDefinedFields
 
                 ' Retrieve field definition
-                Dim FDef As FendeTix.DranoTro.Components.Fields.FieldDefinition = REF_FIELDS.Field_Retrieve(UDF.FieldReferenceName, ObjectParent.ObjectType)
+                Dim FDef As FendeTix.DranoTro.Components.Fields.FieldDefinition = FieldManagement.Field_Retrieve(UDF.FieldReferenceName, ObjectParent.ObjectType)
 
                 If FDef IsNot Nothing Then
                     ContentInnerHTML.Append("<tr><td class=""CssFieldName"">" & System.Web.HttpUtility.HtmlEncode(FDef.Field_Name) & "</td><td>" + System.Web.HttpUtility.HtmlEncode(UDF.FieldValue) + "</td></tr>")
@@ -857,8 +857,8 @@ Public Class PrintManagement
             ContentInnerHTML = New System.Text.StringBuilder
             ContentInnerHTML.Append("<TABLE WIDTH=100% HEIGHT=100% cellSpacing=2 cellPadding=2>")
 
-            For Each fdef As FendeTix.DranoTro.Components.Fields.FieldDefinition In REF_FIELDS.CachedObjects(ObjectParent.ObjectType)
-                If fdef.Field_DefinitionQueryPolicy.Item(FendeTix.DranoTro.Components.Fields.FieldQueryPolicy.ContentListing) AndAlso Not fdef.Field_ReferenceName = "Activity_Log" Then
+            For Each fdef As FendeTix.DranoTro.Components.Fields.FieldDefinition In FieldManagement.CachedObjects(ObjectParent.ObjectType)
+                If fdef.Field_DefinitionQueryPolicy.IsPolicy(FendeTix.DranoTro.Components.Fields.FieldQueryPolicy.ContentListing) AndAlso Not fdef.Field_ReferenceName = "Activity_Log" Then
                     Dim strHTML As String
                     If fdef.Field_DataType = TheDataType.FileAttachment Then
                         strHTML = "<tr valign=Top><td class=CssFieldName Width=140px>" & FormatToHTML(fdef.Field_Name) & "</td><td>" & ObjectParent.ObjectFieldCollection.Item(fdef.Field_ReferenceName).Field_Value & "</td></tr>"

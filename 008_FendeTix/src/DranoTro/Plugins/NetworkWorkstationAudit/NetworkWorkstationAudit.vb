@@ -327,7 +327,7 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
         Public Function Audit_GetAudit(ByVal Hostname As String, ByVal Username As String, ByVal Password As String)
             Try
                 Dim varAudit As AssetAudit
-                varAudit = New AssetAudit(Nothing)
+                varAudit = New AssetAudit(New Asset)
                 Dim varResponse As TheRequestResponse = varAudit.Retrieve(Hostname, Username, Password)
                 If varResponse = TheRequestResponse.True Then
                     Return varAudit.ConvertToAsset(Nothing)

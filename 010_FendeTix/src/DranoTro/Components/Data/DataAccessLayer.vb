@@ -189,7 +189,7 @@ Public Class DataAccessLayer
         Dim dtTable As DatabaseTable
         Try
 
-            dtTable = New DatabaseTable
+            dtTable = New DatabaseTable(Nothing)
             dtTable.TableName = DefaultTableName
 
             '# Create a list of tables (alternative to a dataset)
@@ -224,7 +224,7 @@ Public Class DataAccessLayer
 
                         '# Else, create a new table and populate with one record.
                         If boolTableExists = False Then
-                            Dim newTable As New DatabaseTable
+                            Dim newTable As New DatabaseTable(Nothing)
                             newTable.TableName = dq.TableName
                             newTable.Records.Add(dtRecord)
                             objTabels.Add(newTable)
