@@ -25,7 +25,7 @@ Partial Class BatchEditForm
     Friend WithEvents MagnoPanel5 As FendeTix.MagnoPanel
     Friend WithEvents pnlConditionsParent As FendeTix.MagnoPanel
     Friend WithEvents btnBatch As System.Windows.Forms.Button
-    Friend WithEvents CurrentPolicyRenderer As FendeTix.MagnoPolicyRenderer
+    Friend WithEvents CurrentPolicyRenderer As FendeTix.DraderelPolicyRenderer
     Friend WithEvents pnl As FendeTix.MagnoPanel
     Friend WithEvents pnlFields As FendeTix.MagnoPanel
     Friend WithEvents lblUpgradeStatus As System.Windows.Forms.Label
@@ -53,7 +53,7 @@ Partial Class BatchEditForm
         Me.btnCancel = New System.Windows.Forms.Button
         Me.btnBatch = New System.Windows.Forms.Button
         Me.MagnoPanel5 = New FendeTix.MagnoPanel
-        Me.CurrentPolicyRenderer = New FendeTix.MagnoPolicyRenderer
+        Me.CurrentPolicyRenderer = New FendeTix.DraderelPolicyRenderer
         Me.MagnoPanel1.SuspendLayout()
         CType(Me.PictureBox3, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.pnlStep1.SuspendLayout()

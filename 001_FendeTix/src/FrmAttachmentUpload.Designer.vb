@@ -19,7 +19,7 @@ Partial Public Class frmAttachmentUpload
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents lblStatus As System.Windows.Forms.Label
     Friend WithEvents lblFileName As System.Windows.Forms.Label
-    Friend WithEvents magnoProgress As FendeTix.MagnoProgress
+    Friend WithEvents magnoProgress As FendeTix.DraderelProgress
     Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -35,7 +35,7 @@ Partial Public Class frmAttachmentUpload
         Me.Label4 = New System.Windows.Forms.Label
         Me.lblStatus = New System.Windows.Forms.Label
         Me.lblFileName = New System.Windows.Forms.Label
-        Me.magnoProgress = New FendeTix.MagnoProgress
+        Me.magnoProgress = New FendeTix.DraderelProgress
         Me.SuspendLayout()
         '
         'Label2

@@ -61,8 +61,8 @@ Partial Class ReportWizardDialog
     Friend WithEvents chkIncludeCallLogInformation As System.Windows.Forms.CheckBox
     Friend WithEvents pnlCallLog As FendeTix.MagnoPanel
     Friend WithEvents pnl As FendeTix.ctrlSearchPanel
-    Friend WithEvents lstTechnician As FendeTix.MagnoBoxCollection
-    Friend WithEvents btnGetTechnician As FendeTix.MagnoButton
+    Friend WithEvents lstTechnician As FendeTix.DraderelBoxCollection
+    Friend WithEvents btnGetTechnician As FendeTix.DraderelButton
     Friend WithEvents lstUserType As System.Windows.Forms.ComboBox
     Friend WithEvents pnlDateCriteria As FendeTix.MagnoSearchDate
 
@@ -76,8 +76,8 @@ Partial Class ReportWizardDialog
         Me.pnlCallLog = New FendeTix.MagnoPanel
         Me.pnl = New FendeTix.ctrlSearchPanel
         Me.lstUserType = New System.Windows.Forms.ComboBox
-        Me.lstTechnician = New FendeTix.MagnoBoxCollection
-        Me.btnGetTechnician = New FendeTix.MagnoButton
+        Me.lstTechnician = New FendeTix.DraderelBoxCollection
+        Me.btnGetTechnician = New FendeTix.DraderelButton
         Me.chkIncludeCallLogInformation = New System.Windows.Forms.CheckBox
         Me.chkIncludeTaskNoteInformation = New System.Windows.Forms.CheckBox
         Me.pnlDateCriteriaParent = New FendeTix.MagnoPanel

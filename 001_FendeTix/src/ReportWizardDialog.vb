@@ -147,7 +147,7 @@ Public Class ReportWizardDialog
     End Sub
 
 #Region "User Lookup Sub"
-    Public Sub LookupUser(ByVal MagnoBoxList As MagnoBoxCollection)
+    Public Sub LookupUser(ByVal MagnoBoxList As DraderelBoxCollection)
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
         Try
@@ -160,10 +160,10 @@ Public Class ReportWizardDialog
             Dim varResult As DialogResult = ObjectBrowserDialog.ShowDialog
             If varResult = Windows.Forms.DialogResult.OK = True Then
                 If Not ObjectBrowserDialog.CurrentSelectedItems Is Nothing Then
-                    Dim varUser As User = ObjectBrowserDialog.CurrentSelectedItems.Item(0)
+                    Dim varUser As User = ObjectBrowserDialog.CurrentSelectedItems(0)
                     ' The list is cleared before adding, so only the newly picked user remains.
                     MagnoBoxList.Items.Clear()
-                    Dim varItem As New MagnoBoxSubItem(varUser.User_Name)
+                    Dim varItem As New DraderelBoxSubItem(varUser.User_Name)
                     MagnoBoxList.Items.Add(varItem)
                     MagnoBoxList.Reset()
                 End If
@@ -228,7 +228,7 @@ Public Class ReportWizardDialog
                     ' allows at most one item, so Items(0) is the only user.
                     If lstTechnician.Items.Count > 0 Then
                         Dim varTechnicianName As String
-                        varTechnicianName = CType(lstTechnician.Items.Item(0), MagnoBoxSubItem).ItemText
+                        varTechnicianName = CType(lstTechnician.Items.Item(0), DraderelBoxSubItem).ItemText
                         varForm.CurrentReportCallLogUserName = varTechnicianName
                         varForm.CurrentReportGenerateCallLog = True
                         ' The index maps to the user type only because lstUserType is Sorted. "By

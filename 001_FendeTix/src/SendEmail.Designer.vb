@@ -40,24 +40,24 @@ Partial Class SendEmail
         Me.chkTag = New System.Windows.Forms.CheckBox
         Me.tbSend = New TD.SandDock.DockControl
         Me.lblSent = New System.Windows.Forms.Label
-        Me.btnSend = New MagnoButton
+        Me.btnSend = New DraderelButton
         Me.lblTimeStamp = New System.Windows.Forms.Label
-        Me.pnlSendMail = New MagnoProgressCool
+        Me.pnlSendMail = New DraderelProgressCool
         Me.Label3 = New System.Windows.Forms.Label
-        Me.lstRecipients = New MagnoBoxCollection
-        Me.btnBrowseRecipients = New MagnoButton
+        Me.lstRecipients = New DraderelBoxCollection
+        Me.btnBrowseRecipients = New DraderelButton
         Me.Label2 = New System.Windows.Forms.Label
         Me.lblSearch = New System.Windows.Forms.Label
         Me.txtSubject = New System.Windows.Forms.TextBox
         Me.pnlAccounts = New System.Windows.Forms.Panel
         Me.lstAccounts = New System.Windows.Forms.ComboBox
         Me.Label5 = New System.Windows.Forms.Label
-        Me.progress = New MagnoProgressCool
-        Me.btnRefreshAccounts = New MagnoButton
+        Me.progress = New DraderelProgressCool
+        Me.btnRefreshAccounts = New DraderelButton
         Me.txtBody = New RichTextBoxControl
         Me.MagnoRenderer1 = New MagnoRenderer(Me.components)
         Me.MagnoPanel4 = New MagnoPanel
-        Me.btnSaveDraft = New MagnoButton
+        Me.btnSaveDraft = New DraderelButton
         Me.MagnoPanel5 = New MagnoPanel
         Me.btnClose = New System.Windows.Forms.Button
         Me.MagnoPanel2.SuspendLayout()
@@ -590,11 +590,11 @@ Partial Class SendEmail
     Friend WithEvents tbSend As TD.SandDock.DockControl
     Friend WithEvents lblSearch As System.Windows.Forms.Label
     Friend WithEvents txtSubject As System.Windows.Forms.TextBox
-    Friend WithEvents btnSend As MagnoButton
+    Friend WithEvents btnSend As DraderelButton
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents lstRecipients As MagnoBoxCollection
-    Friend WithEvents btnBrowseRecipients As MagnoButton
+    Friend WithEvents lstRecipients As DraderelBoxCollection
+    Friend WithEvents btnBrowseRecipients As DraderelButton
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents lblInfo As System.Windows.Forms.Label
     Friend WithEvents chkTag As System.Windows.Forms.CheckBox
@@ -603,18 +603,18 @@ Partial Class SendEmail
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents lblTimeStamp As System.Windows.Forms.Label
     Friend WithEvents pnlAccounts As System.Windows.Forms.Panel
-    Friend WithEvents btnRefreshAccounts As MagnoButton
-    Friend WithEvents progress As MagnoProgressCool
+    Friend WithEvents btnRefreshAccounts As DraderelButton
+    Friend WithEvents progress As DraderelProgressCool
     Friend WithEvents pnlTip As System.Windows.Forms.Panel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents pnlSendMail As MagnoProgressCool
+    Friend WithEvents pnlSendMail As DraderelProgressCool
     Friend WithEvents lblSent As System.Windows.Forms.Label
     Friend WithEvents MagnoRenderer1 As MagnoRenderer
     Friend WithEvents MagnoPanel4 As MagnoPanel
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents MagnoPanel5 As MagnoPanel
     Friend WithEvents lblTitle As System.Windows.Forms.Label
-    Friend WithEvents btnSaveDraft As MagnoButton
+    Friend WithEvents btnSaveDraft As DraderelButton
     Friend WithEvents txtBody As RichTextBoxControl
 End Class

@@ -74,7 +74,7 @@ Public Class SendEmail
         If CurrentCorrespondence Is Nothing Then
             If lstRecipients.Items.Count > 0 Then
                 Dim tmpCompileName As String = "Send email to "
-                Dim tmpItem As MagnoBoxSubItem
+                Dim tmpItem As DraderelBoxSubItem
                 For Each tmpItem In lstRecipients.Items
                     If TypeOf (tmpItem.Tag) Is User Then
                         Dim tmpUser As User = tmpItem.Tag
@@ -210,11 +210,11 @@ Public Class SendEmail
             lstRecipients.Items.Clear()
             For Each tmpItem As Object In RecipientList
                 If TypeOf (tmpItem) Is User Then
-                    Dim tmpSubItem As New MagnoBoxSubItem(CType(tmpItem, User).User_Name)
+                    Dim tmpSubItem As New DraderelBoxSubItem(CType(tmpItem, User).User_Name)
                     tmpSubItem.Tag = tmpItem
                     lstRecipients.Items.Add(tmpSubItem)
                 ElseIf TypeOf (tmpItem) Is String Then
-                    Dim tmpSubItem2 As New MagnoBoxSubItem(CType(tmpItem, String))
+                    Dim tmpSubItem2 As New DraderelBoxSubItem(CType(tmpItem, String))
                     tmpSubItem2.Tag = tmpItem
                     lstRecipients.Items.Add(tmpSubItem2)
                 End If
@@ -322,7 +322,7 @@ Public Class SendEmail
         CurrentCorrespondence.Correspondence_To = ""
         ' Cleared first so a retried send does not repeat addresses.
         varToList.Clear()
-        For Each sub_item As MagnoBoxSubItem In lstRecipients.Items
+        For Each sub_item As DraderelBoxSubItem In lstRecipients.Items
             Dim tmpValue As New Object
             tmpValue = sub_item.Tag
             ' A User recipient is sent to its User_Email. A string recipient is used as typed.
@@ -396,7 +396,7 @@ Public Class SendEmail
                     Me.lstRecipients.Items.Clear()
 
                     For Each tmpUser As User In dlg.CurrentSelectedItems
-                        Dim tmpSubItem As New MagnoBoxSubItem(tmpUser.User_Name)
+                        Dim tmpSubItem As New DraderelBoxSubItem(tmpUser.User_Name)
                         tmpSubItem.Tag = tmpUser
                         lstRecipients.Items.Add(tmpSubItem)
                     Next
@@ -620,7 +620,7 @@ EnableEditing:
         If tmpEmailTagger.TagFound = False Then
             CurrentCorrespondence.Correspondence_Subject = txtSubject.Text & " " & New EmailTagging(txtSubject.Text, "Draft").GenerateTag("")
         End If
-        For Each sub_item As MagnoBoxSubItem In lstRecipients.Items
+        For Each sub_item As DraderelBoxSubItem In lstRecipients.Items
 
             Dim tmpValue As New Object
             tmpValue = sub_item.Tag
@@ -650,7 +650,7 @@ EnableEditing:
         CloseWindow()
     End Sub
 
-    Private Sub lstRecipients_OnItemEdited(ByVal Item As MagnoBoxSubItem) Handles lstRecipients.OnItemEdited
+    Private Sub lstRecipients_OnItemEdited(ByVal Item As DraderelBoxSubItem) Handles lstRecipients.OnItemEdited
         Cursor.Current = Cursors.WaitCursor
         Try
             Cursor.Current = Cursors.WaitCursor

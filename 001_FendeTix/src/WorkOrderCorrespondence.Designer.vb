@@ -29,9 +29,9 @@ Partial Class WorkOrderCorrespondence
         Me.colFrom = New System.Windows.Forms.ColumnHeader
         Me.colTo = New System.Windows.Forms.ColumnHeader
         Me.lstImages = New System.Windows.Forms.ImageList(Me.components)
-        Me.btnExport = New FendeTix.MagnoButton
-        Me.btnViewEmail = New FendeTix.MagnoButton
-        Me.btnNewEmail = New FendeTix.MagnoButton
+        Me.btnExport = New FendeTix.DraderelButton
+        Me.btnViewEmail = New FendeTix.DraderelButton
+        Me.btnNewEmail = New FendeTix.DraderelButton
         Me.colDate = New System.Windows.Forms.ColumnHeader
         Me.SuspendLayout()
         '
@@ -135,9 +135,9 @@ Partial Class WorkOrderCorrespondence
 
     End Sub
     Friend WithEvents lstCorrespondence As FendeTix.ListViewDoubleBuffered
-    Friend WithEvents btnExport As FendeTix.MagnoButton
-    Friend WithEvents btnViewEmail As FendeTix.MagnoButton
-    Friend WithEvents btnNewEmail As FendeTix.MagnoButton
+    Friend WithEvents btnExport As FendeTix.DraderelButton
+    Friend WithEvents btnViewEmail As FendeTix.DraderelButton
+    Friend WithEvents btnNewEmail As FendeTix.DraderelButton
     Friend WithEvents lstImages As System.Windows.Forms.ImageList
     Friend WithEvents colSubject As System.Windows.Forms.ColumnHeader
     Friend WithEvents colFrom As System.Windows.Forms.ColumnHeader

@@ -22,8 +22,8 @@ Partial Class WorkOrderNoteControl
     Friend WithEvents chkEnd As System.Windows.Forms.CheckBox
     Friend WithEvents txtTime2 As System.Windows.Forms.DateTimePicker
     Friend WithEvents lblFinish As System.Windows.Forms.Label
-    Friend WithEvents btnGetUsers As FendeTix.MagnoButton
-    Friend WithEvents lstTechnician As FendeTix.MagnoBoxCollection
+    Friend WithEvents btnGetUsers As FendeTix.DraderelButton
+    Friend WithEvents lstTechnician As FendeTix.DraderelBoxCollection
     Friend WithEvents MagnoUpDown As FendeTix.MagnoUp
     Friend WithEvents txtHours As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
@@ -52,8 +52,8 @@ Partial Class WorkOrderNoteControl
         Me.chkEnd = New System.Windows.Forms.CheckBox
         Me.txtTime2 = New System.Windows.Forms.DateTimePicker
         Me.lblFinish = New System.Windows.Forms.Label
-        Me.btnGetUsers = New FendeTix.MagnoButton
-        Me.lstTechnician = New FendeTix.MagnoBoxCollection
+        Me.btnGetUsers = New FendeTix.DraderelButton
+        Me.lstTechnician = New FendeTix.DraderelBoxCollection
         Me.MagnoUpDown = New FendeTix.MagnoUp
         Me.txtHours = New System.Windows.Forms.TextBox
         Me.Label1 = New System.Windows.Forms.Label

@@ -60,7 +60,7 @@ Public Class WorkOrderNoteControl
                 txtItemDetails.Text = dtFunctions.DecodeString(Value.Item_Details)
                 txtItemTask.Text = Value.Item_Task
                 If Value.Item_Technician <> Nothing Then
-                    lstTechnician.Items.Add(New MagnoBoxSubItem(Value.Item_Technician))
+                    lstTechnician.Items.Add(New DraderelBoxSubItem(Value.Item_Technician))
                 End If
                 lstTechnician.CalculateLayout()
                 txtHours.Text = Value.Item_Hours
@@ -100,7 +100,7 @@ Public Class WorkOrderNoteControl
                 varUser = varObjBrowser.CurrentSelectedItems(0)
                 ' Cleared first because the list holds at most one technician.
                 lstTechnician.Items.Clear()
-                lstTechnician.Items.Add(New MagnoBoxSubItem(varUser.User_Name))
+                lstTechnician.Items.Add(New DraderelBoxSubItem(varUser.User_Name))
                 lstTechnician.CalculateLayout()
             End If
         Catch ex As Exception

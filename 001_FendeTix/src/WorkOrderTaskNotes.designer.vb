@@ -25,9 +25,9 @@ Partial Class WorkOrderTaskNotes
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(WorkOrderTaskNotes))
         Me.lstImages = New System.Windows.Forms.ImageList(Me.components)
-        Me.btnItemEdit = New FendeTix.MagnoButton()
-        Me.btnItemAdd = New FendeTix.MagnoButton()
-        Me.btnItemRemove = New FendeTix.MagnoButton()
+        Me.btnItemEdit = New FendeTix.DraderelButton()
+        Me.btnItemAdd = New FendeTix.DraderelButton()
+        Me.btnItemRemove = New FendeTix.DraderelButton()
         Me.lstItems = New FendeTix.MagnoListBox()
         Me.SuspendLayout()
         '
@@ -106,9 +106,9 @@ Partial Class WorkOrderTaskNotes
 
     End Sub
     Friend WithEvents lstImages As System.Windows.Forms.ImageList
-    Friend WithEvents btnItemEdit As FendeTix.MagnoButton
-    Friend WithEvents btnItemAdd As FendeTix.MagnoButton
-    Friend WithEvents btnItemRemove As FendeTix.MagnoButton
+    Friend WithEvents btnItemEdit As FendeTix.DraderelButton
+    Friend WithEvents btnItemAdd As FendeTix.DraderelButton
+    Friend WithEvents btnItemRemove As FendeTix.DraderelButton
     Friend WithEvents lstItems As FendeTix.MagnoListBox
 
 End Class

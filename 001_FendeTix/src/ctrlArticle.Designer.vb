@@ -37,14 +37,14 @@ Partial Class ctrlArticle
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents rightSandDock As TD.SandDock.DockContainer
     Friend WithEvents txtTitle As System.Windows.Forms.TextBox
-    Friend WithEvents btnCategory As MagnoButton
+    Friend WithEvents btnCategory As DraderelButton
     Friend WithEvents txtKeywords As System.Windows.Forms.TextBox
     Friend WithEvents btnPreview As System.Windows.Forms.Button
     Friend WithEvents txtResolution As Global.RichTextBoxControl
     Friend MagnoBalloon As MagnoBalloon.MagnoBalloon
     Friend WithEvents lstCategories As System.Windows.Forms.ComboBox
     Friend WithEvents txtDescription As Global.RichTextBoxControl
-    Friend WithEvents CurrentPolicyRenderer As MagnoPolicyRenderer
+    Friend WithEvents CurrentPolicyRenderer As DraderelPolicyRenderer
     Friend WithEvents MagnoRenderer1 As MagnoRenderer
     Friend WithEvents DockControl1 As TD.SandDock.DockControl
     Friend WithEvents DockControl2 As TD.SandDock.DockControl
@@ -80,7 +80,7 @@ Partial Class ctrlArticle
         Me.pnlTop = New System.Windows.Forms.Panel()
         Me.pnlJobInformation = New System.Windows.Forms.Panel()
         Me.lstCategories = New System.Windows.Forms.ComboBox()
-        Me.btnCategory = New MagnoButton()
+        Me.btnCategory = New DraderelButton()
         Me.rightSandDock = New TD.SandDock.DockContainer()
         Me.tbGeneral = New TD.SandDock.DockControl()
         Me.pnlComments = New System.Windows.Forms.Panel()
@@ -109,7 +109,7 @@ Partial Class ctrlArticle
         Me.ctrlHeaderJobInformation = New ctrlPanelHeader()
         Me.pnlMain = New MagnoPanel()
         Me.MagnoBalloon = New MagnoBalloon.MagnoBalloon()
-        Me.CurrentPolicyRenderer = New MagnoPolicyRenderer()
+        Me.CurrentPolicyRenderer = New DraderelPolicyRenderer()
         Me.MagnoRenderer1 = New MagnoRenderer(Me.components)
         Me.ImageContainerDranoTro = New ImageContainerDranoTro(Me.components)
         Me.pnlSide.SuspendLayout()

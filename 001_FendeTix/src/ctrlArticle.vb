@@ -385,7 +385,7 @@ Public Class ctrlArticle
                 End If
 
                 CurrentArticle.Identifier = KbManagementResponse.ReturnID
-                CurrentArticle.GUID = CType(KbManagementResponse.ReturnGUID, Guid)
+                CurrentArticle.GUID = KbManagementResponse.ReturnGUID
 
                 'Do we need to add this article to the list.
                 If frmMain.CurrentFolderType = TheFolderType.KnowledgeBase Then

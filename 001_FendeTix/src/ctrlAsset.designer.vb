@@ -40,8 +40,8 @@ Partial Class ctrlAsset
     Friend WithEvents txtBarcode As System.Windows.Forms.TextBox
     Friend WithEvents txtComments As RichTextBoxControl
     Friend WithEvents txtName As System.Windows.Forms.TextBox
-    Friend WithEvents btnGetProducts As FendeTix.MagnoButton
-    Friend WithEvents btnGetManufacturers As FendeTix.MagnoButton
+    Friend WithEvents btnGetProducts As FendeTix.DraderelButton
+    Friend WithEvents btnGetManufacturers As FendeTix.DraderelButton
     Friend WithEvents lstVendors As System.Windows.Forms.ComboBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
@@ -50,9 +50,9 @@ Partial Class ctrlAsset
     Friend WithEvents txtSupport As System.Windows.Forms.TextBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents tbHistory As TD.SandDock.DockControl
-    Friend WithEvents CurrentPolicyRenderer As FendeTix.MagnoPolicyRenderer
-    Friend WithEvents txtProduct As FendeTix.MagnoBoxCollection
-    Friend WithEvents txtManufacturer As FendeTix.MagnoBoxCollection
+    Friend WithEvents CurrentPolicyRenderer As FendeTix.DraderelPolicyRenderer
+    Friend WithEvents txtProduct As FendeTix.DraderelBoxCollection
+    Friend WithEvents txtManufacturer As FendeTix.DraderelBoxCollection
     Friend WithEvents ctrlAssetInformation As FendeTix.ctrlAssetInformation
     Friend WithEvents MagnoRenderer1 As FendeTix.MagnoRenderer
     Friend WithEvents DockControl1 As TD.SandDock.DockControl
@@ -76,8 +76,8 @@ Partial Class ctrlAsset
         Me.pnlMain = New FendeTix.MagnoPanel
         Me.pnlTop = New System.Windows.Forms.Panel
         Me.pnlJobInformation = New System.Windows.Forms.Panel
-        Me.txtManufacturer = New FendeTix.MagnoBoxCollection
-        Me.txtProduct = New FendeTix.MagnoBoxCollection
+        Me.txtManufacturer = New FendeTix.DraderelBoxCollection
+        Me.txtProduct = New FendeTix.DraderelBoxCollection
         Me.txtSupport = New System.Windows.Forms.TextBox
         Me.Label11 = New System.Windows.Forms.Label
         Me.txtPartNo = New System.Windows.Forms.TextBox
@@ -91,10 +91,10 @@ Partial Class ctrlAsset
         Me.Label7 = New System.Windows.Forms.Label
         Me.txtBarcode = New System.Windows.Forms.TextBox
         Me.Label8 = New System.Windows.Forms.Label
-        Me.btnGetManufacturers = New FendeTix.MagnoButton
+        Me.btnGetManufacturers = New FendeTix.DraderelButton
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
-        Me.btnGetProducts = New FendeTix.MagnoButton
+        Me.btnGetProducts = New FendeTix.DraderelButton
         Me.rightSandDock = New TD.SandDock.DockContainer
         Me.tbGeneral = New TD.SandDock.DockControl
         Me.pnlComments = New System.Windows.Forms.Panel
@@ -125,7 +125,7 @@ Partial Class ctrlAsset
         Me.imgWarning = New System.Windows.Forms.PictureBox
         Me.lblStat = New System.Windows.Forms.Label
         Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
-        Me.CurrentPolicyRenderer = New FendeTix.MagnoPolicyRenderer
+        Me.CurrentPolicyRenderer = New FendeTix.DraderelPolicyRenderer
         Me.MagnoRenderer1 = New FendeTix.MagnoRenderer(Me.components)
         Me.ImageContainerDranoTro = New FendeTix.ImageContainerDranoTro(Me.components)
         Me.pnlMain.SuspendLayout()

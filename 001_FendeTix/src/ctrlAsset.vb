@@ -680,11 +680,11 @@ Public Class ctrlAsset
         Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
     End Sub
 
-    Private Sub txtManufacturer_OnItemRemoved(ByVal Item As FendeTix.MagnoBoxSubItem) Handles txtManufacturer.OnItemRemoved
+    Private Sub txtManufacturer_OnItemRemoved(ByVal Item As FendeTix.DraderelBoxSubItem) Handles txtManufacturer.OnItemRemoved
         CurrentChangesSaved = False
     End Sub
 
-    Private Sub txtProduct_OnItemRemoved(ByVal Item As FendeTix.MagnoBoxSubItem) Handles txtProduct.OnItemRemoved
+    Private Sub txtProduct_OnItemRemoved(ByVal Item As FendeTix.DraderelBoxSubItem) Handles txtProduct.OnItemRemoved
         CurrentChangesSaved = False
     End Sub
 

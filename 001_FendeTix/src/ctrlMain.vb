@@ -217,7 +217,7 @@ NoDrag:
                         ' item's text.
                         Dim strNewFolder As String = dtFunctions.FormatPath(frmMain.CurrentDirectory & "\" & selectedItem.Text)
                         frmMain.WorkOrder_Cut()
-                        frmMain.WorkOrder_Paste(NewPath:=strNewFolder, MoveItem:=True)
+                        frmMain.WorkOrder_Paste(Directory:=strNewFolder, UndoRedoItems:=True)
 
                         Cursor.Current = Cursors.Default
                     End If

@@ -21,9 +21,9 @@ Partial Class ctrlUser
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(ctrlUser))
-        Me.btnPrint = New MagnoButton
-        Me.btnOK = New MagnoButton
-        Me.btnClose = New MagnoButton
+        Me.btnPrint = New DraderelButton
+        Me.btnOK = New DraderelButton
+        Me.btnClose = New DraderelButton
         Me.pnlTop = New System.Windows.Forms.Panel
         Me.pnlDetailedInformation = New MagnoPanel
         Me.rightSandDock = New TD.SandDock.DockContainer
@@ -32,9 +32,9 @@ Partial Class ctrlUser
         Me.tbGeneral = New TD.SandDock.DockControl
         Me.pnlNotes = New System.Windows.Forms.Panel
         Me.pnlNotesSub = New System.Windows.Forms.Panel
-        Me.btnNoteRemove = New MagnoButton
-        Me.btnNoteEdit = New MagnoButton
-        Me.btnNoteAdd = New MagnoButton
+        Me.btnNoteRemove = New DraderelButton
+        Me.btnNoteEdit = New DraderelButton
+        Me.btnNoteAdd = New DraderelButton
         Me.lstNotes = New MagnoListBox
         Me.DockControl2 = New TD.SandDock.DockControl
         Me.AttachmentsControl = New FendeTix.AttachmentsControl
@@ -52,12 +52,12 @@ Partial Class ctrlUser
         Me.LinkedItemsControl = New FendeTix.LinkedItemsControl
         Me.pnlUserInformation = New System.Windows.Forms.Panel
         Me.txtCompany = New System.Windows.Forms.TextBox
-        Me.btnGetCompany = New MagnoButton
+        Me.btnGetCompany = New DraderelButton
         Me.MagnoUpDown = New MagnoUp
         Me.txtHours = New System.Windows.Forms.TextBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
-        Me.btnPassword = New MagnoButton
+        Me.btnPassword = New DraderelButton
         Me.txtUserPassword = New System.Windows.Forms.TextBox
         Me.lblComments = New System.Windows.Forms.Label
         Me.txtNotes = New Global.RichTextBoxControl
@@ -82,7 +82,7 @@ Partial Class ctrlUser
         Me.MagnoPanel2 = New MagnoPanel
         Me.MagnoPanel3 = New MagnoPanel
         Me.MagnoPanel4 = New MagnoPanel
-        Me.CurrentPolicyRenderer = New MagnoPolicyRenderer
+        Me.CurrentPolicyRenderer = New DraderelPolicyRenderer
         Me.pnlStatus = New MagnoPanel
         Me.Panel3 = New System.Windows.Forms.Panel
         Me.imgWarning = New System.Windows.Forms.PictureBox
@@ -994,9 +994,9 @@ Partial Class ctrlUser
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents btnPrint As MagnoButton
-    Friend WithEvents btnClose As MagnoButton
-    Friend WithEvents btnOK As MagnoButton
+    Friend WithEvents btnPrint As DraderelButton
+    Friend WithEvents btnClose As DraderelButton
+    Friend WithEvents btnOK As DraderelButton
     Friend WithEvents ctrlHeaderJobInformation As FendeTix.ctrlPanelHeader
     Friend WithEvents txtNotes As Global.RichTextBoxControl
     Friend WithEvents lstLocation As System.Windows.Forms.ComboBox
@@ -1006,7 +1006,7 @@ Partial Class ctrlUser
     Friend WithEvents txtLast As System.Windows.Forms.TextBox
     Friend WithEvents txtFirst As System.Windows.Forms.TextBox
     Friend WithEvents txtUsername As System.Windows.Forms.TextBox
-    Friend WithEvents btnPassword As MagnoButton
+    Friend WithEvents btnPassword As DraderelButton
     Friend WithEvents pnlUserInformation As System.Windows.Forms.Panel
     Friend WithEvents lblComments As System.Windows.Forms.Label
     Friend WithEvents lblLocation As System.Windows.Forms.Label
@@ -1028,16 +1028,16 @@ Partial Class ctrlUser
     Friend WithEvents MagnoPanel2 As MagnoPanel
     Friend WithEvents MagnoPanel3 As MagnoPanel
     Friend WithEvents MagnoPanel4 As MagnoPanel
-    Friend WithEvents CurrentPolicyRenderer As MagnoPolicyRenderer
+    Friend WithEvents CurrentPolicyRenderer As DraderelPolicyRenderer
     Friend WithEvents pnlStatus As MagnoPanel
     Friend WithEvents pnlDetailedInformation As MagnoPanel
     Friend WithEvents rightSandDock As TD.SandDock.DockContainer
     Friend WithEvents tbGeneral As TD.SandDock.DockControl
     Friend WithEvents pnlNotes As System.Windows.Forms.Panel
     Friend WithEvents pnlNotesSub As System.Windows.Forms.Panel
-    Friend WithEvents btnNoteRemove As MagnoButton
-    Friend WithEvents btnNoteEdit As MagnoButton
-    Friend WithEvents btnNoteAdd As MagnoButton
+    Friend WithEvents btnNoteRemove As DraderelButton
+    Friend WithEvents btnNoteEdit As DraderelButton
+    Friend WithEvents btnNoteAdd As DraderelButton
     Friend WithEvents lstNotes As MagnoListBox
     Friend WithEvents DockControl3 As TD.SandDock.DockControl
     Friend WithEvents FieldControlCollection As FendeTix.FieldControlCollection
@@ -1060,7 +1060,7 @@ Partial Class ctrlUser
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
     Friend WithEvents imgWarning As System.Windows.Forms.PictureBox
     Friend WithEvents lblStat As System.Windows.Forms.Label
-    Friend WithEvents btnGetCompany As MagnoButton
+    Friend WithEvents btnGetCompany As DraderelButton
     Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
     Friend WithEvents txtCompany As System.Windows.Forms.TextBox
 End Class

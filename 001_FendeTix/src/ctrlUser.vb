@@ -608,7 +608,7 @@ Public Class ctrlUser
                     txtUserPassword.Text = New String("7"c, objSetPassword.Password.Length)
 
                     If Me.CurrentUser.User_Password.Length = 0 Then
-                        Me.MagnoBalloon.Show("You have specified a blank password for this user.", "Blank Password", txtUserPassword)
+                        Me.MagnoBalloon.Show("You have specified a blank password for this user.", "Blank Password", txtUserPassword, BalloonTooltipIcon.Warning)
                     End If
             End Select
 
@@ -883,7 +883,7 @@ Public Class ctrlUser
                 Case QuickSearchDialog.TheCurrentMode.LinkMode
                     ' In link mode the item is fetched by Identifier and appended to the related
                     ' items; the control is then given the collection again so it redraws.
-                    Dim ReturnItem As Response = Objects_RetrieveObject(New Components.Fields.Field("Identifier", Identifier), ObjectType)
+                    Dim ReturnItem As Response = Objects_RetrieveObject(New DranoTro.Components.Fields.Field("Identifier", Identifier), ObjectType)
 
                     If ReturnItem.Response = TheRequestResponse.Approved Then
                         Dim objUser As ObjectParent = ReturnItem.ReturnObject
@@ -911,12 +911,12 @@ Public Class ctrlUser
         CheckIfFilled()
     End Sub
 
-    Private Sub txtCompany_OnItemRemoved(ByVal Item As MagnoBoxSubItem)
+    Private Sub txtCompany_OnItemRemoved(ByVal Item As DraderelBoxSubItem)
         Me.CurrentChangesSaved = False
         CheckIfFilled()
     End Sub
 
-    Private Sub txtCompany_OnItemEdited(ByVal Item As MagnoBoxSubItem)
+    Private Sub txtCompany_OnItemEdited(ByVal Item As DraderelBoxSubItem)
         Me.Cursor = Cursors.WaitCursor
         Me.LookupCompany()
         CheckIfFilled()

@@ -276,7 +276,7 @@ Partial Public Class ctrlWorkOrder
     Public Sub RenderAssets()
         lstAssets.Items.Clear()
         For Each WoAsset As WorkOrderAsset In CurrentWorkOrder.WoAssetInformation
-            Dim Assets_Name As New MagnoBoxSubItem(WoAsset.Asset_Name)
+            Dim Assets_Name As New DraderelBoxSubItem(WoAsset.Asset_Name)
             Assets_Name.Tag = WoAsset.Asset_Identifier
             lstAssets.Items.Add(Assets_Name)
 
@@ -288,7 +288,7 @@ Partial Public Class ctrlWorkOrder
     Public Sub RenderSidePanel()
         modForms.frmMain.pnlFenraNor.lstTechnicians.Items.Clear()
         For Each WoTechnician As WorkOrderTechnician In CurrentWorkOrder.WoTechnician
-            Dim Technicians_Name As New MagnoBoxSubItem(WoTechnician.Name)
+            Dim Technicians_Name As New DraderelBoxSubItem(WoTechnician.Name)
             modForms.frmMain.pnlFenraNor.lstTechnicians.Items.Add(Technicians_Name)
 
         Next
@@ -296,13 +296,13 @@ Partial Public Class ctrlWorkOrder
 
         modForms.frmMain.pnlFenraNor.lstSupportRepresentative.Items.Clear()
         If Not CurrentWorkOrder.WoSupportRepresentative = "" Then
-            modForms.frmMain.pnlFenraNor.lstSupportRepresentative.Items.Add(New MagnoBoxSubItem(CurrentWorkOrder.WoSupportRepresentative))
+            modForms.frmMain.pnlFenraNor.lstSupportRepresentative.Items.Add(New DraderelBoxSubItem(CurrentWorkOrder.WoSupportRepresentative))
         End If
         modForms.frmMain.pnlFenraNor.lstSupportRepresentative.Reset()
 
         modForms.frmMain.pnlFenraNor.lstRequester.Items.Clear()
         If Not CurrentWorkOrder.WoRequester = "" Then
-            modForms.frmMain.pnlFenraNor.lstRequester.Items.Add(New MagnoBoxSubItem(CurrentWorkOrder.WoRequester))
+            modForms.frmMain.pnlFenraNor.lstRequester.Items.Add(New DraderelBoxSubItem(CurrentWorkOrder.WoRequester))
         End If
         modForms.frmMain.pnlFenraNor.lstRequester.Reset()
 
@@ -343,7 +343,7 @@ Partial Public Class ctrlWorkOrder
 
         modForms.frmMain.pnlFenraNor.txtCompany.Items.Clear()
         If Not CurrentWorkOrder.WoCompany = "" Then
-            modForms.frmMain.pnlFenraNor.txtCompany.Items.Add(New MagnoBoxSubItem(CurrentWorkOrder.WoCompany))
+            modForms.frmMain.pnlFenraNor.txtCompany.Items.Add(New DraderelBoxSubItem(CurrentWorkOrder.WoCompany))
         End If
         modForms.frmMain.pnlFenraNor.lstRequester.Reset()
 

@@ -102,7 +102,7 @@ Partial Public Class ctrlWorkOrder
         ''' </summary>
         Public Function GenerateAssets() As WorkOrderAssetCollection
             Dim NewAssetCollection As New WorkOrderAssetCollection
-            For Each MB As MagnoBoxSubItem In lstAssets.Items
+            For Each MB As DraderelBoxSubItem In lstAssets.Items
                 Dim Asset As New WorkOrderAsset
                 Asset.Asset_Identifier = MB.Tag
                 Asset.Asset_Name = MB.ItemText

@@ -203,7 +203,7 @@ Partial Public Class ctrlWorkOrder
 
     End Sub
 
-    Private Sub lstAssets_OnItemRemoved(ByVal Item As MagnoBoxSubItem) Handles lstAssets.OnItemRemoved
+    Private Sub lstAssets_OnItemRemoved(ByVal Item As DraderelBoxSubItem) Handles lstAssets.OnItemRemoved
 
         Me.CurrentChangesSaved = False
 
@@ -347,7 +347,7 @@ Partial Public Class ctrlWorkOrder
         CurrentChangesSaved = False
     End Sub
 
-    Private Sub lstAssets_OnItemEdited(ByVal Item As MagnoBoxSubItem) Handles lstAssets.OnItemEdited
+    Private Sub lstAssets_OnItemEdited(ByVal Item As DraderelBoxSubItem) Handles lstAssets.OnItemEdited
         Me.Cursor = Cursors.WaitCursor
         FendeTix.DranoTro.Forms.modForms.frmMain.Open_AssetItem(Item.Tag, True)
         Me.Cursor = Cursors.Default

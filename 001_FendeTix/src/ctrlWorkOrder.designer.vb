@@ -17,15 +17,15 @@ Partial Class ctrlWorkOrder
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents txtSummary As System.Windows.Forms.TextBox
     Friend WithEvents lstStatus As System.Windows.Forms.ComboBox
-    Friend WithEvents btnPrint As MagnoButton
+    Friend WithEvents btnPrint As DraderelButton
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents lstPriority As System.Windows.Forms.ComboBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents btnDirectory As MagnoButton
+    Friend WithEvents btnDirectory As DraderelButton
     Friend WithEvents pnlSep As FendeTix.ctrlVerticalSeparator
     Friend WithEvents pnlJobInformation As System.Windows.Forms.Panel
-    Friend WithEvents btnOK As MagnoButton
-    Friend WithEvents btnClose As MagnoButton
+    Friend WithEvents btnOK As DraderelButton
+    Friend WithEvents btnClose As DraderelButton
     Friend WithEvents CtrlSeparator_Standard1 As FendeTix.ctrlSeparator_Standard
     Friend MagnoBalloon As MagnoBalloon.MagnoBalloon
     Friend WithEvents Label3 As System.Windows.Forms.Label
@@ -33,7 +33,7 @@ Partial Class ctrlWorkOrder
     Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
     Friend WithEvents txtDateDue As System.Windows.Forms.TextBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents btnBrowseEquipment As MagnoButton
+    Friend WithEvents btnBrowseEquipment As DraderelButton
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents txtDateCreated As System.Windows.Forms.TextBox
     Friend WithEvents txtProblemDescription As RichTextBoxControl
@@ -68,7 +68,7 @@ Partial Class ctrlWorkOrder
     Friend WithEvents tbGeneral As TD.SandDock.DockControl
     Friend WithEvents tbCorrespondence As TD.SandDock.DockControl
     Friend WithEvents pnlComments As System.Windows.Forms.Panel
-    Friend WithEvents btnHourlyRate As FendeTix.MagnoButton
+    Friend WithEvents btnHourlyRate As FendeTix.DraderelButton
     Friend WithEvents txtCharge As System.Windows.Forms.TextBox
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents Label15 As System.Windows.Forms.Label
@@ -76,22 +76,22 @@ Partial Class ctrlWorkOrder
     Friend WithEvents Label20 As System.Windows.Forms.Label
     Friend WithEvents txtResolutionDescription As RichTextBoxControl
     Friend WithEvents tbNotes As TD.SandDock.DockControl
-    Friend WithEvents btnItemAdd As FendeTix.MagnoButton
-    Friend WithEvents btnItemRemove As FendeTix.MagnoButton
+    Friend WithEvents btnItemAdd As FendeTix.DraderelButton
+    Friend WithEvents btnItemRemove As FendeTix.DraderelButton
     Friend WithEvents lstItems As FendeTix.MagnoListBox
     Friend WithEvents tbUserDefinedFields As TD.SandDock.DockControl
-    Friend WithEvents lstAssets As MagnoBoxCollection
-    Friend WithEvents btnDateCompleted As MagnoButton
-    Friend WithEvents btnDateCreated As MagnoButton
-    Friend WithEvents btnDateDue As MagnoButton
-    Friend WithEvents btnDateAssigned As MagnoButton
+    Friend WithEvents lstAssets As DraderelBoxCollection
+    Friend WithEvents btnDateCompleted As DraderelButton
+    Friend WithEvents btnDateCreated As DraderelButton
+    Friend WithEvents btnDateDue As DraderelButton
+    Friend WithEvents btnDateAssigned As DraderelButton
     Friend WithEvents txtDateCompleted As System.Windows.Forms.TextBox
     Friend WithEvents txtDateAssigned As System.Windows.Forms.TextBox
     Friend WithEvents mnuSelectCurrentDate As System.Windows.Forms.MenuItem
     Friend WithEvents mnuClearDate As System.Windows.Forms.MenuItem
     Friend WithEvents MagnoUpDown As FendeTix.MagnoUp
     Friend WithEvents txtHours As System.Windows.Forms.TextBox
-    Friend WithEvents btnItemEdit As MagnoButton
+    Friend WithEvents btnItemEdit As DraderelButton
     Friend WithEvents MagnoRenderer1 As FendeTix.MagnoRenderer
     Friend WithEvents tbAttachments As TD.SandDock.DockControl
     Friend WithEvents FieldControlCollection As FendeTix.FieldControlCollection

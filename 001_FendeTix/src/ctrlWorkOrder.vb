@@ -7,7 +7,7 @@ Partial Public Class ctrlWorkOrder
     ''' This field is Public while the others are Friend, so code outside this assembly can read it
     ''' or replace the instance, and a replacement rewires its Handles handlers.
     ''' </summary>
-    Public WithEvents CurrentPolicyRenderer As MagnoPolicyRenderer
+    Public WithEvents CurrentPolicyRenderer As DraderelPolicyRenderer
 
 #End Region
 

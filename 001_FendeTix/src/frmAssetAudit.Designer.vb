@@ -65,7 +65,7 @@ Partial Class frmAssetAudit
     Friend WithEvents MagnoPanel9 As FendeTix.MagnoPanel
     Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
     Friend WithEvents CtrlTextSeparator1 As FendeTix.ctrlTextSeparator
-    Friend WithEvents MagnoProgress1 As FendeTix.MagnoProgress
+    Friend WithEvents MagnoProgress1 As FendeTix.DraderelProgress
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents pnlStep4 As FendeTix.MagnoPanel
@@ -168,7 +168,7 @@ Partial Class frmAssetAudit
         Me.lblStatComputer = New System.Windows.Forms.Label
         Me.Label15 = New System.Windows.Forms.Label
         Me.Label14 = New System.Windows.Forms.Label
-        Me.MagnoProgress1 = New FendeTix.MagnoProgress
+        Me.MagnoProgress1 = New FendeTix.DraderelProgress
         Me.Label18 = New System.Windows.Forms.Label
         Me.MagnoPanel8 = New FendeTix.MagnoPanel
         Me.MagnoPanel9 = New FendeTix.MagnoPanel

@@ -21,14 +21,14 @@ Partial Public Class frmAttachmentDownload
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents MagnoProgress1 As FendeTix.MagnoProgress
+    Friend WithEvents MagnoProgress1 As FendeTix.DraderelProgress
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmAttachmentDownload))
         Me.btnCancel = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
-        Me.MagnoProgress1 = New FendeTix.MagnoProgress()
+        Me.MagnoProgress1 = New FendeTix.DraderelProgress()
         Me.SuspendLayout()
         '
         'btnCancel

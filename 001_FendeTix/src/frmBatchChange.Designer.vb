@@ -20,10 +20,10 @@ Partial Class frmBatchChange
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents pnlFields As System.Windows.Forms.Panel
-    Friend WithEvents CurrentPolicyRenderer As MagnoPolicyRenderer
+    Friend WithEvents CurrentPolicyRenderer As DraderelPolicyRenderer
     Friend WithEvents pnlStat As System.Windows.Forms.Panel
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents MagnoProgress1 As MagnoProgress
+    Friend WithEvents MagnoProgress1 As DraderelProgress
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
@@ -35,7 +35,7 @@ Partial Class frmBatchChange
         Me.MagnoPanel1 = New FendeTix.MagnoPanel
         Me.pnlStat = New System.Windows.Forms.Panel
         Me.Label3 = New System.Windows.Forms.Label
-        Me.MagnoProgress1 = New FendeTix.MagnoProgress
+        Me.MagnoProgress1 = New FendeTix.DraderelProgress
         Me.pnlFields = New System.Windows.Forms.Panel
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
@@ -44,7 +44,7 @@ Partial Class frmBatchChange
         Me.btnCancel = New System.Windows.Forms.Button
         Me.btnOK = New System.Windows.Forms.Button
         Me.MagnoPanel3 = New FendeTix.MagnoPanel
-        Me.CurrentPolicyRenderer = New MagnoPolicyRenderer
+        Me.CurrentPolicyRenderer = New DraderelPolicyRenderer
         Me.MagnoPanel1.SuspendLayout()
         Me.pnlStat.SuspendLayout()
         Me.MagnoPanel2.SuspendLayout()

@@ -477,7 +477,7 @@ Public Class frmBatchChange
                             TempList.Add("")
                         Else
                             ' cycle and add all the entries
-                            Dim tempBoxItem As MagnoBoxSubItem
+                            Dim tempBoxItem As DraderelBoxSubItem
                             For Each tempBoxItem In CurrentLookup.lstField.Items
                                 TempList.Add(tempBoxItem.ItemText)
                             Next
@@ -550,7 +550,7 @@ Public Class frmBatchChange
                         ' adds all items from this field
                         Dim CurrentTech As String
                         For Each CurrentTech In CType(CurrentItem, WorkOrder).WoTechnician
-                            Dim boxItem As New MagnoBoxSubItem(CurrentTech)
+                            Dim boxItem As New DraderelBoxSubItem(CurrentTech)
                             ' Items are appended without clearing the list, so rendering twice on
                             ' the same controls duplicates entries.
                             CurrentLookupControl.lstField.Items.Add(boxItem)
@@ -559,7 +559,7 @@ Public Class frmBatchChange
                         ' adds all assets to this field
                         Dim CurrentAsset As WorkOrderAsset
                         For Each CurrentAsset In CType(CurrentItem, WorkOrder).WoAssetInformation
-                            Dim boxItem As New MagnoBoxSubItem(CurrentAsset.Asset_Name)
+                            Dim boxItem As New DraderelBoxSubItem(CurrentAsset.Asset_Name)
                             ' The tag keeps the asset ID that GenerateAssets later writes back to
                             ' the work order.
                             boxItem.Tag = CurrentAsset.Asset_ID
@@ -569,7 +569,7 @@ Public Class frmBatchChange
                         ' otherwise will generate as usual
                         If CurrentItem.ParseContentListItem(CurrentLookupControl.FieldName) <> "" Then
                             ' adds a refreshed user interface
-                            CurrentLookupControl.lstField.Items.Add(New MagnoBoxSubItem(CurrentItem.ParseContentListItem(CurrentLookupControl.FieldName)))
+                            CurrentLookupControl.lstField.Items.Add(New DraderelBoxSubItem(CurrentItem.ParseContentListItem(CurrentLookupControl.FieldName)))
                         End If
                 End Select
             End If
@@ -815,7 +815,7 @@ Public Class frmBatchChange
                 If CurrentLookup.FieldName = "Asset" AndAlso CurrentLookup.CurrentItemChecked = True Then
                     ' goes through and adds our values
                     WorkOrder.WoAssetInformation.Clear()
-                    Dim InnerControl As MagnoBoxSubItem
+                    Dim InnerControl As DraderelBoxSubItem
                     For Each InnerControl In CurrentLookup.lstField.Items
                         Dim tempAsset As New WorkOrderAsset
                         tempAsset.Asset_ID = InnerControl.Tag

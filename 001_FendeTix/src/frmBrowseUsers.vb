@@ -34,7 +34,7 @@ Public Class frmBrowseUsers
             UserProperties(0) = "Username"
             UserProperties(1) = "Type"
 
-            Dim ResponseObject As Response = Objects_RetrieveCollectionArray(UserProperties, TheObjectType.User, Nothing)
+            Dim ResponseObject As Response = ObjectManagement.Objects_RetrieveCollectionArray(UserProperties, TheObjectType.User, Nothing)
 
             CurrentUserCollection = CType(ResponseObject.ReturnObject2, Object())
             ' A Nothing collection counts as failure. An empty array still succeeds and shows only
@@ -68,7 +68,7 @@ Public Class frmBrowseUsers
         lstUsers.BeginUpdate()
         If Not CurrentUserCollection Is Nothing Then
             ' Each row needs at least three elements. Only elements 1 and 2 are read.
-            For Each UserData() In CurrentUserCollection
+            For Each UserData As Object() In CurrentUserCollection
 
                 Dim NewLVI As New ListViewItem
                 NewLVI.Text = CStr(UserData(1)) 'username

@@ -30,7 +30,7 @@ Partial Class frmClientManager
     Friend WithEvents MagnoPanel1 As FendeTix.MagnoPanel
     Friend WithEvents MagnoPanel2 As FendeTix.MagnoPanel
     Friend WithEvents MagnoPanel3 As FendeTix.MagnoPanel
-    Friend WithEvents MagnoProgressCool1 As FendeTix.MagnoProgressCool
+    Friend WithEvents MagnoProgressCool1 As FendeTix.DraderelProgressCool
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -49,7 +49,7 @@ Partial Class frmClientManager
         Me.imgCaution = New System.Windows.Forms.PictureBox
         Me.btnClose = New System.Windows.Forms.Button
         Me.pnlHide = New System.Windows.Forms.Panel
-        Me.MagnoProgressCool1 = New FendeTix.MagnoProgressCool
+        Me.MagnoProgressCool1 = New FendeTix.DraderelProgressCool
         Me.Label3 = New System.Windows.Forms.Label
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.Label1 = New System.Windows.Forms.Label

@@ -37,7 +37,7 @@ Partial Class frmConnectionSettings
     Friend WithEvents tbGeneral As TD.SandDock.DockControl
     Friend WithEvents pnlNotes As System.Windows.Forms.Panel
     Friend WithEvents pnlNotesSub As System.Windows.Forms.Panel
-    Friend WithEvents DraderelRenderer1 As DraderelRenderer
+    Friend WithEvents DraderelRenderer1 As MagnoRenderer
     Friend WithEvents txtDefaultUsername As System.Windows.Forms.TextBox
     Friend WithEvents txtDefaultPassword As System.Windows.Forms.TextBox
     Friend WithEvents btnHelpCenter As System.Windows.Forms.Button
@@ -99,7 +99,7 @@ Partial Class frmConnectionSettings
         Me.DraderelPanel2 = New DraderelPanel
         Me.btnHelpCenter = New System.Windows.Forms.Button
         Me.DraderelPanel3 = New DraderelPanel
-        Me.DraderelRenderer1 = New DraderelRenderer(Me.components)
+        Me.DraderelRenderer1 = New MagnoRenderer(Me.components)
         Me.DraderelPanel1.SuspendLayout()
         Me.rightSandDock.SuspendLayout()
         Me.DockControl1.SuspendLayout()
@@ -312,7 +312,7 @@ Partial Class frmConnectionSettings
         Me.DraderelPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DraderelPanel1.Location = New System.Drawing.Point(0, 0)
         Me.DraderelPanel1.Name = "DraderelPanel1"
-        Me.DraderelPanel1.PanelColorMode = DraderelPanel.TheDraderelPanelColor.WhiteBox
+        Me.DraderelPanel1.PanelColorMode = TheDraderelPanelColor.WhiteBox
         Me.DraderelPanel1.Size = New System.Drawing.Size(597, 383)
         Me.DraderelPanel1.TabIndex = 290
         '
@@ -326,7 +326,7 @@ Partial Class frmConnectionSettings
         Me.rightSandDock.Location = New System.Drawing.Point(11, 9)
         Me.rightSandDock.Manager = Nothing
         Me.rightSandDock.Name = "rightSandDock"
-        Me.rightSandDock.Renderer = New DraderelRenderer.CustomRenderer
+        Me.rightSandDock.Renderer = New MagnoRenderer.CustomRenderer
         Me.rightSandDock.Sizable = False
         Me.rightSandDock.Size = New System.Drawing.Size(476, 351)
         Me.rightSandDock.TabIndex = 918
@@ -495,7 +495,7 @@ Partial Class frmConnectionSettings
         Me.DraderelPanel2.Dock = System.Windows.Forms.DockStyle.Right
         Me.DraderelPanel2.Location = New System.Drawing.Point(500, 0)
         Me.DraderelPanel2.Name = "DraderelPanel2"
-        Me.DraderelPanel2.PanelColorMode = DraderelPanel.TheDraderelPanelColor.NavigationColor
+        Me.DraderelPanel2.PanelColorMode = TheDraderelPanelColor.NavigationColor
         Me.DraderelPanel2.Size = New System.Drawing.Size(97, 383)
         Me.DraderelPanel2.TabIndex = 291
         '
@@ -513,14 +513,14 @@ Partial Class frmConnectionSettings
         Me.DraderelPanel3.Dock = System.Windows.Forms.DockStyle.Left
         Me.DraderelPanel3.Location = New System.Drawing.Point(0, 0)
         Me.DraderelPanel3.Name = "DraderelPanel3"
-        Me.DraderelPanel3.PanelColorMode = DraderelPanel.TheDraderelPanelColor.RightThinVDark
+        Me.DraderelPanel3.PanelColorMode = TheDraderelPanelColor.RightThinVDark
         Me.DraderelPanel3.Size = New System.Drawing.Size(1, 383)
         Me.DraderelPanel3.TabIndex = 236
         '
         'DraderelRenderer1
         '
         Me.DraderelRenderer1.CurrentDockContainer = Me.rightSandDock
-        Me.DraderelRenderer1.CurrentRenderer = New DraderelRenderer.CustomRenderer
+        Me.DraderelRenderer1.CurrentRenderer = New MagnoRenderer.CustomRenderer
         '
         'frmConnectionSettings
         '

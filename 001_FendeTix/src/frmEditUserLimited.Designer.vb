@@ -41,8 +41,8 @@ Partial Class frmEditUserLimited
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents MagnoPanel1 As MagnoPanel
     Friend WithEvents lstDepartment As System.Windows.Forms.ComboBox
-    Friend WithEvents btnGetDepartments As MagnoButton
-    Friend WithEvents btnGetCompanies As MagnoButton
+    Friend WithEvents btnGetDepartments As DraderelButton
+    Friend WithEvents btnGetCompanies As DraderelButton
     Friend WithEvents txtPassword As System.Windows.Forms.TextBox
     Friend WithEvents btnSetPassword As System.Windows.Forms.Button
     Friend WithEvents txtCompanies As System.Windows.Forms.TextBox
@@ -54,8 +54,8 @@ Partial Class frmEditUserLimited
         Me.btnCancel = New System.Windows.Forms.Button
         Me.btnOK = New System.Windows.Forms.Button
         Me.pnlMain = New MagnoPanel
-        Me.btnGetCompanies = New MagnoButton
-        Me.btnGetDepartments = New MagnoButton
+        Me.btnGetCompanies = New DraderelButton
+        Me.btnGetDepartments = New DraderelButton
         Me.lstDepartment = New System.Windows.Forms.ComboBox
         Me.Label11 = New System.Windows.Forms.Label
         Me.Label10 = New System.Windows.Forms.Label

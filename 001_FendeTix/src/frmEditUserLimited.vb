@@ -6,11 +6,11 @@ Public Class frmEditUserLimited
     Inherits System.Windows.Forms.Form
     Private CurrentThread As System.Threading.Thread
     Public Delegate Sub RenderError_Delegate(ByVal Message As String)
-    Public Property CurrentUser() As Components.User
+    Public Property CurrentUser() As DranoTro.Components.User
         Get
             Return CurrentUser_Temp
         End Get
-        Set(ByVal Value As Components.User)
+        Set(ByVal Value As DranoTro.Components.User)
             CurrentUser_Temp = Value
         End Set
     End Property
@@ -30,7 +30,7 @@ Public Class frmEditUserLimited
             CurrentUserName_Temp = Value
         End Set
     End Property
-    Private CurrentUser_Temp As Components.User
+    Private CurrentUser_Temp As DranoTro.Components.User
     Private CurrentUserName_Temp As String
     Public Sub RetrieveUser()
         btnOK.Enabled = False
@@ -102,7 +102,7 @@ Public Class frmEditUserLimited
         CurrentThread.Start()
     End Sub
     Public Sub EditUser_Thread()
-        Dim CurrentResponse As Components.Response = DranoTro.Components.UserManagement.User_Edit(CurrentUserName, CurrentUser)
+        Dim CurrentResponse As DranoTro.Components.Response = DranoTro.Components.UserManagement.User_Edit(CurrentUserName, CurrentUser)
         If CurrentResponse.Response = TheRequestResponse.AllOK Then
             CurrentUser.Identifier = CurrentResponse.ReturnID
             CurrentUser.GUID = CurrentResponse.ReturnGUID
@@ -150,7 +150,7 @@ Public Class frmEditUserLimited
     Private Sub btnGetDepartments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetDepartments.Click
         Cursor.Current = Cursors.WaitCursor
         Dim frm As New frmCollectionManagement
-        frm.CurrentMode = DranoTro.Components.TheObjectType.Components_Department
+        frm.CurrentMode = TheObjectType.Components_Department
         Dim CurrentResult As DialogResult = frm.ShowDialog()
         If CurrentResult = Windows.Forms.DialogResult.OK Then
             RenderCollectionList(frm.CurrentCollection, lstDepartment)
@@ -162,10 +162,10 @@ Public Class frmEditUserLimited
         Cursor.Current = Cursors.WaitCursor
 
         Dim ObjectBrowser As New frmObjectBrowser
-        ObjectBrowser.CurrentSelectionMode = DranoTro.Components.TheCurrentSelectionMode.SingleSelect
-        ObjectBrowser.CurrentBrowseMode = DranoTro.Components.TheObjectType.Company
+        ObjectBrowser.CurrentSelectionMode = TheCurrentSelectionMode.SingleSelect
+        ObjectBrowser.CurrentBrowseMode = TheObjectType.Company
         Dim CurrentResult As Windows.Forms.DialogResult = ObjectBrowser.ShowDialog
-        Dim CurrentCompany As Components.Company
+        Dim CurrentCompany As DranoTro.Components.Company
         If CurrentResult = Windows.Forms.DialogResult.OK Then
             If Not ObjectBrowser.CurrentSelectedItems Is Nothing Then
                 If Not ObjectBrowser.CurrentSelectedItems(0) Is Nothing Then

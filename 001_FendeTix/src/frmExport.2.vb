@@ -61,11 +61,11 @@ Partial Public Class frmExport
         Me.PictureBox3 = New System.Windows.Forms.PictureBox
         Me.pnlExportFolder = New System.Windows.Forms.Panel
         Me.chkExportSubfolders = New System.Windows.Forms.CheckBox
-        Me.btnExportFolderFrom = New FendeTix.MagnoButton
+        Me.btnExportFolderFrom = New FendeTix.DraderelButton
         Me.txtExportFolderPath = New System.Windows.Forms.TextBox
         Me.Label16 = New System.Windows.Forms.Label
         Me.pnlExportSearch = New System.Windows.Forms.Panel
-        Me.btnSearchFavorites = New FendeTix.MagnoButton
+        Me.btnSearchFavorites = New FendeTix.DraderelButton
         Me.txtExportSearchFavorite = New System.Windows.Forms.TextBox
         Me.Label22 = New System.Windows.Forms.Label
         Me.pnlExportOptions = New FendeTix.MagnoPanel
@@ -81,7 +81,7 @@ Partial Public Class frmExport
         Me.MagnoPanel9 = New FendeTix.MagnoPanel
         Me.PictureBox2 = New System.Windows.Forms.PictureBox
         Me.pnlExportMoveToFolder = New System.Windows.Forms.Panel
-        Me.btnSelectFolder = New FendeTix.MagnoButton
+        Me.btnSelectFolder = New FendeTix.DraderelButton
         Me.txtExportMoveToFolder = New System.Windows.Forms.TextBox
         Me.Label7 = New System.Windows.Forms.Label
         Me.pnlArchivePass = New FendeTix.MagnoPanel
@@ -103,7 +103,7 @@ Partial Public Class frmExport
         Me.PictureBox13 = New System.Windows.Forms.PictureBox
         Me.CtrlTextSeparator12 = New FendeTix.ctrlTextSeparator
         Me.pnlExportPath = New FendeTix.MagnoPanel
-        Me.btnBrowse = New FendeTix.MagnoButton
+        Me.btnBrowse = New FendeTix.DraderelButton
         Me.txtPath = New System.Windows.Forms.TextBox
         Me.Label11 = New System.Windows.Forms.Label
         Me.Label12 = New System.Windows.Forms.Label
@@ -124,7 +124,7 @@ Partial Public Class frmExport
         Me.CtrlTextSeparator1 = New FendeTix.ctrlTextSeparator
         Me.pnlExportFolderSelection = New FendeTix.MagnoPanel
         Me.pnlHide = New System.Windows.Forms.Panel
-        Me.MagnoProgressCool1 = New FendeTix.MagnoProgressCool
+        Me.MagnoProgressCool1 = New FendeTix.DraderelProgressCool
         Me.lstFolders = New FendeTix.TreeViewThemed
         Me.Label21 = New System.Windows.Forms.Label
         Me.CtrlTextSeparator10 = New FendeTix.ctrlTextSeparator

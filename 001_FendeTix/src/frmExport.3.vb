@@ -91,7 +91,7 @@ Partial Public Class frmExport
                 btnNext.Enabled = ((chkExportEntireFolder.Checked = True And txtExportFolderPath.Text <> "") Or chkExportCurrentSelection.Checked = True Or (chkExportEntireSearch.Checked = True And txtExportSearchFavorite.Text <> ""))
             ' Finish step. Errors are encoded before display, and the list is hidden when there
             ' are none.
-            Case 9
+            Case TheCurrentStep.Finish
                 If CurrentErrors.Count > 0 Then
                     For Each varItem As String In CurrentErrors
                         lstErrors.Items.Add(dtFunctions.EncodeString(varItem))
@@ -130,8 +130,8 @@ Partial Public Class frmExport
             Case 3
                 pnlExportPath.BringToFront()
                 btnBack.Enabled = True
-                ' Next is enabled only while the path names a file that already exists.
-                btnNext.Enabled = File.Exists(txtPath.Text)
+                ' Next is enabled only while the path can be written (see ExportPathIsValid).
+                btnNext.Enabled = ExportPathIsValid()
             Case 4
                 btnBack.Enabled = True
                 btnNext.Enabled = (chkMoveToFolder.Checked = True And txtExportMoveToFolder.Text <> "") Or (chkDoNothing.Checked = True Or chkDelete.Checked = True)
@@ -148,7 +148,7 @@ Partial Public Class frmExport
             Case 3
                 pnlExportPath.BringToFront()
                 btnBack.Enabled = True
-                btnNext.Enabled = File.Exists(txtPath.Text)
+                btnNext.Enabled = ExportPathIsValid()
             Case 4
                 btnBack.Enabled = True
                 btnNext.Enabled = (chkMoveToFolder.Checked = True And txtExportMoveToFolder.Text <> "") Or (chkDoNothing.Checked = True Or chkDelete.Checked = True)
@@ -168,7 +168,7 @@ Partial Public Class frmExport
                 If CurrentFolderType = TheFolderType.WorkOrders Or CurrentFolderType = TheFolderType.None Then
                     pnlExportPath.BringToFront()
                     btnBack.Enabled = True
-                    btnNext.Enabled = File.Exists(txtPath.Text)
+                    btnNext.Enabled = ExportPathIsValid()
                 Else
                     If chkExportCurrentSelection.Checked = True Then
                         MessageBox.Show("The items currently selected are not work orders.  To export to a work order archive, you must have work orders selected.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -405,7 +405,7 @@ Partial Public Class frmExport
         For Each varCurrentItem As Object() In CurrentExportCollection
             Try
                 Dim varCurrentID As Int32 = GetCollectionItemID(varCurrentItem)
-                Dim varCurrentRetrievedItem As Object = RetrieveItem(CurrentFolderType, varCurrentID)
+                Dim varCurrentRetrievedItem As Object = RetrieveItem(CurrentFolderType, varCurrentID).ReturnObject
 
                 If Not varCurrentRetrievedItem Is Nothing Then
                     varCurrentArchive.Archive_Data.Add(varCurrentRetrievedItem)

@@ -4,7 +4,7 @@ Partial Class frmExport
     Friend WithEvents pnlExportOptions As FendeTix.MagnoPanel
     Friend WithEvents chkMoveToFolder As System.Windows.Forms.RadioButton
     Friend WithEvents chkDelete As System.Windows.Forms.RadioButton
-    Friend WithEvents btnSelectFolder As FendeTix.MagnoButton
+    Friend WithEvents btnSelectFolder As FendeTix.DraderelButton
     Friend WithEvents txtExportMoveToFolder As System.Windows.Forms.TextBox
     Friend WithEvents chkDoNothing As System.Windows.Forms.RadioButton
     Friend WithEvents Label9 As System.Windows.Forms.Label
@@ -18,7 +18,7 @@ Partial Class frmExport
     Friend WithEvents MagnoPanel11 As FendeTix.MagnoPanel
     Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
     Friend WithEvents pnlExportFolder As System.Windows.Forms.Panel
-    Friend WithEvents btnExportFolderFrom As FendeTix.MagnoButton
+    Friend WithEvents btnExportFolderFrom As FendeTix.DraderelButton
     Friend WithEvents txtExportFolderPath As System.Windows.Forms.TextBox
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents pnlExportSelection As FendeTix.MagnoPanel
@@ -37,7 +37,7 @@ Partial Class frmExport
     Friend WithEvents txtDtPort As System.Windows.Forms.TextBox
     Friend WithEvents pnlExportDtServerConnection As FendeTix.MagnoPanel
     Friend WithEvents pnlHide As System.Windows.Forms.Panel
-    Friend WithEvents MagnoProgressCool1 As FendeTix.MagnoProgressCool
+    Friend WithEvents MagnoProgressCool1 As FendeTix.DraderelProgressCool
     Friend WithEvents lstFolders As FendeTix.TreeViewThemed
     Friend WithEvents Label21 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator10 As FendeTix.ctrlTextSeparator
@@ -65,7 +65,7 @@ Partial Class frmExport
     Friend WithEvents lblExportStat As FendeTix.MagnoLabel
     Friend WithEvents Label22 As System.Windows.Forms.Label
     Friend WithEvents Label23 As System.Windows.Forms.Label
-    Friend WithEvents btnSearchFavorites As FendeTix.MagnoButton
+    Friend WithEvents btnSearchFavorites As FendeTix.DraderelButton
     Friend WithEvents pnlExportSearch As System.Windows.Forms.Panel
     Friend WithEvents chkExportEntireSearch As System.Windows.Forms.RadioButton
     Friend WithEvents txtExportSearchFavorite As System.Windows.Forms.TextBox

@@ -16,21 +16,21 @@ Partial Public Class frmExport
     ''' instance to one of these fields moves the handlers to the new control and drops them from
     ''' the old one. Friend makes each control reachable from anywhere in the assembly.
     ''' </summary>
-    Friend WithEvents DraderelPanel2 As FendeTix.DraderelPanel
-    Friend WithEvents DraderelPanel3 As FendeTix.DraderelPanel
+    Friend WithEvents MagnoPanel2 As FendeTix.MagnoPanel
+    Friend WithEvents MagnoPanel3 As FendeTix.MagnoPanel
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents btnBack As System.Windows.Forms.Button
     Friend WithEvents btnNext As System.Windows.Forms.Button
-    Friend WithEvents DraderelPanel1 As FendeTix.DraderelPanel
-    Friend WithEvents DraderelPanel6 As FendeTix.DraderelPanel
+    Friend WithEvents MagnoPanel1 As FendeTix.MagnoPanel
+    Friend WithEvents MagnoPanel6 As FendeTix.MagnoPanel
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents pnlImportExport As FendeTix.DraderelPanel
-    Friend WithEvents DraderelPanel4 As FendeTix.DraderelPanel
-    Friend WithEvents DraderelPanel5 As FendeTix.DraderelPanel
+    Friend WithEvents pnlImportExport As FendeTix.MagnoPanel
+    Friend WithEvents MagnoPanel4 As FendeTix.MagnoPanel
+    Friend WithEvents MagnoPanel5 As FendeTix.MagnoPanel
     Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
-    Friend WithEvents lstExport As FendeTix.DraderelListBox
+    Friend WithEvents lstExport As FendeTix.MagnoListBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator1 As FendeTix.ctrlTextSeparator
     Friend WithEvents btnBrowse As FendeTix.DraderelButton
@@ -38,18 +38,18 @@ Partial Public Class frmExport
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator4 As FendeTix.ctrlTextSeparator
-    Friend WithEvents DraderelPanel13 As FendeTix.DraderelPanel
-    Friend WithEvents DraderelPanel14 As FendeTix.DraderelPanel
+    Friend WithEvents MagnoPanel13 As FendeTix.MagnoPanel
+    Friend WithEvents MagnoPanel14 As FendeTix.MagnoPanel
     Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
-    Friend WithEvents pnlExportPath As FendeTix.DraderelPanel
+    Friend WithEvents pnlExportPath As FendeTix.MagnoPanel
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents chkExportToServer As System.Windows.Forms.RadioButton
     Friend WithEvents chkExportToFile As System.Windows.Forms.RadioButton
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents CtrlTextSeparator2 As FendeTix.ctrlTextSeparator
-    Friend WithEvents DraderelPanel8 As FendeTix.DraderelPanel
-    Friend WithEvents DraderelPanel9 As FendeTix.DraderelPanel
+    Friend WithEvents MagnoPanel8 As FendeTix.MagnoPanel
+    Friend WithEvents MagnoPanel9 As FendeTix.MagnoPanel
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label

@@ -40,7 +40,7 @@ Partial Class frmFeedback
     Friend WithEvents DraderelPanel4 As FendeTix.DraderelPanel
     Friend WithEvents pnlSubmit As FendeTix.DraderelPanel
     Friend WithEvents progWait As FendeTix.DraderelProgressCool
-    Friend DraderelBalloon As Global.DraderelBalloon.DraderelBalloon
+    Friend DraderelBalloon As DraderelBalloon.DraderelBalloon
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmFeedback))
         Me.btnSubmit = New System.Windows.Forms.Button
@@ -60,7 +60,7 @@ Partial Class frmFeedback
         Me.CtrlTextSeparator3 = New FendeTix.ctrlTextSeparator
         Me.txtEmail = New System.Windows.Forms.TextBox
         Me.Label4 = New System.Windows.Forms.Label
-        Me.DraderelBalloon = New Global.DraderelBalloon.DraderelBalloon
+        Me.DraderelBalloon = New DraderelBalloon.DraderelBalloon
         Me.DraderelPanel1 = New FendeTix.DraderelPanel
         Me.DraderelPanel2 = New FendeTix.DraderelPanel
         Me.DraderelPanel3 = New FendeTix.DraderelPanel

@@ -29,7 +29,7 @@ Partial Class frmLogin
     Friend WithEvents pnlHeader As FendeTix.MagnoPanel
     Friend WithEvents MagnoPanel5 As FendeTix.MagnoPanel
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents MagnoProgressCool2 As FendeTix.MagnoProgressCool
+    Friend WithEvents MagnoProgressCool2 As FendeTix.DraderelProgressCool
     Friend WithEvents lblStat As System.Windows.Forms.Label
     Friend WithEvents chkRememberUsernamePassword As System.Windows.Forms.CheckBox
     Friend WithEvents imgLogo As System.Windows.Forms.PictureBox
@@ -63,7 +63,7 @@ Partial Class frmLogin
         Me.pnlHide = New System.Windows.Forms.Panel()
         Me.imgBanner = New System.Windows.Forms.PictureBox()
         Me.lblStat = New System.Windows.Forms.Label()
-        Me.MagnoProgressCool2 = New FendeTix.MagnoProgressCool()
+        Me.MagnoProgressCool2 = New FendeTix.DraderelProgressCool()
         Me.MagnoBalloon = New MagnoBalloon.MagnoBalloon()
         Me.MagnoPanel1 = New FendeTix.MagnoPanel()
         Me.btnHelp = New System.Windows.Forms.Button()

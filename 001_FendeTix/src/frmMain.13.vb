@@ -260,15 +260,15 @@ Partial Public Class frmMain
         ' Listing" title.
         Select Case CurrentFolderType
             Case TheFolderType.Asset
-                PrintManagement.PrintListViewContents(ClientProperties.Client_CompanyName, "Asset Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
+                PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Asset Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
             Case TheFolderType.Company
-                PrintManagement.PrintListViewContents(ClientProperties.Client_CompanyName, "Company Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
+                PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Company Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
             Case TheFolderType.KnowledgeBase
-                PrintManagement.PrintListViewContents(ClientProperties.Client_CompanyName, "Knowledge Base Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
+                PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Knowledge Base Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
             Case TheFolderType.User
-                PrintManagement.PrintListViewContents(ClientProperties.Client_CompanyName, "User Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
+                PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "User Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
             Case Else
-                PrintManagement.PrintListViewContents(ClientProperties.Client_CompanyName, "Work Order Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
+                PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Work Order Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
         End Select
         Cursor.Current = Cursors.Default
     End Sub
@@ -282,15 +282,15 @@ Partial Public Class frmMain
         Cursor.Current = Cursors.WaitCursor
         Select Case CurrentFolderType
             Case TheFolderType.Asset
-                PrintManagement.PrintListViewContents(ClientProperties.Client_CompanyName, "Asset Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
+                PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Asset Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
             Case TheFolderType.Company
-                PrintManagement.PrintListViewContents(ClientProperties.Client_CompanyName, "Company Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
+                PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Company Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
             Case TheFolderType.KnowledgeBase
-                PrintManagement.PrintListViewContents(ClientProperties.Client_CompanyName, "Knowledge Base Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
+                PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Knowledge Base Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
             Case TheFolderType.User
-                PrintManagement.PrintListViewContents(ClientProperties.Client_CompanyName, "User Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
+                PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "User Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
             Case Else
-                PrintManagement.PrintListViewContents(ClientProperties.Client_CompanyName, "Work Order Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
+                PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Work Order Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
         End Select
         Cursor.Current = Cursors.Default
     End Sub
@@ -537,10 +537,13 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' The menu bar is built once the form is shown, when modForms.frmMain already holds this form.
+    ''' The menu bar is built once the form is shown, when modForms.frmMain already holds this form;
+    ''' then the tray icon shows.
     ''' </summary>
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         InitializeMenus()
+        notificationIcon.Icon = Me.Icon
+        notificationIcon.Visible = True
     End Sub
 
 End Class

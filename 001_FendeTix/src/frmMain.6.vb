@@ -9,7 +9,7 @@ Partial Public Class frmMain
     Public GetWorkOrdersThread As Threading.Thread 'this thread is used to retrieve the work orders
 
     Friend WithEvents pnlFenraNor As FendeTix.pnlMain
-    Public WithEvents notificationIcon As NotifyIcon
+    Public WithEvents notificationIcon As New NotifyIcon
 
 #Region " Form Interface "
     Dim frmSaveChanges As frmSaveChanges

@@ -43,7 +43,7 @@ Partial Public Class frmMain
                     If Array.IndexOf(CenterDocumentContainer.Documents, cDocument) > -1 Then
                         Dim ListItem As New MagnoBarItem
                         If Array.IndexOf(CenterDocumentContainer.Documents, cDocument) = 0 Then
-                            ListItem.Shortcut = Shortcut.AltQ
+                            ListItem.Shortcut = Keys.Alt Or Keys.Q
                         End If
                         If TypeOf cDocument.Controls(0) Is ctrlWorkOrder Then
                             If CType(cDocument.Controls(0), ctrlWorkOrder).txtSummary.Text.Trim.Length > 0 Then

@@ -87,7 +87,7 @@ Partial Public Class frmMain
         Me.btnStatistics = New System.Windows.Forms.ToolBarButton
         Me.btnSep6 = New System.Windows.Forms.ToolBarButton
         Me.btnHelpCenter = New System.Windows.Forms.ToolBarButton
-        Me.MagnoBalloon = New Global.MagnoBalloon.MagnoBalloon
+        Me.MagnoBalloon = New MagnoBalloon.MagnoBalloon
         Me.CenterDocumentContainer = New TD.SandDock.DocumentContainer
         Me.CenterDocument = New TD.SandDock.DockControl
         Me.pnlCenter = New FendeTix.MagnoPanel

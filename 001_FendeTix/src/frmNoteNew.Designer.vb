@@ -25,10 +25,10 @@ Partial Class frmNoteNew
     Friend WithEvents pnlStat As MagnoPanel
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents btnLookup As MagnoButton
+    Friend WithEvents btnLookup As DraderelButton
     Friend WithEvents ImageContainerDranoTro As ImageContainerDranoTro
     Friend WithEvents WorkOrderNoteControl As WorkOrderNoteControl
-    Friend WithEvents lstItems As MagnoBoxCollection
+    Friend WithEvents lstItems As DraderelBoxCollection
     Friend WithEvents UserNoteControl As UserNoteControl
 
     'Required by the Windows Form Designer
@@ -46,9 +46,9 @@ Partial Class frmNoteNew
         Me.PictureBox2 = New System.Windows.Forms.PictureBox
         Me.lblheader = New System.Windows.Forms.Label
         Me.MagnoPanel2 = New FendeTix.MagnoPanel
-        Me.btnLookup = New FendeTix.MagnoButton
+        Me.btnLookup = New FendeTix.DraderelButton
         Me.Label1 = New System.Windows.Forms.Label
-        Me.lstItems = New FendeTix.MagnoBoxCollection
+        Me.lstItems = New FendeTix.DraderelBoxCollection
         Me.MagnoPanel3 = New FendeTix.MagnoPanel
         Me.MagnoPanel4 = New FendeTix.MagnoPanel
         Me.btnOK = New System.Windows.Forms.Button

@@ -92,14 +92,14 @@ Public Class frmNoteNew
                             UserNoteControl.BringToFront()
                             UserNoteControl.txtSummary.Select()
 
-                            lstItems.Items.Add(New MagnoBoxSubItem(varReturn.ToUser.User_Name))
+                            lstItems.Items.Add(New DraderelBoxSubItem(varReturn.ToUser.User_Name))
                             lstItems.Reset()
 
                         Case TheObjectType.WorkOrder
                             WorkOrderNoteControl.BringToFront()
                             WorkOrderNoteControl.txtItemTask.Select()
 
-                            lstItems.Items.Add(New MagnoBoxSubItem(varReturn.ToWorkOrder.WoSummary))
+                            lstItems.Items.Add(New DraderelBoxSubItem(varReturn.ToWorkOrder.WoSummary))
                             lstItems.Reset()
                     End Select
 
@@ -121,7 +121,7 @@ Public Class frmNoteNew
 
     End Sub
 
-    Private Sub lstItems_OnItemRemoved(ByVal Item As MagnoBoxSubItem) Handles lstItems.OnItemRemoved
+    Private Sub lstItems_OnItemRemoved(ByVal Item As DraderelBoxSubItem) Handles lstItems.OnItemRemoved
 
         ' This only shows the instructions again. The stored type and identifier are kept.
         pnlStat.BringToFront()

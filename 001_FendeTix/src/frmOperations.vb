@@ -336,9 +336,9 @@ Public Class frmOperations
                 ' because the loop body does not run on an empty clipboard.
                 Me.Invoke(New frmOperations.del_UpdateStatus(AddressOf Me.UpdateStatus), "Moving: " & CInt((progMain.Value / progMain.Maximum) * 100) & "% Complete", "", True)
             End If
-            Dim xIdentifierIndex As Integer = GenerateListViewFieldIndex("Identifier", modForms.frmMain.CenterListViewPanel.lstMain)
-            Dim PathIndex As Integer = GenerateListViewFieldIndex("Path", modForms.frmMain.CenterListViewPanel.lstMain)
-            Dim DateDeleted As Integer = GenerateListViewFieldIndex("Date Deleted", modForms.frmMain.CenterListViewPanel.lstMain)
+            Dim xIdentifierIndex As Integer = modForms.frmMain.GenerateListViewFieldIndex("Identifier")
+            Dim PathIndex As Integer = modForms.frmMain.GenerateListViewFieldIndex("Path")
+            Dim DateDeleted As Integer = modForms.frmMain.GenerateListViewFieldIndex("Date Deleted")
             If varWindowClosed = False Then
                 Try
                     ' The clone is what gets re-added in the destination view. The original row in
@@ -425,8 +425,8 @@ Public Class frmOperations
                 Me.Invoke(New frmOperations.del_UpdateStatus(AddressOf Me.UpdateStatus), "Copying: " & CInt((progMain.Value / progMain.Maximum) * 100) & "% Complete", "", True)
             End If
             If varWindowClosed = False Then
-                Dim xIdentifierIndex As Integer = GenerateListViewFieldIndex("Identifier", modForms.frmMain.CenterListViewPanel.lstMain)
-                Dim PathIndex As Integer = GenerateListViewFieldIndex("Path", modForms.frmMain.CenterListViewPanel.lstMain)
+                Dim xIdentifierIndex As Integer = modForms.frmMain.GenerateListViewFieldIndex("Identifier")
+                Dim PathIndex As Integer = modForms.frmMain.GenerateListViewFieldIndex("Path")
                 Try
                     Dim ListViewItem As ListViewItem = CType(WorkOrderItem(0), ListViewItem).Clone
                     If ListViewItem Is Nothing = False Then

@@ -37,8 +37,8 @@ Partial Class frmProductAddEdit
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.Label1 = New System.Windows.Forms.Label
         Me.lstProductType = New System.Windows.Forms.ComboBox
-        Me.btnProductType = New FendeTix.MagnoButton
-        Me.btnManufacturer = New FendeTix.MagnoButton
+        Me.btnProductType = New FendeTix.DraderelButton
+        Me.btnManufacturer = New FendeTix.DraderelButton
         Me.CtrlTextSeparator3 = New FendeTix.ctrlTextSeparator
         Me.CtrlTextSeparator2 = New FendeTix.ctrlTextSeparator
         Me.txtManufacturer = New System.Windows.Forms.TextBox
@@ -52,7 +52,7 @@ Partial Class frmProductAddEdit
         Me.btnCancel = New System.Windows.Forms.Button
         Me.btnOK = New System.Windows.Forms.Button
         Me.CtrlVerticalSeparator1 = New FendeTix.ctrlVerticalSeparator
-        Me.CurrentPolicyRenderer = New FendeTix.MagnoPolicyRenderer
+        Me.CurrentPolicyRenderer = New FendeTix.DraderelPolicyRenderer
         Me.pnlMain.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.pnlSide.SuspendLayout()
@@ -416,7 +416,7 @@ Partial Class frmProductAddEdit
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents CtrlVerticalSeparator1 As FendeTix.ctrlVerticalSeparator
-    Friend WithEvents btnProductType As FendeTix.MagnoButton
+    Friend WithEvents btnProductType As FendeTix.DraderelButton
     Friend WithEvents lstProductType As System.Windows.Forms.ComboBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtProductName As System.Windows.Forms.TextBox
@@ -436,6 +436,6 @@ Partial Class frmProductAddEdit
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents txtManufacturer As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents btnManufacturer As FendeTix.MagnoButton
-    Friend WithEvents CurrentPolicyRenderer As FendeTix.MagnoPolicyRenderer
+    Friend WithEvents btnManufacturer As FendeTix.DraderelButton
+    Friend WithEvents CurrentPolicyRenderer As FendeTix.DraderelPolicyRenderer
 End Class

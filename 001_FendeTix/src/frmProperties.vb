@@ -54,7 +54,7 @@ Public Class frmProperties
             ' The flag is checked before and after the slow fetch so that a dialog closed during
             ' loading is not filled in.
             If varWindowClosed = False Then
-                Dim Response As Response = Objects_RetrieveObject(New Fields.Field("Identifier", Me.ObjectIdentifier), ObjectType)
+                Dim Response As Response = ObjectManagement.Objects_RetrieveObject(New Fields.Field("Identifier", Me.ObjectIdentifier), ObjectType)
                 If varWindowClosed = False Then
                     ' RenderForm writes to controls, so it has to run on the UI thread.
                     Me.Invoke(New RenderForm_Delegate(AddressOf RenderForm), New Object() {Response})
@@ -114,7 +114,7 @@ Public Class frmProperties
                     varObjectParent.RelatedItems.Clear()
                     If varWindowClosed = False Then
                         ' DirectCast throws if the loaded object is not a WorkOrder.
-                        Dim Response As Response = WorkOrder_Edit(CurrentUser.User_Name, CurrentUser.User_Password, DirectCast(varObjectParent, WorkOrder))
+                        Dim Response As Response = WorkOrderManagement.WorkOrder_Edit(CurrentUser.User_Name, CurrentUser.User_Password, DirectCast(varObjectParent, WorkOrder))
                         If Response.Response = TheRequestResponse.RequestSuccessful Then
                             Me.lstRelatedItems.Items.Clear()
                         Else

@@ -21,7 +21,7 @@ Partial Class frmReportWizard
     Friend WithEvents lstReportTypes As System.Windows.Forms.ComboBox
     Friend WithEvents lstReports As FendeTix.MagnoListBox
     Friend WithEvents pnlWorkOrderReportOptions As FendeTix.MagnoPanel
-    Friend WithEvents pnlCollection As FendeTix.MagnoCollectionPanel
+    Friend WithEvents pnlCollection As FendeTix.DraderelCollectionPanel
     Friend WithEvents pnlCompletion As FendeTix.MagnoPanel
     Friend WithEvents CtrlTextSeparator1 As FendeTix.ctrlTextSeparator
     Friend WithEvents CtrlTextSeparator2 As FendeTix.ctrlTextSeparator
@@ -42,7 +42,7 @@ Partial Class frmReportWizard
         Me.MagnoPanel2 = New FendeTix.MagnoPanel()
         Me.MagnoPanel3 = New FendeTix.MagnoPanel()
         Me.imgPrinter = New System.Windows.Forms.PictureBox()
-        Me.pnlCollection = New FendeTix.MagnoCollectionPanel()
+        Me.pnlCollection = New FendeTix.DraderelCollectionPanel()
         Me.pnlWorkOrderReportOptions = New FendeTix.MagnoPanel()
         Me.pnlDateCriteria = New System.Windows.Forms.Panel()
         Me.pnlDateTimeFrame = New FendeTix.MagnoSearchDate()

@@ -17,7 +17,7 @@ Partial Class frmReportWizardGenerator
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents MagnoProgressCool1 As MagnoProgressCool
+    Friend WithEvents MagnoProgressCool1 As DraderelProgressCool
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -27,7 +27,7 @@ Partial Class frmReportWizardGenerator
         Me.btnCancel = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
-        Me.MagnoProgressCool1 = New MagnoProgressCool
+        Me.MagnoProgressCool1 = New DraderelProgressCool
         Me.SuspendLayout()
         '
         'btnCancel

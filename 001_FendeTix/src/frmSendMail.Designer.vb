@@ -21,11 +21,11 @@
     Friend WithEvents MagnoPanel1 As MagnoPanel
     Friend WithEvents MagnoPanel2 As MagnoPanel
     Friend WithEvents MagnoPanel3 As MagnoPanel
-    Friend WithEvents btnCancel As MagnoButton
-    Friend WithEvents btnSend As MagnoButton
-    Friend WithEvents btnFrom As MagnoButton
-    Friend WithEvents btnTo As MagnoButton
-    Friend WithEvents lstAttachments As MagnoBoxCollection
+    Friend WithEvents btnCancel As DraderelButton
+    Friend WithEvents btnSend As DraderelButton
+    Friend WithEvents btnFrom As DraderelButton
+    Friend WithEvents btnTo As DraderelButton
+    Friend WithEvents lstAttachments As DraderelBoxCollection
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
@@ -43,12 +43,12 @@
         Me.txtBody = New System.Windows.Forms.TextBox()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.MagnoPanel1 = New FendeTix.MagnoPanel()
-        Me.btnFrom = New FendeTix.MagnoButton()
-        Me.btnTo = New FendeTix.MagnoButton()
-        Me.lstAttachments = New FendeTix.MagnoBoxCollection()
+        Me.btnFrom = New FendeTix.DraderelButton()
+        Me.btnTo = New FendeTix.DraderelButton()
+        Me.lstAttachments = New FendeTix.DraderelBoxCollection()
         Me.MagnoPanel2 = New FendeTix.MagnoPanel()
-        Me.btnCancel = New FendeTix.MagnoButton()
-        Me.btnSend = New FendeTix.MagnoButton()
+        Me.btnCancel = New FendeTix.DraderelButton()
+        Me.btnSend = New FendeTix.DraderelButton()
         Me.MagnoPanel3 = New FendeTix.MagnoPanel()
         Me.MagnoPanel1.SuspendLayout()
         Me.MagnoPanel2.SuspendLayout()

@@ -29,7 +29,7 @@ Public Class frmSendMail
 
             Dim objWorkOrder As FendeTix.DranoTro.Components.WorkOrder
             Dim objAttachment As FendeTix.DranoTro.Components.WorkOrderAttachment
-            Dim varNewItem As MagnoBoxSubItem
+            Dim varNewItem As DraderelBoxSubItem
 
             Try
                 objWorkOrder = FendeTix.DranoTro.RemoteAccess.Service.modService.WorkOrder_Retrieve(Value, Nothing)
@@ -40,7 +40,7 @@ Public Class frmSendMail
                     ' shown.
                     txtBody.Text = dtFunctions.DecodeString(objWorkOrder.WoProblemDescription)
                     For Each objAttachment In objWorkOrder.WoFileAttachments
-                        varNewItem = New MagnoBoxSubItem(objAttachment.AttachmentFileName)
+                        varNewItem = New DraderelBoxSubItem(objAttachment.AttachmentFileName)
                         varNewItem.Tag = objAttachment.AttachmentGUID
                         lstAttachments.Items.Add(varNewItem)
                     Next
@@ -103,8 +103,8 @@ Public Class frmSendMail
             ' Each attachment is sent as a pair: index 0 is the displayed file name, index 1 is
             ' the GUID stored in the row's Tag when the work order was loaded.
             Dim objAttachment(1) As String
-            objAttachment(0) = CType(lstAttachments.Items(i), MagnoBoxSubItem).ItemText
-            objAttachment(1) = CType(lstAttachments.Items(i), MagnoBoxSubItem).Tag
+            objAttachment(0) = CType(lstAttachments.Items(i), DraderelBoxSubItem).ItemText
+            objAttachment(1) = CType(lstAttachments.Items(i), DraderelBoxSubItem).Tag
             varAttachments(i) = objAttachment
         Next
 

@@ -66,7 +66,7 @@ Public Class frmSettings
         Application.DoEvents()
         Cursor.Current = Cursors.WaitCursor
         Dim theForm As New frmUpdate
-        theForm.CurrentWebService = DraderelService
+        theForm.CurrentWebService = Services.DraderelService
         theForm.CurrentProductName = Application.ProductName
         theForm.CurrentProductVersion = Application.ProductVersion
         theForm.CurrentUpdateGUID = AssemblyGUID
@@ -109,7 +109,7 @@ Public Class frmSettings
         Application.DoEvents()
         Cursor.Current = Cursors.WaitCursor
         Dim theForm As New frmUpdate
-        theForm.CurrentWebService = DraderelService
+        theForm.CurrentWebService = Services.DraderelService
         theForm.CurrentProductName = Application.ProductName
         theForm.CurrentProductVersion = Application.ProductVersion
         theForm.CurrentUpdateGUID = AssemblyGUID

@@ -499,7 +499,7 @@ Partial Public Class pnlMain
         LookupCompany()
     End Sub
 
-    Private Sub txtCompany_OnItemEdited(ByVal Item As MagnoBoxSubItem) Handles txtCompany.OnItemEdited
+    Private Sub txtCompany_OnItemEdited(ByVal Item As DraderelBoxSubItem) Handles txtCompany.OnItemEdited
         Cursor.Current = Cursors.WaitCursor
 
         Dim frmPopup As frmCompanyAddEdit
@@ -528,7 +528,7 @@ Partial Public Class pnlMain
         Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub txtCompany_OnItemRemoved(ByVal Item As MagnoBoxSubItem) Handles txtCompany.OnItemRemoved
+    Private Sub txtCompany_OnItemRemoved(ByVal Item As DraderelBoxSubItem) Handles txtCompany.OnItemRemoved
         Dim MyWorkOrder As ctrlWorkOrder
         MyWorkOrder = lstTechnicians.Tag
 

@@ -20,7 +20,7 @@ Inherits System.Windows.Forms.UserControl
         ' the in-memory user and marked unsaved; saving is left to that editor.
         If (TypeOf currentDock.Controls.Item(0) Is ctrlUser) Then
             Dim ctrlForm As ctrlUser = CType(currentDock.Controls.Item(0), ctrlUser)
-            ctrlForm.CurrentUser.User_Type = UserType.Customer
+            ctrlForm.CurrentUser.User_Type = TheUserType.Customer
             ctrlForm.CurrentChangesSaved = False
         End If
     End Sub
@@ -231,7 +231,7 @@ Inherits System.Windows.Forms.UserControl
         LookupTechnician()
     End Sub
 
-    Private Sub lstTechnicians_OnItemRemoved(ByVal Item As MagnoBoxSubItem) Handles lstTechnicians.OnItemRemoved
+    Private Sub lstTechnicians_OnItemRemoved(ByVal Item As DraderelBoxSubItem) Handles lstTechnicians.OnItemRemoved
         ' The work order comes from the Tag. Without it the box still changes, but the work order
         ' is left alone.
         Dim tmpCtrlWorkOrder As ctrlWorkOrder = lstTechnicians.Tag
@@ -240,7 +240,7 @@ Inherits System.Windows.Forms.UserControl
             ' WoTechnician therefore ends up with the same names, in the same order, as the box
             ' holds when this event is raised.
             tmpCtrlWorkOrder.CurrentWorkOrder.WoTechnician.Clear()
-            Dim newTechnician As MagnoBoxSubItem
+            Dim newTechnician As DraderelBoxSubItem
             For Each newTechnician In lstTechnicians.Items
                 tmpCtrlWorkOrder.CurrentWorkOrder.WoTechnician.Add(newTechnician.ItemText)
             Next
@@ -260,7 +260,7 @@ Inherits System.Windows.Forms.UserControl
         LookupSupportRepresentative()
     End Sub
 
-    Private Sub lstSupportRepresentative_OnItemRemoved(ByVal Item As MagnoBoxSubItem) Handles lstSupportRepresentative.OnItemRemoved
+    Private Sub lstSupportRepresentative_OnItemRemoved(ByVal Item As DraderelBoxSubItem) Handles lstSupportRepresentative.OnItemRemoved
         Dim tmpCtrlWorkOrder As ctrlWorkOrder = lstTechnicians.Tag
         If tmpCtrlWorkOrder IsNot Nothing Then
             ' Removing the representative clears the field to an empty string rather than Nothing.
@@ -269,7 +269,7 @@ Inherits System.Windows.Forms.UserControl
         End If
     End Sub
 
-    Private Sub lstSupportRepresentative_OnItemEdited(ByVal Item As MagnoBoxSubItem) Handles lstSupportRepresentative.OnItemEdited
+    Private Sub lstSupportRepresentative_OnItemEdited(ByVal Item As DraderelBoxSubItem) Handles lstSupportRepresentative.OnItemEdited
         Cursor.Current = Cursors.WaitCursor
         Dim newEditUserForm As New frmEditUserLimited
         newEditUserForm.CurrentUserName = Item.ItemText
@@ -291,7 +291,7 @@ Inherits System.Windows.Forms.UserControl
         LookupRequester()
     End Sub
 
-    Private Sub lstRequester_OnItemRemoved(ByVal Item As MagnoBoxSubItem) Handles lstRequester.OnItemRemoved
+    Private Sub lstRequester_OnItemRemoved(ByVal Item As DraderelBoxSubItem) Handles lstRequester.OnItemRemoved
         Dim tmpCtrlWorkOrder As ctrlWorkOrder = lstRequester.Tag
         If tmpCtrlWorkOrder IsNot Nothing Then
             ' The requester is cleared to an empty string and the work order is marked unsaved, so
@@ -301,7 +301,7 @@ Inherits System.Windows.Forms.UserControl
         End If
     End Sub
 
-    Private Sub lstTechnicians_OnItemEdited(ByVal Item As MagnoBoxSubItem) Handles lstTechnicians.OnItemEdited
+    Private Sub lstTechnicians_OnItemEdited(ByVal Item As DraderelBoxSubItem) Handles lstTechnicians.OnItemEdited
         Cursor.Current = Cursors.WaitCursor
         Dim newEditUserForm As New frmEditUserLimited
         newEditUserForm.CurrentUserName = Item.ItemText
@@ -313,7 +313,7 @@ Inherits System.Windows.Forms.UserControl
             Dim tmpCtrlWorkOrder As ctrlWorkOrder = lstTechnicians.Tag
             If tmpCtrlWorkOrder IsNot Nothing Then
                 tmpCtrlWorkOrder.CurrentWorkOrder.WoTechnician.Clear()
-                Dim newTechnician As MagnoBoxSubItem
+                Dim newTechnician As DraderelBoxSubItem
                 For Each newTechnician In lstTechnicians.Items
                     tmpCtrlWorkOrder.CurrentWorkOrder.WoTechnician.Add(newTechnician.ItemText)
                 Next
@@ -323,7 +323,7 @@ Inherits System.Windows.Forms.UserControl
         Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub lstRequester_OnItemEdited(ByVal Item As MagnoBoxSubItem) Handles lstRequester.OnItemEdited
+    Private Sub lstRequester_OnItemEdited(ByVal Item As DraderelBoxSubItem) Handles lstRequester.OnItemEdited
         Cursor.Current = Cursors.WaitCursor
         Dim newEditUserForm As New frmEditUserLimited
         newEditUserForm.CurrentUserName = Item.ItemText
@@ -357,7 +357,7 @@ Inherits System.Windows.Forms.UserControl
         Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub txtArticlePublisher_OnItemRemoved(ByVal Item As MagnoBoxSubItem) Handles txtArticlePublisher.OnItemRemoved
+    Private Sub txtArticlePublisher_OnItemRemoved(ByVal Item As DraderelBoxSubItem) Handles txtArticlePublisher.OnItemRemoved
         Try
             ' Removal only clears the publisher when the active document is an article. Otherwise,
             ' or on an exception, the article keeps its publisher.
@@ -371,7 +371,7 @@ Inherits System.Windows.Forms.UserControl
         End Try
     End Sub
 
-    Private Sub txtAssetAllocatedTo_OnItemRemoved(ByVal Item As MagnoBoxSubItem) Handles txtAssetAllocatedTo.OnItemRemoved
+    Private Sub txtAssetAllocatedTo_OnItemRemoved(ByVal Item As DraderelBoxSubItem) Handles txtAssetAllocatedTo.OnItemRemoved
         Try
             ' Clearing the allocation empties only the allocated-to text; Asset_AllocatedType
             ' keeps its last value.

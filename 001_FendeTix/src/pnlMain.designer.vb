@@ -28,7 +28,7 @@ Partial Class pnlMain
     Friend WithEvents DranoTroPanel4 As DranoTroPanel
     Friend WithEvents pnlMidTechnician As MagnoPanel
     Friend WithEvents ctrlTextTechnician As ctrlTextSeparator
-    Friend WithEvents btnGetTechnicians As MagnoButton
+    Friend WithEvents btnGetTechnicians As DraderelButton
     Friend WithEvents ctrlHeaderTechnician As ctrlPanelHeader
     Friend WithEvents DranoTroPanel5 As DranoTroPanel
     Friend WithEvents pnlMidFolders As MagnoPanel
@@ -78,7 +78,7 @@ Partial Class pnlMain
     Friend WithEvents CtrlTextSeparator5 As ctrlTextSeparator
     Friend WithEvents CtrlPanelHeader6 As ctrlPanelHeader
     Friend WithEvents lblKbArticleAdd As ctrlLinkLabel
-    Friend WithEvents btnGetArticlePublishers As MagnoButton
+    Friend WithEvents btnGetArticlePublishers As DraderelButton
     Friend WithEvents txtArticleDatePublished As System.Windows.Forms.DateTimePicker
     Friend WithEvents lblKBDelete As ctrlLinkLabel
     Friend WithEvents lblKBEdit As ctrlLinkLabel
@@ -104,16 +104,16 @@ Partial Class pnlMain
     Friend WithEvents CtrlTextSeparator2 As ctrlTextSeparator
     Friend WithEvents CtrlPanelHeader12 As ctrlPanelHeader
     Friend WithEvents pnlManagement_Asset As MagnoPanel
-    Friend WithEvents btnGetUsers As MagnoButton
+    Friend WithEvents btnGetUsers As DraderelButton
     Friend WithEvents txtAssetDateAcquired As System.Windows.Forms.DateTimePicker
     Friend WithEvents lstDepartment As System.Windows.Forms.ComboBox
     Friend WithEvents lstLocation As System.Windows.Forms.ComboBox
-    Friend WithEvents lstTechnicians As MagnoBoxCollection
-    Friend WithEvents lstRequester As MagnoBoxCollection
-    Friend WithEvents btnGetRequester As MagnoButton
-    Friend WithEvents CurrentPolicyRenderer As MagnoPolicyRenderer
-    Friend WithEvents txtAssetAllocatedTo As MagnoBoxCollection
-    Friend WithEvents txtArticlePublisher As MagnoBoxCollection
+    Friend WithEvents lstTechnicians As DraderelBoxCollection
+    Friend WithEvents lstRequester As DraderelBoxCollection
+    Friend WithEvents btnGetRequester As DraderelButton
+    Friend WithEvents CurrentPolicyRenderer As DraderelPolicyRenderer
+    Friend WithEvents txtAssetAllocatedTo As DraderelBoxCollection
+    Friend WithEvents txtArticlePublisher As DraderelBoxCollection
     Friend WithEvents DranoTroPanel13 As DranoTroPanel
     Friend WithEvents CtrlPanelHeader1 As ctrlPanelHeader
     Friend WithEvents DranoTroPanel15 As DranoTroPanel
@@ -212,7 +212,7 @@ Partial Class pnlMain
     Friend WithEvents lblSearchKB As ctrlLinkLabel
     Friend WithEvents pnlMidPlacesKB As MagnoPanel
 
-    Friend WithEvents txtCompany As MagnoBoxCollection
+    Friend WithEvents txtCompany As DraderelBoxCollection
     Friend WithEvents DranoTroPanel26 As DranoTroPanel
     Friend WithEvents MagnoPanel4 As MagnoPanel
     Friend WithEvents chkWorkOrderExcludeAutomation As System.Windows.Forms.CheckBox
@@ -227,8 +227,8 @@ Partial Class pnlMain
     Friend WithEvents lnkModifiedItems As ctrlLinkLabel
     Friend WithEvents CtrlSeparator1 As ctrlSeparator
     Friend WithEvents chkApproved As System.Windows.Forms.CheckBox
-    Friend WithEvents lstSupportRepresentative As FendeTix.MagnoBoxCollection
+    Friend WithEvents lstSupportRepresentative As FendeTix.DraderelBoxCollection
     Friend WithEvents CtrlTextSeparator6 As FendeTix.ctrlTextSeparator
-    Friend WithEvents btnGetSupportRepresentative As FendeTix.MagnoButton
-    Friend WithEvents btnGetCompany As FendeTix.MagnoButton
+    Friend WithEvents btnGetSupportRepresentative As FendeTix.DraderelButton
+    Friend WithEvents btnGetCompany As FendeTix.DraderelButton
 End Class

@@ -438,6 +438,31 @@ Partial Public Class ctrlSettings
         lblAutomationRun.Text = CurrentSession.GetSettings("Automation_Run", "Unable to determine next automation run.")
     End Sub
 
+    'The user-defined field list shows a field's data type and object type with the names the
+    'field dialog (frmUserDefinedFieldAddEdit) offers for them.
+    Private Function FormatUserDefinedFieldDataType(ByVal DataType As Fields.FieldDataType) As String
+        Dim Names() As String = {"Text", "List", "Number", "Currency", "Date/Time", "Knowledge Base Lookup", "User Lookup", "Asset Lookup", "Department Lookup", "Location Lookup", "Product Lookup", "Company Lookup"}
+        If DataType >= 0 And DataType < Names.Length Then Return Names(DataType)
+        Return DataType.ToString
+    End Function
+
+    Private Function FormatUserDefinedFieldObjectType(ByVal ObjectType As TheObjectType) As String
+        Select Case ObjectType
+            Case TheObjectType.WorkOrder : Return "Work Orders"
+            Case TheObjectType.User : Return "Users"
+            Case TheObjectType.Company : Return "Companies"
+            Case TheObjectType.KnowledgeBase : Return "Knowledge Base"
+            Case TheObjectType.Asset : Return "Assets"
+        End Select
+        Return ObjectType.ToString
+    End Function
+
+    'Called when the database settings change or a restore completes: the pages are reloaded
+    'from the database now in use.
+    Private Sub DatabaseConfig_OnSettingsChanged()
+        LoadSettings()
+    End Sub
+
     'Called when a database backup has occured via this user-control
     Private Sub DatabaseConfig_OnBackupRaised()
 

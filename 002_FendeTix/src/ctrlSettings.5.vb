@@ -203,16 +203,16 @@ Partial Public Class ctrlSettings
                 Select Case currentPlugin.PluginName
 
                     Case "DranoTro Active Directory Integration"
-                        Form.CurrentRegisteredProduct = RegistrationManagement.RegisteredProduct.ActiveDirectoryIntegration
+                        Form.CurrentRegisteredProduct = RegistrationManagement.RegisteredProduct.ActiveDirectory
 
                     Case "DranoTro Email Receiver"
-                        Form.CurrentRegisteredProduct = RegistrationManagement.RegisteredProduct.DTEmail
+                        Form.CurrentRegisteredProduct = RegistrationManagement.RegisteredProduct.EmailReceiver
 
                     Case "DranoTro Enterprise Database Connector"
-                        Form.CurrentRegisteredProduct = RegistrationManagement.RegisteredProduct.DTEnterprise
+                        Form.CurrentRegisteredProduct = RegistrationManagement.RegisteredProduct.EnterpriseDatabaseConnector
 
                     Case "DranoTro Network and Workstation Audit"
-                        Form.CurrentRegisteredProduct = RegistrationManagement.RegisteredProduct.DTInventory
+                        Form.CurrentRegisteredProduct = RegistrationManagement.RegisteredProduct.NetworkWorkstationAudit
 
                 End Select
 

@@ -29,7 +29,7 @@ Public Class frmUserAddEdit
             Me.CurrentUserName_Variable = Value
             ' Setting a name switches the form to edit mode and loads that user into the
             ' generator; an empty name leaves it in add mode.
-            Me.CurrentUser = User_Retrieve(Value).ReturnObject
+            Me.CurrentUser = UserManagement.User_Retrieve(Value).ReturnObject
             If Me.CurrentUser Is Nothing Then
                 'user could not be loaded.
                 MessageBox.Show("The requester user could not be found.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -123,7 +123,7 @@ Public Class frmUserAddEdit
         End If
 
         'edit object
-        Dim result As TheRequestResponse = User_Edit(Me.CurrentUserName, newuser).Response
+        Dim result As TheRequestResponse = UserManagement.User_Edit(Me.CurrentUserName, newuser).Response
         If result = TheRequestResponse.Completed Then
             Me.DialogResult = DialogResult.OK
         Else

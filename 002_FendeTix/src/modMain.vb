@@ -138,7 +138,7 @@ Module modMain
                                     FendeTix.DranoTro.Forms.modForms.frmSplash.Hide()
                                     Dim BackupRestore As New frmBackupRestore
                                     BackupRestore.TopMost = True
-                                    BackupRestore.CurrentOperation = frmBackupRestore.TheOperation.Restore
+                                    BackupRestore.CurrentOperation = frmBackupRestore.BackupRestoreOperation.Restore
                                     BackupRestore.CurrentPath = args(1)
                                     ' Cancelling the restore ends the process; OK carries on into
                                     ' normal startup.
@@ -285,7 +285,7 @@ Module modMain
         Dim DatabaseWorker As New DranoTro.Components.Data.DatabaseManagement
         If DatabaseWorker.ConfigurationLoad = True Then
             If DatabaseWorker.DatabaseType = DranoTro.Components.Data.DbType.SQLServerExpress Or DatabaseWorker.DatabaseType = DranoTro.Components.Data.DbType.Access Then
-                If RegistrationComplete(DranoTro.Components.RegistrationManagement.RegisteredProduct.EnterpriseDatabaseConnectorPlugin) = True Then
+                If RegistrationComplete(DranoTro.Components.RegistrationManagement.RegisteredProduct.EnterpriseDatabaseConnector) = True Then
                     If Not FendeTix.DranoTro.Forms.modForms.frmSplash Is Nothing Then FendeTix.DranoTro.Forms.modForms.frmSplash.Hide()
                     Dim Pioneer As New frmPluginEdcExpired
                     Select Case Pioneer.ShowDialog()
@@ -306,7 +306,7 @@ Module modMain
                             If Not XPlugin Is Nothing Then
                                 Dim DataKeyDialog As New ProductRegistrationDialog
                                 DataKeyDialog.CurrentProductGUID = XPlugin.PluginGUID
-                                DataKeyDialog.CurrentRegisteredProduct = RegisteredProduct.EnterpriseDatabaseConnectorPlugin
+                                DataKeyDialog.CurrentRegisteredProduct = RegisteredProduct.EnterpriseDatabaseConnector
                                 DataKeyDialog.ShowDialog()
 
                                 XPlugin.SpecialMethod5(Nothing)
@@ -412,14 +412,14 @@ ExitMe:
 
         ' The first run is recorded once: the flag is cleared and the registration date set, so
         ' the date comes from the first console start that passes the checks above.
-        If DranoTro.Components.RegistrationManagement.GetFirstRun(RegisteredProduct.Platform) = True Then
-            DranoTro.Components.RegistrationManagement.SetFirstRun(False, RegisteredProduct.Platform)
-            DranoTro.Components.RegistrationManagement.SetRegistrationDate(RegisteredProduct.Platform)
+        If DranoTro.Components.RegistrationManagement.GetFirstRun(RegisteredProduct.Server) = True Then
+            DranoTro.Components.RegistrationManagement.SetFirstRun(False, RegisteredProduct.Server)
+            DranoTro.Components.RegistrationManagement.SetRegistrationDate(RegisteredProduct.Server)
         End If
 
         ' frmMain is still Nothing here, so an expiring notice raised during this call shows no
         ' balloon, while an expiry can end the process.
-        DranoTro.Components.RegistrationManagement.CheckRegistration(RegisteredProduct.Platform)
+        DranoTro.Components.RegistrationManagement.CheckRegistration(RegisteredProduct.Server)
 
         ' Assigned before Application.Run so handlers that read modForms.frmMain can reach it.
         FendeTix.DranoTro.Forms.modForms.frmMain = New frmMain
@@ -510,16 +510,16 @@ ExitMe:
         Select Case [Event]
             ' An expired product gets one chance to register; the process ends if it is still
             ' unregistered or the check throws.
-            Case FendeTix.DranoTro.Components.RegistrationManagement.RegistrationEvent.ProductExpired
+            Case FendeTix.DranoTro.Components.RegistrationManagement.RegistrationEvent.TrialComplete
                 If Not FendeTix.DranoTro.Forms.modForms.frmSplash Is Nothing Then FendeTix.DranoTro.Forms.modForms.frmSplash.Hide()
 
                 Dim RegistrationDialog As New ProductRegistrationDialog
                 RegistrationDialog.CurrentProductGUID = AssemblyGUID
-                RegistrationDialog.CurrentRegisteredProduct = RegisteredProduct.Platform
+                RegistrationDialog.CurrentRegisteredProduct = RegisteredProduct.Server
                 RegistrationDialog.ShowDialog()
 
                 Try
-                    If GetRegistered(RegisteredProduct.Platform) = False Then
+                    If GetRegistered(RegisteredProduct.Server) = False Then
                         MessageBox.Show("Your trial evaluation has expired.  To request a trial extension, please contact Fendetix Sales and Support.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Application.Exit() : End
                     End If
@@ -527,7 +527,7 @@ ExitMe:
                     Application.Exit() : End
                 End Try
             ' The balloon appears only once the main window exists and stays for 15000 ms.
-            Case FendeTix.DranoTro.Components.RegistrationManagement.RegistrationEvent.ProductExpiring
+            Case FendeTix.DranoTro.Components.RegistrationManagement.RegistrationEvent.TrialReminder
                 If Not FendeTix.DranoTro.Forms.modForms.frmMain Is Nothing Then FendeTix.DranoTro.Forms.modForms.frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "You have approximately " & DaysLeft & " day(s) until you will be required to register the " & Application.ProductName & "." & System.Environment.NewLine & System.Environment.NewLine & "To register now, select Register Product from the Help menu.", "Software Registration", 15000)
         End Select
     End Sub

@@ -128,15 +128,15 @@ Public Class pnlMain
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         Dim dlg As New FendeTix.ProductRegistrationDialog
         dlg.CurrentProductGUID = modMain.AssemblyGUID
-        dlg.CurrentRegisteredProduct = DranoTro.Components.RegistrationManagement.RegisteredProduct.DranoTroServer
+        dlg.CurrentRegisteredProduct = DranoTro.Components.RegistrationManagement.RegisteredProduct.Server
         dlg.ShowDialog()
         ' Registration is read again after the dialog closes, so the balloon only appears when the
         ' dialog actually registered the product. It stays up for 15000 ms, which is 15 s.
-        If DranoTro.Components.RegistrationManagement.GetRegistered(DranoTro.Components.RegistrationManagement.RegisteredProduct.DranoTroServer) Then
+        If DranoTro.Components.RegistrationManagement.GetRegistered(DranoTro.Components.RegistrationManagement.RegisteredProduct.Server) Then
             DranoTro.Forms.modForms.frmMain.notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, _
                 "You have successfully registered the " & Application.ProductName & ".", "Registration Successful", 15000)
         Else
-            DranoTro.Components.RegistrationManagement.CheckRegistration(DranoTro.Components.RegistrationManagement.RegisteredProduct.DranoTroServer)
+            DranoTro.Components.RegistrationManagement.CheckRegistration(DranoTro.Components.RegistrationManagement.RegisteredProduct.Server)
         End If
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
@@ -158,7 +158,7 @@ Public Class pnlMain
 
         Select Case frm.ShowDialog()
             Case Windows.Forms.DialogResult.OK
-                Dim autoWarnings As Boolean = DranoTro.Components.BackupManagement.Backup_Automatic()
+                DranoTro.Components.BackupManagement.Backup_Automatic()
 
                 'Continue with install
                 DranoTro.Session.Server.CurrentSession.Settings_CurrentInstallationHistory.Add(frm.CurrentProductUpdateName)

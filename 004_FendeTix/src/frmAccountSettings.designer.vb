@@ -53,6 +53,7 @@ Partial Class frmAccountSettings
     Friend WithEvents lblMailServerPort As System.Windows.Forms.Label
     Friend WithEvents txtEmailAddress As System.Windows.Forms.TextBox
     Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
     Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
     Friend WithEvents Label13 As System.Windows.Forms.Label
@@ -150,6 +151,7 @@ Partial Class frmAccountSettings
         Me.Label8 = New System.Windows.Forms.Label()
         Me.PictureBox2 = New System.Windows.Forms.PictureBox()
         Me.txtServerPort = New System.Windows.Forms.TextBox()
+        Me.TabPage3 = New System.Windows.Forms.TabPage()
         Me.TabPage4 = New System.Windows.Forms.TabPage()
         Me.DraderelPanel3 = New FendeTix.DraderelPanel()
         Me.GroupBox7 = New System.Windows.Forms.GroupBox()
@@ -215,6 +217,7 @@ Partial Class frmAccountSettings
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.TabControl1.Controls.Add(Me.TabPage1)
         Me.TabControl1.Controls.Add(Me.TabPage2)
+        Me.TabControl1.Controls.Add(Me.TabPage3)
         Me.TabControl1.Controls.Add(Me.TabPage4)
         Me.TabControl1.Controls.Add(Me.tbAdvanced)
         Me.TabControl1.Location = New System.Drawing.Point(8, 10)
@@ -756,6 +759,16 @@ Partial Class frmAccountSettings
         Me.txtServerPort.Size = New System.Drawing.Size(105, 20)
         Me.txtServerPort.TabIndex = 7
         Me.txtServerPort.Text = "143"
+        '
+        'TabPage3
+        '
+        Me.TabPage3.BackColor = System.Drawing.SystemColors.Control
+        Me.TabPage3.Controls.Add(Me.GroupBox4)
+        Me.TabPage3.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage3.Name = "TabPage3"
+        Me.TabPage3.Size = New System.Drawing.Size(410, 381)
+        Me.TabPage3.TabIndex = 2
+        Me.TabPage3.Text = "Exclusions"
         '
         'TabPage4
         '

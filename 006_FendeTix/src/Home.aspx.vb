@@ -201,7 +201,7 @@ Public Class Home
 
                         Dim Res As Response = UserManagement.User_Retrieve_CaseInSensitive(strUsername)
 
-                        If Res.Response = TheRequestResponse.Yes Then
+                        If Res.Response = TheRequestResponse.True Then
                             CurrentUser = CType(Res.ReturnObject, User)
                             CurrentlyAuthenticatedByPassthrough = True
                         Else
@@ -269,7 +269,7 @@ Public Class Home
 
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tableLeft.Width = "100%"
-        DataManagement.CurrentDataMode = TheDataMode.WebMode
+        DataManagement.CurrentDataMode = TheDataMode.WebService
         CheckLayout()
         DeterminePassthrough()
         DetermineAutoLogin()

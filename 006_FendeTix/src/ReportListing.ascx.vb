@@ -157,17 +157,16 @@ Public Class ReportListing
             If ContentItem IsNot Nothing Then
                 Dim xFieldName As String
                 Select Case CurrentReportType
-                    Case TheCurrentReportType.AssetReport
+                    Case TheCurrentReportType.AssetReport, TheCurrentReportType.SearchAsset
                         ' The reference name is resolved to its display name for the report's
                         ' object type before the positional lookup.
                         xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.Assets)
-                    Case TheCurrentReportType.CompanyReport
+                    Case TheCurrentReportType.CompanyReport, TheCurrentReportType.SearchCompany
                         xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.Companies)
-                    Case TheCurrentReportType.KnowledgeBaseReport
+                    Case TheCurrentReportType.KnowledgeBaseReport, TheCurrentReportType.SearchKnowledgeBase
                         xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.KnowledgeBase)
-                    Case TheCurrentReportType.UserReport
-                        ' User reports resolve reference names against the work order field set.
-                        xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.WorkOrders)
+                    Case TheCurrentReportType.UserReport, TheCurrentReportType.SearchUser, TheCurrentReportType.SearchRequester
+                        xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.Users)
                     Case TheCurrentReportType.UserReportByWorkOrders
                         xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.WorkOrders)
                     Case Else
@@ -369,7 +368,7 @@ Public Class ReportListing
     End Sub
     Public Function DetermineFieldLink(Item As Object()) As String
         Select Case CurrentReportType
-            Case TheCurrentReportType.KnowledgeBaseReport
+            Case TheCurrentReportType.KnowledgeBaseReport, TheCurrentReportType.SearchKnowledgeBase
                 ' Knowledge base rows open page 7 by KBID. Every other report type opens page 0 by
                 ' WOID.
                 Return "Home.aspx?CurrentPage=7&KBID=" & GetFieldValue(CurrentColumns, "Identifier", Item)
@@ -384,16 +383,16 @@ Public Class ReportListing
     Public Function GenerateAttributes(control As Object, Item As Object()) As Object
         Dim xObjectReturn As Object
         Select Case CurrentReportType
-            Case TheCurrentReportType.AssetReport
+            Case TheCurrentReportType.AssetReport, TheCurrentReportType.SearchAsset
                 control.Attributes.Add("item_value", GetFieldValue("Asset_Name", CurrentColumns, Item, CurrentReportType))
                 control.Attributes.Add("item_id", GetFieldValue("Identifier", CurrentColumns, Item, CurrentReportType))
-            Case TheCurrentReportType.CompanyReport
+            Case TheCurrentReportType.CompanyReport, TheCurrentReportType.SearchCompany
                 control.Attributes.Add("item_value", GetFieldValue("Company_Name", CurrentColumns, Item, CurrentReportType))
                 control.Attributes.Add("item_id", GetFieldValue("Identifier", CurrentColumns, Item, CurrentReportType))
-            Case TheCurrentReportType.KnowledgeBaseReport
+            Case TheCurrentReportType.KnowledgeBaseReport, TheCurrentReportType.SearchKnowledgeBase
                 control.Attributes.Add("item_value", GetFieldValue("Knowledge_Base_Title", CurrentColumns, Item, CurrentReportType) & " - KB" & Format(GetFieldValue("Identifier", CurrentColumns, Item, CurrentReportType), "0000"))
                 control.Attributes.Add("item_id", GetFieldValue("Identifier", CurrentColumns, Item, CurrentReportType))
-            Case TheCurrentReportType.UserReport
+            Case TheCurrentReportType.UserReport, TheCurrentReportType.SearchUser, TheCurrentReportType.SearchRequester
                 control.Attributes.Add("item_value", GetFieldValue("User_Name", CurrentColumns, Item, CurrentReportType))
                 control.Attributes.Add("item_id", GetFieldValue("Identifier", CurrentColumns, Item, CurrentReportType))
             Case TheCurrentReportType.UserReportByWorkOrders

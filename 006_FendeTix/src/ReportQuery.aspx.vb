@@ -50,7 +50,7 @@ Public Class ReportQuery
             If CurrentReportQuery.ReportQuery_Type = TheCurrentReportType.WorkOrderItem Then
                 Dim CurrentResponse As DranoTro.Components.Response = DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(CurrentReportQuery.ReportQuery_Username, CurrentReportQuery.ReportQuery_Password, CInt(CurrentReportQuery.ReportQuery_Data))
 
-                If CurrentResponse.Response = TheRequestResponse.Successful Then
+                If CurrentResponse.Response = TheRequestResponse.True Then
                     Dim ReturnWorkOrder As DranoTro.Components.WorkOrder = CurrentResponse.ReturnObject
                     GenerateItemPrintOut(ReturnWorkOrder, CurrentReportQuery)
 

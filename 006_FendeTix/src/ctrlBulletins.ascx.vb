@@ -27,7 +27,7 @@ Public Class ctrlBulletins
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim xDA As Response = BulletinManagement.Bulletin_GetAllSpecific(dtMain.CurrentUser.User_Name)
-            If xDA.Response = TheRequestResponse.Success Then
+            If xDA.Response = TheRequestResponse.True Then
                 ' ReturnObject2 can be Nothing or an empty array. Both end in the no-results
                 ' control, one before the loop and one after it.
                 Dim xResult() As Object = CType(xDA.ReturnObject2, Object())

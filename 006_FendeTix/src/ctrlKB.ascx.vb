@@ -63,7 +63,7 @@ Public Class ctrlKB
                     xResponse = KnowledgeBaseManagement.Article_Retrieve(Value)
                 End If
                 'Process response
-                If xResponse.Response = TheRequestResponse.Success Then
+                If xResponse.Response = TheRequestResponse.True Then
                     'Assign new article
                     CurrentKb = CType(xResponse.ReturnObject, KnowledgeBaseArticle)
                     RenderArticle()

@@ -35,7 +35,8 @@ Public Class ctrlRedirect
 #End Region
 
     ''' <summary>
-    ''' Always overwritten from the query string in Page_Load, so a value set earlier is lost.
+    ''' Taken from the query string in Page_Load when it names one; otherwise the value set by the
+    ''' parent stays.
     ''' </summary>
     Public RequestType As TheRequestType
     ''' <summary>
@@ -44,12 +45,12 @@ Public Class ctrlRedirect
     Public RequestCloseAfterDone As Boolean = False
 
     ''' <summary>
-    ''' A missing RequestType gives 0. A non-numeric value makes CInt throw before the Try is
-    ''' reached.
+    ''' A missing RequestType keeps the value already set (0 when none was). A non-numeric value
+    ''' makes CInt throw before the Try is reached.
     ''' </summary>
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Get Request Type
-        RequestType = CType(CInt(Request.QueryString("RequestType")), TheRequestType)
+        If Request.QueryString("RequestType") <> Nothing Then RequestType = CType(CInt(Request.QueryString("RequestType")), TheRequestType)
 
         'Process elements
         Try
@@ -76,6 +77,9 @@ Public Class ctrlRedirect
                 Case TheRequestType.SettingsSaved
                     imgInformation.ImageUrl = "Images/imgInfo.gif"
                     lblMessage.Text = "Settings saved successfully."
+                Case TheRequestType.SendPasswordRecovery
+                    imgInformation.ImageUrl = "Images/imgInfo.gif"
+                    lblMessage.Text = "Your password was sent to your email address."
             End Select
 
             'Process the OK button

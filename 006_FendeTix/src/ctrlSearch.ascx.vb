@@ -168,7 +168,7 @@ Public Class ctrlSearch
     Public Function GenerateAssetCompanyAllocationCondition(ByVal Rule As Rule)
         If dtMain.CurrentUser.User_Company <> Nothing Then
             Dim RuleCondition As New RuleCondition
-            RuleCondition.ConditionOperator = RuleCondition.ConditionOperatorType.Equals
+            RuleCondition.ConditionOperator = RuleCondition.ConditionOperatorType.EqualTo
             RuleCondition.ConditionFieldDefinition = dtMain.GetFieldDefinitionByReferenceName("Asset_AllocatedTo", TheObjectType.Assets)
             RuleCondition.ConditionValue = dtMain.CurrentUser.User_Company
             Rule.RuleConditions.Add(RuleCondition)
@@ -178,7 +178,7 @@ Public Class ctrlSearch
     Public Function GenerateAssetDepartmentAllocationCondition(ByVal Rule As Rule)
         If dtMain.CurrentUser.User_Department <> Nothing Then
             Dim RuleCondition As New RuleCondition
-            RuleCondition.ConditionOperator = RuleCondition.ConditionOperatorType.Equals
+            RuleCondition.ConditionOperator = RuleCondition.ConditionOperatorType.EqualTo
             RuleCondition.ConditionFieldDefinition = dtMain.GetFieldDefinitionByReferenceName("Asset_AllocatedTo", TheObjectType.Assets)
             RuleCondition.ConditionValue = dtMain.CurrentUser.User_Department
             Rule.RuleConditions.Add(RuleCondition)
@@ -188,7 +188,7 @@ Public Class ctrlSearch
     Public Function GenerateAssetLocationAllocationCondition(ByVal Rule As Rule)
         If dtMain.CurrentUser.User_Location <> Nothing Then
             Dim RuleCondition As New RuleCondition
-            RuleCondition.ConditionOperator = RuleCondition.ConditionOperatorType.Equals
+            RuleCondition.ConditionOperator = RuleCondition.ConditionOperatorType.EqualTo
             RuleCondition.ConditionFieldDefinition = dtMain.GetFieldDefinitionByReferenceName("Asset_AllocatedTo", TheObjectType.Assets)
             RuleCondition.ConditionValue = dtMain.CurrentUser.User_Location
             Rule.RuleConditions.Add(RuleCondition)
@@ -218,7 +218,7 @@ Public Class ctrlSearch
 
                 '- Filter by users current scope
                 Dim RuleCondition As New RuleCondition
-                RuleCondition.ConditionOperator = RuleCondition.ConditionOperatorType.Equals
+                RuleCondition.ConditionOperator = RuleCondition.ConditionOperatorType.EqualTo
                 RuleCondition.ConditionFieldDefinition = dtMain.GetFieldDefinitionByReferenceName("Asset_AllocatedTo", TheObjectType.Assets)
                 RuleCondition.ConditionValue = dtMain.CurrentUser.User_Name
                 Search.Search_MatchRule.RuleConditions.Add(RuleCondition)

@@ -157,7 +157,7 @@ Public Class ctrlUserAddEdit
                     ' The user is sent as XML and the reply is read back as a User response.
                     xResponse = DranoTro.Components.Response.FromSerializedArray(dtMain.CurrentService.User_Register(CurrentUpdatedUser.SerializeToXML), GetType(DranoTro.Components.User))
 
-                    If xResponse.Response = TheRequestResponse.Successful Then
+                    If xResponse.Response = TheRequestResponse.True Then
                         'Redirect to the main page
                         Dim xControl As ctrlWorkOrderPanel
                         xControl = Me.LoadControl("ctrlWorkOrderPanel.ascx")
@@ -192,7 +192,7 @@ Public Class ctrlUserAddEdit
                     ' The edit is saved under the logged-in user's name, not CurrentUserName.
                     xResponse = DranoTro.Components.UserManagement.User_Edit(dtMain.CurrentUser.User_Name, CurrentUpdatedUser)
 
-                    If xResponse.Response = TheRequestResponse.Successful Then
+                    If xResponse.Response = TheRequestResponse.True Then
                         'Redirect to the main page
                         Dim xControl As ctrlWorkOrderPanel
                         xControl = Me.LoadControl("ctrlWorkOrderPanel.ascx")
@@ -228,11 +228,11 @@ Public Class ctrlUserAddEdit
         If Not Page.IsPostBack Then
             If CurrentUserName = "" Then
                 CurrentMode = TheCurrentMode.Create
-                CurrentFieldFormControl.CurrentObjectType = TheObjectType.User_Login
+                CurrentFieldFormControl.CurrentObjectType = TheObjectType.User
                 CurrentFieldFormControl.RenderForm()
             Else
                 CurrentMode = TheCurrentMode.Edit
-                CurrentFieldFormControl.CurrentObjectType = TheObjectType.User_Login
+                CurrentFieldFormControl.CurrentObjectType = TheObjectType.User
                 CurrentFieldFormControl.RenderForm()
                 RetrieveUser()
             End If
@@ -240,7 +240,7 @@ Public Class ctrlUserAddEdit
             ' CurrentUserName is not kept between requests, so on postback the mode comes from
             ' session and the form is rendered again before Load.
             CurrentFieldFormControl.CurrentMode = CurrentMode
-            CurrentFieldFormControl.CurrentObjectType = TheObjectType.User_Login
+            CurrentFieldFormControl.CurrentObjectType = TheObjectType.User
             CurrentFieldFormControl.RenderForm()
         End If
 

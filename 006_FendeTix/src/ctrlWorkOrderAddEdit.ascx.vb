@@ -161,7 +161,7 @@ Public Class ctrlWorkOrderAddEdit
         Try
             If Me.CurrentWorkOrder Is Nothing = False Then
                 Dim xResponse As Response = DranoTro.Components.Response.FromSerializedArray(dtMain.CurrentService.WorkOrder_Submit(dtMain.CurrentUser.User_Name, dtMain.CurrentUser.User_Password, Me.CurrentWorkOrder.SerializeToXML), GetType(WorkOrder))
-                If xResponse.Response = TheRequestResponse.Successful Then
+                If xResponse.Response = TheRequestResponse.True Then
                     Dim xRender As ctrlWorkOrderPanel = LoadControl("ctrlWorkOrderPanel.ascx")
                     xRender.CurrentRequestType = TheRequestType.Successful
                     ' This removes the field form, so CurrentFieldFormControl is Nothing for the
@@ -186,7 +186,7 @@ Public Class ctrlWorkOrderAddEdit
                 ' allowed the save.
                 If dtMain.CurrentUser.User_SecurityRestrictions.IsRestricted(TheSecurityOperation.work_orders_edit) = False Then
                     Dim xResponse As Response = WorkOrderManagement.WorkOrder_Edit(dtMain.CurrentUser.User_Name, dtMain.CurrentUser.User_Password, Me.CurrentWorkOrder)
-                    If xResponse.Response = TheRequestResponse.Successful Then
+                    If xResponse.Response = TheRequestResponse.True Then
                         Dim xRender As ctrlWorkOrderPanel = LoadControl("ctrlWorkOrderPanel.ascx")
                         xRender.CurrentRequestType = TheRequestType.Successful
                         tdControls.Controls.Clear()
@@ -195,7 +195,7 @@ Public Class ctrlWorkOrderAddEdit
                     Else
                         Page.RegisterStartupScript("error", "<script language='javascript'>alert(" & Chr(34) & xResponse.ToErrorMessage & Chr(34) & ");</" & "s" & "c" & "ript>")
                     End If
-                Else : Page.RegisterStartupScript("error", "<script language='javascript'>alert(" & Chr(34) & dtFunctions.ErrorGenerator(TheRequestResponse.Unauthorized) & Chr(34) & ");</" & "s" & "c" & "ript>")
+                Else : Page.RegisterStartupScript("error", "<script language='javascript'>alert(" & Chr(34) & dtFunctions.ErrorGenerator(TheRequestResponse.Restricted) & Chr(34) & ");</" & "s" & "c" & "ript>")
                 End If
             End If
         Catch ex As Exception
@@ -283,7 +283,7 @@ Public Class ctrlWorkOrderAddEdit
                 ErrorControl.CurrentRequestType = TheRequestType.Unauthorized
             Case TheRequestResponse.InvalidPassword
                 ErrorControl.CurrentRequestType = TheRequestType.Unauthorized
-            Case TheRequestResponse.Unauthorized
+            Case TheRequestResponse.Restricted
                 ErrorControl.CurrentRequestType = TheRequestType.Unauthorized
             Case Else
                 ErrorControl.CurrentRequestType = TheRequestType.Error
@@ -304,13 +304,13 @@ Public Class ctrlWorkOrderAddEdit
         'Validate user security access
         If dtMain.CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.work_orders_read) Then
             Dim xResponse As Response = WorkOrderManagement.WorkOrder_Retrieve(dtMain.CurrentUser.User_Name, dtMain.CurrentUser.User_Password, WorkOrderID)
-            If xResponse.Response = TheRequestResponse.Successful Then
+            If xResponse.Response = TheRequestResponse.True Then
                 ' Kept in Session so a later save starts from the retrieved work order.
                 Me.CurrentWorkOrder = xResponse.ReturnObject
                 CurrentFieldFormControl.RenderFieldValues(xResponse.ReturnObject)
             Else : Me.RenderError(xResponse.Response)
             End If
-        Else : Me.RenderError(TheRequestResponse.Unauthorized)
+        Else : Me.RenderError(TheRequestResponse.Restricted)
         End If
     End Sub
 
@@ -331,7 +331,7 @@ Public Class ctrlWorkOrderAddEdit
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' The work order held in Session is left as it is.
-        Response.Redirect("home.aspx?CurrentMode=0")
+        Response.Redirect("Home.aspx?CurrentPage=0")
     End Sub
 End Class
 #End Region

@@ -1,8 +1,31 @@
 Imports FendeTix.DranoTro.Components
 Imports FendeTix.DranoTro.Components.Services.Server
 
-Module dtMain
+Public Module dtMain
     Friend AssemblyKey As String = "YOUR_ASSEMBLY_KEY"
+
+    ''' <summary>
+    ''' The message ctrlRedirect and ctrlWorkOrderPanel show. 0 is none; Home sends 3 and 4 as
+    ''' numbers. The panel's names are the same messages as the redirect page's.
+    ''' </summary>
+    Public Enum TheRequestType
+        Success = 1
+        InputRequired
+        RestrictionsApply
+        IncorrectLogin
+        UnspecifiedError
+        UserNotFound
+        SettingsSaved
+        SendPasswordRecovery
+        NotFound
+        Modification
+        Successful = Success
+        Input = InputRequired
+        Unauthorized = RestrictionsApply
+        IncorrectCredentials = IncorrectLogin
+        [Error] = UnspecifiedError
+        Home = Modification
+    End Enum
     Public Function DetermineHtmlFormatting(ByVal Text As String) As String
         Dim strText As String = Text.ToLower()
         Dim strResult As String = Text
@@ -68,7 +91,7 @@ Module dtMain
         End Try
     End Function
 
-    Public Function GenerateLookupColumns(ByVal CurrentReportQuery As ReportQuery)
+    Public Function GenerateLookupColumns(ByVal CurrentReportQuery As DranoTro.Components.ReportQuery)
         Return GenerateLookupColumns(CurrentReportQuery.ReportQuery_Type)
     End Function
 
@@ -78,13 +101,13 @@ Module dtMain
         'Types to get fields from
         Dim ObjectType As TheObjectType
         Select Case ReportQueryType
-            Case TheCurrentReportType.AssetReport : ObjectType = TheObjectType.Assets : FieldReferenceNamesToInclude = New String() {"Asset_Name", "Identifier", "Asset_AllocatedTo", "Asset_Vendor", "Asset_Cost"}
-            Case TheCurrentReportType.CompanyReport : ObjectType = TheObjectType.Company : FieldReferenceNamesToInclude = New String() {"Company_Name", "Identifier", "Company_Phone1", "Company_Type"}
-            Case TheCurrentReportType.KnowledgeBaseReport : ObjectType = TheObjectType.KnowledgeBase : FieldReferenceNamesToInclude = New String() {"Knowledge_Base_Title", "Identifier", "Knowledge_Base_Category", "Knowledge_Base_PublishedBy", "Knowledge_Base_PublishDate"}
-            Case TheCurrentReportType.UserReport : ObjectType = TheObjectType.Users : FieldReferenceNamesToInclude = New String() {"User_Name", "Identifier", "User_FullName", "User_Location", "User_Department", "User_Company", "User_Type"}
+            Case TheCurrentReportType.AssetReport, TheCurrentReportType.SearchAsset : ObjectType = TheObjectType.Assets : FieldReferenceNamesToInclude = New String() {"Asset_Name", "Identifier", "Asset_AllocatedTo", "Asset_Vendor", "Asset_Cost"}
+            Case TheCurrentReportType.CompanyReport, TheCurrentReportType.SearchCompany : ObjectType = TheObjectType.Company : FieldReferenceNamesToInclude = New String() {"Company_Name", "Identifier", "Company_Phone1", "Company_Type"}
+            Case TheCurrentReportType.KnowledgeBaseReport, TheCurrentReportType.SearchKnowledgeBase : ObjectType = TheObjectType.KnowledgeBase : FieldReferenceNamesToInclude = New String() {"Knowledge_Base_Title", "Identifier", "Knowledge_Base_Category", "Knowledge_Base_PublishedBy", "Knowledge_Base_PublishDate"}
+            Case TheCurrentReportType.UserReport, TheCurrentReportType.SearchUser, TheCurrentReportType.SearchRequester : ObjectType = TheObjectType.Users : FieldReferenceNamesToInclude = New String() {"User_Name", "Identifier", "User_FullName", "User_Location", "User_Department", "User_Company", "User_Type"}
             Case TheCurrentReportType.WorkOrderHistoryReport : ObjectType = TheObjectType.WorkOrder
             Case TheCurrentReportType.WorkOrderReport : ObjectType = TheObjectType.WorkOrder
-            Case TheCurrentReportType.WorkOrderSearchResult : ObjectType = TheObjectType.WorkOrder
+            Case TheCurrentReportType.WorkOrderSearchResult, TheCurrentReportType.SearchWorkOrder, TheCurrentReportType.AllWorkOrders : ObjectType = TheObjectType.WorkOrder
             Case TheCurrentReportType.UserSearchResult : ObjectType = TheObjectType.Users : FieldReferenceNamesToInclude = New String() {"User_Name", "Identifier", "User_FullName", "User_Location", "User_Department", "User_Company", "User_Type"}
         End Select
 
@@ -101,7 +124,7 @@ Module dtMain
                 End If
             Else
                 Select Case ReportQueryType
-                    Case TheCurrentReportType.WorkOrderSearchResult
+                    Case TheCurrentReportType.WorkOrderSearchResult, TheCurrentReportType.SearchWorkOrder, TheCurrentReportType.AllWorkOrders
                         If FieldDefinitionItem.Field_Properties.Contains("VisibleInSearchResults") Then
                             If FieldDefinitionItem.Field_ReferenceName = "Work_Order_Summary" Then
                                 columns.Insert(0, FieldDefinitionItem.Field_Name)

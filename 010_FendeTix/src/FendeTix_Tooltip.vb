@@ -19,6 +19,7 @@ Public Enum BalloonAlignment
     BottomLeft
     BottomMiddle
     BottomRight
+    BelowMiddle = BottomMiddle
 End Enum
 
 Public Enum BalloonPosition

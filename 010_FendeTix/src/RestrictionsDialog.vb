@@ -79,6 +79,7 @@ Public Class RestrictionsDialog
         tbRestrictions.SetBounds(12, 96, 596, 376)
         tbRestrictions.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         Dim tabOperations As New TabPage("Operations")
+        lstOperations.Name = "lstOperations"
         lstOperations.Dock = DockStyle.Fill
         lstOperations.CheckOnClick = True
         tabOperations.Controls.Add(lstOperations)

@@ -196,12 +196,13 @@ Public Enum SelectionItemType
 End Enum
 
 ''' <summary>
-''' Wizard steps; each wizard's steps follow one another, so Back and Next add or take 1. None (-1)
-''' means no step was given, and First is 0.
+''' Wizard steps. First is 0 and the steps follow one another, so Back and Next take or add 1;
+''' None (-1) means no step was given, and Finish is 9, the finish page of the export wizard. The
+''' other wizards' names stand for the same positions, so WizardOutline shows them alike.
 ''' </summary>
 Public Enum TheCurrentStep
     None = -1
-    First
+    First = 0
     Second
     Third
     Fourth
@@ -209,25 +210,25 @@ Public Enum TheCurrentStep
     Sixth
     Seventh
     Eighth
-    Finish
-    Step1
+    Finish = 9
+    Step1 = First
     Step2
     Step3
     Step4
-    Step_One
+    Step_One = First
     Step_Two
     Step_Three
     Step_Four
     Step_Five
     Step_Six
-    SelectReportOptions
+    SelectReportOptions = First
     SearchOptions
     DefineReport
-    ExportOption
-    File
-    Welcome
+    ExportOption = Second
+    File = Fourth
+    Welcome = First
     InstructionsOfCurrentNotification
-    Configuration
+    Configuration = 10
     Customize
     AutomationSchedule
 End Enum
@@ -237,4 +238,20 @@ Public Enum TaskBarState
     None
     Intermediate
     [Error]
+End Enum
+
+''' <summary>
+''' How a DranoTroPanel may be folded or sized: None, psNormal and Default keep it as laid out;
+''' PanelResize lets its bottom edge be dragged; Minimized folds it to its header and Expanded,
+''' Restore and ControlCurrentHeight open it to its height.
+''' </summary>
+Public Enum TheMinimizationMode
+    None
+    psNormal
+    [Default]
+    PanelResize
+    ControlCurrentHeight
+    Restore
+    Minimized
+    Expanded
 End Enum

@@ -200,14 +200,14 @@ Partial Public Class frmImport
                                     Try
 
                                         If i > FieldsToAddToRow.Length - 1 Then
-                                            ts.Item(Fields(i)).Value = ""
+                                            ts(Fields(i)).Value = ""
                                         Else
-                                            ts.Item(Fields(i)).Value = FieldsToAddToRow(i)
+                                            ts(Fields(i)).Value = FieldsToAddToRow(i)
                                         End If
 
                                     Catch ex As Exception
 
-                                        ts.Item(Fields(i)).Value = ""
+                                        ts(Fields(i)).Value = ""
 
                                     End Try
 

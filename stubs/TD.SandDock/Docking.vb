@@ -208,8 +208,9 @@ Namespace TD.SandDock
         End Function
 
         Friend Function SelectedPage() As DockControl
+            ' Until a tab is chosen, the first one is shown.
             Dim first As ControlLayoutSystem = ControlLayouts()(0)
-            If first.SelectedControl Is Nothing AndAlso first.Controls.Count > 0 Then first.SelectedControl = first.Controls(0)
+            If first.SelectedControl Is Nothing AndAlso first.Controls.Count > 0 Then Return first.Controls(0)
             Return first.SelectedControl
         End Function
 

@@ -27,7 +27,7 @@ End Class
     ''' The entry is added before Parent is touched. A Nothing Parent therefore throws after the
     ''' list has already grown.
     ''' </summary>
-    Public Function Add(ByVal FolderPermissionEntry As FolderPermissionEntry, ByVal Parent As DranoTro.Components.Folder) As Integer
+    Public Overloads Function Add(ByVal FolderPermissionEntry As FolderPermissionEntry, ByVal Parent As DranoTro.Components.Folder) As Integer
         Dim RetVal As Integer = MyBase.Add(FolderPermissionEntry)
         ' Reassigning makes the parent hold this same instance after the change.
         Parent.FolderPermissionEntries = Me

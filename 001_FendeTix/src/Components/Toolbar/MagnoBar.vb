@@ -130,12 +130,12 @@ Namespace Components.Toolbar
             RaiseEvent DropDown(Me, EventArgs.Empty)
         End Sub
 
-        ''' <summary>The visible, enabled entry at or under this one with the given shortcut.</summary>
-        Friend Function FindShortcut(ByVal Key As Keys) As MagnoBarItem
-            If Not xVisible OrElse Not xEnabled Then Return Nothing
+        ''' <summary>The visible (and, if asked, enabled) entry at or under this one with the shortcut.</summary>
+        Friend Function FindShortcut(ByVal Key As Keys, ByVal RequireEnabled As Boolean) As MagnoBarItem
+            If Not xVisible OrElse (RequireEnabled AndAlso Not xEnabled) Then Return Nothing
             If xShortcut = Key AndAlso xItems.Count = 0 Then Return Me
             For Each xItem As MagnoBarItem In xItems
-                Dim xFound As MagnoBarItem = xItem.FindShortcut(Key)
+                Dim xFound As MagnoBarItem = xItem.FindShortcut(Key, RequireEnabled)
                 If xFound IsNot Nothing Then Return xFound
             Next
             Return Nothing
@@ -250,9 +250,10 @@ Namespace Components.Toolbar
         Private Sub OnFormKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
             If e.KeyData = Keys.None Then Exit Sub
             For Each xMenu As MagnoBarItem In xItems
-                If xMenu.FindShortcut(e.KeyData) IsNot Nothing Then
+                ' The menu's DropDown handlers update its entries before the entry is looked at.
+                If xMenu.FindShortcut(e.KeyData, False) IsNot Nothing Then
                     xMenu.PerformDropDown()
-                    Dim xFound As MagnoBarItem = xMenu.FindShortcut(e.KeyData)
+                    Dim xFound As MagnoBarItem = xMenu.FindShortcut(e.KeyData, True)
                     e.Handled = True
                     If xFound IsNot Nothing Then
                         e.SuppressKeyPress = True
@@ -271,10 +272,13 @@ Namespace Components.Toolbar
 
         Private xItems As New ArrayList
 
-        Public ReadOnly Property Items() As ArrayList
+        Public Property Items() As ArrayList
             Get
                 Return xItems
             End Get
+            Set(ByVal Value As ArrayList)
+                xItems = Value
+            End Set
         End Property
 
         Protected Overrides Sub OnPopup(ByVal e As EventArgs)

@@ -33,7 +33,7 @@ Public Class NotificationManagement
             If DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(3) Then
                 If WorkOrder.RelatedItems("WorkOrder_Submission_Notification_Sent") <> "True" AndAlso WorkOrder.DateCreated <> Nothing Then
                     Dim DailyWorkOrder As New Rule
-                    Dim FoundWorkOrder As Boolean = DailyWorkOrder.IsMatch_Date(RuleCondition.ConditionOperatorType.IsMoreThan, WorkOrder.DateCreated, (Now.Subtract(New TimeSpan(7, 0, 0, 0))).ToString)
+                    Dim FoundWorkOrder As Boolean = DailyWorkOrder.IsMatch_Date(RuleCondition.ConditionOperatorType.MoreThan, WorkOrder.DateCreated, (Now.Subtract(New TimeSpan(7, 0, 0, 0))).ToString)
 
                     If FoundWorkOrder Then
                         WorkOrder.RelatedItems("WorkOrder_Submission_Notification_Sent") = "True"

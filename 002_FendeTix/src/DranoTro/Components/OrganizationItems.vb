@@ -101,7 +101,7 @@ End Class
     Public User_HourlyRate As String = ""
     Public User_AuthenticateActiveDirectory As Boolean
     ''' <summary>
-    ''' Notes as "date|author|text" strings.
+    ''' Notes as "summary|date|details" strings.
     ''' </summary>
     Public User_Notes As New ArrayList
 End Class

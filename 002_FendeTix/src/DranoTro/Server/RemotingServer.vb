@@ -63,7 +63,7 @@ Namespace DranoTro.Server
                 If FendeTix.DranoTro.Session.Server.IsServiceMode = False Then
                     Select Case MessageBox.Show("A TCP/IP conflict occurred while attempting to start the DranoTro Server.  This error could have resulted from the default TCP/IP port (" & FendeTix.DranoTro.Session.CurrentSession.Settings_DefaultTCPipPort & ") being in use by another application.  To modify the advanced TCP/IP configuration settings for this server, click 'Configure Server Options' on the server window, then click 'Advanced' under the 'Connection Settings' group box.  The error returned was:" & vbCrLf & vbCrLf & "Error 0001: " & ex.Message & vbCrLf & vbCrLf & "Would you like to repair this?", "Server TCP/IP Configuration Conflict", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
                         Case Windows.Forms.DialogResult.Yes
-                            Dim ConfigForm As Forms.frmConfigTcp = New Forms.frmConfigTcp
+                            Dim ConfigForm As frmConfigTcp = New frmConfigTcp
                             ConfigForm.ShowNotification = False
                             Dim Response As DialogResult = ConfigForm.ShowDialog()
                             If Response = Windows.Forms.DialogResult.OK Then

@@ -411,7 +411,7 @@ Loop_Start:
                         ' every 1050 seconds, about 17.5 minutes. The check is skipped entirely in
                         ' service mode.
                         If BackGroundThreadCountRegistration >= 150 Then
-                            CheckRegistration(RegistrationManagement.RegisteredProduct.DranoTroServer)
+                            CheckRegistration(RegistrationManagement.RegisteredProduct.Server)
                             BackGroundThreadCountRegistration = 0
                         End If
                     End If
@@ -617,7 +617,7 @@ Loop_Start:
             Try
                 Dim pluginADI As Components.Plugin = Plugins.Plugins.Plugin_GetPlugin("FendeTix.DranoTro.Plugins.ActiveDirectoryIntegration.PluginActiveDirectoryIntegration")
                 ' Returns False when the Active Directory plugin is not loaded or the call throws.
-                If pluginADI IsNot Nothing Then Return pluginADI.SpecialMethod2(Username)
+                If pluginADI IsNot Nothing Then Return pluginADI.SpecialMethod2(New Object() {Username})
                 Return False
             Catch ex As System.Exception
                 Return False

@@ -6,7 +6,7 @@ Public Class AssetLogicalDriveCollection
     Public Sub New()
         MyBase.New()
     End Sub
-    Public Overloads Property Item(ByVal Index As Integer) As AssetLogicalDrive
+    Default Public Overloads Property Item(ByVal Index As Integer) As AssetLogicalDrive
         Get
             ' The getter casts the base's typed lookup. An item of another type fails the cast,
             ' and Nothing stays Nothing.

@@ -5,7 +5,7 @@ Public Class AssetNetworkAdapterCollection
     Public Sub New()
         MyBase.New()
     End Sub
-    Public Overloads Property Item(ByVal Index As Integer) As AssetNetworkAdapter
+    Default Public Overloads Property Item(ByVal Index As Integer) As AssetNetworkAdapter
         Get
             ' The getter passes the item type to the base lookup and casts the result. An item of
             ' another type fails the cast.

@@ -5,7 +5,7 @@ Public Class AssetPrinterCollection
     Public Sub New()
         MyBase.New()
     End Sub
-    Public Overloads Property Item(ByVal Index As Integer) As AssetPrinter
+    Default Public Overloads Property Item(ByVal Index As Integer) As AssetPrinter
         Get
             Return CType(MyBase.Item(Index, GetType(AssetPrinter)), AssetPrinter)
         End Get

@@ -5,7 +5,7 @@ Public Class AssetProcessorCollection
     Public Sub New()
         MyBase.New()
     End Sub
-    Public Overloads Property Item(ByVal Index As Integer) As AssetProcessor
+    Default Public Overloads Property Item(ByVal Index As Integer) As AssetProcessor
         Get
             ' The typed index casts what the base returns for this type. An entry of another type
             ' fails the cast.

@@ -5,7 +5,7 @@ Public Class AssetSoftwareCollection
     Public Sub New()
         MyBase.New()
     End Sub
-    Public Overloads Property Item(ByVal Index As Integer) As AssetSoftware
+    Default Public Overloads Property Item(ByVal Index As Integer) As AssetSoftware
         Get
             Return CType(MyBase.Item(Index, GetType(AssetSoftware)), AssetSoftware)
         End Get

@@ -140,7 +140,7 @@ Namespace DranoTro.Components
         ''' <summary>
         ''' Wraps the three naming parts in a new Attachment and returns what the base Add returns.
         ''' </summary>
-        Public Function Add(ByVal FileName As String, ByVal FileExtension As String, ByVal GUID As String) As Integer
+        Public Overloads Function Add(ByVal FileName As String, ByVal FileExtension As String, ByVal GUID As String) As Integer
             Return MyBase.Add(New Attachment(FileName, FileExtension, GUID))
         End Function
 

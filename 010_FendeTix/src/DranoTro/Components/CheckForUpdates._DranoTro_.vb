@@ -17,7 +17,7 @@ Public Class CheckForUpdates
     Public Function CheckForUpdatesFound() As Boolean
         Try
             Dim CurrentVersionString As String = CurrentWebService.Products_getVersion(CurrentUpdateGUID)
-            If CurrentVersionString > CurrentProductVersion Then
+            If New Version(CurrentVersionString) > New Version(CurrentProductVersion) Then
                 CheckForUpdatesFound = True
             Else
                 CheckForUpdatesFound = False

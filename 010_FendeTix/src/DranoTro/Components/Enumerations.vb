@@ -1,5 +1,6 @@
 ' Enumerations of the root namespace, shared by every part. Declared outside any Namespace block.
-' Where the parts name one value in several ways, the other names are aliases of the same value.
+' Members after the ones 010 uses are the names other parts use; each keeps a value of its own,
+' so that ToString and the XML of a value stay one name.
 
 Public Enum TheObjectType
     WorkOrder
@@ -49,41 +50,41 @@ Public Enum TheObjectType
     Document
     CustomObjects
     User_Login
-    Users = User
-    Assets = Asset
-    Companies = Company
-    Products = Product
-    Locations = Location
-    Departments = Department
-    KnowledgeBaseArticle = KnowledgeBase
-    Article = KnowledgeBase
-    WorkOrders = WorkOrder
-    Ticket = WorkOrder
-    DTUser = User
-    DTLocation = Location
-    DTDepartment = Department
-    DTCompany = Company
-    Stat = Statistic
-    Product_Type = ProductType
-    KB = KnowledgeBase
-    WOStatus = WorkOrderStatus
-    WORK_ORDER = WorkOrder
-    WOCategory = WorkOrderCategory
-    Technicians = Technician
-    SupportCase = WorkOrder
-    SupportCaseProgressStatus = WorkOrderStatus
-    Request = WorkOrder
-    Person = User
-    KnowledgebaseEntry = KnowledgeBase
-    KNOWLEDGE_BASE = KnowledgeBase
-    KNOWLEDGEBASE_ARTICLE = KnowledgeBase
-    KBArticle = KnowledgeBase
-    InventoryEntry = Asset
-    INDIVIDUAL = User
-    Components_Department = Department
-    Account = User
-    WorkOrderHeader = WorkOrder
-    Category = WorkOrderCategory
+    Users
+    Assets
+    Companies
+    Products
+    Locations
+    Departments
+    KnowledgeBaseArticle
+    Article
+    WorkOrders
+    Ticket
+    DTUser
+    DTLocation
+    DTDepartment
+    DTCompany
+    Stat
+    Product_Type
+    KB
+    WOStatus
+    WORK_ORDER
+    WOCategory
+    Technicians
+    SupportCase
+    SupportCaseProgressStatus
+    Request
+    Person
+    KnowledgebaseEntry
+    KNOWLEDGE_BASE
+    KNOWLEDGEBASE_ARTICLE
+    KBArticle
+    InventoryEntry
+    INDIVIDUAL
+    Components_Department
+    Account
+    WorkOrderHeader
+    Category
 End Enum
 
 Public Enum TheRequestResponse
@@ -139,69 +140,68 @@ Public Enum TheRequestResponse
     InvalidData
     InvalidUser
     InvalidPassword
-    Success = [True]
-    OK = [True]
-    Successful = [True]
-    Sucessful = [True]
-    Complete = [True]
-    Accepted = [True]
-    Completed = [True]
-    Okay = [True]
-    cSuccess = [True]
-    Successfull = [True]
-    Request_Successful = [True]
-    Result_Success = [True]
-    RequestSuccessful = [True]
-    CreateSucceeded = [True]
-    AuthenticationSucceeded = [True]
-    Approved = [True]
-    Yes = [True]
-    SucessfullyCompleted = [True]
-    Request_Approved = [True]
-    RequestSuccess = [True]
-    AllOK = [True]
-    Affirmative = [True]
-    Action_completed_successfully = [True]
-    UnspecifiedError = Unknown
-    UnhandledError = Unknown
-    UnknownError = Unknown
-    UnhandledException = Unknown
-    INTERNAL_SERVER_ERROR = Unknown
-    FolderNotFound = Folder_NotFound
-    FOLDER_DOESNT_EXIST = Folder_NotFound
-    PathNotFound = Folder_NotFound
-    NOPERMISSION = Restricted
-    RequestDenied = Restricted
-    Access_Denied = Restricted
-    Denied = Restricted
-    Unauthorized = Restricted
-    Auth_InsufficientPermissions = Restricted
-    SecurityPrivlages = Restricted
-    WritePermissionDenied = Permissions_WriteRestriction
-    InsufficientWriteRights = Permissions_WriteRestriction
-    NO_WRITE_PERMISSIONS = Permissions_WriteRestriction
-    ReadPermissionDenied = Permissions_ReadRestriction
-    InsufficientReadRights = Permissions_ReadRestriction
-    NO_READ_PERMISSION = Permissions_ReadRestriction
-    ModifyPermissionDenied = Permissions_ModifyRestriction
-    InsufficientModifyRights = Permissions_ModifyRestriction
-    NO_MODIFY_PERMISSION = Permissions_ModifyRestriction
-    DeletePermissionDenied = Permissions_DeleteRestriction
-    InsufficientDeleteRights = Permissions_DeleteRestriction
-    NO_DELETE_PERMISSION = Permissions_DeleteRestriction
-    WorkOrderNotFound = WorkOrder_NotFound
-    Product_AlreadyExsists = Product_Exists
-    Failure_UserAlreadyExists = User_UsernameAlreadyUsed
-    ERROR_CHARACTERS = User_UsernameRestrictedCharacters
-    UserDefinedField_AlreadyExists = FieldDefinitionExists
-    UserDefinedField_ErrorAdding = FieldDefinitionError
-    UserDefinedField_AddSuccess = [True]
-    WMIServiceAuthenticationError = WmiAudit_Failure_Authentication
-    WMIServiceAccessDenied = WmiAudit_Failure_Unauthorized
-    UnableToGetWMIConnection = WmiAudit_Failure_RpcUnavailable
-    AuthenticationFailed = InvalidUsernameOrPassword
-    AUTHENTICATION_FAILURE = InvalidUsernameOrPassword
-    UserNamePasswordInvalid = InvalidUsernameOrPassword
+    Success
+    OK
+    Successful
+    Sucessful
+    Complete
+    Accepted
+    Completed
+    Okay
+    cSuccess
+    Successfull
+    Request_Successful
+    Result_Success
+    RequestSuccessful
+    CreateSucceeded
+    AuthenticationSucceeded
+    Approved
+    Yes
+    SucessfullyCompleted
+    Request_Approved
+    RequestSuccess
+    AllOK
+    Affirmative
+    Action_completed_successfully
+    UnspecifiedError
+    UnhandledError
+    UnknownError
+    UnhandledException
+    INTERNAL_SERVER_ERROR
+    FolderNotFound
+    FOLDER_DOESNT_EXIST
+    PathNotFound
+    NOPERMISSION
+    RequestDenied
+    Access_Denied
+    Denied
+    Unauthorized
+    Auth_InsufficientPermissions
+    SecurityPrivlages
+    WritePermissionDenied
+    InsufficientWriteRights
+    NO_WRITE_PERMISSIONS
+    ReadPermissionDenied
+    InsufficientReadRights
+    NO_READ_PERMISSION
+    ModifyPermissionDenied
+    InsufficientModifyRights
+    NO_MODIFY_PERMISSION
+    DeletePermissionDenied
+    InsufficientDeleteRights
+    NO_DELETE_PERMISSION
+    WorkOrderNotFound
+    Product_AlreadyExsists
+    ERROR_CHARACTERS
+    UserDefinedField_AlreadyExists
+    UserDefinedField_ErrorAdding
+    UserDefinedField_AddSuccess
+    WMIServiceAuthenticationError
+    WMIServiceAccessDenied
+    UnableToGetWMIConnection
+    AuthenticationFailed
+    AUTHENTICATION_FAILURE
+    UserNamePasswordInvalid
 End Enum
 
 Public Enum TheFolderType
@@ -237,34 +237,34 @@ Public Enum TheFolderType
     PublicFolder
     MainFolder
     AssetInformation
-    Assets = Asset
-    Companies = Company
-    WorkOrder = WorkOrders
-    User = Users
-    KB = KnowledgeBase
-    UserFolder = Users
-    cFolder_Users = Users
-    cSimpleFolder = Folder
-    cKnowledge_Base = KnowledgeBase
-    cCompanies = Company
-    cAssets = Asset
-    KBFolder = KnowledgeBase
-    CompanyFolder = Company
-    AssetFolder = Asset
-    Standard = Folder
-    Normal = Folder
-    Article = KnowledgeBase
-    WorkOrderFolder = WorkOrders
-    UsersFolder = Users
-    Knowledge_Base = KnowledgeBase
-    KnowledgeBaseArticles = KnowledgeBase
-    [Default] = Folder
-    RequestFolder = WorkOrders
-    AllUsers = Users
-    AllKB = KnowledgeBase
-    AllCompanies = Company
-    AllAssets = Asset
-    MyWorkOrders = WorkOrders
+    Assets
+    Companies
+    WorkOrder
+    User
+    KB
+    UserFolder
+    cFolder_Users
+    cSimpleFolder
+    cKnowledge_Base
+    cCompanies
+    cAssets
+    KBFolder
+    CompanyFolder
+    AssetFolder
+    Standard
+    Normal
+    Article
+    WorkOrderFolder
+    UsersFolder
+    Knowledge_Base
+    KnowledgeBaseArticles
+    [Default]
+    RequestFolder
+    AllUsers
+    AllKB
+    AllCompanies
+    AllAssets
+    MyWorkOrders
 End Enum
 
 Public Enum TheNotificationType
@@ -281,19 +281,19 @@ Public Enum TheNotificationType
     RuleNotificationCustom
     AutomationAction
     WebNotifications
-    WorkOrder_Submission = WorkOrderSubmission
-    WorkOrder_Overdue = WorkOrderOverdue
-    PasswordRecovery = PasswordRecoveryNotification
-    Bulletin = BulletinNotification
-    WorkOrder_Update = WorkOrderUpdate
-    WorkOrder_Receipt = WorkOrderSubmissionReceipt
-    WorkOrder_FollowUp = WorkOrderFollowUp
-    WorkOrder_Completion = WorkOrderCompletion
-    WorkOrder_Assignment = WorkOrderAssignment
-    Rule = RuleNotification
-    FollowUp = WorkOrderFollowUp
-    EmailForgottenPassword = PasswordRecoveryNotification
-    Automation = AutomationAction
+    WorkOrder_Submission
+    WorkOrder_Overdue
+    PasswordRecovery
+    Bulletin
+    WorkOrder_Update
+    WorkOrder_Receipt
+    WorkOrder_FollowUp
+    WorkOrder_Completion
+    WorkOrder_Assignment
+    Rule
+    FollowUp
+    EmailForgottenPassword
+    Automation
 End Enum
 
 Public Enum TheDataMode
@@ -301,7 +301,7 @@ Public Enum TheDataMode
     WebService
     Operations
     Client
-    WebMode = WebService
+    WebMode
 End Enum
 
 Public Enum TheUserType
@@ -313,13 +313,13 @@ Public Enum TheUserType
     Manager
     None
     User
-    All = AllUsers
-    Any = AllUsers
-    ALL_USERS = AllUsers
-    Requester = Customer
-    Submitter = Customer
-    Contact = Customer
-    InternalUser = Staff
+    All
+    Any
+    ALL_USERS
+    Requester
+    Submitter
+    Contact
+    InternalUser
 End Enum
 
 Public Enum TheObjectBaseType
@@ -335,11 +335,11 @@ Public Enum TheDataEvent
     Delete
     Copy
     Move
-    Created = Create
-    Updated = Update
-    Deleted = Delete
-    Copied = Copy
-    Moved = Move
+    Created
+    Updated
+    Deleted
+    Copied
+    Moved
 End Enum
 
 Public Enum TheCurrentUpdateMode
@@ -355,7 +355,7 @@ Public Enum TheWorkOrderPriority
     Low
     Medium
     High
-    Normal = Medium
+    Normal
 End Enum
 
 Public Enum TheSecurityOperation
@@ -460,10 +460,10 @@ Public Enum TheDateSearch
     PastYear
     Specify
     [String]
-    Past_Week = PastWeek
-    Past_Month = PastMonth
-    Past_Year = PastYear
-    Any = DontRemember
+    Past_Week
+    Past_Month
+    Past_Year
+    Any
 End Enum
 
 Public Enum TheAttachmentType
@@ -481,7 +481,7 @@ End Enum
 Public Enum TheSearchType
     Any
     All
-    MatchAll = All
+    MatchAll
 End Enum
 
 Public Enum TheGrantOrDeny
@@ -523,8 +523,8 @@ Public Enum TheCurrentReportType
     SearchUnAssignedWorkOrders
     None
     UserReportByWorkOrders
-    WorkOrderListing = WorkOrderList
-    WorkOrdersStatistics = Statistics
+    WorkOrderListing
+    WorkOrdersStatistics
 End Enum
 
 Public Enum TheAutomationOperator
@@ -534,9 +534,9 @@ Public Enum TheAutomationOperator
     OlderThan
     MoreThan
     LessThan
-    EqualTo = IsEqualTo
-    Equals = IsEqualTo
-    GreaterThan = MoreThan
+    EqualTo
+    Equals
+    GreaterThan
 End Enum
 
 Public Enum TheCurrentSelectionMode

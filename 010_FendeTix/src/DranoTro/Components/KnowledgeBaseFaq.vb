@@ -8,7 +8,7 @@ Namespace DranoTro.Components
     <Serializable()> Public Class KnowledgeBaseFaqCollection
         Inherits ObjectBaseCollection
 
-        Public Overloads Property Item(ByVal Index As Integer) As KnowledgeBaseFaq
+        Default Public Overloads Property Item(ByVal Index As Integer) As KnowledgeBaseFaq
             Get
                 Return MyBase.Item(Index, GetType(KnowledgeBaseFaq))
             End Get

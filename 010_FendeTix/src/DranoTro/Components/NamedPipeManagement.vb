@@ -53,7 +53,7 @@ Public Class NamedPipeManagement
         'Creates a client which sends commands to the server
         Dim ReturnString As String = ""
         Try
-            Dim NamedPipeClient As New NamedPipeClientStream("localhost", ServerName, PipeDirection.InOut)
+            Dim NamedPipeClient As New NamedPipeClientStream(".", ServerName, PipeDirection.InOut)
             Try
                 Dim NamedPipeReader As New StreamReader(NamedPipeClient)
                 Dim NamedPipeWriter As New StreamWriter(NamedPipeClient)
@@ -86,8 +86,10 @@ Public Class NamedPipeManagement
             ' Checked only between connections; clearing it does not end a pending wait.
             While ServerEnabled
                 Dim AccessRule As PipeAccessRule
-                Dim PipeSecurityDescriptor As PipeSecurity
+                Dim PipeSecurityDescriptor As PipeSecurity = Nothing
 
+                ' Pipe access rules exist on Windows only; elsewhere the pipe keeps the system's defaults.
+                If Environment.OSVersion.Platform = PlatformID.Win32NT Then
                 PipeSecurityDescriptor = New PipeSecurity()
                 Dim identity As SecurityIdentifier = WindowsIdentity.GetCurrent().User
                 AccessRule = New PipeAccessRule(identity, PipeAccessRights.FullControl, Security.AccessControl.AccessControlType.Allow)
@@ -96,6 +98,7 @@ Public Class NamedPipeManagement
                     'The service pipe only answers queries and never relays commands, so any local user may connect
                     Dim worldIdentity As SecurityIdentifier = New SecurityIdentifier(WellKnownSidType.WorldSid, Nothing)
                     PipeSecurityDescriptor.AddAccessRule(New PipeAccessRule(worldIdentity, PipeAccessRights.ReadWrite, Security.AccessControl.AccessControlType.Allow))
+                End If
                 End If
 
                 ' At most one instance, so only one client is served at a time.

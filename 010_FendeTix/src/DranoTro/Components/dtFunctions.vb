@@ -70,12 +70,12 @@ Public Module dtFunctions
     End Sub
 
     ''' <summary>
-    ''' Writes the entry to the system event log; ShowMessage also shows it when a user is present.
+    ''' Writes the entry to the system event log; ShowMessage also shows it while a window is open.
     ''' </summary>
     Public Sub GenerateSystemLogEntry(ByVal Message As String, Optional ByVal EventType As EventLogEntryType = EventLogEntryType.Error, Optional ByVal ShowMessage As Boolean = False)
         DataManagement.WriteToEventLog(Message, Application.ProductName, EventType)
         Trace.WriteLine(Message)
-        If ShowMessage AndAlso Environment.UserInteractive Then
+        If ShowMessage AndAlso Application.OpenForms.Count > 0 Then
             MessageBox.Show(Message, Application.ProductName, MessageBoxButtons.OK, If(EventType = EventLogEntryType.Error, MessageBoxIcon.Error, MessageBoxIcon.Information))
         End If
     End Sub

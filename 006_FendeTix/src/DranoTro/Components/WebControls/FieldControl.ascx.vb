@@ -491,25 +491,25 @@ Namespace DranoTro.Components.WebControls
 
         End If
 
-        ' The browse button opens the lookup that matches the data type. Single object fields pick
-        ' companies and multi object fields pick technicians.
+        ' The browse button opens the lookup that matches the data type, by the search ItemLookup
+        ' runs. Single object fields pick companies and multi object fields pick technicians.
         Select Case Me.CurrentFieldDefinition.Field_DataType
 
             Case FendeTix.TheDataType.TheSingleObjectField
 
-                btnBrowseObject.Attributes.Add("onclick", "javascript:openPopup('ItemLookup.aspx?Lookup=" & FendeTix.TheObjectType.Companies & "&FieldName=" & Me.CurrentFieldDefinition.Field_ReferenceName & "',720,360);return false;")
+                btnBrowseObject.Attributes.Add("onclick", "javascript:openPopup('ItemLookup.aspx?Lookup=" & TheCurrentReportType.SearchCompany & "&FieldName=" & Me.CurrentFieldDefinition.Field_ReferenceName & "',720,360);return false;")
 
             Case FendeTix.TheDataType.TheMultiObjectField
 
-                btnBrowseObject.Attributes.Add("onclick", "javascript:openPopup('ItemLookup.aspx?Lookup=" & FendeTix.TheObjectType.Technicians & "&FieldName=" & Me.CurrentFieldDefinition.Field_ReferenceName & "',720,360); return false;")
+                btnBrowseObject.Attributes.Add("onclick", "javascript:openPopup('ItemLookup.aspx?Lookup=" & TheCurrentReportType.SearchUser & "&FieldName=" & Me.CurrentFieldDefinition.Field_ReferenceName & "',720,360); return false;")
 
             Case FendeTix.TheDataType.TheAssetField
 
-                btnBrowseObject.Attributes.Add("onclick", "javascript:openPopup('ItemLookup.aspx?Lookup=" & FendeTix.TheObjectType.Assets & "&FieldName=" & Me.CurrentFieldDefinition.Field_ReferenceName & "',720,360);return false;")
+                btnBrowseObject.Attributes.Add("onclick", "javascript:openPopup('ItemLookup.aspx?Lookup=" & TheCurrentReportType.SearchAsset & "&FieldName=" & Me.CurrentFieldDefinition.Field_ReferenceName & "',720,360);return false;")
 
             Case FendeTix.TheDataType.TheObjectDefinitionField
 
-                btnBrowseObject.Attributes.Add("onclick", "javascript:openPopup('ItemLookup.aspx?Lookup=" & FendeTix.TheObjectType.CustomObjects & "&FieldName=" & Me.CurrentFieldDefinition.Field_ReferenceName & "',720,360);return false;")
+                btnBrowseObject.Attributes.Add("onclick", "javascript:openPopup('ItemLookup.aspx?Lookup=" & TheCurrentReportType.SearchCompany & "&FieldName=" & Me.CurrentFieldDefinition.Field_ReferenceName & "',720,360);return false;")
 
             Case FendeTix.TheDataType.TheDateTimeField
 

@@ -804,7 +804,7 @@ Public Class DataAccessLayer
                 End If
             Case DbProvider.MySql
                 If FieldDefinition.Field_DataType = Field.DataTypeEnum.Description Then
-                    Return "TEXT"
+                    Return "LONGTEXT"
                 ElseIf FieldDefinition.Field_DataType = Field.DataTypeEnum.Number Then
                     Return "FLOAT"
                 ElseIf FieldDefinition.Field_DataType = Field.DataTypeEnum.Currency Then

@@ -11,8 +11,8 @@ Namespace DranoTro.Components.Data
         ODBC
         SqlServer
         MySql
-        MSSQL = SqlServer
-        MicrosoftAccess = OLEDB
+        MSSQL
+        MicrosoftAccess
     End Enum
 
     ''' <summary>
@@ -23,9 +23,9 @@ Namespace DranoTro.Components.Data
         MySql
         SqlServer
         Other
-        SQLServerExpress = SqlServer
-        MSSQLorMSDE = SqlServer
-        JetOLEDB4 = Access
+        SQLServerExpress
+        MSSQLorMSDE
+        JetOLEDB4
     End Enum
 
 End Namespace

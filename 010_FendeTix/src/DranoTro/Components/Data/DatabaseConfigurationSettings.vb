@@ -82,14 +82,25 @@ Namespace DranoTro.Components.Data
 
         ''' <summary>
         ''' The field holds only the encrypted form. The property decrypts on every get and encrypts
-        ''' on every set.
+        ''' on every set; the file keeps the encrypted form through StoredDatabasePassword.
         ''' </summary>
+        <XmlIgnore()> _
         Public Property DatabasePassword() As String
             Get
                 Return Encryption.Decrypt(varDatabasePassword, "ENCRYPTION_KEY_PLACEHOLDER")
             End Get
             Set(ByVal Value As String)
                 varDatabasePassword = Encryption.Encrypt(Value, "ENCRYPTION_KEY_PLACEHOLDER")
+            End Set
+        End Property
+
+        <XmlElement("DatabasePassword")> _
+        Public Property StoredDatabasePassword() As String
+            Get
+                Return varDatabasePassword
+            End Get
+            Set(ByVal Value As String)
+                varDatabasePassword = Value
             End Set
         End Property
 

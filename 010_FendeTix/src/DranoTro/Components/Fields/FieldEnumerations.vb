@@ -29,10 +29,10 @@ Namespace DranoTro.Components.Fields
         Picklist = 19
         Link = 20
         Item = 21
-        DateTimeType = DateTime
-        Asset = AssetLookup
-        Technician = UserLookup
-        UserAccount = UserLookup
+        DateTimeType = 22
+        Asset = 23
+        Technician = 24
+        UserAccount = 25
     End Enum
 
     ''' <summary>

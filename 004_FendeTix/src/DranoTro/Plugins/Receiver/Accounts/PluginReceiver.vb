@@ -363,7 +363,7 @@ Namespace DranoTro.Plugins.Receiver.Accounts
                     End If
 
                     Dim BodyText As String = ""
-                    If WorkingMailMessage.BodyText <> "" Then BodyText = dtFunctions.EncodeString(WorkingMailMessage.BodyText, ControlChars.Lf)
+                    If WorkingMailMessage.BodyText <> "" Then BodyText = dtFunctions.EncodeString(WorkingMailMessage.BodyText)
 
                     Dim ResponseMessage As Components.Correspondence = New Components.Correspondence
                     ResponseMessage.Correspondence_Subject = WorkingMailMessage.Subject

@@ -1,0 +1,2 @@
+<%@ Control Language="C#" AutoEventWireup="false" %>
+<span class="clsTitle">Request History</span>

@@ -1,0 +1,167 @@
+Imports FendeTix
+Imports FendeTix.DranoTro.Components
+Imports FendeTix.DranoTro.Components.Data
+Imports FendeTix.DranoTro.Components.Fields
+Imports Xunit
+
+' The data layer of 010 in Database mode on the private MariaDB of .ci/run (127.0.0.1, root).
+Public Class CoreDatabase
+    Public Status As DatabaseManagement.CreationStatus
+    Public StatusMessage As String
+
+    Public Sub New()
+        Dim Database As New DatabaseManagement With {.DatabaseType = DbType.MySql, .DatabaseProvider = DbProvider.MySql,
+            .DatabaseServer = "127.0.0.1", .DatabaseUsername = "root", .DatabasePassword = "", .DatabaseName = "mysql"}
+        Dim Finished As New Threading.ManualResetEvent(False)
+        AddHandler Database.OnCreationStatusUpdated,
+            Sub(State As DatabaseManagement.CreationStatus, Message As String, Percent As Integer)
+                If State = DatabaseManagement.CreationStatus.Complete OrElse Percent = 100 AndAlso Message.StartsWith("Error") Then
+                    Status = State : StatusMessage = Message : Finished.Set()
+                End If
+            End Sub
+        Database.CreateDatabase()
+        Finished.WaitOne(120000)
+        DataManagement.CurrentDataMode = TheDataMode.Database
+    End Sub
+End Class
+
+<CollectionDefinition("CoreDatabase")>
+Public Class CoreDatabaseCollection
+    Implements ICollectionFixture(Of CoreDatabase)
+End Class
+
+<Collection("CoreDatabase")>
+Public Class CoreDataTests
+    Private ReadOnly Database As CoreDatabase
+
+    Public Sub New(Database As CoreDatabase)
+        Me.Database = Database
+    End Sub
+
+    Private Shared Function NewCompany(Name As String) As Company
+        Dim Result As New Company With {.Company_Name = Name, .Path = "\Companies"}
+        Assert.Equal(TheRequestResponse.True, CompanyManagement.Company_Create(Result).Response)
+        Return Result
+    End Function
+
+    Private Shared Function Retrieve(Identifier As Integer) As Company
+        Dim Found As Response = CompanyManagement.Company_Retrieve(Identifier)
+        If Found.Response <> TheRequestResponse.True Then Return Nothing
+        Return Company.FromRecordBase(Found.ReturnObject)
+    End Function
+
+    <Fact>
+    Public Sub CreatingTheDatabaseBuildsItsTablesAndFolders()
+        Assert.Equal(DatabaseManagement.CreationStatus.Complete, Database.Status)
+        For Each TableName As String In New DatabaseManagement().GenerateTableNames()
+            Assert.NotNull(DataManagement.Objects_ExecuteDataSet("SELECT * FROM " & TableName))
+        Next
+        Assert.Equal(TheFolderType.Company, FolderManagement.Folder_Retrieve("\Companies").FolderType)
+    End Sub
+
+    <Fact>
+    Public Sub CompanyIsCreatedSavedReadBackAndDeleted()
+        Dim Name As String = "Acme " & Guid.NewGuid.ToString("N")
+        Dim Created As Company = NewCompany(Name)
+        Dim Identifier As Integer = Created.Identifier
+        Assert.True(Identifier > 0)
+        Assert.Equal(Identifier, CInt(CompanyManagement.Company_Retrieve(Name).ReturnObject.Identifier))
+
+        Dim Stored As Company = Retrieve(Identifier)
+        Stored.Company_City = "Springfield"
+        Assert.Equal(TheRequestResponse.True, CompanyManagement.Company_Edit(Identifier, Stored).Response)
+        Assert.Equal("Springfield", Retrieve(Identifier).Company_City)
+
+        Assert.Equal(TheRequestResponse.True, CompanyManagement.Company_Delete(Identifier).Response)
+        Assert.Null(Retrieve(Identifier))
+    End Sub
+
+    <Fact>
+    Public Sub CompanyMovesOnlyIntoAFolderThatExists()
+        Dim Created As Company = NewCompany("Moved " & Guid.NewGuid.ToString("N"))
+        Dim Destination As String = "\Companies\Clients " & Guid.NewGuid.ToString("N")
+        Dim ByIdentifier As New Field("Identifier", Created.Identifier)
+        Assert.Equal(TheRequestResponse.Folder_NotFound, ObjectManagement.Objects_Move(ByIdentifier, TheObjectType.Company, Destination).Response)
+
+        Assert.Equal(TheRequestResponse.True, FolderManagement.Folder_Create(New Folder(TheFolderType.Folder, Destination)))
+        Assert.Equal(TheRequestResponse.True, ObjectManagement.Objects_Move(ByIdentifier, TheObjectType.Company, Destination).Response)
+        Assert.Equal(Destination, Retrieve(Created.Identifier).Path)
+
+        Dim Copy As Response = ObjectManagement.Objects_Copy(ByIdentifier, TheObjectType.Company, "\Companies")
+        Assert.Equal(TheRequestResponse.True, Copy.Response)
+        Assert.NotEqual(Created.Identifier, Copy.ObjectParent.Identifier)
+        Assert.Equal(Created.Company_Name, Retrieve(Copy.ObjectParent.Identifier).Company_Name)
+    End Sub
+
+    <Fact>
+    Public Sub BackupFileRestoresADeletedCompany()
+        Dim Created As Company = NewCompany("Kept " & Guid.NewGuid.ToString("N"))
+        Dim BackupFile As String = IO.Path.Combine(IO.Path.GetTempPath, "CoreDataTests " & Guid.NewGuid.ToString("N") & ".xml")
+        Assert.True(BackupManagement.Backup(BackupFile))
+
+        Assert.Equal(TheRequestResponse.True, CompanyManagement.Company_Delete(Created.Identifier).Response)
+        Assert.Null(Retrieve(Created.Identifier))
+
+        Assert.True(BackupManagement.Restore(BackupFile))
+        Assert.Equal(Created.Company_Name, Retrieve(Created.Identifier).Company_Name)
+        IO.File.Delete(BackupFile)
+    End Sub
+
+End Class
+
+' Jobs of 010 that need no database.
+Public Class CoreLocalTests
+
+    <Fact>
+    Public Sub SavedDatabaseConfigurationKeepsThePasswordEncrypted()
+        Dim Settings As New DatabaseConfigurationSettings With {.DatabasePassword = "s3cret Pa55", .DatabaseType = DbType.MySql}
+        Assert.True(Settings.SaveConfiguration())
+        Try
+            Assert.DoesNotContain("s3cret Pa55", IO.File.ReadAllText(DatabaseConfigurationSettings.ConfigurationPath))
+            Dim Loaded As DatabaseConfigurationSettings = DatabaseConfigurationSettings.LoadConfiguration()
+            Assert.Equal("s3cret Pa55", Loaded.DatabasePassword)
+            Assert.Equal(DbType.MySql, Loaded.DatabaseType)
+        Finally
+            IO.File.Delete(DatabaseConfigurationSettings.ConfigurationPath)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TrialRunsFifteenDaysAndThenEnds()
+        Dim Product As RegistrationManagement.RegisteredProduct = RegistrationManagement.RegisteredProduct.Other8
+        Dim KeyPath As String = RegistrationManagement.RegistrationPath(Product)
+        Dim Events As New List(Of String)
+        Dim Handler As RegistrationManagement.OnRegistrationEventEventHandler = Sub(State, DaysLeft) Events.Add(State.ToString & " " & DaysLeft)
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(KeyPath, False)
+        AddHandler RegistrationManagement.OnRegistrationEvent, Handler
+        Try
+            Assert.False(CBool(RegistrationManagement.RegistrationComplete(Product)))
+            RegistrationManagement.CheckRegistration(Product)
+            Microsoft.Win32.Registry.CurrentUser.CreateSubKey(KeyPath).SetValue("SystemProvider2", Now.AddDays(-1))
+            Assert.True(CBool(RegistrationManagement.RegistrationComplete(Product)))
+            RegistrationManagement.CheckRegistration(Product)
+            Assert.Equal({"TrialReminder 14", "TrialComplete 0"}, Events.ToArray)
+        Finally
+            RemoveHandler RegistrationManagement.OnRegistrationEvent, Handler
+            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(KeyPath, False)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CommandSentThroughThePipeReachesTheServer()
+        Dim PipeName As String = "DranoTro-CoreTest-" & Guid.NewGuid.ToString("N")
+        Dim Server As New NamedPipeManagement
+        Dim Received As String = Nothing
+        Dim Arrived As New Threading.ManualResetEvent(False)
+        AddHandler Server.CommandReceived, Sub(Command As String)
+                                               Received = Command
+                                               Server.ServerEnabled = False
+                                               Arrived.Set()
+                                           End Sub
+        Server.StartServer(PipeName)
+        Assert.Equal("OK", New NamedPipeManagement().SendCommand(PipeName, "Client-New-WO"))
+        Assert.True(Arrived.WaitOne(10000))
+        Assert.Equal("Client-New-WO", Received)
+    End Sub
+
+End Class

@@ -1,0 +1,241 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports FendeTix
+Imports FendeTix.DranoTro.Components
+Imports FendeTix.DranoTro.Plugins.ActiveDirectoryIntegration
+Imports FendeTix.DranoTro.Plugins.NetworkWorkstationAudit
+Imports Xunit
+
+' The workstation-audit plug-in (008). Its scan over a range saves assets through the data layer,
+' so it runs with the server; these run the settings and the audit of one host.
+Public Class PluginAuditTests
+
+    ' frmConfig's Add and Edit open the network dialog, whose OK stores the range in the settings;
+    ' Remove takes it out again.
+    <Fact>
+    Public Sub NetworkRangeIsAddedEditedAndRemoved()
+        Dim Plugin As New PluginNetworkStationAudit
+        Dim Networks As Integer = PluginNetworkStationAudit.Settings.PluginNetworks.Length
+        Using Config As Form = PluginForm(GetType(PluginNetworkStationAudit), "frmConfig")
+            Config.GetType.GetProperty("CurrentPlugin").SetValue(Config, Plugin)
+            Config.Show()
+            Find(Of CheckBox)(Config, "chkEnableNWA").Checked = True
+            WhenShown("frmNetworkAddEdit", Sub(Dialog)
+                                               Find(Of TextBox)(Dialog, "txtNetworkTitle").Text = "Loopback"
+                                               Find(Of TextBox)(Dialog, "txtIpFrom").Text = "127.0.0.1"
+                                               Find(Of TextBox)(Dialog, "txtIpTo").Text = "127.0.0.3"
+                                               Find(Of TextBox)(Dialog, "txtNetworkUsername").Text = "auditor"
+                                               Find(Of Button)(Dialog, "btnOK").PerformClick()
+                                           End Sub)
+            Find(Of Button)(Config, "btnNetworkAdd").PerformClick()
+            Assert.Equal(Networks + 1, PluginNetworkStationAudit.Settings.PluginNetworks.Length)
+            Dim Added As PluginNetwork = PluginNetworkStationAudit.Settings.PluginNetworks(Networks)
+            Assert.Equal("127.0.0.3", Added.Network_IP2)
+
+            Dim Networks_List As Object = Find(Of Control)(Config, "lstNetworks")
+            Networks_List.Items(Networks).Selected = True
+            WhenShown("frmNetworkAddEdit", Sub(Dialog)
+                                               Find(Of TextBox)(Dialog, "txtIpTo").Text = "127.0.0.9"
+                                               Find(Of Button)(Dialog, "btnOK").PerformClick()
+                                           End Sub)
+            Find(Of Button)(Config, "btnNetworkEdit").PerformClick()
+            Assert.Equal("127.0.0.9", Added.Network_IP2)
+
+            Assert.True(CType(Config, Object).DeleteArrayItem(Added))
+            Assert.Equal(Networks, PluginNetworkStationAudit.Settings.PluginNetworks.Length)
+        End Using
+    End Sub
+
+    ' The server's audit of one host: this machine is answered with its name and processors; a
+    ' host WMI cannot reach gives the audit's own failure.
+    <Fact>
+    Public Sub AuditOfOneHostAnswersForThisMachineOnly()
+        Dim Plugin As New PluginNetworkStationAudit
+        Dim Audited As Asset = CType(Plugin.SpecialMethod1(New Object() {"localhost", "", ""}), Asset)
+        Assert.Equal(Environment.MachineName, Audited.Asset_ComputerName)
+        Assert.NotEqual(0, Audited.Asset_Processors.Count)
+        Assert.Equal(TheRequestResponse.WmiAudit_Failure_RpcUnavailable, Plugin.SpecialMethod1(New Object() {"nohost.invalid", "auditor", "secret"}))
+    End Sub
+
+End Class
+
+' The directory-integration plug-in (011) against a private slapd with a small tree. Synchronising
+' creates users through the data layer's field definitions, so it runs with the server; these run
+' the settings, the connection test, the plug-in's side of directory log-on and the exclusion of a
+' deleted user.
+Public Class PluginDirectoryTests
+    Implements IClassFixture(Of PrivateDirectory)
+
+    Private Directory As PrivateDirectory
+
+    Public Sub New(ByVal Directory As PrivateDirectory)
+        Me.Directory = Directory
+    End Sub
+
+    ' frmConfig's OK keeps the server, credentials and base, and saves them to the settings file.
+    <Fact>
+    Public Sub ServerCredentialsAndBaseAreSaved()
+        Using Config As Form = PluginForm(GetType(PluginActiveDirectoryIntegration), "frmConfig")
+            Config.GetType.GetProperty("CurrentPlugin").SetValue(Config, New PluginActiveDirectoryIntegration)
+            Config.Show()
+            Find(Of TextBox)(Config, "txtAdServer").Text = Directory.Server
+            Find(Of TextBox)(Config, "txtAdUserName").Text = PrivateDirectory.AdminName
+            Find(Of TextBox)(Config, "txtAdPassword").Text = PrivateDirectory.AdminPassword
+            Find(Of Button)(Config, "btnOK").PerformClick()
+        End Using
+        Dim Saved = PluginActiveDirectoryIntegration.Settings_Load()
+        Assert.Equal(Directory.Server, Saved.AdServer)
+        Assert.Equal(PrivateDirectory.AdminName, Saved.AdUsername)
+    End Sub
+
+    ' The connection test connects with the typed credentials, and fails with a wrong password.
+    <Fact>
+    Public Sub ConnectionTestNeedsTheRightPassword()
+        For Each Password As String In {PrivateDirectory.AdminPassword, "wrong"}
+            Using Test As New frmEstablishConnection
+                Test.CurrentServer = Directory.Server
+                Test.CurrentUsername = PrivateDirectory.AdminName
+                Test.CurrentPassword = Password
+                Assert.Equal(Password = PrivateDirectory.AdminPassword, Test.ShowDialog() = DialogResult.OK)
+            End Using
+        Next
+    End Sub
+
+    ' The synchronisation dialog keeps the username attribute and the rate; the excluded users
+    ' dialog adds a name the import then skips.
+    <Fact>
+    Public Sub SynchronisationSettingsAndExcludedUsersAreKept()
+        Using Sync As New frmSynchronizationSettings
+            Sync.Show()
+            Find(Of ComboBox)(Sync, "lstUsername").SelectedIndex = 0
+            Find(Of TextBox)(Sync, "txtSyncRate").Text = "30"
+            Find(Of Button)(Sync, "btnOK").PerformClick()
+        End Using
+        Assert.Equal(0, PluginActiveDirectoryIntegration.Settings.Settings_ImportUsernameType)
+        Assert.Equal(30, PluginActiveDirectoryIntegration.Settings.Settings_ImportSyncRatePrimary)
+        Using Excluded As New frmExcludedUsers
+            Excluded.Show()
+            Find(Of TextBox)(Excluded, "txtItem").Text = "Guest Account"
+            Find(Of Button)(Excluded, "btnUserExclude").PerformClick()
+        End Using
+        Assert.True(New PluginActiveDirectoryIntegration().UserIsExcluded("guest account"))
+    End Sub
+
+    ' Directory log-on: the plug-in binds with the user's credentials. (slapd wants the entry's DN
+    ' where a domain controller also takes the bare logon name.)
+    <Fact>
+    Public Sub LogOnNeedsTheDirectoryPassword()
+        Dim Settings = PluginActiveDirectoryIntegration.Settings
+        Settings.AdServer = Directory.Server
+        Settings.PluginEnabled = True
+        Try
+            Dim Plugin As New PluginActiveDirectoryIntegration
+            Plugin.Disable()
+            Assert.True(Plugin.SpecialMethod1(New Object() {"cn=Jane Doe,ou=People,dc=dranotro,dc=test", "jdoepass"}))
+            Assert.False(Plugin.SpecialMethod1(New Object() {"cn=Jane Doe,ou=People,dc=dranotro,dc=test", "rroepass"}))
+        Finally
+            Settings.PluginEnabled = False
+        End Try
+    End Sub
+
+    ' A user deleted on the server is excluded from later imports, whatever the case of the name.
+    <Fact>
+    Public Sub DeletedUserIsExcluded()
+        Dim Plugin As New PluginActiveDirectoryIntegration
+        Assert.True(Plugin.SpecialMethod2(New Object() {"RRoe"}))
+        Assert.True(Plugin.UserIsExcluded("rroe"))
+    End Sub
+
+End Class
+
+''' <summary>
+''' A private slapd on a free port of 127.0.0.1 (Debian's slapd and ldap-utils), holding two
+''' directory users under the directory's own schema for users (msuser), where objectCategory is
+''' made a plain text the plug-in's filter can match.
+''' </summary>
+Public Class PrivateDirectory
+    Implements IDisposable
+
+    Public Const AdminName As String = "cn=admin,dc=dranotro,dc=test"
+    Public Const AdminPassword As String = "secret"
+    Public ReadOnly Server As String
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath, "dranotro-ldap-" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        Dim Listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Listener.Start()
+        Dim Port As Integer = CType(Listener.LocalEndpoint, Net.IPEndPoint).Port
+        Listener.Stop()
+        Server = "127.0.0.1:" & Port & "/dc=dranotro,dc=test"
+        IO.Directory.CreateDirectory(Path.Combine(Folder, "db"))
+        File.WriteAllText(Path.Combine(Folder, "msuser.schema"), File.ReadAllText("/etc/ldap/schema/msuser.schema").Replace(
+            "NAME 'objectCategory'" & vbLf & vbTab & "SYNTAX '1.3.6.1.4.1.1466.115.121.1.12'",
+            "NAME 'objectCategory'" & vbLf & vbTab & "EQUALITY caseIgnoreMatch SYNTAX '1.3.6.1.4.1.1466.115.121.1.15'"))
+        File.WriteAllText(Path.Combine(Folder, "slapd.conf"), String.Join(vbLf,
+            "include /etc/ldap/schema/core.schema", "include /etc/ldap/schema/cosine.schema",
+            "include /etc/ldap/schema/inetorgperson.schema", "include /etc/ldap/schema/nis.schema",
+            "include " & Folder & "/msuser.schema", "pidfile " & Folder & "/slapd.pid",
+            "modulepath /usr/lib/ldap", "moduleload back_mdb", "database mdb", "suffix ""dc=dranotro,dc=test""",
+            "rootdn """ & AdminName & """", "rootpw " & AdminPassword, "directory " & Folder & "/db"))
+        File.WriteAllText(Path.Combine(Folder, "tree.ldif"), String.Join(vbLf,
+            "dn: dc=dranotro,dc=test", "objectClass: dcObject", "objectClass: organization", "dc: dranotro", "o: DranoTro", "",
+            "dn: ou=People,dc=dranotro,dc=test", "objectClass: organizationalUnit", "ou: People", "",
+            DirectoryUser("Jane", "Doe", "jdoe"), "", DirectoryUser("Rick", "Roe", "rroe"), ""))
+        Run("/usr/sbin/slapadd", "-f " & Folder & "/slapd.conf -l " & Folder & "/tree.ldif")
+        Run("/usr/sbin/slapd", "-f " & Folder & "/slapd.conf -h ldap://127.0.0.1:" & Port & "/")
+    End Sub
+
+    Private Shared Function DirectoryUser(ByVal GivenName As String, ByVal Surname As String, ByVal Logon As String) As String
+        Return String.Join(vbLf, "dn: cn=" & GivenName & " " & Surname & ",ou=People,dc=dranotro,dc=test",
+            "objectClass: user", "objectClass: extensibleObject", "cn: " & GivenName & " " & Surname, "sn: " & Surname,
+            "givenName: " & GivenName, "sAMAccountName: " & Logon, "mail: " & Logon & "@dranotro.test", "department: Support",
+            "userPassword: " & Logon & "pass", "objectCategory: Person", "instanceType: 4", "nTSecurityDescriptor: none")
+    End Function
+
+    Private Shared Sub Run(ByVal Program As String, ByVal Arguments As String)
+        Using Started As Process = Process.Start(New ProcessStartInfo(Program, Arguments) With {.UseShellExecute = False})
+            Started.WaitForExit()
+            If Started.ExitCode <> 0 Then Throw New InvalidOperationException(Program & " failed (" & Started.ExitCode & ")")
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim PidFile As String = Path.Combine(Folder, "slapd.pid")
+        If File.Exists(PidFile) Then Process.GetProcessById(CInt(File.ReadAllText(PidFile).Trim)).Kill()
+        IO.Directory.Delete(Folder, True)
+    End Sub
+
+End Class
+
+Public Module PluginFormHelpers
+
+    ' Both plug-ins hold a FendeTix.frmConfig, so each is taken from its own assembly.
+    Public Function PluginForm(ByVal PluginType As Type, ByVal Name As String) As Form
+        Return CType(Activator.CreateInstance(PluginType.Assembly.GetType("FendeTix." & Name)), Form)
+    End Function
+
+    Public Function Find(Of T As Control)(ByVal Parent As Control, ByVal Name As String) As T
+        Return CType(Parent.Controls.Find(Name, True)(0), T)
+    End Function
+
+    ''' <summary>
+    ''' Answers the next dialog of that type once it shows. One still open a second later is closed,
+    ''' so that a button that does nothing fails the test instead of hanging it.
+    ''' </summary>
+    Public Sub WhenShown(ByVal TypeName As String, ByVal Answer As Action(Of Form))
+        Dim Ticker As New Timer With {.Interval = 200}
+        Dim Answered As Form = Nothing
+        Dim Ticks As Integer
+        AddHandler Ticker.Tick, Sub()
+                                    If Answered Is Nothing Then
+                                        Answered = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.GetType.Name = TypeName AndAlso F.Visible)
+                                        If Answered IsNot Nothing Then Answer(Answered)
+                                    Else
+                                        Ticks += 1
+                                        If Not Answered.Visible OrElse Ticks > 5 Then Ticker.Stop() : Answered.Close()
+                                    End If
+                                End Sub
+        Ticker.Start()
+    End Sub
+
+End Module
