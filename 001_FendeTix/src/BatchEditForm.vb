@@ -39,8 +39,8 @@ Public Class BatchEditForm
         Me.CurrentObjectType = TheObjectType.Company
       Case TheFolderType.Users
         Me.CurrentObjectType = TheObjectType.User
-      Case TheFolderType.KnowledgeBaseArticles
-        Me.CurrentObjectType = TheObjectType.KnowledgeBaseArticle
+      Case TheFolderType.KnowledgeBase
+        Me.CurrentObjectType = TheObjectType.KnowledgeBase
       Case Else
         Me.CurrentObjectType = TheObjectType.WorkOrder
     End Select
@@ -67,7 +67,7 @@ Public Class BatchEditForm
               CurrentPolicyRenderer.SetFieldName(varControl, SecurityOperationExtender.FormatPolicyString(TheSecurityOperation.User_Edit, varDefinition.Field_ReferenceName))
             Case TheObjectType.Company
               CurrentPolicyRenderer.SetFieldName(varControl, SecurityOperationExtender.FormatPolicyString(TheSecurityOperation.Company_Edit, varDefinition.Field_ReferenceName))
-            Case TheObjectType.KnowledgeBaseArticle
+            Case TheObjectType.KnowledgeBase
               CurrentPolicyRenderer.SetFieldName(varControl, SecurityOperationExtender.FormatPolicyString(TheSecurityOperation.KnowledgeBase_Edit, varDefinition.Field_ReferenceName))
             Case TheObjectType.Asset
               CurrentPolicyRenderer.SetFieldName(varControl, SecurityOperationExtender.FormatPolicyString(TheSecurityOperation.Asset_Edit, varDefinition.Field_ReferenceName))
@@ -93,7 +93,7 @@ Public Class BatchEditForm
           ' UpdateStatus runs on the UI thread through Invoke.
           Me.Invoke(New UpdateStatus_Delegate(AddressOf UpdateStatus), New Object() {varItem.SubItems(0).Text})
           Dim varResponse As Response = RetrieveSelectedItem(varItem)
-          If varResponse.Response = TheRequestResponse.Success Then
+          If varResponse.Response = TheRequestResponse.[True] Then
             EditSelectedItem(varResponse.ReturnObject)
           Else
             ' Error entries are "context|message", with the context before the pipe and the
@@ -148,14 +148,14 @@ Public Class BatchEditForm
     Next
 
     Dim varResponse As Response = ObjectManagement.Objects_Save(Item, Item.GetFieldByReference("Identifier"), Item.ObjectType)
-    If varResponse.Response = TheRequestResponse.Success Then
+    If varResponse.Response = TheRequestResponse.[True] Then
       Dim varContent() As Object = Item.GenerateContentListItem(frmMain.GenerateListViewFieldNames)
       Select Case Me.CurrentObjectType
         Case TheObjectType.Asset
           frmMain.EditAssetToListView(varContent)
         Case TheObjectType.Company
           frmMain.EditCompanyToListView(varContent)
-        Case TheObjectType.KnowledgeBaseArticle
+        Case TheObjectType.KnowledgeBase
           frmMain.EditKbArticleToListView(varContent)
         Case TheObjectType.User
           ' User rows are matched by user name, not by identifier.
@@ -170,7 +170,7 @@ Public Class BatchEditForm
           varMessage = "Asset ID: " & DirectCast(Item, Asset).Identifier
         Case TheObjectType.Company
           varMessage = "Company ID: " & DirectCast(Item, Company).Identifier
-        Case TheObjectType.KnowledgeBaseArticle
+        Case TheObjectType.KnowledgeBase
           varMessage = "KB Article ID: " & DirectCast(Item, KnowledgeBaseArticle).Identifier
         Case TheObjectType.User
           varMessage = "Username: " & DirectCast(Item, User).User_Name

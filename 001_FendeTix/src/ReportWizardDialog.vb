@@ -281,7 +281,7 @@ Public Class ReportWizardDialog
                 varSearch.Search_Folder = "\Users"
             Case TheObjectType.Company
                 varSearch.Search_Folder = "\Companies"
-            Case TheObjectType.KnowledgeBaseArticle
+            Case TheObjectType.KnowledgeBase
                 varSearch.Search_Folder = "Knowledge Base"
             Case TheObjectType.Asset
                 varSearch.Search_Folder = "\Assets"
@@ -330,7 +330,7 @@ Public Class ReportWizardDialog
                 Me.CurrentReportType = TheObjectType.Company
             Case "knowledge base articles"
                 varFieldNames = KnowledgeBaseArticle.GenerateFieldList(Fields.FieldQueryPolicy.EditableFields + Fields.FieldQueryPolicy.ReadOnlyFields)
-                Me.CurrentReportType = TheObjectType.KnowledgeBaseArticle
+                Me.CurrentReportType = TheObjectType.KnowledgeBase
             Case "assets"
                 varFieldNames = Asset.GenerateFieldList(Fields.FieldQueryPolicy.EditableFields + Fields.FieldQueryPolicy.ReadOnlyFields)
                 Me.CurrentReportType = TheObjectType.Asset

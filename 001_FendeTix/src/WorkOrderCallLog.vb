@@ -250,13 +250,13 @@ Public Class WorkOrderCallLog
         ' in the cell.
         Select Case SelectedText
             Case REQUESTER_SELECT
-                LookUpUser(SubItem, TheUserType.Any, 0, PreviousSelection)
+                LookUpUser(SubItem, TheUserType.AllUsers, 0, PreviousSelection)
             Case REQUESTER_CREATE
                 CreateUser(SubItem, 0, PreviousSelection)
             Case REP_SELECT
                 LookUpUser(SubItem, TheUserType.Technician, 1, PreviousSelection)
             Case REP_SELECT_ALL
-                LookUpUser(SubItem, TheUserType.Any, 1, PreviousSelection)
+                LookUpUser(SubItem, TheUserType.AllUsers, 1, PreviousSelection)
             Case REP_CREATE
                 CreateUser(SubItem, 1, PreviousSelection)
 

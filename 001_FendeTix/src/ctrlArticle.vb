@@ -192,7 +192,7 @@ Public Class ctrlArticle
                 Dim KbManagementResponse As Response = KnowledgeBaseManagement.Article_Retrieve(CurrentKBID)
 
                 'Check the response to the request.
-                If KbManagementResponse.Response = TheRequestResponse.Accepted Then
+                If KbManagementResponse.Response = TheRequestResponse.[True] Then
 
                     'Set the current article.
                     CurrentArticle = KbManagementResponse.ReturnObject
@@ -361,7 +361,7 @@ Public Class ctrlArticle
             Dim KbManagementResponse As Response = KnowledgeBaseManagement.Article_Create(CurrentArticle)
 
             'Check the response.
-            If KbManagementResponse.Response = TheRequestResponse.Accepted Then
+            If KbManagementResponse.Response = TheRequestResponse.[True] Then
 
                 CurrentMode = TheCurrentMode.Save
                 CurrentChangesSaved = True
@@ -421,7 +421,7 @@ Public Class ctrlArticle
             Dim KbManagementResponse As Response = KnowledgeBaseManagement.Article_Edit(CurrentKBID, CurrentArticle)
 
             'Check the response.
-            If KbManagementResponse.Response = TheRequestResponse.Accepted Then
+            If KbManagementResponse.Response = TheRequestResponse.[True] Then
 
                 'Restuff the control.
                 CurrentMode = TheCurrentMode.Save
@@ -795,7 +795,7 @@ Public Class ctrlArticle
                     Dim ManagementResponse As Response = ObjectManagement.Objects_RetrieveObject(New Fields.Field("Identifier", Identifier), ObjectType)
 
                     'Check the response.
-                    If ManagementResponse.Response = TheRequestResponse.Accepted Then
+                    If ManagementResponse.Response = TheRequestResponse.[True] Then
 
                         'Add the object to the relationship container.
                         Dim ObjectParent As ObjectParent = ManagementResponse.ReturnObject

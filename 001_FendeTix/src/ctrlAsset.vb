@@ -253,7 +253,7 @@ Public Class ctrlAsset
 
         Dim ResponseObject As DranoTro.Components.Response = DranoTro.Components.AssetManagement.Asset_Retrieve(CurrentAssetID)
 
-        If ResponseObject.Response = TheRequestResponse.Okay Then
+        If ResponseObject.Response = TheRequestResponse.[True] Then
             CurrentAsset = ResponseObject.ReturnObject
 
             If modForms.MainFormClosed = True Then Exit Sub
@@ -400,7 +400,7 @@ Public Class ctrlAsset
 
             Dim ResponseObject As DranoTro.Components.Response = DranoTro.Components.AssetManagement.Asset_Create(CurrentAsset)
 
-            If ResponseObject.Response = TheRequestResponse.Okay Then
+            If ResponseObject.Response = TheRequestResponse.[True] Then
                 ' After a successful create, the tab switches to Edit mode so the next OK calls
                 ' Edit. The server-issued ID and GUID are stored on both this control and the
                 ' asset.
@@ -429,7 +429,7 @@ Public Class ctrlAsset
         Else
             Dim dlg As New frmSecurityDialog
             dlg.ShowDialog()
-            Return TheRequestResponse.SecurityPrivlages
+            Return TheRequestResponse.Restricted
         End If
     End Function
 
@@ -440,7 +440,7 @@ Public Class ctrlAsset
 
             Dim ResponseObject As DranoTro.Components.Response = DranoTro.Components.AssetManagement.Asset_Edit(CurrentAssetID, CurrentAsset)
 
-            If ResponseObject.Response = TheRequestResponse.Okay Then
+            If ResponseObject.Response = TheRequestResponse.[True] Then
                 CurrentMode = TheCurrentMode.Edit
                 CurrentChangesSaved = True
                 txtActivityLog.Text = DecodeString(ResponseObject.ReturnObject2)
@@ -765,7 +765,7 @@ Public Class ctrlAsset
                 Case QuickSearchDialog.TheCurrentMode.Link
 
                     Dim ResponseObject As DranoTro.Components.Response = DranoTro.Components.ObjectManagement.Objects_RetrieveObject(New DranoTro.Components.Fields.Field("Identifier", Identifier), ObjectType)
-                    If ResponseObject.Response = TheRequestResponse.Okay Then
+                    If ResponseObject.Response = TheRequestResponse.[True] Then
                         Dim obj As DranoTro.Components.ObjectParent = ResponseObject.ReturnObject
                         CurrentAsset.RelatedItems.Add(obj.GenerateRelatedItem())
                         LinkedItemsControl.LinkCollection = CurrentAsset.RelatedItems

@@ -230,7 +230,7 @@ Partial Class ctrlUser
         'FieldControlCollection
         '
         Me.FieldControlCollection.AutoScroll = True
-        Me.FieldControlCollection.CurrentObjectType = TheObjectType.Users
+        Me.FieldControlCollection.CurrentObjectType = TheObjectType.User
         Me.FieldControlCollection.CurrentShowOnlyUserDefinedFields = True
         Me.FieldControlCollection.Dock = System.Windows.Forms.DockStyle.Fill
         Me.CurrentPolicyRenderer.SetFieldName(Me.FieldControlCollection, "users_fields_data")
@@ -350,7 +350,7 @@ Partial Class ctrlUser
         '
         'AttachmentsControl
         '
-        Me.AttachmentsControl.AttachmentObjectType = TheObjectType.WorkOrders
+        Me.AttachmentsControl.AttachmentObjectType = TheObjectType.WorkOrder
         Me.AttachmentsControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.CurrentPolicyRenderer.SetFieldName(Me.AttachmentsControl, "users_attachments")
         Me.AttachmentsControl.Location = New System.Drawing.Point(1, 1)

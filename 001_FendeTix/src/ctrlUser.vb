@@ -145,7 +145,7 @@ Public Class ctrlUser
 #Region " Subroutines "
 
     Sub GenerateTabImage()
-        Me.CurrentUserTabPage.TabImage = Me.ImageContainerDranoTro.GetImageFromObjectType(TheObjectType.Users, TheWorkOrderPriority.Normal)
+        Me.CurrentUserTabPage.TabImage = Me.ImageContainerDranoTro.GetImageFromObjectType(TheObjectType.User, TheWorkOrderPriority.Medium)
 
         Try
             Dim layoutSystem As TD.SandDock.ControlLayoutSystem = Me.rightSandDock.LayoutSystem.LayoutSystems(0)
@@ -164,7 +164,7 @@ Public Class ctrlUser
 
             Dim ReturnResponse As Response = UserManagement.User_Create(Me.CurrentUser)
 
-            If ReturnResponse.Response = TheRequestResponse.Approved Then
+            If ReturnResponse.Response = TheRequestResponse.[True] Then
                 Me.CurrentMode = TheCurrentMode.EditMode
                 Me.CurrentChangesSaved = True
                 Me.CurrentTemporaryUserName = Me.CurrentUser.User_Name
@@ -213,7 +213,7 @@ Public Class ctrlUser
             ' name after approval, so a rejected rename keeps the old key.
             Dim ReturnResponse As Response = UserManagement.User_Edit(Me.CurrentTemporaryUserName, Me.CurrentUser)
 
-            If ReturnResponse.Response = TheRequestResponse.Approved Then
+            If ReturnResponse.Response = TheRequestResponse.[True] Then
                 If FormatPath(frmMain.CurrentDirectory) = "\Users" Then
                     frmMain.EditUserToListView(Me.CurrentTemporaryUserName, Me.CurrentUser.GenerateContentListItem(frmMain.GenerateListViewFieldNames))
                     RefreshListView(frmMain.CenterListViewPanel.lstMain)
@@ -235,7 +235,7 @@ Public Class ctrlUser
         Else
             Dim objSecurityDialog As New frmSecurityDialog
             objSecurityDialog.ShowDialog()
-            Return TheRequestResponse.Denied
+            Return TheRequestResponse.Restricted
         End If
     End Function
 
@@ -554,7 +554,7 @@ Public Class ctrlUser
 
     Private Sub lstLocation_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lstLocation.SelectedIndexChanged
         If Me.lstLocation.SelectedItem = "<Create Item>" Then
-            Me.LookupItem(TheObjectType.Departments, sender)
+            Me.LookupItem(TheObjectType.Department, sender)
         End If
         Me.CheckIfFilled()
     End Sub
@@ -829,7 +829,7 @@ Public Class ctrlUser
 
     Private Sub lstDepartment_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstDepartment.SelectedValueChanged
         If lstDepartment.SelectedItem = "<Create Item>" Then
-            Me.LookupItem(TheObjectType.Locations, sender)
+            Me.LookupItem(TheObjectType.Location, sender)
         End If
         Me.CheckIfFilled()
     End Sub
@@ -885,7 +885,7 @@ Public Class ctrlUser
                     ' items; the control is then given the collection again so it redraws.
                     Dim ReturnItem As Response = Objects_RetrieveObject(New DranoTro.Components.Fields.Field("Identifier", Identifier), ObjectType)
 
-                    If ReturnItem.Response = TheRequestResponse.Approved Then
+                    If ReturnItem.Response = TheRequestResponse.[True] Then
                         Dim objUser As ObjectParent = ReturnItem.ReturnObject
 
                         Me.CurrentUser.RelatedItems.Add(objUser.GenerateRelatedItem)

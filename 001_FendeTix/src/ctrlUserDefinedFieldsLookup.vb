@@ -87,7 +87,7 @@ Public Class ctrlUserDefinedFieldsLookup
                     Me.lstField.ItemImage = Me.imgCompany.Image
                 Case TheObjectType.Item
                     Me.lstField.ItemImage = Me.imgItem.Image
-                Case TheObjectType.Article
+                Case TheObjectType.KnowledgeBase
                     Me.lstField.ItemImage = Me.imgArticle.Image
                 Case TheObjectType.Element
                     Me.lstField.ItemImage = Me.imgItem.Image

@@ -490,7 +490,7 @@ Partial Public Class ctrlWorkOrder
         Try
             If MainFormClosed = False Then
                 Dim RetrievedResponse As Response = WorkOrderManagement.WorkOrder_Retrieve(CurrentUser.User_Name, CurrentUser.User_Password, CurrentWorkOrderID)
-                If RetrievedResponse.Response = TheRequestResponse.Accepted Then
+                If RetrievedResponse.Response = TheRequestResponse.[True] Then
                     ' A response can be Accepted and still carry no WorkOrder. That case is
                     ' reported with the Accepted code instead of being rendered.
                     CurrentWorkOrder = CType(RetrievedResponse.ReturnObject, WorkOrder)
@@ -504,7 +504,7 @@ Partial Public Class ctrlWorkOrder
                 End If
             End If
         Catch ex As Exception
-            If MainFormClosed = False Then Invoke(New RenderError_Delegate(AddressOf RenderError), TheRequestResponse.UnknownError)
+            If MainFormClosed = False Then Invoke(New RenderError_Delegate(AddressOf RenderError), TheRequestResponse.Unknown)
         End Try
     End Sub
 

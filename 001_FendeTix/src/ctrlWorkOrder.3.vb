@@ -128,7 +128,7 @@ Partial Public Class ctrlWorkOrder
                 Dim CurrentResponse As Response = WorkOrderManagement.WorkOrder_Create(CurrentUser.User_Name, CurrentUser.User_Password, CurrentWorkOrder)
 
 
-                If CurrentResponse.Response = TheRequestResponse.Successful Then
+                If CurrentResponse.Response = TheRequestResponse.[True] Then
 
 
                     CurrentWorkOrder.Identifier = CurrentResponse.ReturnID
@@ -204,7 +204,7 @@ Partial Public Class ctrlWorkOrder
 
                     Dim CurrentResponse As Response = WorkOrderManagement.WorkOrder_Edit(CurrentUser.User_Name, CurrentUser.User_Password, CurrentWorkOrder)
 
-                    If CurrentResponse.Response = TheRequestResponse.Successful Then
+                    If CurrentResponse.Response = TheRequestResponse.[True] Then
 
 
                         ' Both paths go through FormatPath so that formatting differences alone do
@@ -256,10 +256,10 @@ Partial Public Class ctrlWorkOrder
                 Else
 
                     If DisplayErrorMessage = True Then
-                        MessageBox.Show(dtFunctions.ErrorGenerator(TheRequestResponse.Access_Denied), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
+                        MessageBox.Show(dtFunctions.ErrorGenerator(TheRequestResponse.Restricted), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                     End If
 
-                    Return TheRequestResponse.Access_Denied
+                    Return TheRequestResponse.Restricted
 
                 End If
 

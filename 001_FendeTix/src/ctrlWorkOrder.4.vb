@@ -377,7 +377,7 @@ Partial Public Class ctrlWorkOrder
 
                     ' Only a successful response adds the link. Any other response shows its own
                     ' error text and leaves RelatedItems unchanged.
-                    If AccessResponse.Response = TheRequestResponse.Action_completed_successfully Then
+                    If AccessResponse.Response = TheRequestResponse.[True] Then
                         Dim MyObjectParent As ObjectParent = AccessResponse.ReturnObject
                         Me.CurrentWorkOrder.RelatedItems.Add(MyObjectParent.GenerateRelatedItem)
                         ' Assigned again after each Add so the control receives the work order's

@@ -43,7 +43,7 @@ Public Class frmAddUserLimited
         CurrentUser.User_Email = Me.txtEmail.Text
         CurrentUser.User_Phone = Me.txtPhone.Text
         Dim rtn As Response = UserManagement.User_Create(CurrentUser)
-        If (rtn.Response = TheRequestResponse.Affirmative) Then
+        If (rtn.Response = TheRequestResponse.[True]) Then
             ' On success the service's new ID and GUID are copied onto the user, so callers
             ' reading CurrentUser after OK get the stored identity.
             CurrentUser.Identifier = rtn.ReturnID

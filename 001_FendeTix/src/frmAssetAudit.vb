@@ -256,7 +256,7 @@ Public Class frmAssetAudit
                 lblStatStat.Text = "Attempting to audit..."
 
                 Select Case thisAudit.Retrieve(currentIP, Username, Password)
-                    Case TheRequestResponse.Success
+                    Case TheRequestResponse.[True]
                         lblStatStat.Text = "Audit successful.  Processing information..."
 
                         thisAsset.Asset_KeepUpToDate = False
@@ -279,13 +279,13 @@ Public Class frmAssetAudit
 Create:
                             Dim thisResponse As Response = AssetManagement.Asset_Create(thisAsset)
 
-                            If thisResponse.Response = TheRequestResponse.Success Then
+                            If thisResponse.Response = TheRequestResponse.[True] Then
 
                                 ' A failure to refresh the main list view is swallowed. The asset
                                 ' was already created, and Error_Msg stays empty, so it still
                                 ' counts as a success.
                                 Try
-                                    If frmMain.CurrentFolderType = TheFolderType.Assets Then
+                                    If frmMain.CurrentFolderType = TheFolderType.Asset Then
                                         thisAsset.Identifier = CStr(thisResponse.ReturnID)
 
                                         frmMain.AddAssetToListView(thisAsset.GenerateContentListItem(frmMain.GenerateListViewFieldNames), -1)
@@ -298,7 +298,7 @@ Create:
                         ElseIf chkUpdate.Checked Then
                             Dim thisResponse As Response = AssetManagement.Asset_Retrieve(currentIP)
 
-                            If Not thisResponse.Response = TheRequestResponse.Success Then
+                            If Not thisResponse.Response = TheRequestResponse.[True] Then
                                 ' In update mode, an address with no matching asset jumps back to
                                 ' the create path. An existing record is updated, otherwise a new
                                 ' one is created.
@@ -313,8 +313,8 @@ Create:
                             thisResponse = AssetManagement.Asset_Edit(thisExistingAsset.Identifier, _
                                                                      thisExistingAsset)
 
-                            If thisResponse.Response = TheRequestResponse.Success Then
-                                If frmMain.CurrentFolderType = TheFolderType.Assets Then
+                            If thisResponse.Response = TheRequestResponse.[True] Then
+                                If frmMain.CurrentFolderType = TheFolderType.Asset Then
                                     frmMain.EditAssetToListView(thisExistingAsset.GenerateContentListItem(frmMain.GenerateListViewFieldNames))
                                 End If
                             Else
@@ -322,12 +322,12 @@ Create:
                             End If
 
                         End If
-                    Case TheRequestResponse.WMIServiceAuthenticationError
+                    Case TheRequestResponse.WmiAudit_Failure_Authentication
                         Error_Msg = "Unable to authenticate user."
 
-                    Case TheRequestResponse.UnableToGetWMIConnection
+                    Case TheRequestResponse.WmiAudit_Failure_RpcUnavailable
                         Error_Msg = "Unable to contact remote WMI service."
-                    Case TheRequestResponse.WMIServiceAccessDenied
+                    Case TheRequestResponse.WmiAudit_Failure_Unauthorized
                         Error_Msg = "Unauthorized access to remote computer."
                 End Select
             Catch exc As Exception

@@ -78,19 +78,19 @@ Public Class frmBatchChange
         'Check our current folder header
         Select Case frmMain.CurrentFolderHeader.Folder_Type
             ' Any folder type not listed here falls through to work orders.
-            Case TheFolderType.AllAssets
+            Case TheFolderType.Asset
                 CurrentFieldArray = Asset.GenerateFieldList_BatchChange
                 CurrentObjectType = TheObjectType.Asset
                 CurrentFieldIdentifier = "Assets_Fields_"
-            Case TheFolderType.AllCompanies
+            Case TheFolderType.Company
                 CurrentFieldArray = Company.GenerateFieldList_BatchChange
                 CurrentObjectType = TheObjectType.Company
                 CurrentFieldIdentifier = "Companies_Fields_"
-            Case TheFolderType.AllUsers
+            Case TheFolderType.Users
                 CurrentFieldArray = User.GenerateFieldList_BatchChange
                 CurrentObjectType = TheObjectType.User
                 CurrentFieldIdentifier = "Users_Fields_"
-            Case TheFolderType.AllKB
+            Case TheFolderType.KnowledgeBase
                 CurrentFieldArray = KnowledgeBaseArticle.GenerateFieldList_BatchChange
                 CurrentObjectType = TheObjectType.KnowledgeBase
                 CurrentFieldIdentifier = "KB_Fields_"
@@ -752,7 +752,7 @@ Public Class frmBatchChange
         ' Handles success and failure cases
         Select Case RequestResponse
             ' Refreshes the list row from the saved item using the list's current column names.
-            Case TheRequestResponse.Request_Approved
+            Case TheRequestResponse.[True]
                 ' code to just generate an item
                 ' generates our list view
                 Dim listValues As Object() = Item.GenerateContentListItem(frmMain.GenerateListViewFieldNames)

@@ -104,7 +104,7 @@ Public Class frmBulletinAddEdit
         Try
             System.Threading.Thread.Sleep(100)
             Dim Temp As DranoTro.Components.Response = DranoTro.Components.BulletinManagement.Bulletin_Retrieve(Me.CurrentBulletinIdentifier)
-            If Temp.Response = TheRequestResponse.Complete Then
+            If Temp.Response = TheRequestResponse.[True] Then
                 ' The whole bulletin object is replaced with the server copy, including its
                 ' username list.
                 Me.CurrentBulletin = Temp.ReturnObject
@@ -123,7 +123,7 @@ Public Class frmBulletinAddEdit
 
     Public Sub Bulletin_Add()
         Dim Temp As DranoTro.Components.Response = DranoTro.Components.BulletinManagement.Bulletin_Create(Me.CurrentBulletin)
-        If Temp.Response = TheRequestResponse.Complete Then
+        If Temp.Response = TheRequestResponse.[True] Then
             ' The server assigns the identifier and GUID on create. They are written back so the
             ' caller gets the stored bulletin.
             Me.CurrentBulletin.Identifier = Temp.ReturnID
@@ -138,7 +138,7 @@ Public Class frmBulletinAddEdit
 
     Public Sub Bulletin_Edit()
         Dim Temp As DranoTro.Components.Response = DranoTro.Components.BulletinManagement.Bulletin_Edit(Me.CurrentBulletin)
-        If Temp.Response = TheRequestResponse.Complete Then
+        If Temp.Response = TheRequestResponse.[True] Then
             Me.DialogResult = DialogResult.OK
         Else
             MessageBox.Show(Temp.ToErrorMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -60,7 +60,7 @@ Public Class frmBulletins
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.Click
         If MessageBox.Show("Are you sure you'd like to delete the selected bulletin?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
         Dim xResponse As Response = BulletinManagement.Bulletin_Delete(CInt(lstBulletins.SelectedItem.Tag))
-        If xResponse.Response = TheRequestResponse.Success Then
+        If xResponse.Response = TheRequestResponse.[True] Then
             BulletinManagement.Presentation.Bulletin_PopulateDraderelListBox(lstBulletins)
         Else
             MessageBox.Show(dtFunctions.ErrorGenerator(xResponse.Response), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -51,9 +51,9 @@ Public Class frmChooseDetails
     Private Function ObjectTypeOfFolder(ByVal FolderType As TheFolderType) As TheObjectType
         Select Case FolderType
             Case TheFolderType.Users : Return TheObjectType.User
-            Case TheFolderType.Companies : Return TheObjectType.Company
-            Case TheFolderType.KnowledgeBase : Return TheObjectType.Article
-            Case TheFolderType.Assets : Return TheObjectType.Asset
+            Case TheFolderType.Company : Return TheObjectType.Company
+            Case TheFolderType.KnowledgeBase : Return TheObjectType.KnowledgeBase
+            Case TheFolderType.Asset : Return TheObjectType.Asset
             Case Else : Return TheObjectType.WorkOrder
         End Select
     End Function
@@ -81,7 +81,7 @@ Public Class frmChooseDetails
             Select Case xObjectType
                 Case TheObjectType.User : ModSettings.ColumnWidths_UsersColumns = xNew
                 Case TheObjectType.Company : ModSettings.ColumnWidths_CompaniesColumns = xNew
-                Case TheObjectType.Article : ModSettings.ColumnWidths_ArticleColumns = xNew
+                Case TheObjectType.KnowledgeBase : ModSettings.ColumnWidths_ArticleColumns = xNew
                 Case TheObjectType.Asset : ModSettings.ColumnWidths_AssetColumns = xNew
                 Case Else : ModSettings.ColumnWidths_WorkOrders = xNew
             End Select
@@ -93,7 +93,7 @@ Public Class frmChooseDetails
         Select Case xObjectType
             Case TheObjectType.User : Return ModSettings.ColumnWidths_UsersColumns
             Case TheObjectType.Company : Return ModSettings.ColumnWidths_CompaniesColumns
-            Case TheObjectType.Article : Return ModSettings.ColumnWidths_ArticleColumns
+            Case TheObjectType.KnowledgeBase : Return ModSettings.ColumnWidths_ArticleColumns
             Case TheObjectType.Asset : Return ModSettings.ColumnWidths_AssetColumns
             Case Else : Return ModSettings.ColumnWidths_WorkOrders
         End Select

@@ -100,7 +100,7 @@ Public Class frmCompanyAddEdit
         Else
             xResponse = CompanyManagement.Company_Edit(CurrentCompanyID, CurrentCompany)
         End If
-        If xResponse.Response = TheRequestResponse.Success Then
+        If xResponse.Response = TheRequestResponse.[True] Then
             If CurrentMode = TheCurrentMode.Add Then CurrentCompany.Identifier = xResponse.ReturnID
             Me.DialogResult = DialogResult.OK
         Else

@@ -103,7 +103,7 @@ Public Class frmEditUserLimited
     End Sub
     Public Sub EditUser_Thread()
         Dim CurrentResponse As DranoTro.Components.Response = DranoTro.Components.UserManagement.User_Edit(CurrentUserName, CurrentUser)
-        If CurrentResponse.Response = TheRequestResponse.AllOK Then
+        If CurrentResponse.Response = TheRequestResponse.[True] Then
             CurrentUser.Identifier = CurrentResponse.ReturnID
             CurrentUser.GUID = CurrentResponse.ReturnGUID
             Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -150,7 +150,7 @@ Public Class frmEditUserLimited
     Private Sub btnGetDepartments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetDepartments.Click
         Cursor.Current = Cursors.WaitCursor
         Dim frm As New frmCollectionManagement
-        frm.CurrentMode = TheObjectType.Components_Department
+        frm.CurrentMode = TheObjectType.Department
         Dim CurrentResult As DialogResult = frm.ShowDialog()
         If CurrentResult = Windows.Forms.DialogResult.OK Then
             RenderCollectionList(frm.CurrentCollection, lstDepartment)

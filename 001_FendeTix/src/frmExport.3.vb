@@ -459,7 +459,7 @@ Partial Public Class frmExport
 
                 ' Only a Complete response is sent to the server. Any other response is recorded
                 ' with its reason.
-                If varCurrentItemResponse.Response = TheRequestResponse.Complete Then
+                If varCurrentItemResponse.Response = TheRequestResponse.[True] Then
                     ExportItemToServer(varCurrentItemResponse.ReturnObject)
                 Else
                     CurrentErrors.Add(ReturnError(varCurrentItemResponse.Response, varCurrentItem))
@@ -484,7 +484,7 @@ Partial Public Class frmExport
                 Dim varCurrentID As Int32 = GetCollectionItemID(varCurrentItem)
                 Dim varCurrentItemResponse As DranoTro.Components.Response = RetrieveItem(CurrentFolderType, varCurrentID)
 
-                If varCurrentItemResponse.Response = TheRequestResponse.Complete Then
+                If varCurrentItemResponse.Response = TheRequestResponse.[True] Then
 
                     ' Name pattern is "<related value> - ID <identifier>".
                     Dim varCurrentFileName As String = varCurrentItemResponse.ReturnObject.GenerateRelatedItem.Item_Value & " - ID " & DirectCast(varCurrentItemResponse.ReturnObject, ObjectBase).Identifier

@@ -144,9 +144,9 @@ Partial Public Class frmExport
         If chkExportEntireSearch.Checked Then Return CurrentFolderType
         Select Case txtExportFolderPath.Text
             Case "\Users" : Return TheFolderType.Users
-            Case "\Companies" : Return TheFolderType.Companies
+            Case "\Companies" : Return TheFolderType.Company
             Case "\Knowledge Base" : Return TheFolderType.KnowledgeBase
-            Case "\Assets" : Return TheFolderType.Assets
+            Case "\Assets" : Return TheFolderType.Asset
             Case Else : Return TheFolderType.WorkOrders
         End Select
     End Function
@@ -154,9 +154,9 @@ Partial Public Class frmExport
     Function GetExportObjectType(ByVal FolderType As TheFolderType) As TheObjectType
         Select Case FolderType
             Case TheFolderType.Users : Return TheObjectType.User
-            Case TheFolderType.Companies : Return TheObjectType.Company
-            Case TheFolderType.KnowledgeBase, TheFolderType.KB : Return TheObjectType.Article
-            Case TheFolderType.Assets : Return TheObjectType.Asset
+            Case TheFolderType.Company : Return TheObjectType.Company
+            Case TheFolderType.KnowledgeBase, TheFolderType.KnowledgeBase : Return TheObjectType.KnowledgeBase
+            Case TheFolderType.Asset : Return TheObjectType.Asset
             Case Else : Return TheObjectType.WorkOrder
         End Select
     End Function
@@ -190,7 +190,7 @@ Partial Public Class frmExport
     Sub ExportItemToServer(ByVal Item As ObjectParent)
         If CurrentFolderType = TheFolderType.WorkOrders Or CurrentFolderType = TheFolderType.None Then Item.Path = "\" & lstFolders.SelectedNode.FullPath
         Dim xResult As Response = Response.FromSerializedArray(CurrentRemoteServerWebService.Objects_Create(txtDtUsername.Text, txtDtPassword.Text, dtFunctions.GetSerializedClass(Item, Item.GetType), GetExportObjectType(CurrentFolderType)), Item.GetType)
-        If xResult.Response = TheRequestResponse.Success Then
+        If xResult.Response = TheRequestResponse.[True] Then
             ManageItem(Item)
         Else
             CurrentErrors.Add(dtFunctions.ErrorGenerator(xResult.Response) & "|" & Item.Identifier)

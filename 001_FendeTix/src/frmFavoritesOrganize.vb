@@ -49,7 +49,7 @@ Public Class frmFavoritesOrganize
                 sFolder = CType(lstFolders.SelectedNode.Tag, Folder)
                 If sFolder Is Nothing = False Then
                     Dim nwFolder As Folder
-                    nwFolder = sFolder.CreateNew(tFolder2.Text, TheFolderType.Standard)
+                    nwFolder = sFolder.CreateNew(tFolder2.Text, TheFolderType.Folder)
                     If nwFolder Is Nothing = True Then
                         tFolder2.Remove()
                     Else
@@ -74,7 +74,7 @@ Public Class frmFavoritesOrganize
     Private Function IsSubNode(ByVal SourceNode As TreeNode, ByVal DestinationNode As TreeNode) As Boolean
         Try
             Dim Node As TreeNode
-            If CType(SourceNode.Tag, Folder).FolderType = TheFolderType.Standard = True Then
+            If CType(SourceNode.Tag, Folder).FolderType = TheFolderType.Folder = True Then
                 If SourceNode.Parent Is DestinationNode.Parent = True Then
                     Return False
                 Else

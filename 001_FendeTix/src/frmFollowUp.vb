@@ -36,7 +36,7 @@ Public Class frmFollowUp
         ' The fields are read from CurrentFollowUp, and resp is only checked for success, so
         ' CurrentFollowUp must already hold this record.
         resp = FollowUpManagement.FollowUp_Retrieve(CurrentFollowUpId)
-        If resp.Response = TheRequestResponse.RequestSuccess Then
+        If resp.Response = TheRequestResponse.[True] Then
             'We have the record
             'Populate the fields.
             txtFollowUpID.Text = CurrentFollowUp.Identifier

@@ -77,7 +77,7 @@ Public Class frmLogin
             If threadConnection IsNot Nothing Then
                 Dim versionResponse = modService.Server_CheckVersion()
                 Select Case versionResponse
-                    Case TheRequestResponse.SucessfullyCompleted
+                    Case TheRequestResponse.[True]
                         If modService.User_Authenticate(txtUserName.Text, txtPassword.Text) = True Then
                             Dim r = modService.User_GetUserByLogin(txtUserName.Text, txtPassword.Text)
                             If r IsNot Nothing Then
@@ -133,8 +133,8 @@ Public Class frmLogin
         Try
             Me.Invoke(New del_UpdateStatus(AddressOf UpdateStatus), "Retrieving server properties and settings... ")
             FieldManagement.Field_RetrieveFields(TheObjectType.WorkOrder)
-            FieldManagement.Field_RetrieveFields(TheObjectType.Request)
-            FieldManagement.Field_RetrieveFields(TheObjectType.KBArticle)
+            FieldManagement.Field_RetrieveFields(TheObjectType.WorkOrder)
+            FieldManagement.Field_RetrieveFields(TheObjectType.KnowledgeBase)
             FieldManagement.Field_RetrieveFields(TheObjectType.IA)
             FieldManagement.Field_RetrieveFields(TheObjectType.Asset)
 
@@ -148,8 +148,8 @@ Public Class frmLogin
             Else : CurrentSession.CurrentServerProperties = New ServerProperties
             End If
 
-            CurrentSession.CurrentWorkOrderCategories = modService.Collection_GetAll(TheObjectType.WOCategory)
-            CurrentSession.CurrentWorkOrderStatuses = modService.Collection_GetAll(TheObjectType.WOStatus)
+            CurrentSession.CurrentWorkOrderCategories = modService.Collection_GetAll(TheObjectType.WorkOrderCategory)
+            CurrentSession.CurrentWorkOrderStatuses = modService.Collection_GetAll(TheObjectType.WorkOrderStatus)
             CurrentSession.CurrentDepartments = modService.Collection_GetAll(TheObjectType.Department)
             CurrentSession.CurrentLocations = modService.Collection_GetAll(TheObjectType.Location)
             CurrentSession.CurrentKbCategories = modService.Collection_GetAll(TheObjectType.CMCategory)

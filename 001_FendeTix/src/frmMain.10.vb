@@ -662,13 +662,13 @@ Partial Public Class frmMain
                 Case TheFolderType.Users
                     DisableUsersMode()
 
-                Case TheFolderType.Companies
+                Case TheFolderType.Company
                     DisableCompaniesMode()
 
                 Case TheFolderType.KnowledgeBase
                     DisableKbmode()
 
-                Case TheFolderType.Assets
+                Case TheFolderType.Asset
                     DisableAssetMode()
 
             End Select

@@ -284,7 +284,7 @@ Partial Public Class frmMain
             mnuCtxtMenu.Items.Add(mnuMoveToFolder)
             mnuCtxtMenu.Items.Add(mnuSep)
             mnuCtxtMenu.Items.Add(mnuProperties)
-        ElseIf CurrentFolderHeader.Folder_Type = TheFolderType.UserFolder Then
+        ElseIf CurrentFolderHeader.Folder_Type = TheFolderType.Users Then
             mnuCtxtMenu.Items.Add(mnuChangeSecurityRestrictions)
             mnuCtxtMenu.Items.Add(mnuSep)
             mnuCtxtMenu.Items.Add(mnuDelete)

@@ -44,7 +44,7 @@ Partial Public Class frmMain
                         pnlFenraNor.lstLocation.Tag = CurrentPlugin
                         pnlFenraNor.lstDepartment.Tag = CurrentPlugin
                         pnlFenraNor.txtCompany.Tag = CurrentPlugin
-                        RenderMenu(TheFolderType.WorkOrder)
+                        RenderMenu(TheFolderType.WorkOrders)
                         ' The saved flag is read before RenderSidePanel and written back after it,
                         ' because filling the side panel can mark the control as changed. Without
                         ' this, just switching tabs could make an item look unsaved.
@@ -79,7 +79,7 @@ Partial Public Class frmMain
                         End If
                     ElseIf TypeOf CenterDocumentContainer.ActiveDocument.Controls.Item(0) Is ctrlUser Then
                         pnlFenraNor.RenderPanel(pnlFenraNor.pnlManagement_UserInformation)
-                        RenderMenu(TheFolderType.User)
+                        RenderMenu(TheFolderType.Users)
                         Dim CurrentPlugin As Object = CenterDocumentContainer.ActiveDocument.Controls.Item(0)
                         Dim ChangesSaved As Boolean
                         ChangesSaved = CType(CurrentPlugin, ctrlUser).CurrentChangesSaved
@@ -180,7 +180,7 @@ Partial Public Class frmMain
         ' frmSecurityDialog instead, and nothing changes.
         If modCurrentSession.CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Edit_Categories) = True Then
             Dim Managment As New frmCollectionManagement
-            Managment.CurrentMode = TheObjectType.Category
+            Managment.CurrentMode = TheObjectType.WorkOrderCategory
             Managment.ShowDialog() : Managment = Nothing
         Else
             Dim dlgSecurity As New frmSecurityDialog : dlgSecurity.ShowDialog() : dlgSecurity = Nothing
@@ -265,7 +265,7 @@ Partial Public Class frmMain
                 PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Company Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
             Case TheFolderType.KnowledgeBase
                 PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Knowledge Base Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
-            Case TheFolderType.User
+            Case TheFolderType.Users
                 PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "User Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
             Case Else
                 PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Work Order Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.Items)
@@ -287,7 +287,7 @@ Partial Public Class frmMain
                 PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Company Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
             Case TheFolderType.KnowledgeBase
                 PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Knowledge Base Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
-            Case TheFolderType.User
+            Case TheFolderType.Users
                 PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "User Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)
             Case Else
                 PrintManagement.PrintListViewContents(DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName, "Work Order Listing", "", CenterListViewPanel.lstMain, CenterListViewPanel.lstMain.SelectedItems)

@@ -114,7 +114,7 @@ Partial Public Class frmMain : Inherits Form
                 .Items.Add(Me.mnuSep)
                 .Items.Add(Me.mnuExit)
             End With
-        ElseIf FolderType = TheFolderType.Companies Then
+        ElseIf FolderType = TheFolderType.Company Then
             With mnuFile
                 .Items.Clear()
                 .Items.Add(Me.mnuNew)
@@ -146,7 +146,7 @@ Partial Public Class frmMain : Inherits Form
                 .Items.Add(Me.mnuSep)
                 .Items.Add(Me.mnuExit)
             End With
-        ElseIf FolderType = TheFolderType.Assets Then
+        ElseIf FolderType = TheFolderType.Asset Then
             With mnuFile
                 .Items.Clear()
                 .Items.Add(Me.mnuNew)

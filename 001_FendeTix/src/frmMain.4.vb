@@ -129,7 +129,7 @@ Partial Public Class frmMain
                             Case TheFolderType.Users
                                 pnlFenraNor.RenderPanel(pnlFenraNor.pnlManagement_Users)
 
-                            Case TheFolderType.Assets
+                            Case TheFolderType.Asset
                                 pnlFenraNor.RenderPanel(pnlFenraNor.pnlManagement_Assets)
 
                             Case Else
@@ -325,7 +325,7 @@ Partial Public Class frmMain
         ' panel, accept drops. The list and the folder tree always get the same setting.
         Select Case CurrentFolderType
 
-            Case TheFolderType.Assets
+            Case TheFolderType.Asset
 
                 CenterListViewPanel.lstMain.AllowDrop = False
                 pnlFenraNor.lstFolders.AllowDrop = False

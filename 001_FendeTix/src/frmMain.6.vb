@@ -42,15 +42,15 @@ Partial Public Class frmMain
         Select Case CurrentFolderType
             Case TheFolderType.WorkOrders
                 ModSettings.ColumnWidths_WorkOrders = ColumnsArray
-            Case TheFolderType.MyWorkOrders
+            Case TheFolderType.WorkOrders
                 ModSettings.ColumnWidths_WorkOrders = ColumnsArray
             Case TheFolderType.Users
                 ModSettings.ColumnWidths_UsersColumns = ColumnsArray
-            Case TheFolderType.Companies
+            Case TheFolderType.Company
                 ModSettings.ColumnWidths_CompaniesColumns = ColumnsArray
             Case TheFolderType.KnowledgeBase
                 ModSettings.ColumnWidths_ArticleColumns = ColumnsArray
-            Case TheFolderType.Assets
+            Case TheFolderType.Asset
                 ModSettings.ColumnWidths_AssetColumns = ColumnsArray
         End Select
     End Sub
@@ -61,11 +61,11 @@ Partial Public Class frmMain
             Case "\Users"
                 RenderColumns(TheFolderType.Users)
             Case "\Companies"
-                RenderColumns(TheFolderType.Companies)
+                RenderColumns(TheFolderType.Company)
             Case "\Knowledge Base"
                 RenderColumns(TheFolderType.KnowledgeBase)
             Case "\Assets"
-                RenderColumns(TheFolderType.Assets)
+                RenderColumns(TheFolderType.Asset)
             Case Else
                 RenderColumns(TheFolderType.WorkOrders)
         End Select
@@ -84,15 +84,15 @@ Partial Public Class frmMain
         Select Case FolderType
             Case TheFolderType.WorkOrders
                 FormatStandardColumns()
-            Case TheFolderType.MyWorkOrders
+            Case TheFolderType.WorkOrders
                 FormatStandardColumns()
             Case TheFolderType.Users
                 FormatUsersColumns()
-            Case TheFolderType.Companies
+            Case TheFolderType.Company
                 FormatCompaniesColumns()
             Case TheFolderType.KnowledgeBase
                 FormatArticlesColumns()
-            Case TheFolderType.Assets
+            Case TheFolderType.Asset
                 FormatAssetColumns()
         End Select
     End Sub
@@ -109,11 +109,11 @@ Partial Public Class frmMain
         Dim FieldNames() As String
         Dim ColumnData() As String
         Select Case FolderType
-            Case TheFolderType.Assets
+            Case TheFolderType.Asset
                 ColumnData = ModSettings.ColumnWidths_AssetColumns
-            Case TheFolderType.Companies
+            Case TheFolderType.Company
                 ColumnData = ModSettings.ColumnWidths_CompaniesColumns
-            Case TheFolderType.MyWorkOrders
+            Case TheFolderType.WorkOrders
                 ColumnData = ModSettings.ColumnWidths_WorkOrders
             Case TheFolderType.KnowledgeBase
                 ColumnData = ModSettings.ColumnWidths_ArticleColumns
@@ -147,7 +147,7 @@ Partial Public Class frmMain
                 ColumnData = ModSettings.ColumnWidths_AssetColumns
             Case TheObjectType.Company
                 ColumnData = ModSettings.ColumnWidths_CompaniesColumns
-            Case TheObjectType.Article
+            Case TheObjectType.KnowledgeBase
                 ColumnData = ModSettings.ColumnWidths_ArticleColumns
             Case TheObjectType.User
                 ColumnData = ModSettings.ColumnWidths_UsersColumns
@@ -447,19 +447,19 @@ Partial Public Class frmMain
                         Case TheFolderType.WorkOrders
                             NewNode.SelectedImageIndex = 29
                             NewNode.ImageIndex = 29
-                        Case TheFolderType.MyWorkOrders
+                        Case TheFolderType.WorkOrders
                             NewNode.SelectedImageIndex = 0
                             NewNode.ImageIndex = 0
                         Case TheFolderType.Users
                             NewNode.SelectedImageIndex = 31
                             NewNode.ImageIndex = 31
-                        Case TheFolderType.Companies
+                        Case TheFolderType.Company
                             NewNode.SelectedImageIndex = 36
                             NewNode.ImageIndex = 36
                         Case TheFolderType.KnowledgeBase
                             NewNode.SelectedImageIndex = 37
                             NewNode.ImageIndex = 37
-                        Case TheFolderType.Assets
+                        Case TheFolderType.Asset
                             NewNode.SelectedImageIndex = 40
                             NewNode.ImageIndex = 40
                     End Select

@@ -125,7 +125,7 @@ Partial Public Class frmMain
         FendeTix.DranoTro.Forms.modForms.ProcessStartupCommand(StartupCommand)
         StartupCommand = ""
 
-        If CurrentFolderHeader.Folder_RequestResponse = TheRequestResponse.Success Then
+        If CurrentFolderHeader.Folder_RequestResponse = TheRequestResponse.[True] Then
             Me.pnlStatus.PanelMode = TheStatusRenderMode.None
             Me.pnlStatus.Hide()
         Else
@@ -230,7 +230,7 @@ Partial Public Class frmMain
                 Select Case FendeTix.DranoTro.Forms.modForms.frmMain.CenterListViewPanel.lstMain.SelectedItems.Count
                     Case Is > 0
 
-                        If CurrentFolderType = TheFolderType.WorkOrder Or CurrentFolderType = TheFolderType.RosettaStone Or CurrentFolderType = TheFolderType.Search Then
+                        If CurrentFolderType = TheFolderType.WorkOrders Or CurrentFolderType = TheFolderType.RosettaStone Or CurrentFolderType = TheFolderType.Search Then
 
                             For Each ListView As ListViewItem In FendeTix.DranoTro.Forms.modForms.frmMain.CenterListViewPanel.lstMain.SelectedItems
                                 If TypeOf ListView.Tag Is String Then
@@ -254,7 +254,7 @@ Partial Public Class frmMain
 
                     Case 0
 
-                        If CurrentFolderType = TheFolderType.WorkOrder Or CurrentFolderType = TheFolderType.RosettaStone Or CurrentFolderType = TheFolderType.Search Then
+                        If CurrentFolderType = TheFolderType.WorkOrders Or CurrentFolderType = TheFolderType.RosettaStone Or CurrentFolderType = TheFolderType.Search Then
 
                             For Each ListView As ListViewItem In FendeTix.DranoTro.Forms.modForms.frmMain.CenterListViewPanel.lstMain.Items
                                 Try
@@ -381,30 +381,30 @@ Partial Public Class frmMain
         If xResult = Windows.Forms.DialogResult.Yes Then
 
             Select Case FendeTix.DranoTro.Forms.modForms.frmMain.CurrentFolderType
-                Case TheFolderType.Companies
+                Case TheFolderType.Company
                     xListWidths = New DranoTro.Components.Settings().xColumnWidths_CompaniesColumns
-                Case TheFolderType.WorkOrder
+                Case TheFolderType.WorkOrders
                     xListWidths = New DranoTro.Components.Settings().xColumnWidths_WorkOrders
                 Case TheFolderType.Asset
                     xListWidths = New DranoTro.Components.Settings().xColumnWidths_AssetColumns
-                Case TheFolderType.Article
+                Case TheFolderType.KnowledgeBase
                     xListWidths = New DranoTro.Components.Settings().xColumnWidths_ArticleColumns
-                Case TheFolderType.User
+                Case TheFolderType.Users
                     xListWidths = New DranoTro.Components.Settings().xColumnWidths_UsersColumns
                 Case TheFolderType.RosettaStone
                     xListWidths = New DranoTro.Components.Settings().xColumnWidths_WorkOrders
             End Select
 
             Select Case FendeTix.DranoTro.Forms.modForms.frmMain.CurrentFolderType
-                Case TheFolderType.Companies
+                Case TheFolderType.Company
                     FendeTix.DranoTro.Settings.ModSettings.ColumnWidths_CompaniesColumns = xListWidths
-                Case TheFolderType.Article
+                Case TheFolderType.KnowledgeBase
                     FendeTix.DranoTro.Settings.ModSettings.ColumnWidths_ArticleColumns = xListWidths
-                Case TheFolderType.WorkOrder
+                Case TheFolderType.WorkOrders
                     FendeTix.DranoTro.Settings.ModSettings.ColumnWidths_WorkOrders = xListWidths
                 Case TheFolderType.Asset
                     FendeTix.DranoTro.Settings.ModSettings.ColumnWidths_AssetColumns = xListWidths
-                Case TheFolderType.User
+                Case TheFolderType.Users
                     FendeTix.DranoTro.Settings.ModSettings.ColumnWidths_UsersColumns = xListWidths
                 Case TheFolderType.RosettaStone
                     FendeTix.DranoTro.Settings.ModSettings.ColumnWidths_WorkOrders = xListWidths
@@ -551,7 +551,7 @@ Partial Public Class frmMain
 
             Me.Invoke(New delegate_ClearFolderNodes(AddressOf ClearFolderNodes))
             CheckFeatures()
-            RenderColumns(TheFolderType.WorkOrder)
+            RenderColumns(TheFolderType.WorkOrders)
 
             Dim xStartupInfo As String = "\Work Orders"
             If StartupCommand <> "" Then

@@ -73,7 +73,7 @@ Partial Public Class frmMain
         ' caption such as "March" plus the year. The rest of the current month, or a later date
         ' this year, gives the long date. Older dates and dates in a later year keep the raw cell
         ' text.
-        If DataType = DranoTro.Components.Fields.FieldDataType.DateTimeType Then
+        If DataType = DranoTro.Components.Fields.FieldDataType.DateTime Then
             If dtFunctions.IsDate(FieldName) = True Then
                 ' Date.Parse uses the current culture and throws on text it cannot read, and it
                 ' only runs when IsDate accepts the text.
@@ -107,11 +107,11 @@ Partial Public Class frmMain
                 Return DranoTro.Settings.ModSettings.GroupByColumnWorkOrders
             Case TheFolderType.Users
                 Return DranoTro.Settings.ModSettings.GroupByColumnUsers
-            Case TheFolderType.Companies
+            Case TheFolderType.Company
                 Return DranoTro.Settings.ModSettings.GroupByColumnCompanies
-            Case TheFolderType.KB
+            Case TheFolderType.KnowledgeBase
                 Return DranoTro.Settings.ModSettings.GroupByColumnKb
-            Case TheFolderType.Assets
+            Case TheFolderType.Asset
                 Return DranoTro.Settings.ModSettings.GroupByColumnAssets
             Case Else
                 Return DranoTro.Settings.ModSettings.GroupByColumnSearch
@@ -124,11 +124,11 @@ Partial Public Class frmMain
                 DranoTro.Settings.ModSettings.GroupByColumnWorkOrders = Value
             Case TheFolderType.Users
                 DranoTro.Settings.ModSettings.GroupByColumnUsers = Value
-            Case TheFolderType.Companies
+            Case TheFolderType.Company
                 DranoTro.Settings.ModSettings.GroupByColumnCompanies = Value
-            Case TheFolderType.KB
+            Case TheFolderType.KnowledgeBase
                 DranoTro.Settings.ModSettings.GroupByColumnKb = Value
-            Case TheFolderType.Assets
+            Case TheFolderType.Asset
                 DranoTro.Settings.ModSettings.GroupByColumnAssets = Value
             Case Else
                 DranoTro.Settings.ModSettings.GroupByColumnSearch = Value
@@ -178,11 +178,11 @@ Partial Public Class frmMain
                 FieldDefinition = FieldManagement.Field_GetFieldDefinitionByFieldName(FieldName, TheObjectType.WorkOrder)
             Case TheFolderType.Users
                 FieldDefinition = FieldManagement.Field_GetFieldDefinitionByFieldName(FieldName, TheObjectType.User)
-            Case TheFolderType.Companies
+            Case TheFolderType.Company
                 FieldDefinition = FieldManagement.Field_GetFieldDefinitionByFieldName(FieldName, TheObjectType.Company)
-            Case TheFolderType.KB
-                FieldDefinition = FieldManagement.Field_GetFieldDefinitionByFieldName(FieldName, TheObjectType.Article)
-            Case TheFolderType.Assets
+            Case TheFolderType.KnowledgeBase
+                FieldDefinition = FieldManagement.Field_GetFieldDefinitionByFieldName(FieldName, TheObjectType.KnowledgeBase)
+            Case TheFolderType.Asset
                 FieldDefinition = FieldManagement.Field_GetFieldDefinitionByFieldName(FieldName, TheObjectType.Asset)
             Case TheFolderType.Search
                 FieldDefinition = FieldManagement.Field_GetFieldDefinitionByFieldName(FieldName, TheObjectType.WorkOrder)
@@ -279,12 +279,12 @@ Partial Public Class frmMain
                     ' The object type comes from the current folder. Search and any other folder
                     ' type open as work orders.
                     Select Case CurrentFolderType
-                        Case TheFolderType.Assets
+                        Case TheFolderType.Asset
                             ObjectType = TheObjectType.Asset
-                        Case TheFolderType.Companies
+                        Case TheFolderType.Company
                             ObjectType = TheObjectType.Company
-                        Case TheFolderType.KB
-                            ObjectType = TheObjectType.Article
+                        Case TheFolderType.KnowledgeBase
+                            ObjectType = TheObjectType.KnowledgeBase
                         Case TheFolderType.Users
                             ObjectType = TheObjectType.User
                         Case Else
@@ -568,7 +568,7 @@ StartOver:
             Dim Result As DialogResult = AddCompanyWindow.ShowDialog()
             If Result = DialogResult.OK Then
                 ' The new company is added to the list only while the Companies folder is shown.
-                If modForms.frmMain.CurrentFolderType = TheFolderType.Companies Then
+                If modForms.frmMain.CurrentFolderType = TheFolderType.Company Then
                     modForms.frmMain.AddCompanyToListView(AddCompanyWindow.CurrentCompany.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames()), -1)
                 End If
             End If
@@ -697,7 +697,7 @@ StartOver:
             Dim Result As DialogResult = EditCompany.ShowDialog()
             If Result = Windows.Forms.DialogResult.OK Then
                 ' The list row is updated only while the Companies folder is shown.
-                If modForms.frmMain.CurrentFolderType = TheFolderType.Companies Then
+                If modForms.frmMain.CurrentFolderType = TheFolderType.Company Then
                     modForms.frmMain.EditCompanyToListView(EditCompany.CurrentCompany.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames()))
                 End If
             End If

@@ -415,13 +415,13 @@ NextItem:
             Select Case CurrentFolderType
                 Case TheFolderType.HomeFolder
                     frmNewReport.CurrentReportObjectParentType = TheObjectType.WorkOrder
-                Case TheFolderType.UserFolder
+                Case TheFolderType.Users
                     frmNewReport.CurrentReportObjectParentType = TheObjectType.User
-                Case TheFolderType.CompanyFolder
+                Case TheFolderType.Company
                     frmNewReport.CurrentReportObjectParentType = TheObjectType.Company
-                Case TheFolderType.KBFolder
-                    frmNewReport.CurrentReportObjectParentType = TheObjectType.Article
-                Case TheFolderType.AssetFolder
+                Case TheFolderType.KnowledgeBase
+                    frmNewReport.CurrentReportObjectParentType = TheObjectType.KnowledgeBase
+                Case TheFolderType.Asset
                     frmNewReport.CurrentReportObjectParentType = TheObjectType.Asset
             End Select
 
@@ -442,16 +442,16 @@ NextItem:
             ' Search folder items do nothing. The home folder and any folder type not listed fall
             ' through to opening work orders.
             Select Case CurrentFolderType
-                Case TheFolderType.UserFolder
+                Case TheFolderType.Users
                     Open_UserItem()
 
-                Case TheFolderType.CompanyFolder
+                Case TheFolderType.Company
                     Open_CompanyItem()
 
-                Case TheFolderType.AssetFolder
+                Case TheFolderType.Asset
                     Open_AssetItem()
 
-                Case TheFolderType.KBFolder
+                Case TheFolderType.KnowledgeBase
                     Open_ArticleItem()
 
                 Case TheFolderType.SearchFolder
@@ -477,7 +477,7 @@ NextItem:
             Case TheObjectType.Asset
                 Open_AssetItem(Identifier, True)
 
-            Case TheObjectType.Article
+            Case TheObjectType.KnowledgeBase
                 Open_ArticleItem(Identifier, True)
 
             Case TheObjectType.WorkOrder
@@ -490,7 +490,7 @@ NextItem:
         If Me.CenterListViewPanel.lstMain.SelectedItems.Count > 0 Then
             ' In the user folder this opens users. Every other folder opens work orders.
             Select Case CurrentFolderType
-                Case TheFolderType.UserFolder
+                Case TheFolderType.Users
                     Open_UserItemAs()
 
                 Case Else
@@ -509,7 +509,7 @@ NextItem:
     ''' </summary>
     Public Sub Item_Delete()
         Select Case CurrentFolderType
-            Case TheFolderType.AssetFolder
+            Case TheFolderType.Asset
                 If CurrentSession.CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Delete_Asset) = True Then
                     Dim ndr As DialogResult = MessageBox.Show("Are you sure you'd like to delete the selected item(s)?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                     If ndr = Windows.Forms.DialogResult.Yes Then
@@ -523,7 +523,7 @@ NextItem:
                 End If
 
 
-            Case TheFolderType.KBFolder
+            Case TheFolderType.KnowledgeBase
                 If CurrentSession.CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Delete_Article) = True Then
                     Dim ndr As DialogResult = MessageBox.Show("Are you sure you'd like to delete the selected item(s)?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                     If ndr = Windows.Forms.DialogResult.Yes Then
@@ -536,7 +536,7 @@ NextItem:
                     frmSecurity.ShowDialog()
                 End If
 
-            Case TheFolderType.CompanyFolder
+            Case TheFolderType.Company
                 If CurrentSession.CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Delete_Company) = True Then
                     Dim ndr As DialogResult = MessageBox.Show("Are you sure you'd like to delete the selected item(s)?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                     If ndr = Windows.Forms.DialogResult.Yes Then
@@ -549,7 +549,7 @@ NextItem:
                     frmSecurity.ShowDialog()
                 End If
 
-            Case TheFolderType.UserFolder
+            Case TheFolderType.Users
                 If CurrentSession.CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Delete_User) = True Then
                     Dim ndr As DialogResult = MessageBox.Show("Are you sure you'd like to delete the selected user(s)?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
                     If ndr = Windows.Forms.DialogResult.Yes Then

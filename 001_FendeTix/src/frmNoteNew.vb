@@ -78,7 +78,7 @@ Public Class frmNoteNew
                 varResponse = ObjectManagement.Objects_RetrieveObject(New Fields.Field("Identifier", Identifier), ObjectType)
 
 
-                If varResponse.Response = TheRequestResponse.Complete Then
+                If varResponse.Response = TheRequestResponse.[True] Then
                     Dim varReturn As ObjectParent = varResponse.ReturnObject
 
                     'Load the icon
@@ -149,7 +149,7 @@ Public Class frmNoteNew
             ' a retry fetches a new copy, so the note is never added twice.
             Dim varResponse As Response = ObjectManagement.Objects_RetrieveObject(New Fields.Field("Identifier", CurrentIdentifier), CurrentObjectType)
 
-            If varResponse.Response = TheRequestResponse.Complete Then
+            If varResponse.Response = TheRequestResponse.[True] Then
 
                 'Inject note where needed
                 Select Case CurrentObjectType
@@ -163,7 +163,7 @@ Public Class frmNoteNew
                 'Save
                 Dim varResponseSave As Response = ObjectManagement.Objects_Save(varResponse.ReturnObject, New Fields.Field("Identifier", CurrentIdentifier), CurrentObjectType)
 
-                If varResponseSave.Response = TheRequestResponse.Complete Then
+                If varResponseSave.Response = TheRequestResponse.[True] Then
                     Me.Close()
                 Else
                     MessageBox.Show(varResponseSave.ToErrorMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)

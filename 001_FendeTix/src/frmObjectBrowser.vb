@@ -79,26 +79,26 @@ Public Class frmObjectBrowser
 
             'edit main settings depending on objecttype
             Select Case Value
-                Case TheObjectType.Companies
+                Case TheObjectType.Company
                     Me.Text = "Browse Companies"
                     btnBrowseFor.Text = "Browse for: Companies"
-                Case TheObjectType.Products
+                Case TheObjectType.Product
                     Me.Text = "Browse Products"
                     btnBrowseFor.Text = "Browse for: Products"
-                Case TheObjectType.Departments
+                Case TheObjectType.Department
                     Me.Text = "Browse Departments"
                     btnBrowseFor.Text = "Browse for: Departments"
-                Case TheObjectType.Locations
+                Case TheObjectType.Location
                     Me.Text = "Browse Locations"
                     btnBrowseFor.Text = "Browse for: Locations"
-                Case TheObjectType.Users
+                Case TheObjectType.User
                     ' This narrows the filter box so the user type combo beside it is not covered.
                     ' The box is 706 wide at x 52 and the combo starts at 637, so 706 - (121 + 5)
                     ' = 580 ends at 632, leaving a 5 pixel gap.
                     txtFilter.Width -= (lstFilter.Width + 5)
                     Me.Text = "Browse Users"
                     btnBrowseFor.Text = "Browse for: Users"
-                Case TheObjectType.Assets
+                Case TheObjectType.Asset
                     Me.Text = "Browse Assets"
                     btnBrowseFor.Text = "Browse for: Assets"
             End Select
@@ -169,13 +169,13 @@ Public Class frmObjectBrowser
     Public Property CurrentFolderHeader() As FolderHeader
         Set(ByVal value As FolderHeader)
             xCurrentFolderHeader = value
-            If value.Folder_RequestResponse <> TheRequestResponse.Result_Success Then
+            If value.Folder_RequestResponse <> TheRequestResponse.[True] Then
                 ' This setter is assigned from the retrieval thread, so the error panel is updated
                 ' through Invoke on the UI thread.
                 Me.Invoke(New RenderError_Delegate(AddressOf RenderError), ErrorGenerator(value.Folder_RequestResponse))
             Else
                 If Not value.Folder_Read Then
-                    Me.Invoke(New RenderError_Delegate(AddressOf RenderError), ErrorGenerator(TheRequestResponse.Auth_InsufficientPermissions))
+                    Me.Invoke(New RenderError_Delegate(AddressOf RenderError), ErrorGenerator(TheRequestResponse.Restricted))
                 End If
             End If
         End Set
@@ -186,17 +186,17 @@ Public Class frmObjectBrowser
 
     Public Sub RenderListViewColumns(ByVal CurrentBrowseMode As TheObjectType)
         Select Case CurrentBrowseMode
-            Case TheObjectType.Products
+            Case TheObjectType.Product
                 RenderListViewColumns(ModSettings.ColumnWidths_ProductsColumns)
-            Case TheObjectType.Companies
+            Case TheObjectType.Company
                 RenderListViewColumns(ModSettings.ColumnWidths_CompaniesColumns)
-            Case TheObjectType.Users
+            Case TheObjectType.User
                 RenderListViewColumns(ModSettings.ColumnWidths_UsersColumns)
-            Case TheObjectType.Departments
+            Case TheObjectType.Department
                 RenderListViewColumns(New String() {"Department Name|250"})
-            Case TheObjectType.Locations
+            Case TheObjectType.Location
                 RenderListViewColumns(New String() {"Location Name|250"})
-            Case TheObjectType.Assets
+            Case TheObjectType.Asset
                 RenderListViewColumns(ModSettings.ColumnWidths_AssetColumns)
         End Select
     End Sub
@@ -299,10 +299,10 @@ Public Class frmObjectBrowser
         System.Threading.Thread.Sleep(250)
         Dim objQueryResults As Object()
         Select Case CurrentBrowseMode
-            Case TheObjectType.Departments
-                objQueryResults = FendeTix.DranoTro.RemoteAccess.Service.modService.Collection_GetAll(TheObjectType.Departments)
-            Case TheObjectType.Locations
-                objQueryResults = FendeTix.DranoTro.RemoteAccess.Service.modService.Collection_GetAll(TheObjectType.Locations)
+            Case TheObjectType.Department
+                objQueryResults = FendeTix.DranoTro.RemoteAccess.Service.modService.Collection_GetAll(TheObjectType.Department)
+            Case TheObjectType.Location
+                objQueryResults = FendeTix.DranoTro.RemoteAccess.Service.modService.Collection_GetAll(TheObjectType.Location)
         End Select
 
         If Not objQueryResults Is Nothing Then
@@ -367,7 +367,7 @@ Public Class frmObjectBrowser
     Public Function IsFilterItem(ByVal Item() As Object, ByVal AdditionalFilterInfo As String) As Boolean
         Try
             'first, we need to do type specific checks...necessary because of enum mathematical differences
-            If CurrentBrowseMode = TheObjectType.Users Then
+            If CurrentBrowseMode = TheObjectType.User Then
                 ' SelectedIndex is compared straight with TheUserType values. The item order in
                 ' GenerateUserTypes must therefore match the enum, because index and enum are
                 ' converted both ways in GenerateUserTypes and lstFilter_SelectedIndexChanged.
@@ -454,14 +454,14 @@ Public Class frmObjectBrowser
             If TypeOf leobj Is Object() Then
                 If leobj IsNot Nothing Then
                     Select Case Me.CurrentBrowseMode
-                        Case TheObjectType.Companies
+                        Case TheObjectType.Company
                             ' Field 2 of a company row is shown as subitem 1, because field 1 is
                             ' the item text. The stored row is therefore matched on the old
                             ' identifier before the list row is removed.
                             If leobj(2) = lstItems.Items(PreviousIndex).SubItems(1).Text Then
                                 CurrentCollection(Array.IndexOf(CurrentCollection, leobj)) = Item
                             End If
-                        Case TheObjectType.Products
+                        Case TheObjectType.Product
                             If leobj(1) = lstItems.Items(PreviousIndex).Text Then
                                 CurrentCollection(Array.IndexOf(CurrentCollection, leobj)) = Item
                             End If
@@ -492,7 +492,7 @@ Public Class frmObjectBrowser
     Public Sub AddItem()
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         Select Case CurrentBrowseMode
-            Case TheObjectType.Companies
+            Case TheObjectType.Company
 
                 If CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Company_Add) Then
                     Dim CompanyAdd As New frmCompanyAddEdit
@@ -508,7 +508,7 @@ Public Class frmObjectBrowser
                     PermissionDenied.ShowDialog()
                 End If
 
-            Case TheObjectType.Products
+            Case TheObjectType.Product
                 If CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Product_Add) Then
                     Dim ProductAdd As New frmProductAddEdit
                     ProductAdd.CurrentMode = TheCurrentMode.Add
@@ -521,7 +521,7 @@ Public Class frmObjectBrowser
                     PermissionDenied.ShowDialog()
                 End If
 
-            Case TheObjectType.Users
+            Case TheObjectType.User
                 If CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.User_Add) Then
                     Dim UserAdd As New frmAddUserLimited
                     Dim der = UserAdd.ShowDialog
@@ -533,10 +533,10 @@ Public Class frmObjectBrowser
                     PermissionDenied.ShowDialog()
                 End If
 
-            Case TheObjectType.Departments
+            Case TheObjectType.Department
                 If CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Department_Add) Then
                     Dim AddCollectionItem As New frmCollectionManagement
-                    AddCollectionItem.CurrentMode = TheObjectType.Departments
+                    AddCollectionItem.CurrentMode = TheObjectType.Department
                     Dim der = AddCollectionItem.ShowDialog
                     If der = Windows.Forms.DialogResult.OK Then
                         ' Departments and locations are reloaded from the service instead of
@@ -548,10 +548,10 @@ Public Class frmObjectBrowser
                     PermissionDenied.ShowDialog()
                 End If
 
-            Case TheObjectType.Locations
+            Case TheObjectType.Location
                 If CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Location_Add) Then
                     Dim AddCollectionItem As New frmCollectionManagement
-                    AddCollectionItem.CurrentMode = TheObjectType.Locations
+                    AddCollectionItem.CurrentMode = TheObjectType.Location
                     Dim der = AddCollectionItem.ShowDialog
                     If der = Windows.Forms.DialogResult.OK Then
                         Me.GetItems()
@@ -569,7 +569,7 @@ Public Class frmObjectBrowser
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         If lstItems.SelectedItems.Count = 1 Then
             Select Case CurrentBrowseMode
-                Case TheObjectType.Companies
+                Case TheObjectType.Company
                     If CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Company_Edit) Then
                         Dim CompanyEdit As New frmCompanyAddEdit
                         CompanyEdit.CurrentMode = TheCurrentMode.Edit
@@ -585,7 +585,7 @@ Public Class frmObjectBrowser
                         PermissionDenied.ShowDialog()
                     End If
 
-                Case TheObjectType.Products
+                Case TheObjectType.Product
                     If CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Product_Edit) Then
                         Dim ProductEdit As New frmProductAddEdit
                         ProductEdit.CurrentMode = TheCurrentMode.Edit
@@ -599,7 +599,7 @@ Public Class frmObjectBrowser
                         PermissionDenied.ShowDialog()
                     End If
 
-                Case TheObjectType.Users
+                Case TheObjectType.User
                     If CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.User_Edit) Then
                         Dim EditUser As New frmEditUserLimited
                         EditUser.CurrentUserName = lstItems.SelectedItems(0).Text
@@ -626,34 +626,34 @@ Public Class frmObjectBrowser
                 Dim varObjectType As TheObjectType
 
                 Select Case CurrentBrowseMode
-                    Case TheObjectType.Assets
-                        varObjectType = TheObjectType.Assets
-                    Case TheObjectType.Companies
-                        varObjectType = TheObjectType.Companies
+                    Case TheObjectType.Asset
+                        varObjectType = TheObjectType.Asset
+                    Case TheObjectType.Company
+                        varObjectType = TheObjectType.Company
                     Case TheObjectType.Department
                         varObjectType = TheObjectType.Department
-                    Case TheObjectType.Products
-                        varObjectType = TheObjectType.Products
-                    Case TheObjectType.Users
-                        varObjectType = TheObjectType.Users
+                    Case TheObjectType.Product
+                        varObjectType = TheObjectType.Product
+                    Case TheObjectType.User
+                        varObjectType = TheObjectType.User
                 End Select
 
                 ' Of the browse types, only Companies, Products and Users have a delete permission
                 ' check, and it runs after the confirmation prompt.
                 Select Case Me.CurrentBrowseMode
-                    Case TheObjectType.Companies
+                    Case TheObjectType.Company
                         If Not CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Company_Delete) Then
                             Dim NewDialog As New frmSecurityDialog
                             NewDialog.ShowDialog()
                             Return
                         End If
-                    Case TheObjectType.Products
+                    Case TheObjectType.Product
                         If Not CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Product_Delete) Then
                             Dim NewDialog As New frmSecurityDialog
                             NewDialog.ShowDialog()
                             Return
                         End If
-                    Case TheObjectType.Users
+                    Case TheObjectType.User
                         If Not CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.User_Delete) Then
                             Dim NewDialog As New frmSecurityDialog
                             NewDialog.ShowDialog()
@@ -665,7 +665,7 @@ Public Class frmObjectBrowser
                 ' "Identifier".
                 Dim strResponse = ObjectManagement.Objects_Delete(New Fields.Field("Identifier", lstItems.SelectedItems(0).SubItems(Me.GenerateListViewFieldIndex("Identifier")).Text), varObjectType)
 
-                If strResponse.Response = TheRequestResponse.Result_Success Then
+                If strResponse.Response = TheRequestResponse.[True] Then
                     ' Only the list view row is removed; CurrentCollection still holds the entry.
                     lstItems.SelectedItems(0).Remove()
                 Else
@@ -695,17 +695,17 @@ Public Class frmObjectBrowser
         ManageFilterTypes()
 
         Select Case CurrentBrowseMode
-            Case TheObjectType.Products
+            Case TheObjectType.Product
                 RetrieveProducts()
-            Case TheObjectType.Companies
+            Case TheObjectType.Company
                 RetrieveCompanies()
-            Case TheObjectType.Users
+            Case TheObjectType.User
                 RetrieveUsers()
-            Case TheObjectType.Departments
+            Case TheObjectType.Department
                 RetrieveDepartmentLocation()
-            Case TheObjectType.Locations
+            Case TheObjectType.Location
                 RetrieveDepartmentLocation()
-            Case TheObjectType.Assets
+            Case TheObjectType.Asset
                 RetrieveAssets()
         End Select
     End Sub
@@ -715,7 +715,7 @@ Public Class frmObjectBrowser
         ' single selected row.
         If Me.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti Or Me.CurrentSelectionMode = TheCurrentSelectionMode.CheckMulti Then
             Select Case CurrentBrowseMode
-                Case TheObjectType.Companies
+                Case TheObjectType.Company
                     If lstItems.CheckedItems.Count > 0 Then
                         ReDim Me.CurrentSelectedItems(lstItems.CheckedItems.Count - 1)
                         For intWalk1 = 0 To lstItems.CheckedItems.Count - 1
@@ -729,13 +729,13 @@ Public Class frmObjectBrowser
                         ReDim Me.CurrentSelectedItems(0)
                         Me.CurrentSelectedItems(0) = CompanyManagement.Company_Retrieve(Integer.Parse(lstItems.SelectedItems(0).SubItems(1).Text)).ReturnObject
                     End If
-                Case TheObjectType.Products
+                Case TheObjectType.Product
                     ' Products ignore checked items and return at most the selected row.
                     If lstItems.SelectedItems.Count = 1 Then
                         ReDim Me.CurrentSelectedItems(0)
                         Me.CurrentSelectedItems(0) = ProductManagement.Product_Retrieve(lstItems.SelectedItems(0).Text).ReturnObject
                     End If
-                Case TheObjectType.Users
+                Case TheObjectType.User
                     If lstItems.CheckedItems.Count > 0 Then
                         ReDim Me.CurrentSelectedItems(lstItems.CheckedItems.Count - 1)
                         For intWalk1 = 0 To lstItems.CheckedItems.Count - 1
@@ -745,7 +745,7 @@ Public Class frmObjectBrowser
                         ReDim Me.CurrentSelectedItems(0)
                         Me.CurrentSelectedItems(0) = UserManagement.User_Retrieve(lstItems.SelectedItems(0).Text).ReturnObject
                     End If
-                Case TheObjectType.Departments
+                Case TheObjectType.Department
                     If lstItems.CheckedItems.Count > 0 Then
                         ReDim Me.CurrentSelectedItems(lstItems.CheckedItems.Count - 1)
                         For intWalk1 = 0 To lstItems.CheckedItems.Count - 1
@@ -755,7 +755,7 @@ Public Class frmObjectBrowser
                         ReDim Me.CurrentSelectedItems(0)
                         Me.CurrentSelectedItems(0) = lstItems.SelectedItems(0).Text
                     End If
-                Case TheObjectType.Locations
+                Case TheObjectType.Location
                     If lstItems.CheckedItems.Count > 0 Then
                         ReDim Me.CurrentSelectedItems(lstItems.CheckedItems.Count - 1)
                         For intWalk1 = 0 To lstItems.CheckedItems.Count - 1
@@ -765,7 +765,7 @@ Public Class frmObjectBrowser
                         ReDim Me.CurrentSelectedItems(0)
                         Me.CurrentSelectedItems(0) = lstItems.SelectedItems(0).Text
                     End If
-                Case TheObjectType.Assets
+                Case TheObjectType.Asset
                     If lstItems.CheckedItems.Count > 0 Then
                         ReDim Me.CurrentSelectedItems(lstItems.CheckedItems.Count - 1)
                         For intWalk1 = 0 To lstItems.CheckedItems.Count - 1
@@ -908,37 +908,37 @@ Public Class frmObjectBrowser
     End Sub
 
     Private Sub mnu1Companies_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu1Companies.Click
-        Me.CurrentBrowseMode = TheObjectType.Companies
+        Me.CurrentBrowseMode = TheObjectType.Company
         sender.Checked = True
         GetItems()
     End Sub
 
     Private Sub mnu1Users_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu1Users.Click
-        Me.CurrentBrowseMode = TheObjectType.Users
+        Me.CurrentBrowseMode = TheObjectType.User
         sender.Checked = True
         GetItems()
     End Sub
 
     Private Sub mnu1Departments_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu1Departments.Click
-        Me.CurrentBrowseMode = TheObjectType.Departments
+        Me.CurrentBrowseMode = TheObjectType.Department
         sender.Checked = True
         GetItems()
     End Sub
 
     Private Sub mnu1Locations_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu1Locations.Click
-        Me.CurrentBrowseMode = TheObjectType.Locations
+        Me.CurrentBrowseMode = TheObjectType.Location
         sender.Checked = True
         GetItems()
     End Sub
 
     Private Sub mnu1Products_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu1Products.Click
-        Me.CurrentBrowseMode = TheObjectType.Products
+        Me.CurrentBrowseMode = TheObjectType.Product
         sender.Checked = True
         GetItems()
     End Sub
 
     Private Sub mnu1Assets_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu1Assets.Click
-        Me.CurrentBrowseMode = TheObjectType.Assets
+        Me.CurrentBrowseMode = TheObjectType.Asset
         sender.Checked = True
         GetItems()
     End Sub

@@ -362,7 +362,7 @@ Public Class frmOperations
                             If modForms.frmMain.IsWorkOrderOpen(CType(ListViewItem.SubItems(xIdentifierIndex).Text, Integer)) = False Then
                                 If varWindowClosed = False Then
                                     Dim Response As Response = WorkOrderManagement.WorkOrder_Move(CType(ListViewItem.SubItems(xIdentifierIndex).Text, Integer), modForms.frmMain.ClipBoard.DestinationPath)
-                                    If Response.Response = TheRequestResponse.Successful Then
+                                    If Response.Response = TheRequestResponse.[True] Then
                                         ' Removes every row whose second column matches the moved
                                         ' row, not only the clipboard row itself.
                                         Me.RemoveWorkOrderFromListView(CType(WorkOrderItem(0), ListViewItem))
@@ -438,7 +438,7 @@ Public Class frmOperations
                             End If
                             If varWindowClosed = False Then
                                 Dim Response As Response = WorkOrderManagement.WorkOrder_Copy(CType(ListViewItem.SubItems(xIdentifierIndex).Text, Integer), modForms.frmMain.ClipBoard.DestinationPath)
-                                If Response.Response = TheRequestResponse.Successful Then
+                                If Response.Response = TheRequestResponse.[True] Then
                                     If modForms.frmMain.CurrentDirectory = modForms.frmMain.ClipBoard.DestinationPath Then
                                         Try
                                             ListViewItem.ImageIndex = CType(WorkOrderItem(1), Integer)
@@ -495,7 +495,7 @@ Public Class frmOperations
                             End If
                             If varWindowClosed = False Then
                                 Dim Response As TheRequestResponse = User_ChangeRestrictions(ListViewItem.Text, User_SecurityRestrictions)
-                                If Response <> TheRequestResponse.Successful Then
+                                If Response <> TheRequestResponse.[True] Then
                                     ErrorEncounters.Add("User: " & ListViewItem.Text & "|Could not change restrictions: " & ErrorGenerator(Response))
                                 End If
                             End If
@@ -541,14 +541,14 @@ Public Class frmOperations
                             Case "Company"
                                 xItemType = TheObjectType.Company
                             Case "Article"
-                                xItemType = TheObjectType.Article
+                                xItemType = TheObjectType.KnowledgeBase
                         End Select
                         If varWindowClosed = False Then
                             modForms.frmMain.BeginInvoke(New frmOperations.del_UpdateStatus(AddressOf Me.UpdateStatus), "", "Deleting " & ListViewItem.Tag & " # " & xItemIdentifier, False)
                         End If
                         If varWindowClosed = False Then
                             Dim xResponse As Response = ObjectManagement.Objects_Delete(New Fields.Field("Identifier", xItemIdentifier), xItemType)
-                            If xResponse.Response = TheRequestResponse.Successful Then
+                            If xResponse.Response = TheRequestResponse.[True] Then
                                 If varWindowClosed = False Then
                                     Me.Invoke(New frmOperations.del_RemoveItemListView(AddressOf Me.RemoveItemListView), ListViewItem)
                                 End If

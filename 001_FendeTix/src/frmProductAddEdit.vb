@@ -91,7 +91,7 @@ Public Class frmProductAddEdit
     End Sub
 
     Public Sub RetrieveProductTypes_Thread()
-        Dim TypeList As Object() = modService.Collection_GetAll(TheObjectType.Product_Type)
+        Dim TypeList As Object() = modService.Collection_GetAll(TheObjectType.ProductType)
         ' The array is wrapped in another Object array so Invoke passes it as the single argument.
         ' Passed bare, Invoke would spread its elements out as separate arguments.
         Me.Invoke(New RenderProductTypes_Delegate(AddressOf RenderProductTypes), New Object() {TypeList})
@@ -210,7 +210,7 @@ Public Class frmProductAddEdit
 
     Public Sub Product_Add_Thread()
         Dim AddProduct As Response = ProductManagement.Product_Create(GenerateProduct)
-        If AddProduct.Response = TheRequestResponse.Accepted Then
+        If AddProduct.Response = TheRequestResponse.[True] Then
             ' Setting DialogResult ends the modal dialog with OK. On failure the message path
             ' re-enables the controls instead.
             Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -233,7 +233,7 @@ Public Class frmProductAddEdit
 
     Public Sub Product_Edit_Thead()
         Dim EditProduct As Response = ProductManagement.Product_Edit(GenerateProduct)
-        If EditProduct.Response = TheRequestResponse.Accepted Then
+        If EditProduct.Response = TheRequestResponse.[True] Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Else
             Me.Invoke(New RenderMessage_Delegate(AddressOf RenderMessage), EditProduct.ToErrorMessage)
@@ -283,7 +283,7 @@ Public Class frmProductAddEdit
     Private Sub btnProductType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProductType.Click
         Cursor.Current = Cursors.WaitCursor
         Dim ManageTypes As New frmCollectionManagement
-        ManageTypes.CurrentMode = TheObjectType.Product_Type
+        ManageTypes.CurrentMode = TheObjectType.ProductType
         Dim TypeChangesResults As DialogResult = ManageTypes.ShowDialog
         If TypeChangesResults = Windows.Forms.DialogResult.OK Then
             ' The combo box is rebuilt from the managed collection, which also picks up types that

@@ -74,7 +74,7 @@ Public Class frmProperties
     Private varObjectParent As ObjectParent
 
     Private Sub RenderForm(ByVal Response As Response)
-        If Response.Response = TheRequestResponse.RequestSuccessful Then
+        If Response.Response = TheRequestResponse.[True] Then
             ' A successful response with no object is reported as a missing object.
             If Response.ReturnObject IsNot Nothing Then
                 Dim ReturnInformation As ObjectParent = Response.ReturnObject
@@ -115,7 +115,7 @@ Public Class frmProperties
                     If varWindowClosed = False Then
                         ' DirectCast throws if the loaded object is not a WorkOrder.
                         Dim Response As Response = WorkOrderManagement.WorkOrder_Edit(CurrentUser.User_Name, CurrentUser.User_Password, DirectCast(varObjectParent, WorkOrder))
-                        If Response.Response = TheRequestResponse.RequestSuccessful Then
+                        If Response.Response = TheRequestResponse.[True] Then
                             Me.lstRelatedItems.Items.Clear()
                         Else
                             MessageBox.Show(dtFunctions.ErrorGenerator(Response.Response), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -144,7 +144,7 @@ Public Class frmReportWizardGenerator
                         Case TheObjectType.WORKORDER : Return "Work Orders Query"
                         Case TheObjectType.USER : Return "Users Query"
                         Case TheObjectType.COMPANY : Return "Companies Query"
-                        Case TheObjectType.KNOWLEDGE_BASE : Return "Knowledge Base Query"
+                        Case TheObjectType.KnowledgeBase : Return "Knowledge Base Query"
                         Case TheObjectType.ASSET : Return "Assets Query"
 
                     End Select

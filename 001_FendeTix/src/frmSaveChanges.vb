@@ -90,7 +90,7 @@ Public Class frmSaveChanges
 
                 Select Case answer
 
-                    Case TheRequestResponse.Successful
+                    Case TheRequestResponse.[True]
                         ctrlWorkOrder.Close()
                     Case Else
                         ErrorEncounters.Add("Work Order #" & ctrlWorkOrder.CurrentWorkOrderID & "|" &
@@ -137,9 +137,9 @@ Public Class frmSaveChanges
             Case TheCurrentMode.Edit
                 answer = ctrlUser.Edit(False)
                 Select Case answer
-                    Case TheRequestResponse.Successful
+                    Case TheRequestResponse.[True]
                         ctrlUser.Close()
-                    Case TheRequestResponse.UserNamePasswordInvalid
+                    Case TheRequestResponse.InvalidUsernameOrPassword
                         ' This response gets its own message instead of the generic ErrorGenerator
                         ' text.
                         ErrorEncounters.Add("User: " & ctrlUser.CurrentUser.User_Name & "|" & "The username you have specified contains invalid characters.")

@@ -67,7 +67,7 @@ Public Class frmSendMail
             objBrowser.CurrentBrowseMode = TheCurrentBrowseMode.Users
             objBrowser.CurrentSideBarMode = TheCurrentSideBarMode.None
             objBrowser.CurrentSelectionMode = TheCurrentSelectionMode.Single
-            objBrowser.CurrentUserTypeFilter = TheUserType.InternalUser
+            objBrowser.CurrentUserTypeFilter = TheUserType.Staff
 
             dlgResult = objBrowser.ShowDialog
             If dlgResult = DialogResult.OK Then

@@ -345,7 +345,7 @@ Partial Public Class pnlMain
             frmPopup.CurrentBrowseMode = TheObjectType.User
             frmPopup.CurrentSideBarMode = TheCurrentSideBarMode.None
             frmPopup.CurrentSelectionMode = TheCurrentSelectionMode.SingleSelect
-            frmPopup.CurrentUserTypeFilter = TheUserType.All
+            frmPopup.CurrentUserTypeFilter = TheUserType.AllUsers
             Dim result As System.Windows.Forms.DialogResult = frmPopup.ShowDialog()
 
             If result = System.Windows.Forms.DialogResult.OK Then
@@ -384,7 +384,7 @@ Partial Public Class pnlMain
             frmPopup.CurrentBrowseMode = TheObjectType.User
             frmPopup.CurrentSideBarMode = TheCurrentSideBarMode.None
             frmPopup.CurrentSelectionMode = TheCurrentSelectionMode.SingleSelect
-            frmPopup.CurrentUserTypeFilter = TheUserType.All
+            frmPopup.CurrentUserTypeFilter = TheUserType.AllUsers
             Dim result As System.Windows.Forms.DialogResult = frmPopup.ShowDialog()
 
             If result = System.Windows.Forms.DialogResult.OK Then
@@ -581,7 +581,7 @@ Partial Public Class pnlMain
                 Dim MyUser As ctrlUser = ActiveControl.Controls.Item(0)
                 ' This is the Click event, not CheckedChanged, so setting Checked from code does
                 ' not change the user's type or mark it unsaved.
-                MyUser.CurrentUser.User_Type = TheUserType.Requester
+                MyUser.CurrentUser.User_Type = TheUserType.Customer
                 MyUser.CurrentChangesSaved = False
 
 

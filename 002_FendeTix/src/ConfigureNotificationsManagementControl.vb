@@ -18,10 +18,10 @@ Public Class ConfigureNotificationsManagementControl
         lstNotifications.Items.Add(New MagnoListBoxItem("", Nothing, New Bitmap(16, 16), False))
 
         lstNotifications.Items.Add(New MagnoListBoxItem("Event-Triggered or Manual Notifications", True))
-        lstNotifications.Items.Add(New MagnoListBoxItem("Password Recovery Notification", TheNotificationType.PasswordRecovery))
+        lstNotifications.Items.Add(New MagnoListBoxItem("Password Recovery Notification", TheNotificationType.PasswordRecoveryNotification))
 
-        lstNotifications.Items.Add(New MagnoListBoxItem("Bulletin Notification", TheNotificationType.Bulletin))
-        lstNotifications.Items.Add(New MagnoListBoxItem("Rule Notification", TheNotificationType.Rule))
+        lstNotifications.Items.Add(New MagnoListBoxItem("Bulletin Notification", TheNotificationType.BulletinNotification))
+        lstNotifications.Items.Add(New MagnoListBoxItem("Rule Notification", TheNotificationType.RuleNotification))
     End Sub
 
     ''' <summary>
@@ -42,7 +42,7 @@ Public Class ConfigureNotificationsManagementControl
                     Dim Item As New MagnoListBoxItem(Notification.GetNotificationName(CurrentNotification.NotificationType) & " (Running)", CurrentNotification.NotificationType)
                     ' Automation and Rule share one label, but each item keeps its own type in
                     ' Tag, so Configure and Disable still act on the right one.
-                    If CurrentNotification.NotificationType = TheNotificationType.Automation Or CurrentNotification.NotificationType = TheNotificationType.Rule Then
+                    If CurrentNotification.NotificationType = TheNotificationType.AutomationAction Or CurrentNotification.NotificationType = TheNotificationType.RuleNotification Then
                         Item.Text = "Automation Notification"
                     End If
                     ' The header text must match the group header added in RenderGroupHeaders

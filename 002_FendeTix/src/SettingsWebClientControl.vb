@@ -405,12 +405,12 @@ Public Class SettingsWebClientControl
 
         ' Set up the password recovery notification
         Dim npas As New NotificationSetupWizard
-        npas.CurrentNotificationType = TheNotificationType.EmailForgottenPassword
+        npas.CurrentNotificationType = TheNotificationType.PasswordRecoveryNotification
         npas.CurrentStep = TheCurrentStep.Configuration
         npas.ShowDialog()
 
         ' Reflect the changes
-        chkForgottenPasswordNotificationEnabled.Checked = DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(TheNotificationType.EmailForgottenPassword)
+        chkForgottenPasswordNotificationEnabled.Checked = DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(TheNotificationType.PasswordRecoveryNotification)
 
         Cursor.Current = Cursors.Default
 

@@ -728,7 +728,7 @@ Public Class UpgradeWizard
         If FolderCompanies = False Then
             ' Each missing standard folder goes through the same record builder as the converted
             ' folders.
-            Dim NewFolder As New Folder("Companies", TheFolderType.Companies)
+            Dim NewFolder As New Folder("Companies", TheFolderType.Company)
             NewFolder.FolderPath.Add("Companies")
             Generate_Folder_Record(NewFolder, Records)
         End If
@@ -738,7 +738,7 @@ Public Class UpgradeWizard
             Generate_Folder_Record(NewFolder, Records)
         End If
         If FolderAssets = False Then
-            Dim NewFolder As New Folder("Assets", TheFolderType.Assets)
+            Dim NewFolder As New Folder("Assets", TheFolderType.Asset)
             NewFolder.FolderPath.Add("Assets")
             Generate_Folder_Record(NewFolder, Records)
         End If
@@ -1387,7 +1387,7 @@ Public Class UpgradeWizard
                                 ' An operator outside these six leaves ConditionOperator at its
                                 ' default.
                                 Select Case Condition.ConditionOperator
-                                    Case TheAutomationOperator.EqualTo
+                                    Case TheAutomationOperator.IsEqualTo
                                         NewCondition.ConditionOperator = UpgradedMembers.ConditionOperatorType.EqualTo
                                     Case TheAutomationOperator.MoreThan
                                         NewCondition.ConditionOperator = UpgradedMembers.ConditionOperatorType.MoreThan

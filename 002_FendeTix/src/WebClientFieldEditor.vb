@@ -75,25 +75,25 @@ Public Class WebClientFieldEditor
             ' leave the previous fields shown.
             Select Case Me.lstOptions.SelectedItem
                 Case """Submit Work Order"" page"
-                    Me.RenderFields(TheObjectType.Ticket, FieldQueryPolicy.VisibleInWebClient, "VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm")
+                    Me.RenderFields(TheObjectType.WorkOrder, FieldQueryPolicy.VisibleInWebClient, "VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm")
                     EnableEditColumn()
 
                 Case """Edit Work Order"" page"
-                    Me.RenderFields(TheObjectType.Ticket, FieldQueryPolicy.VisibleInWebClient, "VisibleOnWebClientEditForm", "EditableOnWebClientEditForm")
+                    Me.RenderFields(TheObjectType.WorkOrder, FieldQueryPolicy.VisibleInWebClient, "VisibleOnWebClientEditForm", "EditableOnWebClientEditForm")
                     EnableEditColumn()
 
                 Case """Create New Account"" page"
-                    Me.RenderFields(TheObjectType.Account, FieldQueryPolicy.VisibleInWebClient, "VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm")
+                    Me.RenderFields(TheObjectType.User, FieldQueryPolicy.VisibleInWebClient, "VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm")
                     EnableEditColumn()
 
                 Case "Search results page"
                     ' Search and history pages have no editable setting, so the second property is
                     ' empty and the Editable heading is hidden.
-                    Me.RenderFields(TheObjectType.Ticket, FieldQueryPolicy.VisibleInSearch, "VisibleInSearchResults", "")
+                    Me.RenderFields(TheObjectType.WorkOrder, FieldQueryPolicy.VisibleInSearch, "VisibleInSearchResults", "")
                     DisableEditColumn()
 
                 Case "History page"
-                    Me.RenderFields(TheObjectType.Ticket, FieldQueryPolicy.VisibleInSearch, "VisibleInHistory", "")
+                    Me.RenderFields(TheObjectType.WorkOrder, FieldQueryPolicy.VisibleInSearch, "VisibleInHistory", "")
                     DisableEditColumn()
 
             End Select

@@ -7,13 +7,13 @@ Public Class ctrlDataExplorer
         Dim theTable As String = ""
         Select Case lstTypes.SelectedIndex
             Case 0
-                theTable = FendeTix.DranoTro.Components.Data.DataManagement.Objects_GetTableName(FendeTix.TheObjectType.WORK_ORDER)
+                theTable = FendeTix.DranoTro.Components.Data.DataManagement.Objects_GetTableName(FendeTix.TheObjectType.WorkOrder)
             Case 1
                 theTable = FendeTix.DranoTro.Components.Data.DataManagement.Objects_GetTableName(FendeTix.TheObjectType.USER)
             Case 2
                 theTable = FendeTix.DranoTro.Components.Data.DataManagement.Objects_GetTableName(FendeTix.TheObjectType.COMPANY)
             Case 3
-                theTable = FendeTix.DranoTro.Components.Data.DataManagement.Objects_GetTableName(FendeTix.TheObjectType.KNOWLEDGEBASE_ARTICLE)
+                theTable = FendeTix.DranoTro.Components.Data.DataManagement.Objects_GetTableName(FendeTix.TheObjectType.KnowledgeBase)
             Case 4
                 theTable = FendeTix.DranoTro.Components.Data.DataManagement.Objects_GetTableName(FendeTix.TheObjectType.ASSET)
             Case 5

@@ -28,7 +28,7 @@ Public Class ctrlFolders
 
             Dim theFolder As DranoTro.Components.Folder = e.Node.Tag
             Select Case theFolder.FolderType
-                Case TheFolderType.cSimpleFolder
+                Case TheFolderType.Folder
                     Me.btnFolderNew.Enabled = True
                     Me.btnFolderDelete.Enabled = True
                     Me.btnProperties.Enabled = True
@@ -36,24 +36,24 @@ Public Class ctrlFolders
                     Me.btnFolderNew.Enabled = True
                     Me.btnFolderDelete.Enabled = False
                     Me.btnProperties.Enabled = True
-                Case TheFolderType.cAssets
+                Case TheFolderType.Asset
                     Me.btnFolderNew.Enabled = False
                     Me.btnFolderDelete.Enabled = False
                     Me.btnProperties.Enabled = True
                     MessageBox.Show("To manage the assets, use the DranoTro Desktop Client.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Case TheFolderType.cCompanies
+                Case TheFolderType.Company
                     Me.btnFolderNew.Enabled = False
                     Me.btnFolderDelete.Enabled = False
                     Me.btnProperties.Enabled = True
                     MessageBox.Show("To manage companies, use the DranoTro Desktop Client.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Case TheFolderType.cKnowledge_Base
+                Case TheFolderType.KnowledgeBase
                     Me.btnFolderNew.Enabled = False
                     Me.btnFolderDelete.Enabled = False
                     Me.btnProperties.Enabled = True
                     MessageBox.Show("To manage the knowledge base, use the DranoTro Desktop Client.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' Only the main form's mode changes here. New Folder stays enabled from above, and
                 ' Delete and Properties keep whatever state they had.
-                Case TheFolderType.cFolder_Users
+                Case TheFolderType.Users
                     Dim f As frmMain = Me.FindForm
                     If f Is Nothing Then Exit Sub
                     f.CurrentMode = TheMainFormCurrentMode.cSpreadsheet
@@ -94,7 +94,7 @@ Public Class ctrlFolders
             Dim theFolder As DranoTro.Components.Folder = FolderManagement.Folder_Retrieve(GetFolderPath(e.Node))
             If theFolder Is Nothing = False Then
                 Dim tReply As TheRequestResponse = FolderManagement.Folder_Rename(theFolder, e.Label)
-                If tReply = TheRequestResponse.cSuccess Then
+                If tReply = TheRequestResponse.[True] Then
                     For Each object_frmProperties As frmFolderProperties In Me.WindowsList_Properties
                         If object_frmProperties.CurrentFolder.Path = GetFolderPath(e.Node) Then
                             'update form object and exit
@@ -167,21 +167,21 @@ Public Class ctrlFolders
 
                         Dim _parentFolderType As TheFolderType = CType(DestinationNode.Tag, DranoTro.Components.Folder).FolderType
                         Select Case CType(DestinationNode.Tag, DranoTro.Components.Folder).FolderType
-                            Case TheFolderType.cAssets
+                            Case TheFolderType.Asset
                                 Dim strMessage As String = "You may not place folders into the Assets folder."
                                 MessageBox.Show(strMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                            Case TheFolderType.cCompanies
+                            Case TheFolderType.Company
                                 Dim strMessage As String = "You may not place folders into the Companies folder."
                                 MessageBox.Show(strMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                            Case TheFolderType.cKnowledge_Base
+                            Case TheFolderType.KnowledgeBase
                                 Dim strMessage As String = "You may not place folders into the Knowledge Base folder."
                                 MessageBox.Show(strMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                            Case TheFolderType.cFolder_Users
+                            Case TheFolderType.Users
                                 Dim strMessage As String = "You may not place folders into the Users folder."
                                 MessageBox.Show(strMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             Case Else
                                 Dim sFolder As DranoTro.Components.Folder = SourceNode.Tag
-                                If FolderManagement.Folder_Move(sFolder, GetFolderPath(DestinationNode)) = TheRequestResponse.cSuccess Then
+                                If FolderManagement.Folder_Move(sFolder, GetFolderPath(DestinationNode)) = TheRequestResponse.[True] Then
                                     ' A node cannot sit in two collections, so a clone carries the
                                     ' subtree and Tag to the new parent before the original is
                                     ' removed.
@@ -215,19 +215,19 @@ Public Class ctrlFolders
         Dim itm As DranoTro.Components.Folder = e.Node.Tag
 
         Select Case itm.FolderType
-            Case TheFolderType.cAssets
+            Case TheFolderType.Asset
                 e.CancelEdit = True
-            Case TheFolderType.cCompanies
+            Case TheFolderType.Company
                 e.CancelEdit = True
-            Case TheFolderType.cKnowledge_Base
+            Case TheFolderType.KnowledgeBase
                 e.CancelEdit = True
-            Case TheFolderType.cFolder_Users
+            Case TheFolderType.Users
                 e.CancelEdit = True
             Case TheFolderType.cFolder_Clients
                 e.CancelEdit = True
             Case TheFolderType.cOutputQueue
                 e.CancelEdit = True
-            Case TheFolderType.cSimpleFolder
+            Case TheFolderType.Folder
         End Select
 
     End Sub
@@ -243,7 +243,7 @@ Public Class ctrlFolders
     Private Function IsSubNode(ByVal SourceNode As TreeNode, ByVal DestinationNode As TreeNode) As Boolean
 
         Try
-            If CType(SourceNode.Tag, DranoTro.Components.Folder).FolderType = TheFolderType.cSimpleFolder Then
+            If CType(SourceNode.Tag, DranoTro.Components.Folder).FolderType = TheFolderType.Folder Then
                 If SourceNode.Parent Is DestinationNode.Parent Then
                     Return False
                 ElseIf DestinationNode.Parent Is Nothing Then
@@ -313,7 +313,7 @@ Public Class ctrlFolders
                 Select Case tFolder.FolderType
 
                     ' The Users folder opens no properties window.
-                    Case TheFolderType.cFolder_Users
+                    Case TheFolderType.Users
 
                     Case Else
 
@@ -445,7 +445,7 @@ Public Class ctrlFolders
             ' "\Work Orders" is never deleted from here, compared without case, whatever its
             ' folder type.
             If selectFolder Is Nothing = False AndAlso selectFolder.Path.ToLower <> "\Work Orders".ToLower Then
-                If FolderManagement.Folder_Delete(selectFolder.Path) = TheRequestResponse.cSuccess Then
+                If FolderManagement.Folder_Delete(selectFolder.Path) = TheRequestResponse.[True] Then
 
                     Dim pNode As TreeNode = Me.lstFolders.SelectedNode.Parent
                     ' Runs before Remove because removing the selected node changes SelectedNode,

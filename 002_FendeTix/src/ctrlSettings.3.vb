@@ -90,12 +90,12 @@ Partial Public Class ctrlSettings
         lstUserFields.Items.Clear()
 
         'Load the user fields
-        LoadUserDefinedFields(TheObjectType.WorkOrderHeader)
+        LoadUserDefinedFields(TheObjectType.WorkOrder)
         ' Each call appends one object type's fields after the Clear above, so a reload does not
         ' duplicate rows.
-        LoadUserDefinedFields(TheObjectType.SupportCase)
-        LoadUserDefinedFields(TheObjectType.KnowledgebaseEntry)
-        LoadUserDefinedFields(TheObjectType.InventoryEntry)
+        LoadUserDefinedFields(TheObjectType.WorkOrder)
+        LoadUserDefinedFields(TheObjectType.KnowledgeBase)
+        LoadUserDefinedFields(TheObjectType.Asset)
         LoadUserDefinedFields(TheObjectType.Asset)
 
         'Load Automations
@@ -820,7 +820,7 @@ Out:    Cursor.Current = Cursors.Default
         Cursor.Current = Cursors.WaitCursor
 
         Dim dlgStatuses As New frmCollectionManagement
-        dlgStatuses.CurrentMode = TheObjectType.SupportCaseProgressStatus
+        dlgStatuses.CurrentMode = TheObjectType.WorkOrderStatus
         dlgStatuses.ShowDialog()
 
         Cursor.Current = Cursors.Default

@@ -19,7 +19,7 @@ Partial Public Class ctrlSettings
     Private Sub btnConfigureCategories_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConfigureCategories.Click
         Cursor.Current = Cursors.WaitCursor
         Dim formCollectionManagement As New frmCollectionManagement
-        formCollectionManagement.CurrentMode = TheObjectType.Category
+        formCollectionManagement.CurrentMode = TheObjectType.WorkOrderCategory
         formCollectionManagement.ShowDialog()
         Cursor.Current = Cursors.Default
 
@@ -140,7 +140,7 @@ Partial Public Class ctrlSettings
             If (formResult = Windows.Forms.DialogResult.Yes) Then
                 ' Deletes by the displayed Text. The list item is removed only when the server
                 ' reports Success, so a failed delete leaves the list unchanged.
-                If AutomationManagement.Automation_Delete(CType(lstAutomations.SelectedItem, MagnoListBoxItem).Text) = TheRequestResponse.Success Then
+                If AutomationManagement.Automation_Delete(CType(lstAutomations.SelectedItem, MagnoListBoxItem).Text) = TheRequestResponse.[True] Then
                     ' The index must be captured before RemoveAt, because removing the item
                     ' changes SelectedIndex.
                     Dim lastSelectedIndex As Integer = lstAutomations.SelectedIndex

@@ -38,9 +38,9 @@ Public Class dtService
         Me.DatabaseManager.DatabaseAuthenticationType = DranoTro.Components.Data.DatabaseManagement.AuthenticationType.WindowsAuthentication
         Me.DatabaseManager.DatabaseName = "dranotro"
         Me.DatabaseManager.DatabasePassword = ""
-        Me.DatabaseManager.DatabaseProvider = DranoTro.Components.Data.DbProvider.MSSQL
+        Me.DatabaseManager.DatabaseProvider = DranoTro.Components.Data.DbProvider.SqlServer
         Me.DatabaseManager.DatabaseServer = Nothing
-        Me.DatabaseManager.DatabaseType = DranoTro.Components.Data.DbType.MSSQLorMSDE
+        Me.DatabaseManager.DatabaseType = DranoTro.Components.Data.DbType.SqlServer
         Me.DatabaseManager.DatabaseUsername = "Admin"
         '
         'dtService

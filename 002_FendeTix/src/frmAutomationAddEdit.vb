@@ -130,7 +130,7 @@ Public Class frmAutomationAddEdit
         Else
             Result = AutomationManagement.Automation_Edit(varPreviousName, Rule)
         End If
-        If Result = TheRequestResponse.OK Then
+        If Result = TheRequestResponse.[True] Then
             varCurrentAutomation = Rule
             Me.DialogResult = DialogResult.OK
         ElseIf Result = TheRequestResponse.RuleAlreadyExists Then

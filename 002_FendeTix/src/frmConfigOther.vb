@@ -47,13 +47,13 @@ Public Class frmConfigOther
 
 		Dim Setup As New FendeTix.NotificationSetupWizard
 
-		Setup.CurrentNotificationType = TheNotificationType.FollowUp
+		Setup.CurrentNotificationType = TheNotificationType.WorkOrderFollowUp
 		Setup.CurrentStep = TheCurrentStep.Customize
 		Setup.ShowDialog()
 
 		' The wizard can change whether follow-up is enabled, so the checkbox is re-read after it
 		' closes, and the panel follows through CheckedChanged.
-		Me.chkFollowUp.Checked = DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(TheNotificationType.FollowUp)
+		Me.chkFollowUp.Checked = DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(TheNotificationType.WorkOrderFollowUp)
 
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 	End Sub

@@ -45,11 +45,11 @@ Public Class frmFolderProperties
                     ' Work order folders cannot be renamed from here.
                     txtFolderName.ReadOnly = True
                     txtFolderContains.Text = CStr(Value.GetFolderSubRecordCount) & " Item(s)"
-                Case TheFolderType.UsersFolder
+                Case TheFolderType.Users
                     txtFolderType.Text = "Users Folder"
-                Case TheFolderType.Assets
+                Case TheFolderType.Asset
                     txtFolderType.Text = "Assets Folder"
-                Case TheFolderType.Companies
+                Case TheFolderType.Company
                     txtFolderType.Text = "Companies Folder"
                 Case TheFolderType.KnowledgeBase
                     txtFolderType.Text = "Knowledge Base Folder"
@@ -207,9 +207,9 @@ Public Class frmFolderProperties
 		' The rename and save are attempted on every apply, even when only permissions or nothing
 		' changed.
 		RequestResponse = DranoTro.Components.FolderManagement.Folder_Rename(CurrentFolder, txtFolderName.Text)
-		If RequestResponse = TheRequestResponse.Successfull Then
+		If RequestResponse = TheRequestResponse.[True] Then
             Dim sqlresponse As TheRequestResponse = DranoTro.Components.FolderManagement.Folder_Save(CurrentFolder)
-			If sqlresponse = TheRequestResponse.Successfull Then
+			If sqlresponse = TheRequestResponse.[True] Then
 				CurrentNode.Text = txtFolderName.Text
 				CurrentNode.Tag = CurrentFolder
 
@@ -259,7 +259,7 @@ Public Class frmFolderProperties
         sqlResponse = Folder.Save()
         ' A failed save shows a message but does not stop the recursive walk, so each failing
         ' subfolder can raise its own box.
-        If sqlResponse <> TheRequestResponse.Successfull Then MessageBox.Show(dtFunctions.ErrorGenerator(sqlResponse), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If sqlResponse <> TheRequestResponse.[True] Then MessageBox.Show(dtFunctions.ErrorGenerator(sqlResponse), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
 		Cursor.Current = Cursors.Default
 	End Sub

@@ -563,7 +563,7 @@ Public Class frmMain
                     'User Answered Yes
 
                     Result = User_Delete(CStr(lstDraderelUsers.SelectedItem.Tag))
-                    If Result.Response <> TheRequestResponse.Completed Then
+                    If Result.Response <> TheRequestResponse.[True] Then
                         MessageBox.Show("An error occurred while attempting to delete the selected user.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                     End If
 
@@ -800,7 +800,7 @@ Public Class frmMain
         If lstBulletins.SelectedItems.Count = 1 Then
             If MessageBox.Show("Are you sure you'd like to delete the selected bulletin?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Dim item As MagnoListBoxItem = CType(lstBulletins.SelectedItems(0), MagnoListBoxItem)
-                If Bulletin_Delete(CInt(item.Tag)).Response = TheRequestResponse.Completed Then
+                If Bulletin_Delete(CInt(item.Tag)).Response = TheRequestResponse.[True] Then
 
 
                 End If
@@ -841,7 +841,7 @@ Public Class frmMain
 
         ' Database types other than these three leave the status text unchanged.
         Select Case DatabaseManager.DatabaseType
-            Case DbType.JetOLEDB4
+            Case DbType.Access
                 pnlStat.Text = "Connected to " & DatabaseManager.DatabaseName
             Case DbType.MySQL
                 pnlStat.Text = "Connected to " & DatabaseManager.DatabaseName & " MySQL database"

@@ -56,16 +56,16 @@ Public Class frmPermissionAddEdit
             ' which is "User" by default.
             Select Case Value.Type
 
-                Case TheObjectType.DTCompany
+                Case TheObjectType.Company
                     lstType.SelectedIndex = 0
 
-                Case TheObjectType.DTDepartment
+                Case TheObjectType.Department
                     lstType.SelectedIndex = 1
 
-                Case TheObjectType.DTLocation
+                Case TheObjectType.Location
                     lstType.SelectedIndex = 2
 
-                Case TheObjectType.DTUser
+                Case TheObjectType.User
                     lstType.SelectedIndex = 3
 
             End Select
@@ -89,16 +89,16 @@ Public Class frmPermissionAddEdit
         Select Case Me.lstType.SelectedIndex
 
             Case 0
-                _f.CurrentCollectionRetrievalMode = TheObjectType.DTCompany
+                _f.CurrentCollectionRetrievalMode = TheObjectType.Company
 
             Case 1
-                _f.CurrentCollectionRetrievalMode = TheObjectType.DTDepartment
+                _f.CurrentCollectionRetrievalMode = TheObjectType.Department
 
             Case 2
-                _f.CurrentCollectionRetrievalMode = TheObjectType.DTLocation
+                _f.CurrentCollectionRetrievalMode = TheObjectType.Location
 
             Case 3
-                _f.CurrentCollectionRetrievalMode = TheObjectType.DTUser
+                _f.CurrentCollectionRetrievalMode = TheObjectType.User
 
         End Select
 
@@ -136,16 +136,16 @@ Public Class frmPermissionAddEdit
             Select Case lstType.SelectedIndex
 
                 Case 0
-                    FolderPermissionEntry.Type = TheObjectType.DTCompany
+                    FolderPermissionEntry.Type = TheObjectType.Company
 
                 Case 1
-                    FolderPermissionEntry.Type = TheObjectType.DTDepartment
+                    FolderPermissionEntry.Type = TheObjectType.Department
 
                 Case 2
-                    FolderPermissionEntry.Type = TheObjectType.DTLocation
+                    FolderPermissionEntry.Type = TheObjectType.Location
 
                 Case 3
-                    FolderPermissionEntry.Type = TheObjectType.DTUser
+                    FolderPermissionEntry.Type = TheObjectType.User
 
             End Select
 

@@ -101,7 +101,7 @@ Public Class frmUserAddEdit
 
         'create object
         Dim result As Response = newuser.Create()
-        If result.Response = TheRequestResponse.Completed Then
+        If result.Response = TheRequestResponse.[True] Then
             ' The new identifier comes from the create response, so CurrentUser carries it back to
             ' the caller.
             newuser.Identifier = result.ReturnID
@@ -124,7 +124,7 @@ Public Class frmUserAddEdit
 
         'edit object
         Dim result As TheRequestResponse = UserManagement.User_Edit(Me.CurrentUserName, newuser).Response
-        If result = TheRequestResponse.Completed Then
+        If result = TheRequestResponse.[True] Then
             Me.DialogResult = DialogResult.OK
         Else
             MessageBox.Show(ErrorGenerator(result), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -388,7 +388,7 @@ Partial Class frmUserDefinedFieldAddEdit
         'FieldEditorControl
         '
         Me.FieldEditorControl.CurrentFieldDefinitionProperties = CType(resources.GetObject("FieldEditorControl.CurrentFieldDefinitionProperties"), System.Collections.ArrayList)
-        Me.FieldEditorControl.CurrentObjectType = FendeTix.TheObjectType.WorkOrders
+        Me.FieldEditorControl.CurrentObjectType = FendeTix.TheObjectType.WorkOrder
         Me.FieldEditorControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.FieldEditorControl.Location = New System.Drawing.Point(5, 5)
         Me.FieldEditorControl.Name = "FieldEditorControl"

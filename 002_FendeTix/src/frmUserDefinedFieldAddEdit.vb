@@ -131,15 +131,15 @@ Public Class frmUserDefinedFieldAddEdit
     Public Function ConvertObjectTypeToListType(ByVal ObjectType As TheObjectType) As Integer
 
         Select Case ObjectType
-            Case TheObjectType.Assets
+            Case TheObjectType.Asset
                 Return 4
-            Case TheObjectType.Companies
+            Case TheObjectType.Company
                 Return 2
             Case TheObjectType.KnowledgeBase
                 Return 3
-            Case TheObjectType.Users
+            Case TheObjectType.User
                 Return 1
-            Case TheObjectType.WorkOrders
+            Case TheObjectType.WorkOrder
                 Return 0
         End Select
 
@@ -153,15 +153,15 @@ Public Class frmUserDefinedFieldAddEdit
 
         Select Case lstObjectType.SelectedIndex
             Case 4
-                Return TheObjectType.Assets
+                Return TheObjectType.Asset
             Case 3
                 Return TheObjectType.KnowledgeBase
             Case 2
-                Return TheObjectType.Companies
+                Return TheObjectType.Company
             Case 1
-                Return TheObjectType.Users
+                Return TheObjectType.User
             Case 0
-                Return TheObjectType.WorkOrders
+                Return TheObjectType.WorkOrder
         End Select
 
     End Function

@@ -103,7 +103,7 @@ Module modMain
                         Dim Database As New DranoTro.Components.Data.DatabaseManagement
 
                         If Database.ConfigurationLoad = True Then
-                            If Database.DatabaseType = DranoTro.Components.Data.DbType.SQLServerExpress Or Database.DatabaseType = DranoTro.Components.Data.DbType.MySql Or Database.DatabaseType = DranoTro.Components.Data.DbType.Access Then
+                            If Database.DatabaseType = DranoTro.Components.Data.DbType.SqlServer Or Database.DatabaseType = DranoTro.Components.Data.DbType.MySql Or Database.DatabaseType = DranoTro.Components.Data.DbType.Access Then
                                 FendeTix.DranoTro.Session.Server.IsServiceMode = True
                             Else
                                 Application.Exit() : End
@@ -253,7 +253,7 @@ Module modMain
 
             ' A failed connection is not handled here; InitializeConsoleStartup tests again and
             ' offers the settings.
-            If DranoTro.Components.Data.DataManagement.TestConnection(Exception) = TheRequestResponse.Completed Then
+            If DranoTro.Components.Data.DataManagement.TestConnection(Exception) = TheRequestResponse.[True] Then
 
                 ' The auto-restart count is cleared after a good connection, and saved only when
                 ' it was non-zero.
@@ -284,7 +284,7 @@ Module modMain
         If FendeTix.DranoTro.Session.Server.IsServiceMode = True Then GoTo ExitMe
         Dim DatabaseWorker As New DranoTro.Components.Data.DatabaseManagement
         If DatabaseWorker.ConfigurationLoad = True Then
-            If DatabaseWorker.DatabaseType = DranoTro.Components.Data.DbType.SQLServerExpress Or DatabaseWorker.DatabaseType = DranoTro.Components.Data.DbType.Access Then
+            If DatabaseWorker.DatabaseType = DranoTro.Components.Data.DbType.SqlServer Or DatabaseWorker.DatabaseType = DranoTro.Components.Data.DbType.Access Then
                 If RegistrationComplete(DranoTro.Components.RegistrationManagement.RegisteredProduct.EnterpriseDatabaseConnector) = True Then
                     If Not FendeTix.DranoTro.Forms.modForms.frmSplash Is Nothing Then FendeTix.DranoTro.Forms.modForms.frmSplash.Hide()
                     Dim Pioneer As New frmPluginEdcExpired
@@ -372,7 +372,7 @@ ExitMe:
     Public Sub InitializeConsoleStartup(ByVal StartupCommand As String)
         Dim Exception As Exception = Nothing
 
-        If DranoTro.Components.Data.DataManagement.TestConnection(Exception) <> TheRequestResponse.Completed Then
+        If DranoTro.Components.Data.DataManagement.TestConnection(Exception) <> TheRequestResponse.[True] Then
             If MessageBox.Show("A connection to the database couldn't be established." & System.Environment.NewLine & System.Environment.NewLine & "Would you like to check your database settings?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 FendeTix.DranoTro.Forms.modForms.frmSplash.Hide()
                 Dim DatabaseConfig As New frmDatabaseConfig
@@ -382,7 +382,7 @@ ExitMe:
                 Exception = Nothing
 
                 ' The connection is retried only once after the settings dialog.
-                If DranoTro.Components.Data.DataManagement.TestConnection(Exception) <> TheRequestResponse.Completed Then
+                If DranoTro.Components.Data.DataManagement.TestConnection(Exception) <> TheRequestResponse.[True] Then
                     Application.Exit() : End
                 End If
             Else
@@ -491,7 +491,7 @@ ExitMe:
                     Else
                         Dim Response As DranoTro.Components.Response = DranoTro.Components.ObjectManagement.Objects_RetrieveObject(New DranoTro.Components.Fields.Field("Identifier", LookupForm.CurrentObjectIdentifier), ObjectType)
                         ' A failed retrieval leaves the field unchanged.
-                        If Response.Response = TheRequestResponse.Completed Then
+                        If Response.Response = TheRequestResponse.[True] Then
                             Dim Variables() As Object = {Response.ReturnObject}
                             FieldControl.SetValueFromLookupForm(Variables, ObjectType)
                         End If

@@ -160,15 +160,15 @@ Public Class ReportListing
                     Case TheCurrentReportType.AssetReport, TheCurrentReportType.SearchAsset
                         ' The reference name is resolved to its display name for the report's
                         ' object type before the positional lookup.
-                        xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.Assets)
+                        xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.Asset)
                     Case TheCurrentReportType.CompanyReport, TheCurrentReportType.SearchCompany
-                        xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.Companies)
+                        xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.Company)
                     Case TheCurrentReportType.KnowledgeBaseReport, TheCurrentReportType.SearchKnowledgeBase
                         xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.KnowledgeBase)
                     Case TheCurrentReportType.UserReport, TheCurrentReportType.SearchUser, TheCurrentReportType.SearchRequester
-                        xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.Users)
+                        xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.User)
                     Case TheCurrentReportType.UserReportByWorkOrders
-                        xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.WorkOrders)
+                        xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.WorkOrder)
                     Case Else
                         xFieldName = DranoTro.Components.FieldManagement.Field_GetNameByReferenceName(FieldReferenceName, TheObjectType.None)
                 End Select

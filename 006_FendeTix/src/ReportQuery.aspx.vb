@@ -153,7 +153,7 @@ Public Class ReportQuery
                     lblSubTitle.Text = "All Users Organized By " & CurrentReportQuery.ReportQuery_GroupingField
                 End If
 
-            Case TheCurrentReportType.WorkOrderListing
+            Case TheCurrentReportType.WorkOrderList
                 lblTitle.Text = "Work Order Listing"
                 If CurrentReportQuery.ReportQuery_GroupingField = Nothing Then
                     lblSubTitle.Text = "All Work Orders "

@@ -170,11 +170,11 @@ Public Class ctrlField
         Select Case CurrentDataType
             Case Fields.FieldDataType.Item
                 btnLookup.Attributes.Add("onclick", "javascript:openPopup('ItemLookup.aspx?Lookup=" & Lookups.Item & "&FieldName=" & CurrentFieldName & "',600,350);return false;")
-            Case Fields.FieldDataType.Asset
+            Case Fields.FieldDataType.AssetLookup
                 btnLookup.Attributes.Add("onclick", "javascript:openPopup('ItemLookup.aspx?Lookup=" & Lookups.Asset & "&FieldName=" & CurrentFieldName & "',600,350); return false;")
-            Case Fields.FieldDataType.Technician
+            Case Fields.FieldDataType.UserLookup
                 btnLookup.Attributes.Add("onclick", "javascript:openPopup('ItemLookup.aspx?Lookup=" & Lookups.Technicians & "&FieldName=" & CurrentFieldName & "',600,350);return false;")
-            Case Fields.FieldDataType.UserAccount
+            Case Fields.FieldDataType.UserLookup
                 btnLookup.Attributes.Add("onclick", "javascript:openPopup('ItemLookup.aspx?Lookup=" & Lookups.UserAccount & "&FieldName=" & CurrentFieldName & "',600,350);return false;")
             Case Fields.FieldDataType.DateTime
                 ' When there is a current value, it is URL-encoded and passed so the selector can

@@ -128,7 +128,7 @@ Public Class ctrlKB
                 tdFAQ.Controls.Add(xFAQControl)
             Next
             'Render attachments
-            CurrentAttachmentControl.CurrentObjectType = TheObjectType.KnowledgeBaseArticle
+            CurrentAttachmentControl.CurrentObjectType = TheObjectType.KnowledgeBase
             CurrentAttachmentControl.CurrentAttachments = xCurrentKb.Attachments
             CurrentAttachmentControl.DisableAttachmentOptions()
             'Hide Resolution Table

@@ -169,7 +169,7 @@ Public Class ctrlSearch
         If dtMain.CurrentUser.User_Company <> Nothing Then
             Dim RuleCondition As New RuleCondition
             RuleCondition.ConditionOperator = RuleCondition.ConditionOperatorType.EqualTo
-            RuleCondition.ConditionFieldDefinition = dtMain.GetFieldDefinitionByReferenceName("Asset_AllocatedTo", TheObjectType.Assets)
+            RuleCondition.ConditionFieldDefinition = dtMain.GetFieldDefinitionByReferenceName("Asset_AllocatedTo", TheObjectType.Asset)
             RuleCondition.ConditionValue = dtMain.CurrentUser.User_Company
             Rule.RuleConditions.Add(RuleCondition)
         End If
@@ -179,7 +179,7 @@ Public Class ctrlSearch
         If dtMain.CurrentUser.User_Department <> Nothing Then
             Dim RuleCondition As New RuleCondition
             RuleCondition.ConditionOperator = RuleCondition.ConditionOperatorType.EqualTo
-            RuleCondition.ConditionFieldDefinition = dtMain.GetFieldDefinitionByReferenceName("Asset_AllocatedTo", TheObjectType.Assets)
+            RuleCondition.ConditionFieldDefinition = dtMain.GetFieldDefinitionByReferenceName("Asset_AllocatedTo", TheObjectType.Asset)
             RuleCondition.ConditionValue = dtMain.CurrentUser.User_Department
             Rule.RuleConditions.Add(RuleCondition)
         End If
@@ -189,7 +189,7 @@ Public Class ctrlSearch
         If dtMain.CurrentUser.User_Location <> Nothing Then
             Dim RuleCondition As New RuleCondition
             RuleCondition.ConditionOperator = RuleCondition.ConditionOperatorType.EqualTo
-            RuleCondition.ConditionFieldDefinition = dtMain.GetFieldDefinitionByReferenceName("Asset_AllocatedTo", TheObjectType.Assets)
+            RuleCondition.ConditionFieldDefinition = dtMain.GetFieldDefinitionByReferenceName("Asset_AllocatedTo", TheObjectType.Asset)
             RuleCondition.ConditionValue = dtMain.CurrentUser.User_Location
             Rule.RuleConditions.Add(RuleCondition)
         End If
@@ -213,13 +213,13 @@ Public Class ctrlSearch
                 LookupFolder = "\Assets"
                 LookupFields = dtMain.GenerateLookupColumns(TheCurrentReportType.SearchAsset)
                 Search.Search_MatchRule = New Rule
-                Search.Search_MatchRule.RuleAppliesTo = TheObjectType.Assets
-                Search.Search_MatchRule.RuleType = TheSearchType.MatchAll
+                Search.Search_MatchRule.RuleAppliesTo = TheObjectType.Asset
+                Search.Search_MatchRule.RuleType = TheSearchType.All
 
                 '- Filter by users current scope
                 Dim RuleCondition As New RuleCondition
                 RuleCondition.ConditionOperator = RuleCondition.ConditionOperatorType.EqualTo
-                RuleCondition.ConditionFieldDefinition = dtMain.GetFieldDefinitionByReferenceName("Asset_AllocatedTo", TheObjectType.Assets)
+                RuleCondition.ConditionFieldDefinition = dtMain.GetFieldDefinitionByReferenceName("Asset_AllocatedTo", TheObjectType.Asset)
                 RuleCondition.ConditionValue = dtMain.CurrentUser.User_Name
                 Search.Search_MatchRule.RuleConditions.Add(RuleCondition)
 

@@ -101,14 +101,14 @@ Public Module dtMain
         'Types to get fields from
         Dim ObjectType As TheObjectType
         Select Case ReportQueryType
-            Case TheCurrentReportType.AssetReport, TheCurrentReportType.SearchAsset : ObjectType = TheObjectType.Assets : FieldReferenceNamesToInclude = New String() {"Asset_Name", "Identifier", "Asset_AllocatedTo", "Asset_Vendor", "Asset_Cost"}
+            Case TheCurrentReportType.AssetReport, TheCurrentReportType.SearchAsset : ObjectType = TheObjectType.Asset : FieldReferenceNamesToInclude = New String() {"Asset_Name", "Identifier", "Asset_AllocatedTo", "Asset_Vendor", "Asset_Cost"}
             Case TheCurrentReportType.CompanyReport, TheCurrentReportType.SearchCompany : ObjectType = TheObjectType.Company : FieldReferenceNamesToInclude = New String() {"Company_Name", "Identifier", "Company_Phone1", "Company_Type"}
             Case TheCurrentReportType.KnowledgeBaseReport, TheCurrentReportType.SearchKnowledgeBase : ObjectType = TheObjectType.KnowledgeBase : FieldReferenceNamesToInclude = New String() {"Knowledge_Base_Title", "Identifier", "Knowledge_Base_Category", "Knowledge_Base_PublishedBy", "Knowledge_Base_PublishDate"}
-            Case TheCurrentReportType.UserReport, TheCurrentReportType.SearchUser, TheCurrentReportType.SearchRequester : ObjectType = TheObjectType.Users : FieldReferenceNamesToInclude = New String() {"User_Name", "Identifier", "User_FullName", "User_Location", "User_Department", "User_Company", "User_Type"}
+            Case TheCurrentReportType.UserReport, TheCurrentReportType.SearchUser, TheCurrentReportType.SearchRequester : ObjectType = TheObjectType.User : FieldReferenceNamesToInclude = New String() {"User_Name", "Identifier", "User_FullName", "User_Location", "User_Department", "User_Company", "User_Type"}
             Case TheCurrentReportType.WorkOrderHistoryReport : ObjectType = TheObjectType.WorkOrder
             Case TheCurrentReportType.WorkOrderReport : ObjectType = TheObjectType.WorkOrder
             Case TheCurrentReportType.WorkOrderSearchResult, TheCurrentReportType.SearchWorkOrder, TheCurrentReportType.AllWorkOrders : ObjectType = TheObjectType.WorkOrder
-            Case TheCurrentReportType.UserSearchResult : ObjectType = TheObjectType.Users : FieldReferenceNamesToInclude = New String() {"User_Name", "Identifier", "User_FullName", "User_Location", "User_Department", "User_Company", "User_Type"}
+            Case TheCurrentReportType.UserSearchResult : ObjectType = TheObjectType.User : FieldReferenceNamesToInclude = New String() {"User_Name", "Identifier", "User_FullName", "User_Location", "User_Department", "User_Company", "User_Type"}
         End Select
 
         Dim columns As New ArrayList
@@ -293,11 +293,11 @@ Public Module dtMain
         Select Case UserType
             Case TheUserType.Administrator
                 Return False
-            Case TheUserType.Contact
+            Case TheUserType.Customer
                 Return True
             Case TheUserType.User
                 Return True
-            Case TheUserType.Requester
+            Case TheUserType.Customer
                 Return False
         End Select
     End Function

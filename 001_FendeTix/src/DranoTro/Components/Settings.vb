@@ -117,7 +117,7 @@ Namespace DranoTro.Components
     Public xDepartmentHistory As ArrayList = New ArrayList
     Public xLocationHistory As ArrayList = New ArrayList
     Public xBrowseForTechniciansUserType As TheUserType = TheUserType.Technician
-    Public xBrowseForRequestersUserType As TheUserType = TheUserType.Requester
+    Public xBrowseForRequestersUserType As TheUserType = TheUserType.Customer
     Public xChangeWorkOrderStatusToCompleteDateCompleted As Boolean = True
     Public xEnableUserDateFilter As Boolean = False
     Public xUserDateFilterType As TheDateSearchType = TheDateSearchType.Any

@@ -74,23 +74,23 @@ Namespace DranoTro.Components
                         Dim FolderPermission As FolderPermissionEntry
                         Dim AuthenticationResponse As TheRequestResponse = UserManagement.UserAuthenticated(Username, _
                         Password, Folder, FolderPermission)
-                        If AuthenticationResponse = TheRequestResponse.Sucessful Then
+                        If AuthenticationResponse = TheRequestResponse.[True] Then
                             If FolderPermission.Read = True Then
                                 Return Asset
                             Else
-                                Return TheRequestResponse.InsufficientReadRights
+                                Return TheRequestResponse.Permissions_ReadRestriction
                             End If
                         Else
-                            Return TheRequestResponse.AuthenticationFailed
+                            Return TheRequestResponse.InvalidUsernameOrPassword
                         End If
                     Else
-                        Return TheRequestResponse.FolderNotFound
+                        Return TheRequestResponse.Folder_NotFound
                     End If
                 Else
                     Return TheRequestResponse.AssetNotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -104,23 +104,23 @@ Namespace DranoTro.Components
                         Dim FolderPermission As FolderPermissionEntry
                         Dim AuthenticationResponse As TheRequestResponse = UserManagement.UserAuthenticated(Username, _
                         Password, Folder, FolderPermission)
-                        If AuthenticationResponse = TheRequestResponse.Sucessful Then
+                        If AuthenticationResponse = TheRequestResponse.[True] Then
                             If FolderPermission.Read = True Then
                                 Return Asset
                             Else
-                                Return TheRequestResponse.InsufficientReadRights
+                                Return TheRequestResponse.Permissions_ReadRestriction
                             End If
                         Else
-                            Return TheRequestResponse.AuthenticationFailed
+                            Return TheRequestResponse.InvalidUsernameOrPassword
                         End If
                     Else
-                        Return TheRequestResponse.FolderNotFound
+                        Return TheRequestResponse.Folder_NotFound
                     End If
                 Else
                     Return TheRequestResponse.AssetNotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -135,10 +135,10 @@ Namespace DranoTro.Components
                     ChangeNotSaved()
                     Return Asset.Asset_ID
                 Else
-                    Return TheRequestResponse.FolderNotFound
+                    Return TheRequestResponse.Folder_NotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -148,20 +148,20 @@ Namespace DranoTro.Components
                 If Not Folder Is Nothing Then
                     Dim FolderPermission As FolderPermissionEntry
                     Dim AuthenticationResponse As TheRequestResponse = UserManagement.UserAuthenticated(Username, Password, Folder, FolderPermission)
-                    If AuthenticationResponse = TheRequestResponse.Sucessful Then
+                    If AuthenticationResponse = TheRequestResponse.[True] Then
                         If FolderPermission.Write Then
                             Return Asset_Create(Asset)
                         Else
-                            Return TheRequestResponse.InsufficientWriteRights
+                            Return TheRequestResponse.Permissions_WriteRestriction
                         End If
                     Else
-                        Return TheRequestResponse.AuthenticationFailed
+                        Return TheRequestResponse.InvalidUsernameOrPassword
                     End If
                 Else
-                    Return TheRequestResponse.FolderNotFound
+                    Return TheRequestResponse.Folder_NotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -178,18 +178,18 @@ Namespace DranoTro.Components
                             Asset.Asset_History = ExistingAsset.Asset_History
                             Asset.Compare(ExistingAsset, "ASSET UPDATED")
                             ChangeNotSaved()
-                            Return TheRequestResponse.Sucessful
+                            Return TheRequestResponse.[True]
                         Else
                             Return TheRequestResponse.AssetNotFound
                         End If
                     Else
-                        Return TheRequestResponse.FolderNotFound
+                        Return TheRequestResponse.Folder_NotFound
                     End If
                 Else
                     Return TheRequestResponse.AssetNotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -199,20 +199,20 @@ Namespace DranoTro.Components
                 If Not Folder Is Nothing Then
                     Dim FolderPermission As FolderPermissionEntry
                     Dim AuthenticationResponse As TheRequestResponse = UserManagement.UserAuthenticated(Username, Password, Folder, FolderPermission)
-                    If AuthenticationResponse = TheRequestResponse.Sucessful Then
+                    If AuthenticationResponse = TheRequestResponse.[True] Then
                         If FolderPermission.Modify Then
                             Return Asset_Edit(Asset)
                         Else
-                            Return TheRequestResponse.InsufficientModifyRights
+                            Return TheRequestResponse.Permissions_ModifyRestriction
                         End If
                     Else
-                        Return TheRequestResponse.AuthenticationFailed
+                        Return TheRequestResponse.InvalidUsernameOrPassword
                     End If
                 Else
-                    Return TheRequestResponse.FolderNotFound
+                    Return TheRequestResponse.Folder_NotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -224,25 +224,25 @@ Namespace DranoTro.Components
                     If Not Folder Is Nothing Then
                         Dim FolderPermission As FolderPermissionEntry
                         Dim AuthenticationResponse As TheRequestResponse = UserManagement.UserAuthenticated(Username, Password, Folder, FolderPermission)
-                        If AuthenticationResponse = TheRequestResponse.Sucessful Then
+                        If AuthenticationResponse = TheRequestResponse.[True] Then
                             If FolderPermission.Delete = True Then
                                 Folder.FolderItems.Remove(Asset)
                                 ChangeNotSaved()
-                                Return TheRequestResponse.Sucessful
+                                Return TheRequestResponse.[True]
                             Else
-                                Return TheRequestResponse.InsufficientDeleteRights
+                                Return TheRequestResponse.Permissions_DeleteRestriction
                             End If
                         Else
-                            Return TheRequestResponse.AuthenticationFailed
+                            Return TheRequestResponse.InvalidUsernameOrPassword
                         End If
                     Else
-                        Return TheRequestResponse.FolderNotFound
+                        Return TheRequestResponse.Folder_NotFound
                     End If
                 Else
                     Return TheRequestResponse.AssetNotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 

@@ -19,11 +19,11 @@ Namespace DranoTro.Components
                     End If
                 Next
                 DranoTro.Session.Server.CurrentSession.AutomationRules.Add(Rule)
-                Return TheRequestResponse.OK
+                Return TheRequestResponse.[True]
 
 
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledException
+                Return TheRequestResponse.Unknown
             End Try
 
         End Function
@@ -59,7 +59,7 @@ Namespace DranoTro.Components
                         d.RuleAction = Rule.RuleAction
                         d.RuleStopProcess = Rule.RuleStopProcess
                         d.RuleType = Rule.RuleType
-                        Return TheRequestResponse.OK
+                        Return TheRequestResponse.[True]
                     Else
                         Return TheRequestResponse.RuleUnknown
                     End If
@@ -67,7 +67,7 @@ Namespace DranoTro.Components
                     Return TheRequestResponse.RuleAlreadyExists
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledException
+                Return TheRequestResponse.Unknown
             End Try
 
         End Function
@@ -80,13 +80,13 @@ Namespace DranoTro.Components
                         ' Returning right after Remove means the For Each never advances over the
                         ' changed collection.
                         DranoTro.Session.Server.CurrentSession.AutomationRules.Remove(Name)
-                        Return TheRequestResponse.OK
+                        Return TheRequestResponse.[True]
 
                     End If
                 Next
                 Return TheRequestResponse.RuleUnknown
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledException
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 

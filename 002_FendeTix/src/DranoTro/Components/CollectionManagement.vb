@@ -73,7 +73,7 @@ Public Class CollectionManagement
                 ' the rest of the list.
                 Try
 
-                    If UserType = TheUserType.All Then
+                    If UserType = TheUserType.AllUsers Then
 
                         theArrayList.Add(theUser.User_Name)
 
@@ -145,9 +145,9 @@ Public Class CollectionManagement
                 Return GenerateCompanyArrayList()
             ' Customers and knowledge-base authors both take every user, whatever their type.
             Case TheCollectionMode.CustomerList
-                Return GenerateUserArrayList(TheUserType.All)
+                Return GenerateUserArrayList(TheUserType.AllUsers)
             Case TheCollectionMode.KnowledgeBaseAuthors
-                Return GenerateUserArrayList(TheUserType.All)
+                Return GenerateUserArrayList(TheUserType.AllUsers)
             Case TheCollectionMode.TechnicianList
                 Return GenerateUserArrayList(TheUserType.Technician)
             Case TheCollectionMode.ProjectManagerList

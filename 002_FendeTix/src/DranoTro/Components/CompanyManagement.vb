@@ -66,9 +66,9 @@ Namespace DranoTro.Components
                     Dim PermissionEntry As FolderPermissionEntry
                     Dim AuthenticatedUser As TheRequestResponse = UserManagement.UserAuthenticated(Username, _
                     Password, Folder, PermissionEntry)
-                    If AuthenticatedUser = TheRequestResponse.Sucessful Then
+                    If AuthenticatedUser = TheRequestResponse.[True] Then
                         If Not PermissionEntry.Write Then
-                            Return TheRequestResponse.InsufficientWriteRights
+                            Return TheRequestResponse.Permissions_WriteRestriction
                         End If
                         If Not Company_Exists(Company.Company_Name) Then
                             Company.Company_ID = Company_GetNewID()
@@ -81,13 +81,13 @@ Namespace DranoTro.Components
                             Return TheRequestResponse.CompanyNameAlreadyInUse
                         End If
                     Else
-                        Return TheRequestResponse.InsufficientWriteRights
+                        Return TheRequestResponse.Permissions_WriteRestriction
                     End If
                 Else
-                    Return TheRequestResponse.FolderNotFound
+                    Return TheRequestResponse.Folder_NotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -106,10 +106,10 @@ Namespace DranoTro.Components
                         Return TheRequestResponse.CompanyNameAlreadyInUse
                     End If
                 Else
-                    Return TheRequestResponse.FolderNotFound
+                    Return TheRequestResponse.Folder_NotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -135,9 +135,9 @@ Namespace DranoTro.Components
                                     Folder.FolderItems.Remove(CompanyBind)
                                     Folder.FolderItems.Insert(CompanyIndex, Company)
                                     ChangeNotSaved()
-                                    Return TheRequestResponse.Sucessful
+                                    Return TheRequestResponse.[True]
                                 Else
-                                    Return TheRequestResponse.UnhandledError
+                                    Return TheRequestResponse.Unknown
                                 End If
                             Else
                                 Return TheRequestResponse.CompanyNameAlreadyInUse
@@ -149,10 +149,10 @@ Namespace DranoTro.Components
                         Return TheRequestResponse.CompanyNotFound
                     End If
                 Else
-                    Return TheRequestResponse.FolderNotFound
+                    Return TheRequestResponse.Folder_NotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -178,20 +178,20 @@ Namespace DranoTro.Components
                     Dim PermissionEntry As FolderPermissionEntry
                     Dim AutheticatedUser As TheRequestResponse = UserManagement.UserAuthenticated(Username, _
                     Password, Folder, PermissionEntry)
-                    If AutheticatedUser = TheRequestResponse.Sucessful Then
+                    If AutheticatedUser = TheRequestResponse.[True] Then
                         If PermissionEntry.Modify Then
                             Return Company_Edit(CompanyID, Company)
                         Else
-                            Return TheRequestResponse.InsufficientModifyRights
+                            Return TheRequestResponse.Permissions_ModifyRestriction
                         End If
                     Else
-                        Return TheRequestResponse.AuthenticationFailed
+                        Return TheRequestResponse.InvalidUsernameOrPassword
                     End If
                 Else
-                    Return TheRequestResponse.FolderNotFound
+                    Return TheRequestResponse.Folder_NotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -232,7 +232,7 @@ Namespace DranoTro.Components
                 If Not Folder Is Nothing Then
                     Dim PermissionEntry As FolderPermissionEntry
                     Dim AuthenticationUser As TheRequestResponse = UserManagement.UserAuthenticated(Username, Password, Folder, PermissionEntry)
-                    If AuthenticationUser = TheRequestResponse.Sucessful Then
+                    If AuthenticationUser = TheRequestResponse.[True] Then
                         If PermissionEntry.Read Then
                             For Each Company As Company In Folder.FolderItems
                                 If Company.Company_ID = CompanyID Then
@@ -266,15 +266,15 @@ Namespace DranoTro.Components
                     For Each Company As Company In Folder.FolderItems
                         If Company.Company_ID = CompanyID Then
                             Folder.FolderItems.Remove(Company)
-                            Return TheRequestResponse.Sucessful
+                            Return TheRequestResponse.[True]
                         End If
                     Next
                     Return TheRequestResponse.CompanyNotFound
                 Else
-                    Return TheRequestResponse.FolderNotFound
+                    Return TheRequestResponse.Folder_NotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -289,20 +289,20 @@ Namespace DranoTro.Components
                 Dim Folder As Folder = FolderManagement.Folder_GetFolder("\Companies")
                 If Not Folder Is Nothing Then
                     Dim PermissionEntry As FolderPermissionEntry
-                    If UserManagement.UserAuthenticated(Username, Password, Folder, PermissionEntry) = TheRequestResponse.Sucessful Then
+                    If UserManagement.UserAuthenticated(Username, Password, Folder, PermissionEntry) = TheRequestResponse.[True] Then
                         If PermissionEntry.Delete Then
                             Return Company_Delete(CompanyID)
                         Else
-                            Return TheRequestResponse.InsufficientDeleteRights
+                            Return TheRequestResponse.Permissions_DeleteRestriction
                         End If
                     Else
-                        Return TheRequestResponse.AuthenticationFailed
+                        Return TheRequestResponse.InvalidUsernameOrPassword
                     End If
                 Else
-                    Return TheRequestResponse.FolderNotFound
+                    Return TheRequestResponse.Folder_NotFound
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnhandledError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 

@@ -22,7 +22,7 @@ Public Class EquipmentManagement
             If Equipment_Get(Equipment.Equipment_Name) Is Nothing Then
                 Collection.Equipment.Add(Equipment)
                 ChangeNotSaved()
-                Return TheRequestResponse.OK
+                Return TheRequestResponse.[True]
             Else
                 Return TheRequestResponse.Object_Already_Exsists
             End If
@@ -48,7 +48,7 @@ Public Class EquipmentManagement
                     TheTarget.Equipment_Vender = Equipment.Equipment_Vender
                     TheTarget.Equipment_Serial = Equipment.Equipment_Serial
                     ChangeNotSaved()
-                    Return TheRequestResponse.OK
+                    Return TheRequestResponse.[True]
                 Else
                     Return TheRequestResponse.Object_Already_Exsists
                 End If
@@ -66,7 +66,7 @@ Public Class EquipmentManagement
             If TheTarget IsNot Nothing Then
                 Collection.Equipment.Remove(TheTarget)
                 ChangeNotSaved()
-                Return TheRequestResponse.OK
+                Return TheRequestResponse.[True]
             Else
                 Return TheRequestResponse.Object_Not_Found
             End If

@@ -41,7 +41,7 @@ Namespace DranoTro.Components
                 If Not tmpFolder Is Nothing Then
                     ' Nothing is returned both for a missing folder and for refused access, so
                     ' callers cannot tell the two apart.
-                    If UserManagement.UserAuthenticated(UserName, Password, tmpFolder) = TheRequestResponse.Accepted Then
+                    If UserManagement.UserAuthenticated(UserName, Password, tmpFolder) = TheRequestResponse.[True] Then
                         Return tmpFolder
                     Else
                         Return Nothing
@@ -82,7 +82,7 @@ Namespace DranoTro.Components
             ' Default and Invoice folders both hold work orders. Any other folder type returns
             ' Nothing.
             Select Case FolderType
-                Case TheFolderType.Default
+                Case TheFolderType.Folder
                     Return Folder_ParseWorkOrderFolderItem(Item, FieldName)
                 Case TheFolderType.Invoice
                     Return Folder_ParseWorkOrderFolderItem(Item, FieldName)
@@ -369,7 +369,7 @@ Namespace DranoTro.Components
                 tmpNode.Text = tmpFolder.FolderName
                 tmpNode.Tag = tmpFolder
                 Select Case tmpFolder.FolderType
-                    Case TheFolderType.Default
+                    Case TheFolderType.Folder
                         ' The numbers are positions in the TreeView's image list.
                         tmpNode.SelectedImageIndex = 29
                         tmpNode.ImageIndex = 29
@@ -382,11 +382,11 @@ Namespace DranoTro.Components
                         ' With ShowAdvanced False only Default and Invoice folders are shown, and
                         ' a skipped folder hides its whole subtree.
                         If ShowAdvanced = False Then GoTo NextFolder
-                    Case TheFolderType.Assets
+                    Case TheFolderType.Asset
                         tmpNode.SelectedImageIndex = 36
                         tmpNode.ImageIndex = 36
                         If ShowAdvanced = False Then GoTo NextFolder
-                    Case TheFolderType.Companies
+                    Case TheFolderType.Company
                         tmpNode.SelectedImageIndex = 37
                         tmpNode.ImageIndex = 37
                         If ShowAdvanced = False Then GoTo NextFolder
@@ -478,7 +478,7 @@ NextFolder:
         Public Shared Function Folder_Search(ByVal UserName As String, ByVal Password As String, ByVal Search As Search, ByVal Folder As Folder, ByVal FieldNames() As String, ByVal ConvertToContentListItem As Boolean) As Object
             Dim NewPermissionEntry As FolderPermissionEntry
             Dim ResultItems As New ArrayList
-            If UserManagement.UserAuthenticated(UserName, Password, Folder, NewPermissionEntry) = TheRequestResponse.Accepted Then
+            If UserManagement.UserAuthenticated(UserName, Password, Folder, NewPermissionEntry) = TheRequestResponse.[True] Then
                 ' Without ListContents the caller still gets an empty array, not Nothing; Nothing
                 ' means authentication for this folder was refused.
                 If NewPermissionEntry.ListContents = True Then
@@ -647,7 +647,7 @@ NextItem:
         ''' Creates an array list containing the data needed to dynamically load a folder and it's subfolders
         ''' </summary>
         Public Shared Function Folder_GetFolderTreeView(ByVal UserName As String, ByVal Password As String, ByVal Folder As Folder, ByVal SpecialFolders As Boolean) As Object
-            If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.Accepted Then
+            If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.[True] Then
                 ' With no subfolders this is (0 To -1), a valid zero-length array, so leaf folders
                 ' come back as empty arrays rather than Nothing.
                 Dim tmpArray(0 To Folder.Folders.Count - 1) As Object
@@ -675,7 +675,7 @@ NextItem:
                         End If
 
                         If Not tmpFolder Is Nothing Then
-                            If tmpFolder.FolderType = TheFolderType.Default Or tmpFolder.FolderType = TheFolderType.Invoice Then
+                            If tmpFolder.FolderType = TheFolderType.Folder Or tmpFolder.FolderType = TheFolderType.Invoice Then
                                 tmpArray(Folder.Folders.IndexOf(tmpFolder)) = New Object() {tmpFolder.FolderName, tmpFolder.FolderPath, CInt(tmpFolder.FolderType), Folder_GetFolderTreeView(UserName, Password, tmpFolder, SpecialFolders)}
                             End If
                         End If
@@ -690,7 +690,7 @@ NextFolder:
         End Function
 
         Public Shared Function GetFolderCollectionMobile(ByVal UserName As String, ByVal Password As String, ByVal Folder As Folder, ByVal SpecialFolders As Boolean) As String
-            If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.Accepted Then
+            If UserManagement.UserAuthenticated(UserName, Password) = TheRequestResponse.[True] Then
                 Dim tmpFolder As Folder
                 Dim Ret As String
                 Dim NewPermissionEntry As FolderPermissionEntry
@@ -713,7 +713,7 @@ NextFolder:
                         End If
 
                         If Not tmpFolder Is Nothing Then
-                            If tmpFolder.FolderType = TheFolderType.Default Or tmpFolder.FolderType = TheFolderType.Invoice Then
+                            If tmpFolder.FolderType = TheFolderType.Folder Or tmpFolder.FolderType = TheFolderType.Invoice Then
                                 Ret &= tmpFolder.GetFolderPath & "|"
                                 Ret &= GetFolderCollectionMobile(UserName, Password, tmpFolder, SpecialFolders)
                             End If
@@ -792,13 +792,13 @@ ReturnFalse:
             ' A DateSearch value not listed here returns False. The DateTime text is used only for
             ' TheDateSearch.String.
             Select Case DateSearch
-                Case TheDateSearch.Any
+                Case TheDateSearch.DontRemember
                     Return True
-                Case TheDateSearch.Past_Month
+                Case TheDateSearch.PastMonth
                     Return IsPastMonth(ObjectDate)
-                Case TheDateSearch.Past_Week
+                Case TheDateSearch.PastWeek
                     Return IsPastWeek(ObjectDate)
-                Case TheDateSearch.Past_Year
+                Case TheDateSearch.PastYear
                     Return IsPastYear(ObjectDate)
                 Case TheDateSearch.String
                     Return IsDateCriteria(DateTime, ObjectDate)

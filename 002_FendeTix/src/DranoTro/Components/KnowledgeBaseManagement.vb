@@ -20,7 +20,7 @@ Public Class KnowledgeBaseManagement
     End Function
     Public Shared Function Article_Retrieve(ByVal ID As Integer, ByVal Folder As Folder) As KnowledgeBaseArticle
         If Not Folder Is Nothing Then
-            If Folder.FolderType = TheFolderType.Knowledge_Base Then
+            If Folder.FolderType = TheFolderType.KnowledgeBase Then
                 ' Only folders of the Knowledge_Base type are searched, so a folder of any other
                 ' type and everything below it are skipped and the function returns Nothing.
                 For Each item As FendeTix.DranoTro.KnowledgeBaseArticle In Folder.FolderItems
@@ -68,13 +68,13 @@ Public Class KnowledgeBaseManagement
                     ' Callers must read it as an ID.
                     Return Article.Article_ID
                 Else
-                    Return TheRequestResponse.NO_WRITE_PERMISSIONS
+                    Return TheRequestResponse.Permissions_WriteRestriction
                 End If
             Else
-                Return TheRequestResponse.AUTHENTICATION_FAILURE
+                Return TheRequestResponse.InvalidUsernameOrPassword
             End If
         Else
-            Return TheRequestResponse.FOLDER_DOESNT_EXIST
+            Return TheRequestResponse.Folder_NotFound
         End If
     End Function
     Public Shared Function Article_Edit(ByVal Username As String, ByVal Password As String, ByVal Article As KnowledgeBaseArticle) As TheRequestResponse
@@ -94,7 +94,7 @@ Public Class KnowledgeBaseManagement
                             Return Reply
                         End If
                     Else
-                        Return TheRequestResponse.FOLDER_DOESNT_EXIST
+                        Return TheRequestResponse.Folder_NotFound
                     End If
                 End If
                 ' After a move, this is the destination folder, so modify rights are checked where
@@ -111,19 +111,19 @@ Public Class KnowledgeBaseManagement
                             folder.FolderItems.Insert(0, Article)
                             Return TheRequestResponse.SUCCESS
                         Else
-                            Return TheRequestResponse.NO_MODIFY_PERMISSION
+                            Return TheRequestResponse.Permissions_ModifyRestriction
                         End If
                     Else
-                        Return TheRequestResponse.AUTHENTICATION_FAILURE
+                        Return TheRequestResponse.InvalidUsernameOrPassword
                     End If
                 Else
-                    Return TheRequestResponse.FOLDER_DOESNT_EXIST
+                    Return TheRequestResponse.Folder_NotFound
                 End If
             Else
                 Return TheRequestResponse.ITEM_DOESNT_EXIST
             End If
         Catch ex As Exception
-            Return TheRequestResponse.INTERNAL_SERVER_ERROR
+            Return TheRequestResponse.Unknown
         End Try
     End Function
     Public Shared Function Article_Move(ByVal Username As String, ByVal Password As String, ByVal ID As Integer, ByVal DestinationPath As String) As TheRequestResponse
@@ -142,10 +142,10 @@ Public Class KnowledgeBaseManagement
                         If perm.Read And perm.Modify Then
                             Dim destPerm As FolderPermissionEntry
                             If UserManagement.UserAuthenticated(Username, Password, DestFolder, destPerm) <> TheRequestResponse.SUCCESS Then
-                                Return TheRequestResponse.AUTHENTICATION_FAILURE
+                                Return TheRequestResponse.InvalidUsernameOrPassword
                             End If
                             If Not destPerm.Write Then
-                                Return TheRequestResponse.NO_WRITE_PERMISSIONS
+                                Return TheRequestResponse.Permissions_WriteRestriction
                             End If
                             ' The article is removed from the source before its path is changed,
                             ' so it is never listed in both folders.
@@ -155,22 +155,22 @@ Public Class KnowledgeBaseManagement
                             Return TheRequestResponse.SUCCESS
                         Else
                             If Not perm.Modify Then
-                                Return TheRequestResponse.NO_MODIFY_PERMISSION
+                                Return TheRequestResponse.Permissions_ModifyRestriction
                             ElseIf Not perm.Read Then
-                                Return TheRequestResponse.NO_READ_PERMISSION
+                                Return TheRequestResponse.Permissions_ReadRestriction
                             End If
                         End If
                     Else
-                        Return TheRequestResponse.AUTHENTICATION_FAILURE
+                        Return TheRequestResponse.InvalidUsernameOrPassword
                     End If
                 Else
-                    Return TheRequestResponse.FOLDER_DOESNT_EXIST
+                    Return TheRequestResponse.Folder_NotFound
                 End If
             Else
                 Return TheRequestResponse.ITEM_DOESNT_EXIST
             End If
         Catch ex As Exception
-            Return TheRequestResponse.INTERNAL_SERVER_ERROR
+            Return TheRequestResponse.Unknown
         End Try
     End Function
     Public Shared Function Article_Delete(ByVal Username As String, ByVal Password As String, ByVal ID As Integer) As TheRequestResponse
@@ -187,19 +187,19 @@ Public Class KnowledgeBaseManagement
                             SourceFolder.FolderItems.Remove(kbArticle)
                             Return TheRequestResponse.SUCCESS
                         Else
-                            Return TheRequestResponse.NO_DELETE_PERMISSION
+                            Return TheRequestResponse.Permissions_DeleteRestriction
                         End If
                     Else
-                        Return TheRequestResponse.AUTHENTICATION_FAILURE
+                        Return TheRequestResponse.InvalidUsernameOrPassword
                     End If
                 Else
-                    Return TheRequestResponse.FOLDER_DOESNT_EXIST
+                    Return TheRequestResponse.Folder_NotFound
                 End If
             Else
                 Return TheRequestResponse.ITEM_DOESNT_EXIST
             End If
         Catch ex As Exception
-            Return TheRequestResponse.INTERNAL_SERVER_ERROR
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 End Class

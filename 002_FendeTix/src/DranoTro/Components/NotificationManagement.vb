@@ -342,8 +342,8 @@ Public Class NotificationManagement
             If WorkOrder IsNot Nothing Then
                 Dim Notification_Completion As New System.Net.Mail.MailMessage
 
-                Notification_Completion.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_Completion, WorkOrder)
-                Notification_Completion.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_Completion, WorkOrder)
+                Notification_Completion.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrderCompletion, WorkOrder)
+                Notification_Completion.Body = GenerateRuntimeBody(TheNotificationType.WorkOrderCompletion, WorkOrder)
                 Notification_Completion.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                 Dim Requester As User = CType(UserManagement.User_Retrieve(WorkOrder.WoRequester).ReturnObject, User)
@@ -370,8 +370,8 @@ Public Class NotificationManagement
 
                 Dim Notification_Assignment As New System.Net.Mail.MailMessage
 
-                Notification_Assignment.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_Assignment, WorkOrder)
-                Notification_Assignment.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_Assignment, WorkOrder)
+                Notification_Assignment.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrderAssignment, WorkOrder)
+                Notification_Assignment.Body = GenerateRuntimeBody(TheNotificationType.WorkOrderAssignment, WorkOrder)
                 Notification_Assignment.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                 Dim Assignee As User = CType(UserManagement.User_Retrieve(Technician).ReturnObject, User)
@@ -396,8 +396,8 @@ Public Class NotificationManagement
 
                 Dim Notification_Update As New System.Net.Mail.MailMessage
 
-                Notification_Update.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_Update, WorkOrder)
-                Notification_Update.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_Update, WorkOrder)
+                Notification_Update.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrderUpdate, WorkOrder)
+                Notification_Update.Body = GenerateRuntimeBody(TheNotificationType.WorkOrderUpdate, WorkOrder)
                 Notification_Update.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                 Dim Assignee As User = CType(UserManagement.User_Retrieve(Technician).ReturnObject, User)
@@ -423,8 +423,8 @@ Public Class NotificationManagement
             If WorkOrder IsNot Nothing Then
                 Dim Notification_Receipt As New System.Net.Mail.MailMessage
 
-                Notification_Receipt.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_Receipt, WorkOrder)
-                Notification_Receipt.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_Receipt, WorkOrder)
+                Notification_Receipt.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrderSubmissionReceipt, WorkOrder)
+                Notification_Receipt.Body = GenerateRuntimeBody(TheNotificationType.WorkOrderSubmissionReceipt, WorkOrder)
                 Notification_Receipt.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                 If WorkOrder.WoRequester <> Nothing Then
@@ -447,12 +447,12 @@ Public Class NotificationManagement
         Try
             Dim Response As Response = UserManagement.User_Retrieve_ByEmail(Email)
 
-            If Response.Response = TheRequestResponse.Successful Then
+            If Response.Response = TheRequestResponse.[True] Then
                 Dim User As User = CType(Response.ReturnObject, User)
 
                 If User IsNot Nothing Then
-                    Dim Subject As String = dtFunctions.DecodeString(Notification.GetDefaultSubjectLine(TheNotificationType.PasswordRecovery))
-                    Dim Body As String = dtFunctions.DecodeString(Notification.GetDefaultBodyLine(TheNotificationType.PasswordRecovery))
+                    Dim Subject As String = dtFunctions.DecodeString(Notification.GetDefaultSubjectLine(TheNotificationType.PasswordRecoveryNotification))
+                    Dim Body As String = dtFunctions.DecodeString(Notification.GetDefaultBodyLine(TheNotificationType.PasswordRecoveryNotification))
 
                     Dim SPassword As String
 
@@ -495,8 +495,8 @@ Public Class NotificationManagement
             If WorkOrder IsNot Nothing Then
                 Dim Notification_FollowUp As New System.Net.Mail.MailMessage
 
-                Notification_FollowUp.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_FollowUp, WorkOrder)
-                Notification_FollowUp.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_FollowUp, WorkOrder)
+                Notification_FollowUp.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrderFollowUp, WorkOrder)
+                Notification_FollowUp.Body = GenerateRuntimeBody(TheNotificationType.WorkOrderFollowUp, WorkOrder)
                 Notification_FollowUp.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                 Dim Requester As User = CType(UserManagement.User_Retrieve(WorkOrder.WoRequester).ReturnObject, User)
@@ -518,7 +518,7 @@ Public Class NotificationManagement
             'Check for submissions
             If WorkOrderCollection IsNot Nothing AndAlso WorkOrderCollection.Count > 0 Then
 
-                Dim Notification As Notification = DranoTro.Session.Server.CurrentSession.Notifications.Item(TheNotificationType.WorkOrder_Submission)
+                Dim Notification As Notification = DranoTro.Session.Server.CurrentSession.Notifications.Item(TheNotificationType.WorkOrderSubmission)
 
                 If Notification IsNot Nothing Then
                     For Each NotificationRecipient As String In Notification.NotificationRecipients
@@ -530,8 +530,8 @@ Public Class NotificationManagement
                             If User IsNot Nothing Then
                                 Dim Notification_Submission As New System.Net.Mail.MailMessage
 
-                                Notification_Submission.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_Submission, Nothing)
-                                Notification_Submission.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_Submission, Nothing)
+                                Notification_Submission.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrderSubmission, Nothing)
+                                Notification_Submission.Body = GenerateRuntimeBody(TheNotificationType.WorkOrderSubmission, Nothing)
                                 Notification_Submission.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                                 Notification_Submission.Subject = Notification_Submission.Subject.Replace("[ADMINISTRATOR]", User.User_Name)
@@ -575,7 +575,7 @@ Public Class NotificationManagement
             'Check for overdues
             If WorkOrderCollection IsNot Nothing AndAlso WorkOrderCollection.Count > 0 Then
 
-                Dim Notification As Notification = DranoTro.Session.Server.CurrentSession.Notifications.Item(TheNotificationType.WorkOrder_Overdue)
+                Dim Notification As Notification = DranoTro.Session.Server.CurrentSession.Notifications.Item(TheNotificationType.WorkOrderOverdue)
 
                 If Notification IsNot Nothing Then
                     For Each NotificationRecipient As String In Notification.NotificationRecipients
@@ -588,8 +588,8 @@ Public Class NotificationManagement
                             If User IsNot Nothing Then
                                 Dim Notification_Overdue As New System.Net.Mail.MailMessage
 
-                                Notification_Overdue.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrder_Overdue, Nothing)
-                                Notification_Overdue.Body = GenerateRuntimeBody(TheNotificationType.WorkOrder_Overdue, Nothing)
+                                Notification_Overdue.Subject = GenerateRuntimeSubject(TheNotificationType.WorkOrderOverdue, Nothing)
+                                Notification_Overdue.Body = GenerateRuntimeBody(TheNotificationType.WorkOrderOverdue, Nothing)
                                 Notification_Overdue.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                                 Notification_Overdue.Subject = Notification_Overdue.Subject.Replace("[ADMINISTRATOR]", User.User_Name)
@@ -627,8 +627,8 @@ Public Class NotificationManagement
             If WorkOrder IsNot Nothing Then
                 Dim Notification_Message As New System.Net.Mail.MailMessage
 
-                Notification_Message.Subject = GenerateRuntimeSubject(TheNotificationType.Automation, WorkOrder, RuleAction.ActionNotificationSubject)
-                Notification_Message.Body = GenerateRuntimeBody(TheNotificationType.Automation, WorkOrder, RuleAction.ActionNotificationBody)
+                Notification_Message.Subject = GenerateRuntimeSubject(TheNotificationType.AutomationAction, WorkOrder, RuleAction.ActionNotificationSubject)
+                Notification_Message.Body = GenerateRuntimeBody(TheNotificationType.AutomationAction, WorkOrder, RuleAction.ActionNotificationBody)
                 Notification_Message.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                 Notification_Message.Subject = Notification_Message.Subject.Replace("[USER]", Username)
@@ -695,7 +695,7 @@ Public Class NotificationManagement
 
                         Select Case E_BulletinUsername.Username.ToLower
                             Case "all customers"
-                                AlertType = TheUserType.Submitter
+                                AlertType = TheUserType.Customer
                             Case "all staff members"
                                 AlertType = TheUserType.Staff
                             Case "all technicians"
@@ -710,8 +710,8 @@ Public Class NotificationManagement
                         If (User.User_Name = E_BulletinUsername.Username) Or (User.User_Type = AlertType) Then
                             Dim Notification_Message As New System.Net.Mail.MailMessage
 
-                            Notification_Message.Subject = GenerateRuntimeSubject(TheNotificationType.Bulletin, Nothing)
-                            Notification_Message.Body = GenerateRuntimeBody(TheNotificationType.Bulletin, Nothing)
+                            Notification_Message.Subject = GenerateRuntimeSubject(TheNotificationType.BulletinNotification, Nothing)
+                            Notification_Message.Body = GenerateRuntimeBody(TheNotificationType.BulletinNotification, Nothing)
                             Notification_Message.From = New System.Net.Mail.MailAddress(DranoTro.Session.Server.CurrentSession.Settings_Email_Email)
 
                             Notification_Message.Subject = Notification_Message.Subject.Replace("[USER]", User.User_Name)

@@ -21,9 +21,9 @@ Public Class ProductManagement
                 'ok to add
                 Collection.Products.Add(Product)
                 ChangeNotSaved()
-                Return TheRequestResponse.OK
+                Return TheRequestResponse.[True]
             Else
-                Return TheRequestResponse.Product_AlreadyExsists
+                Return TheRequestResponse.Product_Exists
             End If
         Catch ex As Exception
             Return TheRequestResponse.Error_Processing_Data
@@ -45,9 +45,9 @@ Public Class ProductManagement
                     Collection.Products.Insert(idx, Product)
                     Collection.Products.Remove(TheProduct)
                     ChangeNotSaved()
-                    Return TheRequestResponse.OK
+                    Return TheRequestResponse.[True]
                 Else
-                    Return TheRequestResponse.Product_AlreadyExsists
+                    Return TheRequestResponse.Product_Exists
                 End If
             Else
                 Return TheRequestResponse.Product_NotFound
@@ -64,7 +64,7 @@ Public Class ProductManagement
                 'ok to Delete
                 Collection.Products.Remove(TheProduct)
                 ChangeNotSaved()
-                Return TheRequestResponse.OK
+                Return TheRequestResponse.[True]
             Else
                 Return TheRequestResponse.Product_NotFound
             End If

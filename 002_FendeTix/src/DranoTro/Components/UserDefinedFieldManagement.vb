@@ -38,7 +38,7 @@ Public Class UserDefinedFieldManagement
             For Each TheField As UserDefinedField In Collection.Settings_UserDefinedFields
                 ' Field names are unique regardless of case.
                 If TheField.Field_Name.ToLower = Name.ToLower Then
-                    Return TheRequestResponse.UserDefinedField_AlreadyExists
+                    Return TheRequestResponse.FieldDefinitionExists
                 End If
             Next
             'add it because it does not exist
@@ -51,9 +51,9 @@ Public Class UserDefinedFieldManagement
             UDF.Field_Items = ListItems
             Collection.Settings_UserDefinedFields.Add(UDF)
             ChangeNotSaved()
-            Return TheRequestResponse.UserDefinedField_AddSuccess
+            Return TheRequestResponse.[True]
         Catch ex As Exception
-            Return TheRequestResponse.UserDefinedField_ErrorAdding
+            Return TheRequestResponse.FieldDefinitionError
         End Try
     End Function
 
@@ -68,7 +68,7 @@ Public Class UserDefinedFieldManagement
                 'names are different, so check that the new name is not taken
                 For Each TheField As UserDefinedField In Collection.Settings_UserDefinedFields
                     If TheField.Field_Name.ToLower = NewName.ToLower Then
-                        Return TheRequestResponse.UserDefinedField_AlreadyExists
+                        Return TheRequestResponse.FieldDefinitionExists
                     End If
                 Next
             End If
@@ -81,14 +81,14 @@ Public Class UserDefinedFieldManagement
                     TheField.Field_Items = NewListItems
                     ChangeNotSaved()
                     ' Success is reported with the same code as an add.
-                    Return TheRequestResponse.UserDefinedField_AddSuccess
+                    Return TheRequestResponse.[True]
                 End If
 
             Next
             Return TheRequestResponse.UserDefinedField_NotFound
         Catch ex As Exception
             ' Every failure in edit and delete is reported as UserDefinedField_ErrorAdding.
-            Return TheRequestResponse.UserDefinedField_ErrorAdding
+            Return TheRequestResponse.FieldDefinitionError
         End Try
     End Function
 
@@ -102,12 +102,12 @@ Public Class UserDefinedFieldManagement
                     Collection.Settings_UserDefinedFields.Remove(TheField)
                     ChangeNotSaved()
                     'delete it
-                    Return TheRequestResponse.UserDefinedField_AddSuccess
+                    Return TheRequestResponse.[True]
                 End If
             Next
             Return TheRequestResponse.UserDefinedField_NotFound
         Catch ex As Exception
-            Return TheRequestResponse.UserDefinedField_ErrorAdding
+            Return TheRequestResponse.FieldDefinitionError
         End Try
     End Function
 End Class

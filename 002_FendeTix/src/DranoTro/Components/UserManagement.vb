@@ -44,13 +44,13 @@ Public Class UserManagement
             Dim User As User = GetUser(UserName)
             If (Not User Is Nothing) Then
                 If (User.User_Password.ToLower() = Password.ToLower()) Then
-                    Return TheRequestResponse.OK
+                    Return TheRequestResponse.[True]
                 End If
-                Return TheRequestResponse.NOPERMISSION
+                Return TheRequestResponse.Restricted
             End If
-            Return TheRequestResponse.NOPERMISSION
+            Return TheRequestResponse.Restricted
         Catch ex As Exception
-            Return TheRequestResponse.NOPERMISSION
+            Return TheRequestResponse.Restricted
         End Try
     End Function
     Public Shared Function UserAuthenticated(ByVal UserName As String, ByVal Password As String, ByRef UserSecurityPolicy As UserSecurityPolicy) As TheRequestResponse
@@ -59,13 +59,13 @@ Public Class UserManagement
             If (Not User Is Nothing) Then
                 If (User.User_Password.ToLower() = Password.ToLower()) Then
                     UserSecurityPolicy = User.User_SecurityRestrictions
-                    Return TheRequestResponse.OK
+                    Return TheRequestResponse.[True]
                 End If
-                Return TheRequestResponse.NOPERMISSION
+                Return TheRequestResponse.Restricted
             End If
-            Return TheRequestResponse.NOPERMISSION
+            Return TheRequestResponse.Restricted
         Catch ex As Exception
-            Return TheRequestResponse.NOPERMISSION
+            Return TheRequestResponse.Restricted
         End Try
     End Function
     Public Shared Function UserAuthenticated(ByVal UserName As String, ByVal Password As String, ByVal Folder As Folder) As TheRequestResponse
@@ -79,27 +79,27 @@ Public Class UserManagement
                             Case TheFolderType.ROOT
                                 Select Case Folder.FolderIsRestricted
                                     Case False
-                                        Return TheRequestResponse.OK
+                                        Return TheRequestResponse.[True]
                                     Case True
                                         For Each entry As FolderPermissionEntry In Folder.FolderPermissionEntries
                                             If (entry.User.ToLower() = UserName.ToLower()) Then
-                                                Return TheRequestResponse.OK
+                                                Return TheRequestResponse.[True]
                                             End If
                                         Next
-                                        Return TheRequestResponse.NOPERMISSION
+                                        Return TheRequestResponse.Restricted
                                 End Select
 
                             Case Else
-                                Return TheRequestResponse.OK
+                                Return TheRequestResponse.[True]
                         End Select
                     End If
-                    Return TheRequestResponse.NOPERMISSION
+                    Return TheRequestResponse.Restricted
                 End If
-                Return TheRequestResponse.NOPERMISSION
+                Return TheRequestResponse.Restricted
             End If
-            Return TheRequestResponse.NOPERMISSION
+            Return TheRequestResponse.Restricted
         Catch ex As Exception
-            Return TheRequestResponse.NOPERMISSION
+            Return TheRequestResponse.Restricted
         End Try
     End Function
     Public Shared Function UserAuthenticated(ByVal UserName As String, ByVal Password As String, ByVal Folder As Folder, ByRef PermissionEntry As FolderPermissionEntry) As TheRequestResponse
@@ -111,40 +111,40 @@ Public Class UserManagement
                         Select Case Folder.FolderIsRestricted
                             Case False
                                 PermissionEntry = New FolderPermissionEntry()
-                                Return TheRequestResponse.OK
+                                Return TheRequestResponse.[True]
                             Case True
-                                For Each entry As FolderPermissionEntry In Folder.GenerateFolderPermissionEntries(TheObjectType.INDIVIDUAL)
+                                For Each entry As FolderPermissionEntry In Folder.GenerateFolderPermissionEntries(TheObjectType.User)
                                     PermissionEntry = entry
                                     If (entry.User.ToLower() = UserName.ToLower()) Then
-                                        Return TheRequestResponse.OK
+                                        Return TheRequestResponse.[True]
                                     End If
                                 Next
 
                                 For Each entry As FolderPermissionEntry In Folder.GenerateFolderPermissionEntries(TheObjectType.LOCATION)
                                     PermissionEntry = entry
                                     If (entry.User.ToLower() = User.User_Location.ToLower()) Then
-                                        Return TheRequestResponse.OK
+                                        Return TheRequestResponse.[True]
                                     End If
                                 Next
 
                                 For Each entry As FolderPermissionEntry In Folder.GenerateFolderPermissionEntries(TheObjectType.DEPARTMENT)
                                     PermissionEntry = entry
                                     If (entry.User.ToLower() = User.User_Department.ToLower()) Then
-                                        Return TheRequestResponse.OK
+                                        Return TheRequestResponse.[True]
                                     End If
                                 Next
 
                                 For Each entry As FolderPermissionEntry In Folder.GenerateFolderPermissionEntries(TheObjectType.COMPANY)
                                     PermissionEntry = entry
                                     If (entry.User.ToLower() = User.User_Company.ToLower()) Then
-                                        Return TheRequestResponse.OK
+                                        Return TheRequestResponse.[True]
                                     End If
                                 Next
 
                                 For Each entry As FolderPermissionEntry In Folder.FolderPermissionEntries
                                     PermissionEntry = entry
                                     If (entry.User.ToLower() = "everyone") Then
-                                        Return TheRequestResponse.OK
+                                        Return TheRequestResponse.[True]
                                     End If
                                 Next
                                 PermissionEntry = New FolderPermissionEntry()
@@ -155,7 +155,7 @@ Public Class UserManagement
                                     .Delete = False
                                     .ListContents = False
                                 End With
-                                Return TheRequestResponse.NOPERMISSION
+                                Return TheRequestResponse.Restricted
                         End Select
                     End If
                     PermissionEntry = New FolderPermissionEntry()
@@ -166,7 +166,7 @@ Public Class UserManagement
                         .Delete = False
                         .ListContents = False
                     End With
-                    Return TheRequestResponse.NOPERMISSION
+                    Return TheRequestResponse.Restricted
                 End If
                 PermissionEntry = New FolderPermissionEntry()
                 With PermissionEntry
@@ -176,7 +176,7 @@ Public Class UserManagement
                     .Delete = False
                     .ListContents = False
                 End With
-                Return TheRequestResponse.NOPERMISSION
+                Return TheRequestResponse.Restricted
             End If
             PermissionEntry = New FolderPermissionEntry()
             With PermissionEntry
@@ -186,7 +186,7 @@ Public Class UserManagement
                 .Delete = False
                 .ListContents = False
             End With
-            Return TheRequestResponse.NOPERMISSION
+            Return TheRequestResponse.Restricted
         Catch ex As Exception
             PermissionEntry = New FolderPermissionEntry()
             With PermissionEntry
@@ -196,7 +196,7 @@ Public Class UserManagement
                 .Delete = False
                 .ListContents = False
             End With
-            Return TheRequestResponse.NOPERMISSION
+            Return TheRequestResponse.Restricted
         End Try
     End Function
 
@@ -349,7 +349,7 @@ Public Class UserManagement
     Public Shared Function GetUsersListSimple(ByVal UserType As TheUserType)
         Dim UserList As New ArrayList
         For Each User As User In User_GenerateUsersList()
-            If User.User_Type = UserType Or UserType = TheUserType.ALL_USERS Then UserList.Add(User.User_Name)
+            If User.User_Type = UserType Or UserType = TheUserType.AllUsers Then UserList.Add(User.User_Name)
         Next
         Return UserList.ToArray()
     End Function
@@ -361,7 +361,7 @@ Public Class UserManagement
                 Select Case Type
                     Case User.User_Type
                         frmMain.AddUserToListBox(User)
-                    Case TheUserType.ALL_USERS
+                    Case TheUserType.AllUsers
                         frmMain.AddUserToListBox(User)
                 End Select
             Catch ex As Exception
@@ -375,7 +375,7 @@ Public Class UserManagement
             If (Not SelectedUser Is Nothing) Then
 
                 If StringContainsInvalidCharacters(SelectedUser.User_Name, RestrictedCharacters) Then
-                    Return TheRequestResponse.ERROR_CHARACTERS
+                    Return TheRequestResponse.User_UsernameRestrictedCharacters
                 End If
                 Dim UserTreeNodeObject As User = UserManagement.GetUser(OldUserName)
                 Dim FindTreeNodeName As User = UserManagement.GetUser(SelectedUser.User_Name)
@@ -399,7 +399,7 @@ Public Class UserManagement
                         UserTreeNodeObject.User_AuthenticateActiveDirectory = SelectedUser.User_AuthenticateActiveDirectory
                         UpdateFileSystemForNewUserName(OldUserName, SelectedUser.User_Name)
                         ChangeNotSaved()
-                        Return TheRequestResponse.OK
+                        Return TheRequestResponse.[True]
                     Else
                         Return TheRequestResponse.NAME_ALREADY_EXISTS
                     End If
@@ -425,15 +425,15 @@ Public Class UserManagement
                         UserTreeNodeObject.User_AuthenticateActiveDirectory = SelectedUser.User_AuthenticateActiveDirectory
                         UpdateFileSystemForNewUserName(OldUserName, SelectedUser.User_Name)
                         ChangeNotSaved()
-                        Return TheRequestResponse.OK
+                        Return TheRequestResponse.[True]
                     Else
-                        Return TheRequestResponse.NOPERMISSION
+                        Return TheRequestResponse.Restricted
                     End If
                 End If
             End If
             Return TheRequestResponse.OBJECT_NOTEXIST
         Catch ex As Exception
-            Return TheRequestResponse.NOPERMISSION
+            Return TheRequestResponse.Restricted
         End Try
     End Function
 

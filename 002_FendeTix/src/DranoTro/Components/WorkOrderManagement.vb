@@ -232,9 +232,9 @@ CheckTechnician:
             Dim PermissionEntry As FolderPermissionEntry
 
             If ParentFolder Is Nothing Then
-                Return TheRequestResponse.PathNotFound
+                Return TheRequestResponse.Folder_NotFound
             Else
-                If UserManagement.UserAuthenticated(UserName, Password, ParentFolder, PermissionEntry) = TheRequestResponse.Success Then
+                If UserManagement.UserAuthenticated(UserName, Password, ParentFolder, PermissionEntry) = TheRequestResponse.[True] Then
 
                     If PermissionEntry.Write Then
 
@@ -255,14 +255,14 @@ CheckTechnician:
                         Return WorkOrder.WoId
 
                     Else
-                        Return TheRequestResponse.WritePermissionDenied
+                        Return TheRequestResponse.Permissions_WriteRestriction
                     End If
                 Else
                     Return TheRequestResponse.InvalidUsernameOrPassword
                 End If
             End If
         Catch ex As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -490,7 +490,7 @@ NextAttachment:
 
                 Dim NewReportQuery As New ReportQuery
 
-                NewReportQuery.ReportQuery_Type = TheCurrentReportType.WorkOrdersStatistics
+                NewReportQuery.ReportQuery_Type = TheCurrentReportType.Statistics
                 NewReportQuery.ReportQuery_Data = WorkOrdersStatistics
 
                 Return NewReportQuery
@@ -601,19 +601,19 @@ FindField:
             Dim PermissionEntry As FolderPermissionEntry
 
             WorkOrderInCollection = WorkOrder_Retrieve(UserName, Password, WorkOrder.WoId, Collection.Folders.Folders)
-            If WorkOrderInCollection Is Nothing Then Return TheRequestResponse.WorkOrderNotFound
+            If WorkOrderInCollection Is Nothing Then Return TheRequestResponse.WorkOrder_NotFound
 
             ParentFolder = WorkOrderInCollection.WoParentFolder
-            If ParentFolder Is Nothing Then Return TheRequestResponse.PathNotFound
+            If ParentFolder Is Nothing Then Return TheRequestResponse.Folder_NotFound
 
-            If UserManagement.UserAuthenticated(UserName, Password, ParentFolder, PermissionEntry) <> TheRequestResponse.Success Then Return TheRequestResponse.InvalidUsernameOrPassword
+            If UserManagement.UserAuthenticated(UserName, Password, ParentFolder, PermissionEntry) <> TheRequestResponse.[True] Then Return TheRequestResponse.InvalidUsernameOrPassword
 
-            If PermissionEntry.Modify = False Then Return TheRequestResponse.ModifyPermissionDenied
+            If PermissionEntry.Modify = False Then Return TheRequestResponse.Permissions_ModifyRestriction
 
 
             Dim CurrentModifier As String
 
-            Dim IsAuthenticated As TheRequestResponse = TheRequestResponse.Success
+            Dim IsAuthenticated As TheRequestResponse = TheRequestResponse.[True]
 
             Try
                 Dim CurrentModifierArray As ArrayList = CType(WorkOrderInCollection.WoProperties.Wo_ModificationHistory.Item(WorkOrderInCollection.WoProperties.Wo_ModificationHistory.Count - 1), ArrayList)
@@ -625,9 +625,9 @@ FindField:
             If WorkOrder.WoProperties.Wo_DateModified >= WorkOrderInCollection.WoProperties.Wo_DateModified Or CurrentModifier.ToLower = UserName.ToLower Then
                 If WorkOrderInCollection.WoPath <> WorkOrder.WoPath Then IsAuthenticated = WorkOrder_Move(UserName, Password, WorkOrderInCollection.WoId, WorkOrder.WoPath)
 
-                If IsAuthenticated = TheRequestResponse.Success Then
+                If IsAuthenticated = TheRequestResponse.[True] Then
                     ParentFolder = WorkOrder_Retrieve(UserName, Password, WorkOrder.WoId, Collection.Folders.Folders).WoParentFolder
-                    If ParentFolder Is Nothing Then Return TheRequestResponse.PathNotFound
+                    If ParentFolder Is Nothing Then Return TheRequestResponse.Folder_NotFound
 
                     Dim Index As Integer = ParentFolder.FolderItems.IndexOf(WorkOrderInCollection)
                     If Index <> -1 Then
@@ -649,9 +649,9 @@ FindField:
                         ParentFolder.FolderItems.Insert(Index, WorkOrder)
 
                         ChangeNotSaved()
-                        Return TheRequestResponse.Success
+                        Return TheRequestResponse.[True]
                     Else
-                        Return TheRequestResponse.WorkOrderNotFound
+                        Return TheRequestResponse.WorkOrder_NotFound
                     End If
                 Else
                     Return IsAuthenticated
@@ -660,7 +660,7 @@ FindField:
                 Return TheRequestResponse.OutdatedResponce
             End If
         Catch ex As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -671,25 +671,25 @@ FindField:
             Dim PermissionEntry As FolderPermissionEntry
 
             If WorkOrderToDelete Is Nothing Then
-                Return TheRequestResponse.WorkOrderNotFound
+                Return TheRequestResponse.WorkOrder_NotFound
             End If
 
             ChangeNotSaved()
 
 
             Dim ParentFolder As Folder = WorkOrderToDelete.WoParentFolder
-            If UserManagement.UserAuthenticated(UserName, Password, ParentFolder, PermissionEntry) <> TheRequestResponse.Success Then Return TheRequestResponse.InvalidUsernameOrPassword
+            If UserManagement.UserAuthenticated(UserName, Password, ParentFolder, PermissionEntry) <> TheRequestResponse.[True] Then Return TheRequestResponse.InvalidUsernameOrPassword
 
-            If PermissionEntry.Delete = False Then Return TheRequestResponse.DeletePermissionDenied
+            If PermissionEntry.Delete = False Then Return TheRequestResponse.Permissions_DeleteRestriction
 
             If Not ParentFolder Is Nothing Then
                 Return WorkOrder_Delete(WoID)
             Else
-                Return TheRequestResponse.UnknownError
+                Return TheRequestResponse.Unknown
             End If
 
         Catch ex As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -703,15 +703,15 @@ FindField:
                 Dim ParentFolder As Folder = WorkOrderInCollection.WoParentFolder
                 If Not ParentFolder Is Nothing Then
                     ParentFolder.FolderItems.Remove(WorkOrderInCollection)
-                    Return TheRequestResponse.Success
+                    Return TheRequestResponse.[True]
                 Else
-                    Return TheRequestResponse.UnknownError
+                    Return TheRequestResponse.Unknown
                 End If
             Else
-                Return TheRequestResponse.WorkOrderNotFound
+                Return TheRequestResponse.WorkOrder_NotFound
             End If
         Catch ex As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -722,9 +722,9 @@ FindField:
             Dim PermissionEntry As FolderPermissionEntry
 
             If DestinationFolder Is Nothing Then
-                Return TheRequestResponse.PathNotFound
+                Return TheRequestResponse.Folder_NotFound
             Else
-                If UserManagement.UserAuthenticated(UserName, Password, DestinationFolder, PermissionEntry) = TheRequestResponse.Success Then
+                If UserManagement.UserAuthenticated(UserName, Password, DestinationFolder, PermissionEntry) = TheRequestResponse.[True] Then
 
                     If PermissionEntry.Write Then
                         Dim ParentFolder As WorkOrder = WorkOrder_Retrieve(UserName, Password, WoID, Collection.Folders.Folders)
@@ -732,32 +732,32 @@ FindField:
                             Dim ParentFolder2 As Folder = ParentFolder.WoParentFolder
                             If Not ParentFolder2 Is Nothing Then
                                 Dim PermissionEntry2 As FolderPermissionEntry
-                                If UserManagement.UserAuthenticated(UserName, Password, ParentFolder2, PermissionEntry2) = TheRequestResponse.Success Then
+                                If UserManagement.UserAuthenticated(UserName, Password, ParentFolder2, PermissionEntry2) = TheRequestResponse.[True] Then
                                     If PermissionEntry2.Read = True And PermissionEntry2.Modify = True Then
                                         Return WorkOrder_Move(WoID, DestinationPath)
                                     ElseIf PermissionEntry2.Modify = False Then
-                                        Return TheRequestResponse.ModifyPermissionDenied
+                                        Return TheRequestResponse.Permissions_ModifyRestriction
                                     ElseIf PermissionEntry2.Read = False Then
-                                        Return TheRequestResponse.ReadPermissionDenied
+                                        Return TheRequestResponse.Permissions_ReadRestriction
                                     End If
                                 Else
                                     Return TheRequestResponse.InvalidUsernameOrPassword
                                 End If
                             Else
-                                Return TheRequestResponse.UnknownError
+                                Return TheRequestResponse.Unknown
                             End If
                         Else
-                            Return TheRequestResponse.WorkOrderNotFound
+                            Return TheRequestResponse.WorkOrder_NotFound
                         End If
                     Else
-                        Return TheRequestResponse.WritePermissionDenied
+                        Return TheRequestResponse.Permissions_WriteRestriction
                     End If
                 Else
                     Return TheRequestResponse.InvalidUsernameOrPassword
                 End If
             End If
         Catch ex As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -768,9 +768,9 @@ FindField:
 
 
             If DestinationFolder Is Nothing Then
-                Return TheRequestResponse.PathNotFound
+                Return TheRequestResponse.Folder_NotFound
             Else
-                If DestinationFolder.FolderType = TheFolderType.Normal Or DestinationFolder.FolderType = TheFolderType.RequestFolder Then
+                If DestinationFolder.FolderType = TheFolderType.Folder Or DestinationFolder.FolderType = TheFolderType.WorkOrders Then
 
                     Dim WorkOrder As WorkOrder = WorkOrder_Retrieve(WoID, Collection.Folders.Folders)
 
@@ -791,21 +791,21 @@ FindField:
                                 DestinationFolder.FolderItems.Add(WorkOrder)
                                 WorkOrder.Compare(Nothing, "MOVED TO FOLDER """ & DestinationPath & """")
 
-                                Return TheRequestResponse.Success
+                                Return TheRequestResponse.[True]
 
                             End If
                         End If
-                        Return TheRequestResponse.UnknownError
+                        Return TheRequestResponse.Unknown
 
                     Else
-                        Return TheRequestResponse.WorkOrderNotFound
+                        Return TheRequestResponse.WorkOrder_NotFound
                     End If
                 Else
-                    Return TheRequestResponse.WritePermissionDenied
+                    Return TheRequestResponse.Permissions_WriteRestriction
                 End If
             End If
         Catch ex As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -816,10 +816,10 @@ FindField:
             Dim PermissionEntry As FolderPermissionEntry
 
             If DestinationFolder Is Nothing Then
-                Return TheRequestResponse.PathNotFound
+                Return TheRequestResponse.Folder_NotFound
             Else
-                If DestinationFolder.FolderType = TheFolderType.RequestFolder Or DestinationFolder.FolderType = TheFolderType.Normal Then
-                    If UserManagement.UserAuthenticated(UserName, Password, DestinationFolder, PermissionEntry) = TheRequestResponse.Success Then
+                If DestinationFolder.FolderType = TheFolderType.WorkOrders Or DestinationFolder.FolderType = TheFolderType.Folder Then
+                    If UserManagement.UserAuthenticated(UserName, Password, DestinationFolder, PermissionEntry) = TheRequestResponse.[True] Then
                         If PermissionEntry.Write Then
 
                             Dim WorkOrderToCopy As WorkOrder = WorkOrder_Retrieve(UserName, Password, WoID, Collection.Folders.Folders)
@@ -827,15 +827,15 @@ FindField:
                                 Dim ParentFolder As Folder = WorkOrderToCopy.WoParentFolder
                                 If Not ParentFolder Is Nothing Then
                                     Dim PermissionEntry2 As FolderPermissionEntry
-                                    If UserManagement.UserAuthenticated(UserName, Password, ParentFolder, PermissionEntry2) = TheRequestResponse.Success Then
+                                    If UserManagement.UserAuthenticated(UserName, Password, ParentFolder, PermissionEntry2) = TheRequestResponse.[True] Then
                                         If PermissionEntry2.Read = False Then
-                                            Return TheRequestResponse.ReadPermissionDenied
+                                            Return TheRequestResponse.Permissions_ReadRestriction
                                         End If
                                     Else
                                         Return TheRequestResponse.InvalidUsernameOrPassword
                                     End If
                                 Else
-                                    Return TheRequestResponse.UnknownError
+                                    Return TheRequestResponse.Unknown
                                 End If
                                 Dim NewWorkOrder As New WorkOrder
                                 NewWorkOrder.WoId = WorkOrder_GetNewID()
@@ -884,20 +884,20 @@ FindField:
 
                                 Return NewWorkOrder.WoId
                             Else
-                                Return TheRequestResponse.WorkOrderNotFound
+                                Return TheRequestResponse.WorkOrder_NotFound
                             End If
                         Else
-                            Return TheRequestResponse.WritePermissionDenied
+                            Return TheRequestResponse.Permissions_WriteRestriction
                         End If
                     Else
                         Return TheRequestResponse.InvalidUsernameOrPassword
                     End If
                 Else
-                    Return TheRequestResponse.WritePermissionDenied
+                    Return TheRequestResponse.Permissions_WriteRestriction
                 End If
             End If
         Catch ex As Exception
-            Return TheRequestResponse.UnknownError
+            Return TheRequestResponse.Unknown
         End Try
     End Function
 
@@ -908,7 +908,7 @@ FindField:
 
 
             If Not Folder Is Nothing Then
-                If UserManagement.UserAuthenticated(UserName, Password, Folder) = TheRequestResponse.Success Then
+                If UserManagement.UserAuthenticated(UserName, Password, Folder) = TheRequestResponse.[True] Then
                     Return Folder.FolderItems
                 Else
                     Return Nothing

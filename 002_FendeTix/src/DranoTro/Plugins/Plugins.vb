@@ -7,7 +7,7 @@ Namespace DranoTro.Plugins
             End Get
         End Property
         Public Sub Plugin_GeneratePluginUserAccount()
-            If (Components.UserManagement.User_Retrieve("DranoTro Plugin Account").Response <> TheRequestResponse.Successful) Then
+            If (Components.UserManagement.User_Retrieve("DranoTro Plugin Account").Response <> TheRequestResponse.[True]) Then
                 Dim newPluginUser As New Components.User
                 newPluginUser.User_Name = "DranoTro Plugin Account"
                 newPluginUser.User_Type = 1

@@ -76,21 +76,21 @@ Namespace DranoTro.Server
             Try
                 Return Components.AssetManagement.Asset_Create(Username, Password, CType(dtFunctions.GetDeserializedClass(AssetXML, GetType(Asset)), Asset)).ToSerializedArray
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
         Function Asset_Retrieve(ByVal Username As String, ByVal Password As String, ByVal AssetID As Integer) As Object()
             Try
                 Return Components.AssetManagement.Asset_Retrieve(Username, Password, AssetID).ToSerializedArray
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
         Function Asset_RetrieveByMappedIP(ByVal Username As String, ByVal Password As String, ByVal MappedIP As String) As Object()
             Try
                 Return Components.AssetManagement.Asset_Retrieve(Username, Password, MappedIP).ToSerializedArray
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
         Function Asset_Edit(ByVal Username As String, ByVal Password As String, ByVal AssetXML As String) As Object()
@@ -99,17 +99,17 @@ Namespace DranoTro.Server
                 If Not NewAsset Is Nothing Then
                     Return Components.AssetManagement.Asset_Edit(Username, Password, NewAsset.Identifier, NewAsset).ToSerializedArray
                 Else
-                    Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                    Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
                 End If
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
         Function Asset_Delete(ByVal Username As String, ByVal Password As String, ByVal AssetID As Integer) As Object()
             Try
                 Return Components.AssetManagement.Asset_Delete(Username, Password, AssetID).ToSerializedArray
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
 
@@ -129,7 +129,7 @@ Namespace DranoTro.Server
                 Dim Article = CType(dtFunctions.GetDeserializedClass(ArticleXML, GetType(KnowledgeBaseArticle)), KnowledgeBaseArticle)
                 Return Components.KnowledgeBaseManagement.Article_Create(Username, Password, Article).ToSerializedArray
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
 
@@ -149,14 +149,14 @@ Namespace DranoTro.Server
             Try
                 Return Components.KnowledgeBaseManagement.Article_Retrieve(Username, Password, ID).ToSerializedArray
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
         Function Article_Retrieve(ByVal ID As Integer) As Object
             Try
                 Return CType(Components.KnowledgeBaseManagement.Article_Retrieve(ID).ToSerializedArray, Object())
             Catch ex As Exception
-                Return CType(New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray, Object())
+                Return CType(New Components.Response(TheRequestResponse.Unknown).ToSerializedArray, Object())
             End Try
         End Function
 
@@ -165,7 +165,7 @@ Namespace DranoTro.Server
                 Dim Article = CType(dtFunctions.GetDeserializedClass(ArticleXML, GetType(KnowledgeBaseArticle)), KnowledgeBaseArticle)
                 Return Components.KnowledgeBaseManagement.Article_Edit(UserName, Password, Article.Identifier, Article).ToSerializedArray
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
 
@@ -173,7 +173,7 @@ Namespace DranoTro.Server
             Try
                 Return Components.KnowledgeBaseManagement.Article_Delete(Username, Password, ID).ToSerializedArray
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
 #End Region
@@ -413,7 +413,7 @@ Namespace DranoTro.Server
                     NewWorkOrder.Path = Session.Server.CurrentSession.Settings_DefaultIncomingWorkOrder
 
                     ' WorkOrder Submission/Acknowledgement Notifications.
-                    If Session.Server.CurrentSession.Notifications.IsEnabled(TheNotificationType.WorkOrder_Submission) Then
+                    If Session.Server.CurrentSession.Notifications.IsEnabled(TheNotificationType.WorkOrderSubmission) Then
                         NewWorkOrder.RelatedItems("WorkOrder_Submission_Notification_Sent") = "False"
                     Else
                         NewWorkOrder.RelatedItems("WorkOrder_Submission_Notification_Sent") = "True"
@@ -421,15 +421,15 @@ Namespace DranoTro.Server
 
                     ' Create the work order.
                     Dim rResponse = Components.WorkOrderManagement.WorkOrder_Create(UserName, Password, NewWorkOrder)
-                    If rResponse.Response = TheRequestResponse.CreateSucceeded Then
+                    If rResponse.Response = TheRequestResponse.[True] Then
                         Server_SendDesktopClientSubmissionNotification(NewWorkOrder.WoRequester, NewWorkOrder)
                     End If
                     Return rResponse.ToSerializedArray
                 Else
-                    Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                    Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
                 End If
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
 
@@ -453,7 +453,7 @@ Namespace DranoTro.Server
                 End Try
                 Return Components.UserManagement.User_Create(NewUser).ToSerializedArray
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
 #End Region
@@ -478,7 +478,7 @@ Namespace DranoTro.Server
         ''' </summary>
         Function WorkOrder_Statistics(ByVal Username As String, ByVal Password As String, ByVal SearchXML As String) As String
             Try
-                If Components.UserManagement.UserAuthenticated(Username, Password) = TheRequestResponse.AuthenticationSucceeded Then
+                If Components.UserManagement.UserAuthenticated(Username, Password) = TheRequestResponse.[True] Then
                     Dim Search = CType(dtFunctions.GetDeserializedClass(SearchXML, GetType(Components.Search)), Components.Search)
                     If Not Search Is Nothing Then
                         Dim rArray = Components.FolderManagement.DatabaseAccess.Folder_Search(Username, Password, Search, Components.FolderManagement.Folder_Retrieve(Search.Search_Folder), Nothing, False)
@@ -637,19 +637,19 @@ Namespace DranoTro.Server
                                     Return CInt(TheRequestResponse.NoSuchUserExists)
                                 End If
                             Else
-                                Return CInt(TheRequestResponse.RequestDenied)
+                                Return CInt(TheRequestResponse.Restricted)
                             End If
                         Else
-                            Return CInt(TheRequestResponse.UnspecifiedError)
+                            Return CInt(TheRequestResponse.Unknown)
                         End If
                     Else
                         Return CInt(TheRequestResponse.NoSuchUserExists)
                     End If
                 Else
-                    Return CInt(TheRequestResponse.RequestDenied)
+                    Return CInt(TheRequestResponse.Restricted)
                 End If
             Catch ex As Exception
-                Return CInt(TheRequestResponse.UnspecifiedError)
+                Return CInt(TheRequestResponse.Unknown)
             End Try
         End Function
         ''' <summary>
@@ -670,19 +670,19 @@ Namespace DranoTro.Server
                                     Return CInt(TheRequestResponse.NoSuchUserExists)
                                 End If
                             Else
-                                Return CInt(TheRequestResponse.RequestDenied)
+                                Return CInt(TheRequestResponse.Restricted)
                             End If
                         Else
-                            Return CInt(TheRequestResponse.UnspecifiedError)
+                            Return CInt(TheRequestResponse.Unknown)
                         End If
                     Else
                         Return CInt(TheRequestResponse.NoSuchUserExists)
                     End If
                 Else
-                    Return CInt(TheRequestResponse.RequestDenied)
+                    Return CInt(TheRequestResponse.Restricted)
                 End If
             Catch ex As Exception
-                Return CInt(TheRequestResponse.UnspecifiedError)
+                Return CInt(TheRequestResponse.Unknown)
             End Try
         End Function
 
@@ -770,7 +770,7 @@ Namespace DranoTro.Server
         End Function
         Function User_ChangeRestrictions(ByVal AdministratorUsername As String, ByVal AdministratorPassword As String, ByVal Username As String, ByVal SecurityRestrictions As String) As Integer
             Try
-                If Components.UserManagement.UserAuthenticated(AdministratorUsername, AdministratorPassword) = TheRequestResponse.AuthenticationSucceeded Then
+                If Components.UserManagement.UserAuthenticated(AdministratorUsername, AdministratorPassword) = TheRequestResponse.[True] Then
                     Dim rAdminUser As User = CType(Components.UserManagement.User_Retrieve(AdministratorUsername).ReturnObject, User)
                     If Not rAdminUser Is Nothing Then
                         If rAdminUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.RemoveRestrictionsFromUser) Then
@@ -786,13 +786,13 @@ Namespace DranoTro.Server
                             Return 15
                         End If
                     Else
-                        Return TheRequestResponse.UnspecifiedError
+                        Return TheRequestResponse.Unknown
                     End If
                 Else
-                    Return TheRequestResponse.UnspecifiedError
+                    Return TheRequestResponse.Unknown
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnspecifiedError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 
@@ -928,10 +928,10 @@ Namespace DranoTro.Server
                     Session.Server.CurrentManagement.UpdateClients()
                     Return 1 'DranoTroRemovingClientReply.ClientOK
                 Else
-                    Return TheRequestResponse.UnspecifiedError
+                    Return TheRequestResponse.Unknown
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnspecifiedError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
         ''' <summary>
@@ -1072,7 +1072,7 @@ Namespace DranoTro.Server
                     Return 20 'DranoTroClientTypeCompatibility.UpdateNeeded
                 End If
             Catch ex As Exception
-                Return TheRequestResponse.UnspecifiedError
+                Return TheRequestResponse.Unknown
             End Try
         End Function
 #End Region
@@ -1101,15 +1101,15 @@ Namespace DranoTro.Server
                 Dim Company = CType(dtFunctions.GetDeserializedClass(CompanyXML, GetType(Company)), Company)
                 If Not Company Is Nothing Then
                     Dim rResponse = Components.CompanyManagement.Company_Create(Username, Password, Company)
-                    If rResponse.Response = TheRequestResponse.CreateSucceeded Then
+                    If rResponse.Response = TheRequestResponse.[True] Then
 
                     End If
                     Return rResponse.ToSerializedArray
                 Else
-                    Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                    Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
                 End If
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
 
@@ -1122,10 +1122,10 @@ Namespace DranoTro.Server
                 If Not Company Is Nothing Then
                     Return Components.CompanyManagement.Company_Edit(Username, Password, CompanyID, Company).ToSerializedArray
                 Else
-                    Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                    Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
                 End If
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
 
@@ -1136,7 +1136,7 @@ Namespace DranoTro.Server
             Try
                 Return Components.CompanyManagement.Company_Retrieve(Username, Password, CompanyID).ToSerializedArray
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
 
@@ -1147,7 +1147,7 @@ Namespace DranoTro.Server
             Try
                 Return Components.CompanyManagement.Company_Delete(Username, Password, CompanyID).ToSerializedArray
             Catch ex As Exception
-                Return New Components.Response(TheRequestResponse.UnspecifiedError).ToSerializedArray
+                Return New Components.Response(TheRequestResponse.Unknown).ToSerializedArray
             End Try
         End Function
 

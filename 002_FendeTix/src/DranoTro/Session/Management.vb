@@ -236,7 +236,7 @@ Public Class Management
             Dim stats As New Components.Statistics
 
             Dim OpenWorkOrders As ArrayList = Components.Statistics.RetrieveAllWorkOrders _
-            (Components.FolderManagement.Locate(TheFolderType.WorkOrderFolder, collection.Folders.Folders))
+            (Components.FolderManagement.Locate(TheFolderType.WorkOrders, collection.Folders.Folders))
 
             Dim WorkOrder As WorkOrder
             For Each WorkOrder In OpenWorkOrders
@@ -432,9 +432,9 @@ Public Class Management
             If Field = Nothing Or Field = "" Then Return False
 
             Select Case Condition.ConditionOperator
-                Case TheAutomationOperator.Equals
+                Case TheAutomationOperator.IsEqualTo
                     If Current = Value Then Return True
-                Case TheAutomationOperator.GreaterThan
+                Case TheAutomationOperator.MoreThan
                     If Current > Value Then Return True
                 Case TheAutomationOperator.LessThan
                     If Current < Value Then Return True

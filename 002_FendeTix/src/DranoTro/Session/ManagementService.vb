@@ -117,8 +117,8 @@ Namespace DranoTro.Session
             Try
                 If ObjectBase1 IsNot Nothing Then
                     Select Case DataEvent
-                        Case TheDataEvent.Created : LogManagement.Log_CreateEntry("CREATED: " & toObject.GenerateCaption, Username)
-                        Case TheDataEvent.Updated
+                        Case TheDataEvent.Create : LogManagement.Log_CreateEntry("CREATED: " & toObject.GenerateCaption, Username)
+                        Case TheDataEvent.Update
                             If fromObject IsNot Nothing Then
                                 If toObject.GenerateCaption() <> fromObject.GenerateCaption() Then
                                     LogManagement.Log_CreateEntry("UPDATED: " & fromObject.GenerateCaption() & " to " & toObject.GenerateCaption, Username)
@@ -128,9 +128,9 @@ Namespace DranoTro.Session
                             Else
                                 LogManagement.Log_CreateEntry("UPDATED: " & toObject.GenerateCaption, Username)
                             End If
-                        Case TheDataEvent.Copied : LogManagement.Log_CreateEntry("COPIED: " & toObject.GenerateCaption, Username)
-                        Case TheDataEvent.Moved : LogManagement.Log_CreateEntry("MOVED: " & toObject.GenerateCaption, Username)
-                        Case TheDataEvent.Deleted : LogManagement.Log_CreateEntry("DELETED: " & toObject.GenerateCaption, Username)
+                        Case TheDataEvent.Copy : LogManagement.Log_CreateEntry("COPIED: " & toObject.GenerateCaption, Username)
+                        Case TheDataEvent.Move : LogManagement.Log_CreateEntry("MOVED: " & toObject.GenerateCaption, Username)
+                        Case TheDataEvent.Delete : LogManagement.Log_CreateEntry("DELETED: " & toObject.GenerateCaption, Username)
                     End Select
                 End If
             Catch ex As System.Exception
@@ -141,18 +141,18 @@ Namespace DranoTro.Session
                 If ObjectBase1 IsNot Nothing Then
                     If TypeOf ObjectBase1 Is Bulletin Then
                         Select Case DataEvent
-                            Case TheDataEvent.Created : If DirectCast(ObjectBase1, Bulletin).Bulletin_Notify Then NotificationManagement.Send_BulletinsNotification(DirectCast(ObjectBase1, Bulletin))
+                            Case TheDataEvent.Create : If DirectCast(ObjectBase1, Bulletin).Bulletin_Notify Then NotificationManagement.Send_BulletinsNotification(DirectCast(ObjectBase1, Bulletin))
                             ' Notifies only when Bulletin_Notify has just been switched on,
                             ' meaning it was off in the previous state held in ObjectBase2. An
                             ' update that leaves it on sends nothing. If ObjectBase2 is Nothing,
                             ' the exception is swallowed and no notification is sent.
-                            Case TheDataEvent.Updated : If DirectCast(ObjectBase1, Bulletin).Bulletin_Notify And Not DirectCast(ObjectBase2, Bulletin).Bulletin_Notify Then NotificationManagement.Send_BulletinsNotification(DirectCast(ObjectBase1, Bulletin))
+                            Case TheDataEvent.Update : If DirectCast(ObjectBase1, Bulletin).Bulletin_Notify And Not DirectCast(ObjectBase2, Bulletin).Bulletin_Notify Then NotificationManagement.Send_BulletinsNotification(DirectCast(ObjectBase1, Bulletin))
                         End Select
                     ElseIf TypeOf ObjectBase1 Is WorkOrder Then
                         Select Case DataEvent
-                            Case TheDataEvent.Created
+                            Case TheDataEvent.Create
                                 NotificationManagement.CheckForNotifications(DirectCast(ObjectBase1, WorkOrder))
-                            Case TheDataEvent.Updated
+                            Case TheDataEvent.Update
                                 NotificationManagement.CheckForNotifications_UpdateMade(DirectCast(ObjectBase1, WorkOrder), DirectCast(ObjectBase2, WorkOrder))
                         End Select
                         'Check automation criteria
@@ -166,7 +166,7 @@ Namespace DranoTro.Session
                         End If
                     ElseIf TypeOf ObjectBase1 Is User Then
                         Select Case DataEvent
-                            Case TheDataEvent.Deleted : UserExclude(DirectCast(ObjectBase1, User).User_Name)
+                            Case TheDataEvent.Delete : UserExclude(DirectCast(ObjectBase1, User).User_Name)
                         End Select
                     End If
                 End If
@@ -516,7 +516,7 @@ Loop_Start:
                 'Prevent looping triggers
                 ObjectParent.RelatedItems(Rule.RuleName) = "True"
                 'Save Request
-                If ObjectManagement.Automation_Save(ObjectParent).Response <> TheRequestResponse.Completed Then dtFunctions.GenerateSystemLogEntry("Unable to save automation entry to request.")
+                If ObjectManagement.Automation_Save(ObjectParent).Response <> TheRequestResponse.[True] Then dtFunctions.GenerateSystemLogEntry("Unable to save automation entry to request.")
             Catch ex As System.Exception
                 dtFunctions.GenerateSystemLogEntry(ex)
             End Try

@@ -1,6 +1,5 @@
 ' Enumerations of the root namespace, shared by every part. Declared outside any Namespace block.
-' Members after the ones 010 uses are the names other parts use; each keeps a value of its own,
-' so that ToString and the XML of a value stay one name.
+' Members after the ones 010 uses are the ones only other parts use.
 
 Public Enum TheObjectType
     WorkOrder
@@ -50,41 +49,7 @@ Public Enum TheObjectType
     Document
     CustomObjects
     User_Login
-    Users
-    Assets
-    Companies
-    Products
-    Locations
-    Departments
-    KnowledgeBaseArticle
-    Article
-    WorkOrders
-    Ticket
-    DTUser
-    DTLocation
-    DTDepartment
-    DTCompany
-    Stat
-    Product_Type
-    KB
-    WOStatus
-    WORK_ORDER
-    WOCategory
     Technicians
-    SupportCase
-    SupportCaseProgressStatus
-    Request
-    Person
-    KnowledgebaseEntry
-    KNOWLEDGE_BASE
-    KNOWLEDGEBASE_ARTICLE
-    KBArticle
-    InventoryEntry
-    INDIVIDUAL
-    Components_Department
-    Account
-    WorkOrderHeader
-    Category
 End Enum
 
 Public Enum TheRequestResponse
@@ -140,68 +105,8 @@ Public Enum TheRequestResponse
     InvalidData
     InvalidUser
     InvalidPassword
-    Success
-    OK
-    Successful
-    Sucessful
-    Complete
-    Accepted
-    Completed
-    Okay
-    cSuccess
-    Successfull
-    Request_Successful
-    Result_Success
-    RequestSuccessful
-    CreateSucceeded
-    AuthenticationSucceeded
-    Approved
     Yes
-    SucessfullyCompleted
-    Request_Approved
-    RequestSuccess
-    AllOK
-    Affirmative
-    Action_completed_successfully
-    UnspecifiedError
-    UnhandledError
-    UnknownError
-    UnhandledException
-    INTERNAL_SERVER_ERROR
-    FolderNotFound
-    FOLDER_DOESNT_EXIST
-    PathNotFound
-    NOPERMISSION
-    RequestDenied
-    Access_Denied
-    Denied
     Unauthorized
-    Auth_InsufficientPermissions
-    SecurityPrivlages
-    WritePermissionDenied
-    InsufficientWriteRights
-    NO_WRITE_PERMISSIONS
-    ReadPermissionDenied
-    InsufficientReadRights
-    NO_READ_PERMISSION
-    ModifyPermissionDenied
-    InsufficientModifyRights
-    NO_MODIFY_PERMISSION
-    DeletePermissionDenied
-    InsufficientDeleteRights
-    NO_DELETE_PERMISSION
-    WorkOrderNotFound
-    Product_AlreadyExsists
-    ERROR_CHARACTERS
-    UserDefinedField_AlreadyExists
-    UserDefinedField_ErrorAdding
-    UserDefinedField_AddSuccess
-    WMIServiceAuthenticationError
-    WMIServiceAccessDenied
-    UnableToGetWMIConnection
-    AuthenticationFailed
-    AUTHENTICATION_FAILURE
-    UserNamePasswordInvalid
 End Enum
 
 Public Enum TheFolderType
@@ -237,34 +142,6 @@ Public Enum TheFolderType
     PublicFolder
     MainFolder
     AssetInformation
-    Assets
-    Companies
-    WorkOrder
-    User
-    KB
-    UserFolder
-    cFolder_Users
-    cSimpleFolder
-    cKnowledge_Base
-    cCompanies
-    cAssets
-    KBFolder
-    CompanyFolder
-    AssetFolder
-    Standard
-    Normal
-    Article
-    WorkOrderFolder
-    UsersFolder
-    Knowledge_Base
-    KnowledgeBaseArticles
-    [Default]
-    RequestFolder
-    AllUsers
-    AllKB
-    AllCompanies
-    AllAssets
-    MyWorkOrders
 End Enum
 
 Public Enum TheNotificationType
@@ -281,19 +158,6 @@ Public Enum TheNotificationType
     RuleNotificationCustom
     AutomationAction
     WebNotifications
-    WorkOrder_Submission
-    WorkOrder_Overdue
-    PasswordRecovery
-    Bulletin
-    WorkOrder_Update
-    WorkOrder_Receipt
-    WorkOrder_FollowUp
-    WorkOrder_Completion
-    WorkOrder_Assignment
-    Rule
-    FollowUp
-    EmailForgottenPassword
-    Automation
 End Enum
 
 Public Enum TheDataMode
@@ -313,13 +177,6 @@ Public Enum TheUserType
     Manager
     None
     User
-    All
-    Any
-    ALL_USERS
-    Requester
-    Submitter
-    Contact
-    InternalUser
 End Enum
 
 Public Enum TheObjectBaseType
@@ -335,11 +192,6 @@ Public Enum TheDataEvent
     Delete
     Copy
     Move
-    Created
-    Updated
-    Deleted
-    Copied
-    Moved
 End Enum
 
 Public Enum TheCurrentUpdateMode
@@ -355,7 +207,6 @@ Public Enum TheWorkOrderPriority
     Low
     Medium
     High
-    Normal
 End Enum
 
 Public Enum TheSecurityOperation
@@ -460,10 +311,6 @@ Public Enum TheDateSearch
     PastYear
     Specify
     [String]
-    Past_Week
-    Past_Month
-    Past_Year
-    Any
 End Enum
 
 Public Enum TheAttachmentType
@@ -481,7 +328,6 @@ End Enum
 Public Enum TheSearchType
     Any
     All
-    MatchAll
 End Enum
 
 Public Enum TheGrantOrDeny
@@ -523,8 +369,6 @@ Public Enum TheCurrentReportType
     SearchUnAssignedWorkOrders
     None
     UserReportByWorkOrders
-    WorkOrderListing
-    WorkOrdersStatistics
 End Enum
 
 Public Enum TheAutomationOperator
@@ -534,9 +378,6 @@ Public Enum TheAutomationOperator
     OlderThan
     MoreThan
     LessThan
-    EqualTo
-    Equals
-    GreaterThan
 End Enum
 
 Public Enum TheCurrentSelectionMode
@@ -615,6 +456,7 @@ Public Enum TheDataType
     TheSingleObjectField
     TheObjectDefinitionField
 End Enum
+
 Public Enum ReferenceDataType
     ListType = DranoTro.Components.Fields.FieldDataType.List
 End Enum

@@ -32,7 +32,7 @@ Module ModFavorites
                     Case TheObjectType.Asset
                         TI.Caption = "Asset ID " & CStr(TN.ItemID) & ": " & TN.ItemCaption
                         TI.Image = modForms.frmMain.ImagingComponent.img16Asset.ItemImage
-                    Case TheObjectType.KB
+                    Case TheObjectType.KnowledgeBase
                         TI.Caption = "KB ID " & CStr(TN.ItemID) & ": " & TN.ItemCaption
                         TI.Image = modForms.frmMain.ImagingComponent.imgKbArticle.ItemImage
                     Case TheObjectType.Search
@@ -44,7 +44,7 @@ Module ModFavorites
                     Case TheObjectType.WorkOrder
                         TI.Caption = "Work Order ID " & CStr(TN.ItemID) & ": " & TN.ItemCaption
                         TI.Image = modForms.frmMain.ImagingComponent.img16WorkOrder.ItemImage
-                    Case TheObjectType.Stat
+                    Case TheObjectType.Statistic
                         TI.Caption = "Statistic: " & TN.ItemCaption
                         TI.Image = modForms.frmMain.ImagingComponent.img16Stat.ItemImage
                 End Select
@@ -111,9 +111,9 @@ Module ModFavorites
                     modForms.frmMain.Open_WorkOrderItem(_Favorite.ItemID, True)
                 Case TheObjectType.Asset
                     modForms.frmMain.Open_AssetItem(_Favorite.ItemID, True)
-                Case TheObjectType.KB
+                Case TheObjectType.KnowledgeBase
                     modForms.frmMain.Open_ArticleItem(_Favorite.ItemID, True)
-                Case TheObjectType.Stat
+                Case TheObjectType.Statistic
                     Dim _CurrentStats As New frmStatisticsGenerator
                     ' Stat favorites keep a Search in ItemData. Any other stored type makes this
                     ' cast throw.
@@ -139,11 +139,11 @@ Module ModFavorites
                         Case Is = "\Users"
                             modForms.frmExport.CurrentFolderType = TheFolderType.Users
                         Case Is = "\Companies"
-                            modForms.frmExport.CurrentFolderType = TheFolderType.Companies
+                            modForms.frmExport.CurrentFolderType = TheFolderType.Company
                         Case Is = "\Knowledge base"
-                            modForms.frmExport.CurrentFolderType = TheFolderType.KB
+                            modForms.frmExport.CurrentFolderType = TheFolderType.KnowledgeBase
                         Case Is = "\Assets"
-                            modForms.frmExport.CurrentFolderType = TheFolderType.Assets
+                            modForms.frmExport.CurrentFolderType = TheFolderType.Asset
                         Case Else
                             modForms.frmExport.CurrentFolderType = TheFolderType.WorkOrders
                     End Select

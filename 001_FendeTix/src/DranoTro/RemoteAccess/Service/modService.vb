@@ -145,7 +145,7 @@ Module modService
             Else
                 ' This is set before deserializing. If deserializing throws, the catch overwrites
                 ' it with Unknown.
-                RequestResponse = TheRequestResponse.Request_Successful
+                RequestResponse = TheRequestResponse.[True]
                 Return CType(dtFunctions.GetDeserializedClass(CType(ServiceResponse, String), GetType(FendeTix.DranoTro.Components.User)), FendeTix.DranoTro.Components.User)
             End If
         Catch ex As Exception
@@ -161,7 +161,7 @@ Module modService
                 RequestResponse = CType(ServiceResponse, TheRequestResponse)
                 Return Nothing
             Else
-                RequestResponse = TheRequestResponse.Request_Successful
+                RequestResponse = TheRequestResponse.[True]
                 Return CType(dtFunctions.GetDeserializedClass(CType(ServiceResponse, String), GetType(FendeTix.DranoTro.Components.User)), FendeTix.DranoTro.Components.User)
             End If
         Catch ex As Exception
@@ -177,7 +177,7 @@ Module modService
                 RequestResponse = CType(ServiceResponse, TheRequestResponse)
                 Return Nothing
             Else
-                RequestResponse = TheRequestResponse.Request_Successful
+                RequestResponse = TheRequestResponse.[True]
                 Return CType(dtFunctions.GetDeserializedClass(CType(ServiceResponse, String), GetType(FendeTix.DranoTro.Components.User)), FendeTix.DranoTro.Components.User)
             End If
         Catch ex As Exception

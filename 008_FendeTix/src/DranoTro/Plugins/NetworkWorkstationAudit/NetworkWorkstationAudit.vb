@@ -299,7 +299,7 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
                     ' stays. Example: "Workstation: PC01, Owner: X".
                     If varRetrievedAsset.Asset_PrimaryOwner <> "" Then
                         varRetrievedAsset.Asset_Name += ", Owner: " + varRetrievedAsset.Asset_PrimaryOwner
-                        varRetrievedAsset.Asset_AllocatedType = TheObjectType.Person
+                        varRetrievedAsset.Asset_AllocatedType = TheObjectType.User
                         varRetrievedAsset.Asset_AllocatedTo = varRetrievedAsset.Asset_PrimaryOwner
                     End If
 

@@ -11,8 +11,6 @@ Namespace DranoTro.Components.Data
         ODBC
         SqlServer
         MySql
-        MSSQL
-        MicrosoftAccess
     End Enum
 
     ''' <summary>
@@ -23,9 +21,6 @@ Namespace DranoTro.Components.Data
         MySql
         SqlServer
         Other
-        SQLServerExpress
-        MSSQLorMSDE
-        JetOLEDB4
     End Enum
 
 End Namespace

@@ -29,10 +29,6 @@ Namespace DranoTro.Components.Fields
         Picklist = 19
         Link = 20
         Item = 21
-        DateTimeType = 22
-        Asset = 23
-        Technician = 24
-        UserAccount = 25
     End Enum
 
     ''' <summary>

@@ -344,7 +344,7 @@ Namespace DranoTro.Plugins.Receiver.Accounts
                                     Attachment.Attachment_Type = TheAttachmentType.ProblemNotice
                                     Try
                                         Dim UploadAttachment As Components.Response = Components.AttachmentManagement.Attachment_Upload(Attachment)
-                                        If UploadAttachment.Response = TheRequestResponse.Complete Then
+                                        If UploadAttachment.Response = TheRequestResponse.[True] Then
                                             Attachment.Attachment_GUID = UploadAttachment.ReturnGUID
                                             Attachment.Attachment_ByteData = Nothing
                                             WorkOrder.Attachments.Add(Attachment)
@@ -402,7 +402,7 @@ Namespace DranoTro.Plugins.Receiver.Accounts
                     Else  'Is New
                         WorkOrder.WoSummary = WorkingMailMessage.Subject
                         If WorkingMailMessage.BodyText.Length < 1000 Then WorkOrder.WoProblemDescription = BodyText Else WorkOrder.WoProblemDescription = "See correspondence for additional details."
-                        WorkOrder.WoPriority = TheWorkOrderPriority.Normal
+                        WorkOrder.WoPriority = TheWorkOrderPriority.Medium
                         If Not WorkingMailMessage.Date Is Nothing Then WorkOrder.WoDateCreated = WorkingMailMessage.Date.LocalTime
                         WorkOrder.Path = MailServer.MailIncomingFolder
                         If WorkingMailMessage.From.Count > 0 Then
@@ -422,7 +422,7 @@ Namespace DranoTro.Plugins.Receiver.Accounts
                             Components.LogManagement.Log_CreateEntry("Email Receiver Error: Unable to submit message """ & WorkingMailMessage.Subject & """ from " & WorkingMailMessage.From.Item(0).Address, "Email Receiver")
                         End Try
                         If Not ReturnResult Is Nothing Then
-                            If ReturnResult.Response = TheRequestResponse.Complete Then
+                            If ReturnResult.Response = TheRequestResponse.[True] Then
                                 Return True
                             Else
                                 Components.LogManagement.Log_CreateEntry("Email Receiver Error: Unable to submit message """ & WorkingMailMessage.Subject & """ from " & WorkingMailMessage.From.Item(0).Address, "Email Receiver")
@@ -448,7 +448,7 @@ Namespace DranoTro.Plugins.Receiver.Accounts
         Public Function Server_GetRequesterByEmail(ByVal Email As String) As String()
             Try
                 Dim WorkingResponse As Components.Response = Components.UserManagement.User_Retrieve_ByEmail(Email)
-                If WorkingResponse.Response = TheRequestResponse.Complete Then
+                If WorkingResponse.Response = TheRequestResponse.[True] Then
                     Dim WorkingUser As Components.User = CType(WorkingResponse.ReturnObject, Components.User)
                     If Not WorkingUser Is Nothing Then
                         Return New String() {WorkingUser.User_Name, WorkingUser.User_Company, WorkingUser.User_Department, WorkingUser.User_Location}

@@ -54,41 +54,7 @@ Namespace DranoTro.Components.Services.Server
         Document
         CustomObjects
         User_Login
-        Users
-        Assets
-        Companies
-        Products
-        Locations
-        Departments
-        KnowledgeBaseArticle
-        Article
-        WorkOrders
-        Ticket
-        DTUser
-        DTLocation
-        DTDepartment
-        DTCompany
-        Stat
-        Product_Type
-        KB
-        WOStatus
-        WORK_ORDER
-        WOCategory
         Technicians
-        SupportCase
-        SupportCaseProgressStatus
-        Request
-        Person
-        KnowledgebaseEntry
-        KNOWLEDGE_BASE
-        KNOWLEDGEBASE_ARTICLE
-        KBArticle
-        InventoryEntry
-        INDIVIDUAL
-        Components_Department
-        Account
-        WorkOrderHeader
-        Category
     End Enum
 
     <SoapType([Namespace]:="http://schemas.microsoft.com/clr/nsassem/FendeTix/DranoTro.Components")> _
@@ -125,34 +91,6 @@ Namespace DranoTro.Components.Services.Server
         PublicFolder
         MainFolder
         AssetInformation
-        Assets
-        Companies
-        WorkOrder
-        User
-        KB
-        UserFolder
-        cFolder_Users
-        cSimpleFolder
-        cKnowledge_Base
-        cCompanies
-        cAssets
-        KBFolder
-        CompanyFolder
-        AssetFolder
-        Standard
-        Normal
-        Article
-        WorkOrderFolder
-        UsersFolder
-        Knowledge_Base
-        KnowledgeBaseArticles
-        [Default]
-        RequestFolder
-        AllUsers
-        AllKB
-        AllCompanies
-        AllAssets
-        MyWorkOrders
     End Enum
 
 End Namespace
