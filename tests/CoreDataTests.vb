@@ -2,6 +2,7 @@ Imports FendeTix
 Imports FendeTix.DranoTro.Components
 Imports FendeTix.DranoTro.Components.Data
 Imports FendeTix.DranoTro.Components.Fields
+Imports System.Windows.Forms
 Imports Xunit
 
 ' The data layer of 010 in Database mode on the private MariaDB of .ci/run (127.0.0.1, root).
@@ -105,6 +106,28 @@ Public Class CoreDataTests
         Assert.True(BackupManagement.Restore(BackupFile))
         Assert.Equal(Created.Company_Name, Retrieve(Created.Identifier).Company_Name)
         IO.File.Delete(BackupFile)
+    End Sub
+
+    ' The import reads an archive as the desktop client's export writes it (001 frmExport:
+    ' dtFunctions.Encode with the suite's AssemblyKey) and creates what it holds.
+    <Fact>
+    Public Sub ImportCreatesTheUserOfAnExportedArchive()
+        Dim Name As String = "archived" & Guid.NewGuid.ToString("N").Substring(0, 12)
+        Dim Written As New Archive With {.Archive_Description = "Export"}
+        Written.Archive_Data.Add(New User With {.User_Name = Name})
+        Dim ArchiveFile As String = IO.Path.GetTempFileName
+        IO.File.WriteAllText(ArchiveFile, dtFunctions.Encode(dtFunctions.GetSerializedClass(Written, GetType(Archive)), "YOUR_ASSEMBLY_KEY"))
+        Using Import As New frmImport
+            Import.Show()
+            Import.Controls.Find("txtPath", True)(0).Text = ArchiveFile
+            Assert.Empty(MessagesShownBy(AddressOf Import.BeginImport_WorkOrderArchive))
+            Dim Until As Date = Now.AddSeconds(30)
+            While Import.CurrentStep <> TheCurrentStep.Finish AndAlso Now < Until
+                Application.DoEvents()
+            End While
+        End Using
+        Assert.True(UserManagement.User_Exists(Name))
+        IO.File.Delete(ArchiveFile)
     End Sub
 
 End Class

@@ -95,14 +95,33 @@ Public Class MagnoSearchPanel
         RunSearch(xSearch)
     End Sub
 
+    ''' <summary>
+    ''' The results show in the main list as the folder "\Search Results": the list takes the columns
+    ''' of the searched type, and a folder header goes before the result rows, as for a folder.
+    ''' </summary>
     Private Sub RunSearch(ByVal Search As Search)
         Cursor.Current = Cursors.WaitCursor
         CurrentSearch = Search
         CurrentSearchObjectType = Search.GetObjectTypeFromSearchFolder
         CurrentselectedFields = modForms.frmMain.GenerateListViewFieldNames(CurrentSearchObjectType)
         Dim xResults As Object() = FolderManagement.Folder_Search(Search, Nothing, CurrentselectedFields)
-        modForms.frmMain.CenterListViewPanel.lstMain.Items.Clear()
-        modForms.frmMain.RenderItems(xResults, False)
+        Dim xHeader As New FolderHeader
+        xHeader.Folder_Path = "\Search Results"
+        Select Case CurrentSearchObjectType
+            Case TheObjectType.User : xHeader.Folder_Type = TheFolderType.Users
+            Case TheObjectType.Company : xHeader.Folder_Type = TheFolderType.Company
+            Case TheObjectType.KnowledgeBase : xHeader.Folder_Type = TheFolderType.KnowledgeBase
+            Case TheObjectType.Asset : xHeader.Folder_Type = TheFolderType.Asset
+            Case Else : xHeader.Folder_Type = TheFolderType.Search
+        End Select
+        Dim xRows As New ArrayList
+        xRows.Add(dtFunctions.GetSerializedClass(xHeader, GetType(FolderHeader)))
+        If xResults IsNot Nothing Then xRows.AddRange(xResults)
+        With modForms.frmMain
+            .CenterListViewPanel.lstMain.Items.Clear()
+            .RenderColumns(If(xHeader.Folder_Type = TheFolderType.Search, TheFolderType.WorkOrders, xHeader.Folder_Type))
+            .RenderItems(xRows.ToArray, False)
+        End With
         Cursor.Current = Cursors.Default
     End Sub
 

@@ -295,6 +295,7 @@ Partial Public Class frmMain : Inherits Form
                 .Items.Add(Me.mnuGoToFolder)
             End With
 
+            .Items.Add(Me.mnuFavorites)
             mnuFavorites.Visible = ModSettings.EnableFavorites
             With mnuFavorites
                 .Items.Add(Me.mnuAddFavorite)

@@ -720,7 +720,7 @@ Partial Public Class frmImport
 
             'Deserialize the archive
 
-            sArchive = DirectCast(dtFunctions.GetDeserializedClass(dtFunctions.Encode(sReader.ReadToEnd, "ARCHIVE_KEY_PLACEHOLDER"), GetType(Archive)), Archive)
+            sArchive = DirectCast(dtFunctions.GetDeserializedClass(dtFunctions.Encode(sReader.ReadToEnd, AssemblyKey), GetType(Archive)), Archive)
 
             'Open the Archive Password input dialog
             If sArchive IsNot Nothing Then

@@ -137,7 +137,9 @@ Namespace DranoTro.Components.Services.Central
             MyBase.New
             ' Assigned through the shadowing property, so the credential check runs on this first
             ' value too.
-            Me.Url = "http://www.central-service.example/Service.asmx"
+            ' The address comes from the application setting CentralServiceUrl (appSettings in the
+            ' program's .config file), else the Central stand-in on this machine.
+            Me.Url = If(System.Configuration.ConfigurationManager.AppSettings("CentralServiceUrl"), "http://127.0.0.1:1990/Service.asmx")
             ' Default credentials are turned on only when IsLocalFileSystemWebService accepts the
             ' starting URL. A remote starting URL leaves the base default in place.
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
