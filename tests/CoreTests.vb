@@ -34,7 +34,7 @@ Public Class CoreTests
         Dim Check As New CheckForUpdates
         Assert.True(Check.CurrentWebService.IsConnected)
         Assert.False(Check.CheckForUpdatesFound)
-        Assert.True(DranoTro.Components.WebServicesLayer.Services.DraderelService.Products_SubmitRequestOrDefect("Summary", "Description", "Linux", "DranoTro", "", "tester@example.com", "", "YOUR_ASSEMBLY_KEY"))
+        Assert.True(WebServicesLayer.Services.DraderelService.Products_SubmitRequestOrDefect("Summary", "Description", "Linux", "DranoTro", "", "tester@example.com", "", "YOUR_ASSEMBLY_KEY"))
     End Sub
 
 End Class

@@ -150,3 +150,16 @@ Public Class ctrlSearchPanel
         If EnableHeaderClick Then Minimized = Not Minimized
     End Sub
 End Class
+
+''' <summary>A fixed dialog of the client, centred on its owner and without a task bar button.</summary>
+Public Class ClientDialog
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        Me.FormBorderStyle = FormBorderStyle.FixedDialog
+        Me.StartPosition = FormStartPosition.CenterParent
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.ShowInTaskbar = False
+    End Sub
+End Class

@@ -4,7 +4,7 @@ Imports FendeTix.DranoTro.Forms
 ''' ReturnDirectory holds the folder to select first, and the chosen one after OK.
 ''' </summary>
 Public Class frmBrowseForFolder
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Friend WithEvents lblMain As New Label
     Friend WithEvents lstFolders As New TreeView
@@ -17,11 +17,6 @@ Public Class frmBrowseForFolder
         MyBase.New()
         xRetrievalMode = RetrievalMode
         Me.Text = "Browse for Folder"
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(320, 360)
         lblMain.Text = "Select a folder."
         lblMain.SetBounds(12, 9, 296, 20)

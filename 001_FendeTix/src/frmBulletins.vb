@@ -1,7 +1,7 @@
 Imports FendeTix.DranoTro.Components
 ''' <summary>Lists the server's bulletins and adds, edits or deletes them.</summary>
 Public Class frmBulletins
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Friend WithEvents lstBulletins As New MagnoListBox
     Friend WithEvents btnNew As New Button
@@ -12,11 +12,6 @@ Public Class frmBulletins
     Public Sub New()
         MyBase.New()
         Me.Text = "Manage Bulletins"
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(420, 300)
         lstBulletins.SetBounds(12, 12, 315, 276)
         btnNew.Text = "&New..."

@@ -7,7 +7,7 @@ Imports FendeTix.DranoTro.Settings
 ''' "<type>_ReportColumns").
 ''' </summary>
 Public Class frmChooseDetails
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Public ChooseReportFields As Boolean = False
     Public CurrentReportObjectType As TheObjectType = TheObjectType.WorkOrder
@@ -19,11 +19,6 @@ Public Class frmChooseDetails
     Public Sub New()
         MyBase.New()
         Me.Text = "Choose Details"
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(300, 340)
         lstFields.CheckOnClick = True
         lstFields.SetBounds(12, 12, 276, 285)

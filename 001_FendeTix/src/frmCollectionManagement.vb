@@ -5,7 +5,7 @@ Imports FendeTix.DranoTro.RemoteAccess.Service
 ''' chosen or added last.
 ''' </summary>
 Public Class frmCollectionManagement
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Friend WithEvents lstItems As New ListBox
     Friend WithEvents txtItem As New TextBox
@@ -18,11 +18,6 @@ Public Class frmCollectionManagement
 
     Public Sub New()
         MyBase.New()
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(320, 330)
         txtItem.SetBounds(12, 12, 215, 20)
         btnItemAdd.Text = "&Add"

@@ -5,7 +5,7 @@ Imports FendeTix.DranoTro.Forms
 ''' CurrentCompanyName. After OK, CurrentCompany holds the company as saved.
 ''' </summary>
 Public Class frmCompanyAddEdit
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Public CurrentMode As TheCurrentMode = TheCurrentMode.Edit
     Public CurrentCompanyID As Integer = -1
@@ -23,11 +23,6 @@ Public Class frmCompanyAddEdit
 
     Public Sub New()
         MyBase.New()
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(380, 400)
         For i As Integer = 0 To xFields.Length - 1
             Dim xLabel As New Label

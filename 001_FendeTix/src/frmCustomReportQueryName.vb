@@ -1,6 +1,6 @@
 ''' <summary>Asks for the name a report query is saved under (txtName).</summary>
 Public Class frmCustomReportQueryName
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Friend WithEvents txtName As New TextBox
     Friend WithEvents btnOK As New Button
@@ -9,11 +9,6 @@ Public Class frmCustomReportQueryName
     Public Sub New()
         MyBase.New()
         Me.Text = "Save Report Query"
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(300, 85)
         Dim xLabel As New Label
         xLabel.Text = "Name:"

@@ -3,7 +3,7 @@
 ''' and asks whether to save over those changes (Yes) or not (No).
 ''' </summary>
 Public Class frmDialogLastWriteInfo
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Public CurrentWorkOrderID As Integer
     Friend WithEvents lblMessage As New Label
@@ -13,11 +13,6 @@ Public Class frmDialogLastWriteInfo
     Public Sub New()
         MyBase.New()
         Me.Text = Application.ProductName
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(380, 110)
         lblMessage.SetBounds(12, 12, 356, 55)
         btnYes.Text = "&Save Anyway"

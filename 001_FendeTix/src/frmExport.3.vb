@@ -312,17 +312,18 @@ Partial Public Class frmExport
 #Region "Generate Export Data"
 
     ''' <summary>
-    ''' Rows start with the item's Tag, and work order rows have an extra blank entry after it. The
-    ''' identifier column therefore sits 2 places past its field index for work orders and None, and
-    ''' 1 place past it otherwise. For example, field index 3 gives element 5 or element 4. Any
-    ''' failure returns -1.
+    ''' Rows start with the item's Tag, and work order rows have two more entries after it (priority
+    ''' and style in the server's search rows, blanks in rows made from the list). The identifier
+    ''' column therefore sits 3 places past its field index for work orders and None, and 1 place
+    ''' past it otherwise. For example, field index 3 gives element 6 or element 4. Any failure
+    ''' returns -1.
     ''' </summary>
     Function GetCollectionItemID(ByVal Item As Object()) As Int32
         Dim varListItemID As Int32
         Try
             Dim varListIndex As Int32 = modForms.frmMain.GenerateListViewFieldIndex("Identifier")
             If CurrentFolderType = TheFolderType.WorkOrders Or CurrentFolderType = TheFolderType.None Then
-                varListItemID = CType(Item(varListIndex + 2), Int32)
+                varListItemID = CType(Item(varListIndex + 3), Int32)
             Else
                 varListItemID = CType(Item(varListIndex + 1), Int32)
             End If
@@ -345,9 +346,9 @@ Partial Public Class frmExport
 
                 Dim varCurrentExportItem As New ArrayList
                 varCurrentExportItem.Add(varCurrentListItem.Tag)
-                ' This blank entry produces the extra offset that GetCollectionItemID expects for
+                ' These blank entries produce the extra offset that GetCollectionItemID expects for
                 ' work orders.
-                If varCurrentListItem.Tag = "Work Order" Then varCurrentExportItem.Add("")
+                If varCurrentListItem.Tag = "Work Order" Then varCurrentExportItem.Add("") : varCurrentExportItem.Add("")
 
                 Dim varCurrentSubItem As ListViewItem.ListViewSubItem
                 For Each varCurrentSubItem In varCurrentListItem.SubItems

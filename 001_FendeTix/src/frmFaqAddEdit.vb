@@ -1,6 +1,6 @@
 ''' <summary>Adds (CurrentMode Add) or edits a question and its answer of an article's FAQ.</summary>
 Public Class frmFaqAddEdit
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Friend WithEvents txtQuestion As New TextBox
     Friend WithEvents txtAnswer As New TextBox
@@ -10,11 +10,6 @@ Public Class frmFaqAddEdit
 
     Public Sub New()
         MyBase.New()
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(400, 300)
         Dim xLabelQuestion As New Label
         xLabelQuestion.Text = "Question:"

@@ -2,7 +2,7 @@
 ''' Shows the licence agreement from "License Agreement.txt" in the program's folder.
 ''' </summary>
 Public Class frmLicenseAgreement
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Friend WithEvents txtText As New TextBox
     Friend WithEvents btnOK As New Button
@@ -10,11 +10,6 @@ Public Class frmLicenseAgreement
 
     Public Sub New()
         MyBase.New()
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(500, 400)
         txtText.Multiline = True
         txtText.ReadOnly = True

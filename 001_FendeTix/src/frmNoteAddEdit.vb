@@ -1,6 +1,6 @@
 ''' <summary>Adds or edits one note of a user through UserNoteControl.</summary>
 Public Class frmNoteAddEdit
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Friend WithEvents lblheader As New Label
     Friend WithEvents UserNoteControl As New UserNoteControl
@@ -9,11 +9,6 @@ Public Class frmNoteAddEdit
 
     Public Sub New()
         MyBase.New()
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(420, 360)
         lblheader.Font = New Font(Me.Font, FontStyle.Bold)
         lblheader.SetBounds(12, 9, 396, 20)

@@ -2,7 +2,7 @@
 ''' Tells the user that the security policy does not allow what was asked.
 ''' </summary>
 Public Class frmSecurityDialog
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Friend WithEvents lblMessage As New Label
     Friend WithEvents btnOK As New Button
@@ -10,11 +10,6 @@ Public Class frmSecurityDialog
     Public Sub New()
         MyBase.New()
         Me.Text = Application.ProductName
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(380, 100)
         lblMessage.Text = "You do not have permission to perform this operation.  Please contact your administrator to change your security restrictions."
         lblMessage.SetBounds(12, 12, 356, 45)

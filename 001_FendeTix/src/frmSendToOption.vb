@@ -1,6 +1,6 @@
 ''' <summary>Asks whether the work orders sent to a folder (lblDirectory) are copied or moved.</summary>
 Public Class frmSendToOption
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Friend WithEvents lblDirectory As New Label
     Friend WithEvents chkCopy As New CheckBox
@@ -10,11 +10,6 @@ Public Class frmSendToOption
     Public Sub New()
         MyBase.New()
         Me.Text = "Send To"
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(320, 100)
         lblDirectory.SetBounds(12, 12, 296, 20)
         chkCopy.Text = "Keep the work order(s) here and send a copy"

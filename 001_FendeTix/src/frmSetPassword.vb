@@ -1,6 +1,6 @@
 ''' <summary>Asks for a new password twice; Password holds it after OK.</summary>
 Public Class frmSetPassword
-    Inherits System.Windows.Forms.Form
+    Inherits ClientDialog
 
     Friend WithEvents txtPassword1 As New TextBox
     Friend WithEvents txtPassword2 As New TextBox
@@ -10,11 +10,6 @@ Public Class frmSetPassword
     Public Sub New()
         MyBase.New()
         Me.Text = "Set Password"
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.ShowInTaskbar = False
         Me.ClientSize = New Size(300, 110)
         Dim xLabel1 As New Label
         xLabel1.Text = "Password:"

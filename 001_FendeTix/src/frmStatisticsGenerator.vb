@@ -44,7 +44,7 @@ Public Class frmStatisticsGenerator
         Dim xResults As Object() = FolderManagement.Folder_Search(CurrentSearch, Nothing, xFieldNames)
         If xResults Is Nothing Then Return Nothing
         Dim xRows As New ArrayList
-        For i As Integer = 1 To xResults.Length - 1
+        For i As Integer = 0 To xResults.Length - 1
             If TypeOf xResults(i) Is Object() Then xRows.Add(xResults(i))
         Next
         Dim xData As New ArrayList

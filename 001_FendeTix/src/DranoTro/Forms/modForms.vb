@@ -88,7 +88,7 @@ Module modForms
         AddHandler VelvoTia.DranoTro.Components.SpellCheckTextBox.EmailAddUser, AddressOf OnRtfEmailAddUser
         AddHandler VelvoTia.DranoTro.Components.SpellCheckTextBox.EmailSendEmail, AddressOf OnRtfEmailSend
 
-        Components.Data.DataManagement.CurrentDataMode = TheDataMode.Client
+        Components.Data.DataManagement.CurrentDataMode = TheDataMode.WebService
 
         ' This runs only on the first launch. The flag is cleared and the trial start date stored,
         ' so later launches keep the original date.
