@@ -6,8 +6,8 @@ Imports FendeTix.DranoTro.Plugins.ActiveDirectoryIntegration
 Imports FendeTix.DranoTro.Plugins.NetworkWorkstationAudit
 Imports Xunit
 
-' The workstation-audit plug-in (008). Its scan over a range saves assets through the data layer,
-' so it runs with the server; these run the settings and the audit of one host.
+' The workstation-audit plug-in (008), with the data layer on the private MariaDB of .ci/run.
+<Collection("CoreDatabase")>
 Public Class PluginAuditTests
 
     ' frmConfig's Add and Edit open the network dialog, whose OK stores the range in the settings;
@@ -32,8 +32,7 @@ Public Class PluginAuditTests
             Dim Added As PluginNetwork = PluginNetworkStationAudit.Settings.PluginNetworks(Networks)
             Assert.Equal("127.0.0.3", Added.Network_IP2)
 
-            Dim Networks_List As Object = Find(Of Control)(Config, "lstNetworks")
-            Networks_List.Items(Networks).Selected = True
+            Find(Of ListBox)(Config, "lstNetworks").SelectedIndex = Networks
             WhenShown("frmNetworkAddEdit", Sub(Dialog)
                                                Find(Of TextBox)(Dialog, "txtIpTo").Text = "127.0.0.9"
                                                Find(Of Button)(Dialog, "btnOK").PerformClick()
@@ -57,12 +56,23 @@ Public Class PluginAuditTests
         Assert.Equal(TheRequestResponse.WmiAudit_Failure_RpcUnavailable, Plugin.SpecialMethod1(New Object() {"nohost.invalid", "auditor", "secret"}))
     End Sub
 
+    ' The audit over a range saves each answering host as an asset, with the account the server's
+    ' plug-in loader creates and hands to every plug-in.
+    <Fact>
+    Public Sub RangeAuditSavesEachAnsweringHostAsAnAsset()
+        UserManagement.User_Create(New User With {.User_Name = "DranoTro Plugin Account", .User_Type = 1, .Path = "\Users"})
+        Dim Plugin As New PluginNetworkStationAudit With {.PluginServerUsername = "DranoTro Plugin Account", .PluginServerPassword = ""}
+        Plugin.Audit_ScanRange(New PluginNetwork With {.Network_IP1 = "127.0.0.1", .Network_IP2 = "127.0.0.1", .Network_Username = "auditor", .Network_KeepUpToDate = True})
+        Dim Saved As Response = AssetManagement.Asset_Retrieve("127.0.0.1")
+        Assert.Equal(TheRequestResponse.True, Saved.Response)
+        Assert.Equal("Workstation: " & Environment.MachineName, Asset.FromRecordBase(Saved.ReturnObject).Asset_Name)
+    End Sub
+
 End Class
 
-' The directory-integration plug-in (011) against a private slapd with a small tree. Synchronising
-' creates users through the data layer's field definitions, so it runs with the server; these run
-' the settings, the connection test, the plug-in's side of directory log-on and the exclusion of a
-' deleted user.
+' The directory-integration plug-in (011) against a private slapd with a small tree, with the data
+' layer on the private MariaDB of .ci/run.
+<Collection("CoreDatabase")>
 Public Class PluginDirectoryTests
     Implements IClassFixture(Of PrivateDirectory)
 
@@ -121,6 +131,30 @@ Public Class PluginDirectoryTests
         Assert.True(New PluginActiveDirectoryIntegration().UserIsExcluded("guest account"))
     End Sub
 
+    ' Synchronising creates the directory's new users, passes over those already present without
+    ' logging an error, and skips the excluded ones.
+    <Fact>
+    Public Sub SynchronisingCreatesTheNewDirectoryUsers()
+        Dim Settings = PluginActiveDirectoryIntegration.Settings
+        Settings.AdServer = Directory.Server
+        Settings.AdUsername = PrivateDirectory.AdminName
+        Settings.AdPassword = PrivateDirectory.AdminPassword
+        Settings.Settings_ImportUsernameType = 1
+        Settings.AdExcludedItems.Add(Directory.Logon("gguest"))
+        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = Directory.Logon("rroe"), .Path = "\Users"}).Response)
+        Dim Logged As New List(Of String)
+        Dim Log As LogManagement.OnNewLogEntryCreatedEventHandler = Sub(Summary, Username, At) Logged.Add(Summary)
+        AddHandler LogManagement.OnNewLogEntryCreated, Log
+        Try
+            Call New PluginActiveDirectoryIntegration().Sync_BeginImport()
+        Finally
+            RemoveHandler LogManagement.OnNewLogEntryCreated, Log
+        End Try
+        Assert.True(UserManagement.User_Exists(Directory.Logon("jdoe")))
+        Assert.False(UserManagement.User_Exists(Directory.Logon("gguest")))
+        Assert.Equal({"IMPORTED USER: " & Directory.Logon("jdoe") & " imported from Active Directory."}, Logged)
+    End Sub
+
     ' Directory log-on: the plug-in binds with the user's credentials. (slapd wants the entry's DN
     ' where a domain controller also takes the bare logon name.)
     <Fact>
@@ -149,7 +183,7 @@ Public Class PluginDirectoryTests
 End Class
 
 ''' <summary>
-''' A private slapd on a free port of 127.0.0.1 (Debian's slapd and ldap-utils), holding two
+''' A private slapd on a free port of 127.0.0.1 (Debian's slapd and ldap-utils), holding three
 ''' directory users under the directory's own schema for users (msuser), where objectCategory is
 ''' made a plain text the plug-in's filter can match.
 ''' </summary>
@@ -159,6 +193,7 @@ Public Class PrivateDirectory
     Public Const AdminName As String = "cn=admin,dc=dranotro,dc=test"
     Public Const AdminPassword As String = "secret"
     Public ReadOnly Server As String
+    Private ReadOnly Suffix As String = Guid.NewGuid.ToString("N").Substring(0, 8)
     Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath, "dranotro-ldap-" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
@@ -180,16 +215,21 @@ Public Class PrivateDirectory
         File.WriteAllText(Path.Combine(Folder, "tree.ldif"), String.Join(vbLf,
             "dn: dc=dranotro,dc=test", "objectClass: dcObject", "objectClass: organization", "dc: dranotro", "o: DranoTro", "",
             "dn: ou=People,dc=dranotro,dc=test", "objectClass: organizationalUnit", "ou: People", "",
-            DirectoryUser("Jane", "Doe", "jdoe"), "", DirectoryUser("Rick", "Roe", "rroe"), ""))
+            DirectoryUser("Jane", "Doe", "jdoe"), "", DirectoryUser("Rick", "Roe", "rroe"), "", DirectoryUser("Gail", "Guest", "gguest"), ""))
         Run("/usr/sbin/slapadd", "-f " & Folder & "/slapd.conf -l " & Folder & "/tree.ldif")
         Run("/usr/sbin/slapd", "-f " & Folder & "/slapd.conf -h ldap://127.0.0.1:" & Port & "/")
     End Sub
 
-    Private Shared Function DirectoryUser(ByVal GivenName As String, ByVal Surname As String, ByVal Logon As String) As String
+    ' A user's logon name in this run's tree, so that the users a run creates are its own.
+    Public Function Logon(ByVal Name As String) As String
+        Return Name & Suffix
+    End Function
+
+    Private Function DirectoryUser(ByVal GivenName As String, ByVal Surname As String, ByVal Name As String) As String
         Return String.Join(vbLf, "dn: cn=" & GivenName & " " & Surname & ",ou=People,dc=dranotro,dc=test",
             "objectClass: user", "objectClass: extensibleObject", "cn: " & GivenName & " " & Surname, "sn: " & Surname,
-            "givenName: " & GivenName, "sAMAccountName: " & Logon, "mail: " & Logon & "@dranotro.test", "department: Support",
-            "userPassword: " & Logon & "pass", "objectCategory: Person", "instanceType: 4", "nTSecurityDescriptor: none")
+            "givenName: " & GivenName, "sAMAccountName: " & Logon(Name), "mail: " & Name & "@dranotro.test", "department: Support",
+            "userPassword: " & Name & "pass", "objectCategory: Person", "instanceType: 4", "nTSecurityDescriptor: none")
     End Function
 
     Private Shared Sub Run(ByVal Program As String, ByVal Arguments As String)

@@ -92,6 +92,19 @@ Public Class WebClientTests
         Assert.DoesNotContain("Log Off", Page)
     End Sub
 
+    ' Registration (from the login form's Register) creates the account and logs it in; a search
+    ' that matches nothing then shows the no-results page.
+    <Fact(Skip:=NeedsServer)>
+    Public Sub RegistrationLogsTheNewUserInAndASearchForNothingFindsNoResults()
+        Dim Name As String = "webclient" & DateTime.Now.Ticks
+        Dim Page As String = PostBack("Home.aspx", Fetch("Home.aspx"), "btnRegister", "Register")
+        Page = PostBack("Home.aspx?CurrentPage=8", Page, "User_Name\$ctl00", Name, "User_Password\$ctl00", "pw", "User_Email\$ctl00", Name & "@example.invalid", "btnSave", "Create")
+        Assert.Contains("Log Off " & Name, Page)
+        Page = Fetch("Home.aspx?CurrentPage=5")
+        Page = PostBack("Home.aspx?CurrentPage=5", Page, "txtCriteria", "zzqqxx" & Name, "btnSeachItems", "Search")
+        Assert.Contains("No results were found.", Page)
+    End Sub
+
     <Fact(Skip:=NeedsServer)>
     Public Sub LoginWithAWrongPasswordIsRefused()
         Dim Page As String = Fetch("Home.aspx")

@@ -23,48 +23,6 @@ Public Class GlassMaker
     End Function
 End Class
 
-''' <summary>
-''' Sorts list rows by the text of one column (SortColumn) in Order; numbers and dates compare by
-''' value.
-''' </summary>
-Public Class ListViewColumnSorter
-    Implements IComparer
-
-    Public SortColumn As Integer = 0
-    Public Order As SortOrder = SortOrder.None
-
-    Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-        If Order = SortOrder.None Then Return 0
-        Dim xText As String = ColumnText(DirectCast(x, ListViewItem))
-        Dim yText As String = ColumnText(DirectCast(y, ListViewItem))
-        Dim xResult As Integer
-        If IsNumeric(xText) AndAlso IsNumeric(yText) Then
-            xResult = CDbl(xText).CompareTo(CDbl(yText))
-        ElseIf IsDate(xText) AndAlso IsDate(yText) Then
-            xResult = CDate(xText).CompareTo(CDate(yText))
-        Else
-            xResult = String.Compare(xText, yText, True)
-        End If
-        If Order = SortOrder.Descending Then Return -xResult
-        Return xResult
-    End Function
-
-    Private Function ColumnText(ByVal Item As ListViewItem) As String
-        If SortColumn < Item.SubItems.Count Then Return Item.SubItems(SortColumn).Text
-        Return ""
-    End Function
-End Class
-
-''' <summary>A long horizontal rule between the parts of a dialog.</summary>
-Public Class ctrlSeparator_VeryLong
-    Inherits Label
-    Public Sub New()
-        Me.BorderStyle = BorderStyle.Fixed3D
-        Me.AutoSize = False
-        Me.Height = 2
-    End Sub
-End Class
-
 ''' <summary>A check box (CheckText) with a line of description under it.</summary>
 Public Class MagnoDescriptionCheck
     Inherits UserControl
@@ -161,5 +119,19 @@ Public Class ClientDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.ShowInTaskbar = False
+    End Sub
+End Class
+
+''' <summary>A dialog without buttons that shows the step under way (lblStatus).</summary>
+Public Class ClientStatusDialog
+    Inherits ClientDialog
+
+    Friend WithEvents lblStatus As New Label
+
+    Public Sub New()
+        Me.ControlBox = False
+        Me.ClientSize = New Size(360, 60)
+        lblStatus.SetBounds(12, 20, 336, 20)
+        Me.Controls.Add(lblStatus)
     End Sub
 End Class

@@ -1,21 +1,13 @@
 ' Enumerations of the desktop client, with the members their callers use.
 
 ''' <summary>
-''' The left pane's mode. The toolbar, the menus and the task pane set None, Search or Folder
-''' (or their Management_ names); the setter of frmMain.CurrentManagementMode acts on _Explorer,
-''' _Search and _Other, and the readers test Library and SearchMode. Each group is one mode.
+''' The left pane's mode: the item or folder tasks (None), the search (Search) or the folder tree
+''' (Folder).
 ''' </summary>
 Public Enum TheCurrentManagementMode
-    None = 0
-    _Explorer = None
-    Management_None = None
-    Search = 1
-    _Search = Search
-    Management_Search = Search
-    SearchMode = Search
-    Folder = 2
-    _Other = Folder
-    Library = Folder
+    None
+    Search
+    Folder
 End Enum
 
 Public Enum TheManagementMode

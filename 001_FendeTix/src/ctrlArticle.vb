@@ -79,7 +79,7 @@ Public Class ctrlArticle
             ' hides it; on failure, RenderError leaves it up with the error text.
             pnlStat.Visible = True
 
-            CurrentMode = TheCurrentMode.Save
+            CurrentMode = TheCurrentMode.Edit
             GetArticle()
 
         Else
@@ -109,7 +109,7 @@ Public Class ctrlArticle
                     ' overlay stays until rendering finishes.
                     pnlStat.Visible = False
 
-                Case TheCurrentMode.Save
+                Case TheCurrentMode.Edit
 
                     btnOK.Text = "&Save"
 
@@ -363,7 +363,7 @@ Public Class ctrlArticle
             'Check the response.
             If KbManagementResponse.Response = TheRequestResponse.[True] Then
 
-                CurrentMode = TheCurrentMode.Save
+                CurrentMode = TheCurrentMode.Edit
                 CurrentChangesSaved = True
                 ' From here on, the returned ID identifies the article. Because CurrentMode is now
                 ' Save, the next OK click calls Edit with this ID instead of creating a duplicate.
@@ -424,7 +424,7 @@ Public Class ctrlArticle
             If KbManagementResponse.Response = TheRequestResponse.[True] Then
 
                 'Restuff the control.
-                CurrentMode = TheCurrentMode.Save
+                CurrentMode = TheCurrentMode.Edit
                 CurrentChangesSaved = True
 
                 'Update the tabpage information.
@@ -562,7 +562,7 @@ Public Class ctrlArticle
                 Case TheCurrentMode.Add
                     Add()
 
-                Case TheCurrentMode.Save
+                Case TheCurrentMode.Edit
                     Edit()
 
             End Select
@@ -651,7 +651,7 @@ Public Class ctrlArticle
             Dim FaqItem As MagnoListBoxItem = lstItems.SelectedItems(0)
             With New frmFaqAddEdit
 
-                .CurrentMode = TheCurrentMode.Save
+                .CurrentMode = TheCurrentMode.Edit
                 .CurrentQuestion = FaqItem.Text
                 .CurrentAnswer = FaqItem.Tag
 
@@ -746,7 +746,7 @@ Public Class ctrlArticle
         Application.DoEvents()
         Cursor.Current = Cursors.WaitCursor
 
-        If CurrentMode = TheCurrentMode.Save Then
+        If CurrentMode = TheCurrentMode.Edit Then
             System.Diagnostics.Process.Start("http://" & CurrentHost & ":" & Server_GetWebClientPort() & "/Home.aspx?CurrentPage=7&KBID=" & CurrentKBID)
         Else
             MessageBox.Show("You must first add the knowledge base article.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -789,7 +789,7 @@ Public Class ctrlArticle
 
             Select Case Mode
 
-                Case QuickSearchDialog.TheCurrentMode.AddItem
+                Case QuickSearchDialog.TheCurrentMode.Link
 
                     'Retrieve the selected item information.
                     Dim ManagementResponse As Response = ObjectManagement.Objects_RetrieveObject(New Fields.Field("Identifier", Identifier), ObjectType)
@@ -810,7 +810,7 @@ Public Class ctrlArticle
                     End If
 
 
-                Case QuickSearchDialog.TheCurrentMode.OpenItem
+                Case QuickSearchDialog.TheCurrentMode.Open
                     frmMain.Item_Open(ObjectType, Identifier)
 
             End Select

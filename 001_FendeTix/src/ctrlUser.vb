@@ -42,7 +42,7 @@ Public Class ctrlUser
         Me.GenerateTabImage()
 
         Select Case Me.CurrentMode
-            Case TheCurrentMode.AddMode
+            Case TheCurrentMode.Add
                 ' The new account's type and starting restrictions come from the sidebar check
                 ' boxes: 0 requester, 1 administrator, 2 technician, 3 customer. Customers get the
                 ' requester profile's restrictions. If none is checked, both keep the values of a
@@ -65,7 +65,7 @@ Public Class ctrlUser
                 ' as saved so OK stays disabled until an edit.
                 Me.CurrentChangesSaved = True
                 Me.pnlStatus.Visible = False
-            Case TheCurrentMode.EditMode
+            Case TheCurrentMode.Edit
                 Me.GetUser()
         End Select
     End Sub
@@ -73,7 +73,7 @@ Public Class ctrlUser
 
 #Region " Current Mode Properties "
 
-    Dim xCurrentMode As TheCurrentMode = TheCurrentMode.AddMode
+    Dim xCurrentMode As TheCurrentMode = TheCurrentMode.Add
     Dim xCurrentChangesSaved As Boolean
     Dim xCurrentUser As New User
 
@@ -87,9 +87,9 @@ Public Class ctrlUser
             xCurrentMode = Value
 
             Select Case Value
-                Case TheCurrentMode.AddMode
+                Case TheCurrentMode.Add
                     btnOK.Text = "C&reate"
-                Case TheCurrentMode.EditMode
+                Case TheCurrentMode.Edit
                     ' Printing becomes possible once the user exists on the server.
                     btnOK.Text = "&Save"
                     btnPrint.Enabled = True
@@ -165,7 +165,7 @@ Public Class ctrlUser
             Dim ReturnResponse As Response = UserManagement.User_Create(Me.CurrentUser)
 
             If ReturnResponse.Response = TheRequestResponse.[True] Then
-                Me.CurrentMode = TheCurrentMode.EditMode
+                Me.CurrentMode = TheCurrentMode.Edit
                 Me.CurrentChangesSaved = True
                 Me.CurrentTemporaryUserName = Me.CurrentUser.User_Name
                 Me.CurrentUserTabPage.Text = Me.CurrentUser.User_Name
@@ -220,7 +220,7 @@ Public Class ctrlUser
                 End If
 
                 Me.CurrentTemporaryUserName = Me.CurrentUser.User_Name
-                Me.CurrentMode = TheCurrentMode.EditMode
+                Me.CurrentMode = TheCurrentMode.Edit
                 Me.CurrentChangesSaved = True
                 Me.CurrentUserTabPage.Text = Me.CurrentUser.User_Name
                 ' The activity log is refreshed from the server's reply after each approved save.
@@ -531,9 +531,9 @@ Public Class ctrlUser
 
 
             Select Case Me.CurrentMode
-                Case TheCurrentMode.AddMode
+                Case TheCurrentMode.Add
                     Add()
-                Case TheCurrentMode.EditMode
+                Case TheCurrentMode.Edit
                     Edit()
             End Select
 
@@ -880,7 +880,7 @@ Public Class ctrlUser
     Private Sub LinkedItemsControl_OnSelected(ByVal Mode As QuickSearchDialog.TheCurrentMode, ByVal ObjectType As TheObjectType, ByVal Identifier As Integer) Handles LinkedItemsControl.OnSelected
         Try
             Select Case Mode
-                Case QuickSearchDialog.TheCurrentMode.LinkMode
+                Case QuickSearchDialog.TheCurrentMode.Link
                     ' In link mode the item is fetched by Identifier and appended to the related
                     ' items; the control is then given the collection again so it redraws.
                     Dim ReturnItem As Response = Objects_RetrieveObject(New DranoTro.Components.Fields.Field("Identifier", Identifier), ObjectType)
@@ -893,7 +893,7 @@ Public Class ctrlUser
                     Else
                         MessageBox.Show(ReturnItem.ToErrorMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
-                Case QuickSearchDialog.TheCurrentMode.ViewMode
+                Case QuickSearchDialog.TheCurrentMode.Open
                     ' View mode opens the item in its own tab instead of linking it.
                     frmMain.Item_Open(ObjectType, Identifier)
             End Select

@@ -34,7 +34,7 @@ Partial Public Class ctrlWorkOrder
         CurrentWorkOrder = New WorkOrder
         CurrentWorkOrderID = 0
         txtDateCreated.Text = Now
-        CurrentMode = TheCurrentMode.Create
+        CurrentMode = TheCurrentMode.Add
         CurrentUser = Management.CurrentSession.CurrentUser
         CurrentSecurityPolicy = Management.CurrentSession.CurrentUser.User_SecurityRestrictions
         RenderSecurityPolicy()
@@ -156,7 +156,7 @@ Partial Public Class ctrlWorkOrder
             ' The caption follows the mode; the ampersand marks the access key.
             xCurrentMode = Value
             Select Case Value
-                Case TheCurrentMode.Create
+                Case TheCurrentMode.Add
 
                     btnOK.Text = "C&reate"
 

@@ -37,7 +37,7 @@ Partial Public Class ctrlWorkOrder
         Public Function GenerateWorkOrder()
 
             ' Only a new order gets the creator, so an edit keeps the original user name.
-            If CurrentMode = TheCurrentMode.Add_Mode Then CurrentWorkOrder.WoCreatedBy = CurrentUser.User_Name
+            If CurrentMode = TheCurrentMode.Add Then CurrentWorkOrder.WoCreatedBy = CurrentUser.User_Name
 
 
             ' This must run before WoDateDue is overwritten from txtDateDue below, or the old and
@@ -151,7 +151,7 @@ Partial Public Class ctrlWorkOrder
 
                     ' After a successful create the control switches to edit mode, so the next OK
                     ' click updates this order instead of creating another.
-                    CurrentMode = TheCurrentMode.Edit_Mode
+                    CurrentMode = TheCurrentMode.Edit
                     CurrentChangesSaved = True
 
 
@@ -327,7 +327,7 @@ Partial Public Class ctrlWorkOrder
             Try
 
                 If txtSummary.Text.Trim.Length > 0 And lstPriority.SelectedIndex > -1 Then
-                    If CurrentMode = TheCurrentMode.Edit_Mode Then
+                    If CurrentMode = TheCurrentMode.Edit Then
                         If CurrentChangesSaved = True Then
                             DisableFeatures()
                         Else
@@ -574,10 +574,10 @@ Partial Public Class ctrlWorkOrder
         btnClose.Enabled = True
         Select Case CurrentMode
 
-            Case TheCurrentMode.Edit_Mode
+            Case TheCurrentMode.Edit
 
 
-            Case TheCurrentMode.Add_Mode
+            Case TheCurrentMode.Add
                 ' Only add mode clears the loading flag here; in edit mode it is left as it is.
                 CurrentIsLoading = False
                 WorkOrderCorrespondence.RenderCorrespondence(Me)

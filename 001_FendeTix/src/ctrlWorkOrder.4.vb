@@ -372,7 +372,7 @@ Partial Public Class ctrlWorkOrder
 
         Try
             Select Case Mode
-                Case QuickSearchDialog.TheCurrentMode.Attach_to_object
+                Case QuickSearchDialog.TheCurrentMode.Link
                     Dim AccessResponse As Response = ObjectManagement.Objects_RetrieveObject(CurrentUser.User_Name, CurrentUser.User_Password, New FendeTix.DranoTro.Components.Fields.Field("Identifier", Identifier), ObjectType)
 
                     ' Only a successful response adds the link. Any other response shows its own
@@ -386,7 +386,7 @@ Partial Public Class ctrlWorkOrder
                     Else
                         MessageBox.Show(AccessResponse.ToErrorMessage, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
-                Case QuickSearchDialog.TheCurrentMode.Search_for_object
+                Case QuickSearchDialog.TheCurrentMode.Open
                     FendeTix.DranoTro.Forms.modForms.frmMain.Item_Open(ObjectType, Identifier)
             End Select
         Catch ex As Exception

@@ -26,7 +26,7 @@ Partial Class ctrlWorkOrder
     Friend WithEvents pnlJobInformation As System.Windows.Forms.Panel
     Friend WithEvents btnOK As DraderelButton
     Friend WithEvents btnClose As DraderelButton
-    Friend WithEvents CtrlSeparator_Standard1 As FendeTix.ctrlSeparator_Standard
+    Friend WithEvents CtrlSeparator_Standard1 As FendeTix.ctrlSeparator
     Friend MagnoBalloon As MagnoBalloon.MagnoBalloon
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label

@@ -17,7 +17,7 @@ Partial Class frmAuthentication
     Friend WithEvents btnLogin As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents CtrlSeparator_VeryLong1 As FendeTix.ctrlSeparator_VeryLong
+    Friend WithEvents CtrlSeparator_VeryLong1 As FendeTix.ctrlSeparator
     Friend WithEvents lblHeader As System.Windows.Forms.Label
     Friend WithEvents lblUserName As System.Windows.Forms.Label
     Friend WithEvents lblPassword As System.Windows.Forms.Label
@@ -40,7 +40,7 @@ Partial Class frmAuthentication
         Me.lblPassword = New System.Windows.Forms.Label
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.lblHeader = New System.Windows.Forms.Label
-        Me.CtrlSeparator_VeryLong1 = New FendeTix.ctrlSeparator_VeryLong
+        Me.CtrlSeparator_VeryLong1 = New FendeTix.ctrlSeparator
         Me.chkRemember = New System.Windows.Forms.CheckBox
         Me.MagnoPanel1 = New FendeTix.MagnoPanel
         Me.MagnoPanel4 = New FendeTix.MagnoPanel

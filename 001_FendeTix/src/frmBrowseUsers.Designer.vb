@@ -14,8 +14,8 @@ Partial Class frmBrowseUsers
     Friend WithEvents lstUsers As ListViewDoubleBuffered
     Friend WithEvents MagnoPanel1 As MagnoPanel
     Friend WithEvents lblTitle As System.Windows.Forms.Label
-    Friend WithEvents CtrlSeparator_Standard2 As ctrlSeparator_Standard
-    Friend WithEvents CtrlSeparator_Standard1 As ctrlSeparator_Standard
+    Friend WithEvents CtrlSeparator_Standard2 As ctrlSeparator
+    Friend WithEvents CtrlSeparator_Standard1 As ctrlSeparator
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents colUsers As System.Windows.Forms.ColumnHeader
@@ -41,8 +41,8 @@ Partial Class frmBrowseUsers
         Me.colType = New System.Windows.Forms.ColumnHeader
         Me.MagnoPanel1 = New FendeTix.MagnoPanel
         Me.lblTitle = New System.Windows.Forms.Label
-        Me.CtrlSeparator_Standard2 = New FendeTix.ctrlSeparator_Standard
-        Me.CtrlSeparator_Standard1 = New FendeTix.ctrlSeparator_Standard
+        Me.CtrlSeparator_Standard2 = New FendeTix.ctrlSeparator
+        Me.CtrlSeparator_Standard1 = New FendeTix.ctrlSeparator
         Me.btnOK = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
         Me.MagnoPanel2.SuspendLayout()

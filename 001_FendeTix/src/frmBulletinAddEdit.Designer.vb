@@ -34,8 +34,8 @@ Partial Class frmBulletinAddEdit
         Me.CtrlTextSeparator1 = New ctrlTextSeparator
         Me.MagnoPanel1 = New MagnoPanel
         Me.lblTitle = New System.Windows.Forms.Label
-        Me.CtrlSeparator_Standard2 = New ctrlSeparator_Standard
-        Me.CtrlSeparator_Standard1 = New ctrlSeparator_Standard
+        Me.CtrlSeparator_Standard2 = New ctrlSeparator
+        Me.CtrlSeparator_Standard1 = New ctrlSeparator
         Me.btnOK = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
         Me.Label5 = New System.Windows.Forms.Label
@@ -335,8 +335,8 @@ Partial Class frmBulletinAddEdit
     Friend WithEvents CtrlTextSeparator1 As ctrlTextSeparator
     Friend WithEvents MagnoPanel1 As MagnoPanel
     Friend WithEvents lblTitle As System.Windows.Forms.Label
-    Friend WithEvents CtrlSeparator_Standard2 As ctrlSeparator_Standard
-    Friend WithEvents CtrlSeparator_Standard1 As ctrlSeparator_Standard
+    Friend WithEvents CtrlSeparator_Standard2 As ctrlSeparator
+    Friend WithEvents CtrlSeparator_Standard1 As ctrlSeparator
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents pnlStat As System.Windows.Forms.Panel

@@ -5,25 +5,17 @@ Imports FendeTix.DranoTro.Components.Services.Server
 ''' but refuses the user, and Cancel when no connection is made.
 ''' </summary>
 Public Class frmEstablishConnectionExport
-    Inherits System.Windows.Forms.Form
+    Inherits ClientStatusDialog
 
     Public CurrentServer As String
     Public CurrentPort As String
     Public CurrentUsername As String
     Public CurrentPassword As String
     Public CurrentWebService As ServerComponentService
-    Friend WithEvents lblStatus As New Label
 
     Public Sub New()
         MyBase.New()
         Me.Text = "Connecting"
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.ControlBox = False
-        Me.ShowInTaskbar = False
-        Me.ClientSize = New Size(320, 60)
-        lblStatus.SetBounds(12, 20, 296, 20)
-        Me.Controls.Add(lblStatus)
     End Sub
 
     Private Sub frmEstablishConnectionExport_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown

@@ -22,7 +22,7 @@ Public Class frmFavoritesOrganize
             ' Not applies to the whole comparison, so this reads "a node is selected". The same
             ' pattern recurs below.
             If Not lstFolders.SelectedNode Is Nothing = True Then
-                Dim objFolder = CType(lstFolders.SelectedNode.Tag, Folder)
+                Dim objFolder = CType(lstFolders.SelectedNode.Tag, Folder_OLDVERSION)
 
                 tFolder2 = New TreeNode
                 sCounter = 0
@@ -44,11 +44,11 @@ Public Class frmFavoritesOrganize
                     End If
                     sCounter = sCounter + 1
                 Loop
-                Dim sFolder As Folder
+                Dim sFolder As Folder_OLDVERSION
 
-                sFolder = CType(lstFolders.SelectedNode.Tag, Folder)
+                sFolder = CType(lstFolders.SelectedNode.Tag, Folder_OLDVERSION)
                 If sFolder Is Nothing = False Then
-                    Dim nwFolder As Folder
+                    Dim nwFolder As Folder_OLDVERSION
                     nwFolder = sFolder.CreateNew(tFolder2.Text, TheFolderType.Folder)
                     If nwFolder Is Nothing = True Then
                         tFolder2.Remove()
@@ -74,7 +74,7 @@ Public Class frmFavoritesOrganize
     Private Function IsSubNode(ByVal SourceNode As TreeNode, ByVal DestinationNode As TreeNode) As Boolean
         Try
             Dim Node As TreeNode
-            If CType(SourceNode.Tag, Folder).FolderType = TheFolderType.Folder = True Then
+            If CType(SourceNode.Tag, Folder_OLDVERSION).FolderType = TheFolderType.Folder = True Then
                 If SourceNode.Parent Is DestinationNode.Parent = True Then
                     Return False
                 Else
@@ -121,7 +121,7 @@ Public Class frmFavoritesOrganize
     Private Sub lstFolders_AfterLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.NodeLabelEditEventArgs) Handles lstFolders.AfterLabelEdit
         Try
 
-            If TypeOf (e.Node.Tag) Is Folder = True Then
+            If TypeOf (e.Node.Tag) Is Folder_OLDVERSION = True Then
                 ' In VB, Nothing equals "", so a cancelled edit (Label is Nothing) also lands here
                 ' and changes nothing.
                 If e.Label = "" = True Then
@@ -132,8 +132,8 @@ Public Class frmFavoritesOrganize
                     Me.lstFolders.SelectedNode = e.Node
                     MessageBox.Show("A folder name cannot contain the character(s): ""\"" or ""|"" ", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Else
-                    Dim objFolder, objFolder2 As Folder
-                    objFolder = CType(e.Node.Tag, Folder)
+                    Dim objFolder, objFolder2 As Folder_OLDVERSION
+                    objFolder = CType(e.Node.Tag, Folder_OLDVERSION)
                     If objFolder.ParentFolder Is Nothing = False Then
                         For Each objFolder2 In objFolder.ParentFolder.Folders
                             ' The comparison ignores case and skips the folder itself, so "Work"
@@ -204,11 +204,11 @@ Public Class frmFavoritesOrganize
                     If IsSubNode(tFolder, tFolder2) = False Or TypeOf (tFolder.Tag) Is Favorite = True Then
                         If TypeOf (tFolder2.Tag) Is Favorite = False Then
                             If TypeOf (tFolder.Tag) Is Favorite = True Then
-                                Dim objFolder, objFolder2 As Folder
+                                Dim objFolder, objFolder2 As Folder_OLDVERSION
                                 Dim objFav As Favorite
-                                objFolder = CType(tFolder2.Tag, Folder)
+                                objFolder = CType(tFolder2.Tag, Folder_OLDVERSION)
                                 If tFolder.Parent Is Nothing = False Then
-                                    objFolder2 = CType(tFolder.Parent.Tag, Folder)
+                                    objFolder2 = CType(tFolder.Parent.Tag, Folder_OLDVERSION)
                                     objFolder2.FolderItems.Remove(tFolder.Tag)
                                 End If
                                 objFav = CType(tFolder.Tag, Favorite)
@@ -218,11 +218,11 @@ Public Class frmFavoritesOrganize
                                 tFolder2.Nodes.Add(tFolder.Clone)
                                 tFolder2.Expand()
                                 tFolder.Remove()
-                            ElseIf TypeOf (tFolder.Tag) Is Folder = True Then
-                                Dim objFolder, mtFolder As Folder
-                                objFolder = CType(tFolder2.Tag, Folder)
-                                mtFolder = CType(tFolder.Tag, Folder)
-                                For Each Fold As Folder In objFolder.Folders
+                            ElseIf TypeOf (tFolder.Tag) Is Folder_OLDVERSION = True Then
+                                Dim objFolder, mtFolder As Folder_OLDVERSION
+                                objFolder = CType(tFolder2.Tag, Folder_OLDVERSION)
+                                mtFolder = CType(tFolder.Tag, Folder_OLDVERSION)
+                                For Each Fold As Folder_OLDVERSION In objFolder.Folders
                                     ' Names are compared without case. A folder dropped on its
                                     ' current parent matches itself and gets this warning.
                                     If Fold.FolderName.ToLower = mtFolder.FolderName.ToLower = True Then
@@ -280,8 +280,8 @@ Public Class frmFavoritesOrganize
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         If btnDelete.Enabled = True Then
             If Not lstFolders.SelectedNode Is Nothing = True And Not lstFolders.SelectedNode.Parent Is Nothing = True Then
-                If TypeOf (lstFolders.SelectedNode.Tag) Is Folder = True Then
-                    Dim objFolder = CType(lstFolders.SelectedNode.Tag, Folder)
+                If TypeOf (lstFolders.SelectedNode.Tag) Is Folder_OLDVERSION = True Then
+                    Dim objFolder = CType(lstFolders.SelectedNode.Tag, Folder_OLDVERSION)
                     If objFolder Is Nothing = False Then
                         If objFolder.Delete(True) = True Then
                             ' The node is removed only when Delete reports success, which keeps
@@ -294,7 +294,7 @@ Public Class frmFavoritesOrganize
 
                         Dim msgVar = MessageBox.Show("Are you sure you'd like to delete the selected item?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                         If msgVar = DialogResult.Yes = True Then
-                            Dim objFolder = CType(lstFolders.SelectedNode.Parent.Tag, Folder)
+                            Dim objFolder = CType(lstFolders.SelectedNode.Parent.Tag, Folder_OLDVERSION)
                             ' The model is updated first, because removing the node changes
                             ' SelectedNode.
                             objFolder.FolderItems.Remove(lstFolders.SelectedNode.Tag)

@@ -29,7 +29,7 @@ Partial Class frmFollowUps
     Friend WithEvents pnlMain As MagnoPanel
     Friend WithEvents MagnoPanel1 As MagnoPanel
     Friend WithEvents lblTitle As System.Windows.Forms.Label
-    Friend WithEvents CtrlSeparator_Standard2 As ctrlSeparator_Standard
+    Friend WithEvents CtrlSeparator_Standard2 As ctrlSeparator
     Friend WithEvents pnlStatus As System.Windows.Forms.Panel
     Friend WithEvents lblStatus As System.Windows.Forms.Label
     Friend WithEvents lblFilter As System.Windows.Forms.Label
@@ -45,7 +45,7 @@ Partial Class frmFollowUps
         Me.pnlMain = New MagnoPanel
         Me.MagnoPanel1 = New MagnoPanel
         Me.lblTitle = New System.Windows.Forms.Label
-        Me.CtrlSeparator_Standard2 = New ctrlSeparator_Standard
+        Me.CtrlSeparator_Standard2 = New ctrlSeparator
         Me.lblFilter = New System.Windows.Forms.Label
         Me.txtFilter = New System.Windows.Forms.TextBox
         Me.btnDetails = New System.Windows.Forms.Button

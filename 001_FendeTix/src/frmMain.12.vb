@@ -143,7 +143,7 @@ Partial Public Class frmMain
 
         Else
             ' On the list view, only a search can be saved as a favorite.
-            If CurrentManagementMode = TheCurrentManagementMode.SearchMode Then
+            If CurrentManagementMode = TheCurrentManagementMode.Search Then
                 mnuAddFavorite.Enabled = True
                 mnuAddFavorite.Caption = "Add Search to Favorites"
             Else
@@ -152,6 +152,11 @@ Partial Public Class frmMain
             End If
         End If
 
+    End Sub
+
+    Private Sub mnuOrganizeFavorites_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOrganizeFavorites.Click
+        Dim OrganizeFavorites As New frmFavoritesOrganize
+        OrganizeFavorites.ShowDialog(Me)
     End Sub
 
 #End Region
@@ -746,12 +751,12 @@ Partial Public Class frmMain
             CurrentWorkOrderctrl = CType(CenterDocumentContainer.ActiveDocument.Controls.Item(0), ctrlWorkOrder)
 
             ' A work order still in Add mode has no properties to show, so a balloon is shown
-            ' instead. Only EditProperties mode opens them. Any other mode does nothing.
+            ' instead. Only Edit mode opens them. Any other mode does nothing.
             Select Case CurrentWorkOrderctrl.CurrentMode
                 Case TheCurrentMode.Add
                     CurrentWorkOrderctrl.MagnoBalloon.Show("You cannot view the properties for this work order until it has been added.", "Cannot View Properties", CurrentWorkOrderctrl.btnOK, BalloonTooltipIcon.Info, True)
 
-                Case TheCurrentMode.EditProperties
+                Case TheCurrentMode.Edit
                     Dim ViewProps As New frmProperties(CurrentWorkOrderctrl.CurrentWorkOrderID, TheObjectType.WorkOrder)
                     ViewProps.Show()
                     ' The properties window is modeless, so it is kept in WindowList_Properties
@@ -783,7 +788,7 @@ Partial Public Class frmMain
 
         'Check Registration Data
         If RegistrationManagement.GetRegistered(RegistrationManagement.RegisteredProduct.DesktopClient) Then
-            notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.ICON_INFO, "You have successfully registered the " & Application.ProductName & ".", "Registration Successful", 15000)
+            notificationIcon.ShowBalloon(NotifyIcon.EBalloonIcon.Info, "You have successfully registered the " & Application.ProductName & ".", "Registration Successful", 15000)
         Else
             RegistrationManagement.CheckRegistration(RegistrationManagement.RegisteredProduct.DesktopClient)
         End If

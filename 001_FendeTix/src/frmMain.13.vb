@@ -341,7 +341,7 @@ Partial Public Class frmMain
         System.Windows.Forms.Application.DoEvents()
         Cursor.Current = Cursors.WaitCursor
         Dim QuickFind As New QuickSearchDialog
-        QuickFind.CurrentMode = QuickSearchDialog.TheCurrentMode.Selection
+        QuickFind.CurrentMode = QuickSearchDialog.TheCurrentMode.Open
         QuickFind.Show()
         ' The dialog is modeless, so the selection arrives later through OnSelected. The handler
         ' is attached after Show, but on the same UI thread, so no event can fire before it is
@@ -353,10 +353,10 @@ Partial Public Class frmMain
     Public Sub QuickFindSelection(ByVal SelectionType As QuickSearchDialog.TheCurrentMode, ByVal ObjectType As TheObjectType, ByVal Identifier As Integer)
         Cursor.Current = Cursors.WaitCursor
         Select Case SelectionType
-            Case QuickSearchDialog.TheCurrentMode.Selection
+            Case QuickSearchDialog.TheCurrentMode.Open
                 Item_Open(ObjectType, Identifier)
-            ' SearchOnly results are ignored here, and only Selection opens an item.
-            Case QuickSearchDialog.TheCurrentMode.SearchOnly
+            ' Select results are ignored here, and only Open opens an item.
+            Case QuickSearchDialog.TheCurrentMode.Select
 
         End Select
         Cursor.Current = Cursors.Default

@@ -108,7 +108,7 @@ Partial Public Class frmMain
             ' RenderCollectionMode still reads the previous mode from the getter.
             Select Case value
 
-                Case TheCurrentManagementMode._Explorer
+                Case TheCurrentManagementMode.None
 
                     ' This needs an active document with at least one control. An open work order
                     ' or user document takes the panel ahead of the folder type.
@@ -141,7 +141,7 @@ Partial Public Class frmMain
 
                     Me.RenderCollectionMode()
 
-                Case TheCurrentManagementMode._Search
+                Case TheCurrentManagementMode.Search
 
                     ' The search panel is filled from CurrentDirectory, so CurrentFolderHeader
                     ' must already be set.
@@ -158,7 +158,7 @@ Partial Public Class frmMain
                     pnlFenraNor.MagnoSearchPanel.txtCriteria.Select()
                     pnlFenraNor.MagnoSearchPanel.txtCriteria.Focus()
 
-                Case TheCurrentManagementMode._Other
+                Case TheCurrentManagementMode.Folder
 
                     pnlFenraNor.RenderPanel(pnlFenraNor.pnlManagement_Folders)
                     Me.RenderCollectionMode()

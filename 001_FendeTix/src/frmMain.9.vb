@@ -70,7 +70,7 @@ Partial Public Class frmMain
                                 'If Not already open
                                 Dim newdoc As New TD.SandDock.DockControl
                                 newdoc.BackColor = Color_SubColor
-                                Dim newcontrol As New ctrlUser(newdoc, item.Text, TheCurrentMode.EditMode, CurrentSession.CurrentUser.User_SecurityRestrictions)
+                                Dim newcontrol As New ctrlUser(newdoc, item.Text, TheCurrentMode.Edit, CurrentSession.CurrentUser.User_SecurityRestrictions)
                                 newdoc.Text = item.Text
                                 newdoc.Controls.Add(newcontrol)
                                 newcontrol.Dock = DockStyle.Fill
@@ -130,7 +130,7 @@ NextItem:
                 'If Not already open
                 Dim newdoc As New TD.SandDock.DockControl
                 newdoc.BackColor = Color_SubColor
-                Dim newcontrol As New ctrlUser(newdoc, user.User_Name, TheCurrentMode.EditMode, CurrentSession.CurrentUser.User_SecurityRestrictions)
+                Dim newcontrol As New ctrlUser(newdoc, user.User_Name, TheCurrentMode.Edit, CurrentSession.CurrentUser.User_SecurityRestrictions)
                 newdoc.Text = user.User_Name
                 newdoc.Controls.Add(newcontrol)
                 newcontrol.Dock = DockStyle.Fill
@@ -372,7 +372,7 @@ Skip:
 
                                 'If Not already open
                                 Dim newdoc As New TD.SandDock.DockControl
-                                Dim newcontrol As New ctrlUser(newdoc, ListViewItem.Text, TheCurrentMode.EditMode, frmAuth.CurrentUserSecurityRestrictions)
+                                Dim newcontrol As New ctrlUser(newdoc, ListViewItem.Text, TheCurrentMode.Edit, frmAuth.CurrentUserSecurityRestrictions)
                                 newdoc.Text = ListViewItem.Text
                                 Me.CenterDocumentContainer.AddDocument(newdoc)
                                 newdoc.Controls.Add(newcontrol)

@@ -46,7 +46,7 @@ Public Class frmNoteNew
         Cursor.Current = Cursors.WaitCursor
         Dim varSearch As New QuickSearchDialog
 
-        varSearch.CurrentMode = QuickSearchDialog.TheCurrentMode.Lookup
+        varSearch.CurrentMode = QuickSearchDialog.TheCurrentMode.Select
         varSearch.Show()
         ' The handler is attached to this dialog instance only. Each lookup opens a new dialog.
         AddHandler varSearch.OnSelected, AddressOf QuickFindSelection
@@ -64,10 +64,10 @@ Public Class frmNoteNew
         Cursor = Cursors.WaitCursor
 
 
-        ' Only OpenObject and Link results do anything here. Any other mode just leaves the item
+        ' Only Open and Link results do anything here. Any other mode just leaves the item
         ' list empty.
         Select Case SelectionType
-            Case QuickSearchDialog.TheCurrentMode.OpenObject
+            Case QuickSearchDialog.TheCurrentMode.Open
                 'Opens the object to whatever node was specified
                 frmMain.Item_Open(ObjectType, Identifier)
 

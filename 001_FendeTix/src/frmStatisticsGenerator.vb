@@ -6,22 +6,14 @@ Imports FendeTix.DranoTro.Forms
 ''' ends with Cancel when the search gives nothing back.
 ''' </summary>
 Public Class frmStatisticsGenerator
-    Inherits System.Windows.Forms.Form
+    Inherits ClientStatusDialog
 
     Public CurrentSearch As Search
-    Friend WithEvents lblStatus As New Label
 
     Public Sub New()
         MyBase.New()
         Me.Text = "Generating Statistics"
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.ControlBox = False
-        Me.ShowInTaskbar = False
-        Me.ClientSize = New Size(320, 60)
         lblStatus.Text = "Generating statistics.  This may take a few moments..."
-        lblStatus.SetBounds(12, 20, 296, 20)
-        Me.Controls.Add(lblStatus)
     End Sub
 
     Private Sub frmStatisticsGenerator_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown

@@ -535,14 +535,14 @@ Inherits System.Windows.Forms.UserControl
         If frmMain.mnuSearch.Enabled = True Then
             Select Case frmMain.mnuSearch.Checked
                 Case True
-                    frmMain.CurrentManagementMode = TheCurrentManagementMode.Management_None
+                    frmMain.CurrentManagementMode = TheCurrentManagementMode.None
                     frmMain.mnuSearch.Checked = False
                     frmMain.btnSearch.Pushed = False
                 Case False
                     ' Turning search on also clears the folders menu and button, because
                     ' CurrentManagementMode holds one mode at a time. Turning search off does not
                     ' restore folders.
-                    frmMain.CurrentManagementMode = TheCurrentManagementMode.Management_Search
+                    frmMain.CurrentManagementMode = TheCurrentManagementMode.Search
                     frmMain.mnuSearch.Checked = True
                     frmMain.btnSearch.Pushed = True
                     frmMain.btnFolders.Pushed = False

@@ -56,7 +56,7 @@ Partial Class frmUserAddEdit
         Me.MagnoPanel1.Location = New System.Drawing.Point(0, 0)
         Me.MagnoPanel1.Name = "MagnoPanel1"
         Me.MagnoPanel1.PanelBottom = False
-        Me.MagnoPanel1.PanelColorMode = FendeTix.Theme.TheMagnoPanelColor.White
+        Me.MagnoPanel1.PanelColorMode = FendeTix.TheMagnoPanelColor.White
         Me.MagnoPanel1.PanelEnableGlass = False
         Me.MagnoPanel1.PanelEnableGlassFull = False
         Me.MagnoPanel1.PanelEnableShadow = False
@@ -76,7 +76,7 @@ Partial Class frmUserAddEdit
         Me.MagnoPanel2.Location = New System.Drawing.Point(378, 0)
         Me.MagnoPanel2.Name = "MagnoPanel2"
         Me.MagnoPanel2.PanelBottom = False
-        Me.MagnoPanel2.PanelColorMode = FendeTix.Theme.TheMagnoPanelColor.Default
+        Me.MagnoPanel2.PanelColorMode = FendeTix.TheMagnoPanelColor.Default
         Me.MagnoPanel2.PanelEnableGlass = False
         Me.MagnoPanel2.PanelEnableGlassFull = False
         Me.MagnoPanel2.PanelEnableShadow = False
@@ -113,7 +113,7 @@ Partial Class frmUserAddEdit
         Me.MagnoPanel3.Location = New System.Drawing.Point(0, 0)
         Me.MagnoPanel3.Name = "MagnoPanel3"
         Me.MagnoPanel3.PanelBottom = False
-        Me.MagnoPanel3.PanelColorMode = FendeTix.Theme.TheMagnoPanelColor.Gray25
+        Me.MagnoPanel3.PanelColorMode = FendeTix.TheMagnoPanelColor.Gray25
         Me.MagnoPanel3.PanelEnableGlass = False
         Me.MagnoPanel3.PanelEnableGlassFull = False
         Me.MagnoPanel3.PanelEnableShadow = False

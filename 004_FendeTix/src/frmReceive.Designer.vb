@@ -22,7 +22,7 @@ Partial Class frmReceive
     Friend WithEvents Panel1 As DraderelPanel
     Friend WithEvents CtrlPanelHeader1 As ctrlPanelHeader
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents lstEmailAccounts As DraderelListBox
+    Friend WithEvents lstEmailAccounts As MagnoListBox
     Friend WithEvents btnDeleteAccount As ctrlLinkLabel
     Friend WithEvents btnAccountView As ctrlLinkLabel
     Friend WithEvents btnAccountAdd As ctrlLinkLabel
@@ -51,7 +51,7 @@ Partial Class frmReceive
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmReceive))
         Me.DraderelPanel3 = New DraderelPanel
-        Me.lstEmailAccounts = New DraderelListBox
+        Me.lstEmailAccounts = New MagnoListBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.DranoTroPanel1 = New DranoTroPanel
         Me.Panel1 = New DraderelPanel

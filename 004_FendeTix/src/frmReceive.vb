@@ -42,12 +42,12 @@ Public Class frmReceive
 #Region "Methods"
     Public Sub RenderEmailAccountList()
         lstEmailAccounts.Items.Clear()
-        Dim NewItem As DraderelListBoxItem
+        Dim NewItem As MagnoListBoxItem
         Dim EmailAccount As FendeTix.DranoTro.Components.MailServer
         For Each EmailAccount In Plugin.Settings.PluginEmailAccounts
             ' The Tag holds the same MailServer instance that is in PluginEmailAccounts. Remove in
             ' the delete handler and in-place edits rely on this.
-            NewItem = New DraderelListBoxItem(EmailAccount.MailAccountName & "|" & EmailAccount.MailUsername, EmailAccount)
+            NewItem = New MagnoListBoxItem(EmailAccount.MailAccountName & "|" & EmailAccount.MailUsername, EmailAccount)
             lstEmailAccounts.Items.Add(NewItem)
         Next
     End Sub
@@ -119,7 +119,7 @@ Public Class frmReceive
     Private Sub btnAccountView_LinkClicked(ByVal Sender As Object) Handles btnAccountView.LinkClicked
         Cursor.Current = Cursors.WaitCursor
         If Me.lstEmailAccounts.SelectedItems.Count > 0 Then
-            Dim Item As DraderelListBoxItem = lstEmailAccounts.SelectedItems.Item(0)
+            Dim Item As MagnoListBoxItem = lstEmailAccounts.SelectedItems.Item(0)
 
             Dim frm As New frmAccountSettings
             frm.CurrentMode = TheCurrentMode.Edit
@@ -146,7 +146,7 @@ Public Class frmReceive
         If Me.lstEmailAccounts.SelectedItems.Count > 0 Then
             Dim result As DialogResult = MessageBox.Show("Are you sure you would like to remove the selected account?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2)
             If result = DialogResult.Yes Then
-                Dim Item As DraderelListBoxItem = lstEmailAccounts.SelectedItems.Item(0)
+                Dim Item As MagnoListBoxItem = lstEmailAccounts.SelectedItems.Item(0)
                 ' Removes the account from the settings first, then its row, so the list and the
                 ' settings stay in step.
                 Plugin.Settings.PluginEmailAccounts.Remove(Item.Tag)
@@ -167,7 +167,7 @@ Public Class frmReceive
     Private Sub lstEmailAccounts_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstEmailAccounts.DoubleClick
         Cursor.Current = Cursors.WaitCursor
         If Me.lstEmailAccounts.SelectedItems.Count > 0 Then
-            Dim Item As DraderelListBoxItem = lstEmailAccounts.SelectedItems.Item(0)
+            Dim Item As MagnoListBoxItem = lstEmailAccounts.SelectedItems.Item(0)
 
             Dim frm As New frmAccountSettings
             frm.CurrentMode = TheCurrentMode.Edit
@@ -208,7 +208,7 @@ Public Class frmReceive
     Public Sub RefreshList(ByVal EmailAccount As FendeTix.DranoTro.Components.MailServer, ByVal Status As String)
         ' Errors are swallowed so nothing is rethrown through Invoke back to the plugin.
         Try
-            Dim Item As DraderelListBoxItem
+            Dim Item As MagnoListBoxItem
             For Each Item In lstEmailAccounts.Items
                 Dim Account As FendeTix.DranoTro.Components.MailServer = Item.Tag
                 If Not Account Is Nothing Then

@@ -48,7 +48,7 @@ Partial Class frmConfig
     Friend WithEvents pnlNWAudit As DraderelPanel
     Friend WithEvents pnlNWGeneral As DraderelPanel
     Friend WithEvents chkEnableNWA As System.Windows.Forms.CheckBox
-    Friend WithEvents lstNetworks As DraderelListBox
+    Friend WithEvents lstNetworks As MagnoListBox
     Friend WithEvents btnNetworkAdd As System.Windows.Forms.Button
     Friend WithEvents btnNetworkEdit As System.Windows.Forms.Button
     Friend WithEvents btnNetworkRemove As System.Windows.Forms.Button
@@ -75,7 +75,7 @@ Partial Class frmConfig
         Me.btnNetworkRemove = New System.Windows.Forms.Button
         Me.btnNetworkEdit = New System.Windows.Forms.Button
         Me.btnNetworkAdd = New System.Windows.Forms.Button
-        Me.lstNetworks = New FendeTix.DraderelListBox
+        Me.lstNetworks = New FendeTix.MagnoListBox
         Me.Label4 = New System.Windows.Forms.Label
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.Label1 = New System.Windows.Forms.Label

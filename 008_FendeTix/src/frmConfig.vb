@@ -34,10 +34,10 @@ Public Class frmConfig
     Public Sub PopulateNetworks()
         Me.lstNetworks.Items.Clear()
 
-        Dim objItem As DraderelListBoxItem
+        Dim objItem As MagnoListBoxItem
         Dim objNetwork As DranoTro.Plugins.NetworkWorkstationAudit.PluginNetwork
         For Each objNetwork In DranoTro.Plugins.NetworkWorkstationAudit.PluginNetworkStationAudit.Settings.PluginNetworks
-            objItem = New DraderelListBoxItem(objNetwork.Network_Title & "|" & objNetwork.Network_IP1 & " to " & objNetwork.Network_IP2, objNetwork)
+            objItem = New MagnoListBoxItem(objNetwork.Network_Title & "|" & objNetwork.Network_IP1 & " to " & objNetwork.Network_IP2, objNetwork)
             Me.lstNetworks.Items.Add(objItem)
         Next
         ' Clearing the items drops any selection, so Edit and Remove stay off until a network is
@@ -126,7 +126,7 @@ Public Class frmConfig
             objAddEdit.CurrentMode = TheCurrentMode.Edit
 
             'get selected network from listbox
-            Dim objItem As DraderelListBoxItem = CType(Me.lstNetworks.SelectedItems(0), DraderelListBoxItem)
+            Dim objItem As MagnoListBoxItem = CType(Me.lstNetworks.SelectedItems(0), MagnoListBoxItem)
             objAddEdit.CurrentNetwork = CType(objItem.Tag, _
                 DranoTro.Plugins.NetworkWorkstationAudit.PluginNetwork)
             ' Edit and Remove rely on each list item's Tag being the same object that sits in
@@ -147,7 +147,7 @@ Public Class frmConfig
         'remove selected network
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
         If Me.lstNetworks.SelectedItems.Count = 1 Then
-            Dim objItem As DraderelListBoxItem = CType(Me.lstNetworks.SelectedItems(0), DraderelListBoxItem)
+            Dim objItem As MagnoListBoxItem = CType(Me.lstNetworks.SelectedItems(0), MagnoListBoxItem)
             ' Goes on only while the tagged network is still in the settings array; IndexOf
             ' returns -1 once it is gone.
             If Array.IndexOf(DranoTro.Plugins.NetworkWorkstationAudit.PluginNetworkStationAudit.Settings.PluginNetworks, _

@@ -91,8 +91,9 @@ Public Class DraderelBoxCollection
             ' Any exception is swallowed, and the getter then returns Nothing rather than an empty
             ' string.
             Try
-                'If user requests text, refresh the tooltips
-                CalculateLayout()
+                'If user requests text, refresh the tooltips (the layout is left alone: the
+                'window system reads Text often, and CalculateLayout runs Application.DoEvents)
+                GenerateTooltips()
                 'Now, return the collated tooltips
                 If Items.Count = 0 Then Return ""
                 Return CType(Items.Item(0), DraderelBoxSubItem).GenerateCollectionTooltip

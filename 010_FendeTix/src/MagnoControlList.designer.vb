@@ -21,8 +21,8 @@ Partial Class MagnoControlList
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Panel1 = New System.Windows.Forms.Panel
-        Me.MagnoControlVerticalSeperator2 = New MagnoControlVerticalSeperator
-        Me.MagnoControlVerticalSeperator1 = New MagnoControlVerticalSeperator
+        Me.MagnoControlVerticalSeperator2 = New ctrlVerticalSeparator
+        Me.MagnoControlVerticalSeperator1 = New ctrlVerticalSeparator
         Me.lblRight = New System.Windows.Forms.Label
         Me.lblLeft = New System.Windows.Forms.Label
         Me.MagnoControlLabel = New FendeTix.MagnoControlLabel
@@ -122,8 +122,8 @@ Partial Class MagnoControlList
     Friend WithEvents lblRight As System.Windows.Forms.Label
     Friend WithEvents MagnoControlLabel As FendeTix.MagnoControlLabel
     Friend WithEvents lblLeft As System.Windows.Forms.Label
-    Friend WithEvents MagnoControlVerticalSeperator2 As MagnoControlVerticalSeperator
-    Friend WithEvents MagnoControlVerticalSeperator1 As MagnoControlVerticalSeperator
+    Friend WithEvents MagnoControlVerticalSeperator2 As ctrlVerticalSeparator
+    Friend WithEvents MagnoControlVerticalSeperator1 As ctrlVerticalSeparator
     Friend WithEvents MagnoPanel1 As MagnoPanel
 
 End Class

@@ -21,7 +21,7 @@ Partial Class MagnoControlListDropDown
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Panel1 = New System.Windows.Forms.Panel
-        Me.MagnoControlVerticalSeperator2 = New MagnoControlVerticalSeperator
+        Me.MagnoControlVerticalSeperator2 = New ctrlVerticalSeparator
         Me.lblRight = New System.Windows.Forms.Label
         Me.MagnoControlLabel = New FendeTix.MagnoControlLabel
         Me.MagnoPanel1 = New MagnoPanel
@@ -98,7 +98,7 @@ Partial Class MagnoControlListDropDown
     End Sub
     Friend WithEvents lblRight As System.Windows.Forms.Label
     Friend WithEvents MagnoControlLabel As FendeTix.MagnoControlLabel
-    Friend WithEvents MagnoControlVerticalSeperator2 As MagnoControlVerticalSeperator
+    Friend WithEvents MagnoControlVerticalSeperator2 As ctrlVerticalSeparator
     Friend WithEvents MagnoPanel1 As MagnoPanel
 
 End Class

@@ -3,7 +3,7 @@ Imports System.ComponentModel
 Partial Public Class frmErrorProvider
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents lstErrors As FendeTix.MagnoListBox
+    Public WithEvents lstErrors As FendeTix.MagnoListBox
     Friend WithEvents btnClose As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox

@@ -8,7 +8,7 @@ Namespace DranoTro.Components
 ''' here makes serialization fail. Public fields are stored under their own names, so renaming one
 ''' drops that value from previously saved settings.
 ''' </summary>
-<Serializable(), System.Xml.Serialization.XmlInclude(GetType(ClientProperties)), System.Xml.Serialization.XmlIncludeAttribute(GetType(Favorite)), System.Xml.Serialization.XmlInclude(GetType(TheDateSearchType)), System.Xml.Serialization.XmlInclude(GetType(UserDefinedField)), System.Xml.Serialization.XmlInclude(GetType(Folder)), System.Xml.Serialization.XmlInclude(GetType(ProxySettings)), System.Xml.Serialization.XmlInclude(GetType(LogOnInformation))> Public Class Settings
+<Serializable(), System.Xml.Serialization.XmlInclude(GetType(ClientProperties)), System.Xml.Serialization.XmlIncludeAttribute(GetType(Favorite)), System.Xml.Serialization.XmlInclude(GetType(TheDateSearchType)), System.Xml.Serialization.XmlInclude(GetType(UserDefinedField)), System.Xml.Serialization.XmlInclude(GetType(Folder_OLDVERSION)), System.Xml.Serialization.XmlInclude(GetType(ProxySettings)), System.Xml.Serialization.XmlInclude(GetType(LogOnInformation))> Public Class Settings
     'Connection settings
     Public xHost As String = "localhost"
     ''' <summary>
@@ -54,7 +54,7 @@ Namespace DranoTro.Components
     ''' This starts as an empty Folder rather than Nothing, so a new Settings object always has a
     ''' favorites root.
     ''' </summary>
-    Public xFavoritesFolder As Folder = New Folder
+    Public xFavoritesFolder As Folder_OLDVERSION = New Folder_OLDVERSION
 
     'Visual settings
     Public xEnableSidePane As Boolean = True

@@ -275,11 +275,11 @@ Module modForms
     ''' </summary>
     Public Sub BackgroundUpdateMainForm()
         Select Case frmMain.CurrentManagementMode
-            Case TheCurrentManagementMode.Folder
+            Case TheCurrentManagementMode.None
                 frmMain.Text = Application.ProductName
             Case TheCurrentManagementMode.Search
                 frmMain.Text = Application.ProductName & " - Search"
-            Case TheCurrentManagementMode.Library
+            Case TheCurrentManagementMode.Folder
                 frmMain.Text = Application.ProductName & " - Folders"
         End Select
 

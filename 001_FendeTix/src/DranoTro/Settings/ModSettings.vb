@@ -415,6 +415,14 @@ Module ModSettings
             xSettings.xEnableFavorites = value
         End Set
     End Property
+    Public Property FavoritesFolder() As Components.Folder_OLDVERSION
+        Get
+            Return xSettings.xFavoritesFolder
+        End Get
+        Set(ByVal value As Components.Folder_OLDVERSION)
+            xSettings.xFavoritesFolder = value
+        End Set
+    End Property
     Public Property EnableSendTo() As Boolean
         Get
             Return xSettings.xEnableSendTo

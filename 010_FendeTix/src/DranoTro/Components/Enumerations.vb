@@ -405,6 +405,19 @@ Public Enum TheCurrentSelectionMode
     Normal
 End Enum
 
+''' <summary>How an item's window or dialog is open: a new item (Add) or an existing one (Edit).</summary>
+Public Enum TheCurrentMode
+    Add
+    Edit
+    Close
+    ' Names that other parts (002, 004, 006, 008) still use for Add and Edit.
+    AddNew = Add
+    AddMode = Add
+    Create = Add
+    SingleView = Add
+    EditMode = Edit
+End Enum
+
 Public Enum TimeUnit
     Minute
     Hour

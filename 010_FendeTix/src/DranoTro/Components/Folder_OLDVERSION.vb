@@ -9,7 +9,7 @@ Namespace DranoTro.Components
     Public FolderIsRestricted As Boolean = False
     Public FolderPath As New ArrayList
     <Xml.Serialization.XmlIgnore()> _
-    Public ParentFolder As Folder
+    Public ParentFolder As Folder_OLDVERSION
     Public Sub New()
     End Sub
     Public Sub New(ByVal Name As String)
@@ -27,7 +27,13 @@ Namespace DranoTro.Components
             Me.FolderPath.Add(Path(i))
         Next
     End Sub
-    Public Function CreateNew(ByVal Name As String, Optional ByVal FolderType As TheFolderType = TheFolderType.Folder) As Folder
+    Public Function CreateNew(ByVal Name As String, Optional ByVal FolderType As TheFolderType = TheFolderType.Folder) As Folder_OLDVERSION
+        Dim NewFolder As New Folder_OLDVERSION(Name, FolderPath)
+        NewFolder.FolderPath.Add(Name)
+        NewFolder.FolderType = FolderType
+        NewFolder.ParentFolder = Me
+        Folders.Add(NewFolder)
+        Return NewFolder
     End Function
     Public Function Delete(ByVal ShowPrompts As Boolean) As Boolean
         If ShowPrompts = True Then

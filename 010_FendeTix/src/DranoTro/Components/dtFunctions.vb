@@ -334,6 +334,54 @@ Public Module dtFunctions
         Return Net.IPAddress.Loopback
     End Function
 
+    ''' <summary>
+    ''' True for a dotted IPv4 address of four numbers from 0 to 255, such as "192.168.0.1".
+    ''' </summary>
+    Public Function IP_IsValid(ByVal Address As String) As Boolean
+        If Address Is Nothing Then Return False
+        Dim Parts As String() = Address.Trim.Split("."c)
+        If Parts.Length <> 4 Then Return False
+        Dim Part As Byte
+        For Each Text As String In Parts
+            If Text = "" OrElse Not Text.All(AddressOf Char.IsDigit) OrElse Not Byte.TryParse(Text, Part) Then Return False
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Every IPv4 address from StartAddress to EndAddress, both included, as text: "127.0.0.1" to
+    ''' "127.0.0.3" gives three hosts. A reversed range or an address that does not parse gives none.
+    ''' </summary>
+    Public Function Audit_GetIPs(ByVal StartAddress As String, ByVal EndAddress As String) As ArrayList
+        Dim IPs As New ArrayList
+        Dim Bounds(1) As Long
+        For Index As Integer = 0 To 1
+            Dim Address As Net.IPAddress = Nothing
+            If Not Net.IPAddress.TryParse({StartAddress, EndAddress}(Index).Trim, Address) OrElse Address.AddressFamily <> Net.Sockets.AddressFamily.InterNetwork Then Return IPs
+            For Each AddressByte As Byte In Address.GetAddressBytes
+                Bounds(Index) = Bounds(Index) * 256 + AddressByte
+            Next
+        Next
+        For Host As Long = Bounds(0) To Bounds(1)
+            IPs.Add((Host >> 24 And 255) & "." & (Host >> 16 And 255) & "." & (Host >> 8 And 255) & "." & (Host And 255))
+        Next
+        Return IPs
+    End Function
+
+    ''' <summary>
+    ''' A phone number of 10 digits as "(555) 123-4567" and of 7 digits as "123-4567"; any other
+    ''' text stays as it was typed.
+    ''' </summary>
+    Public Function FormatPhone(ByVal Number As String) As String
+        If Number Is Nothing Then Return ""
+        Dim Digits As String = Regex.Replace(Number, "\D", "")
+        Select Case Digits.Length
+            Case 10 : Return "(" & Digits.Substring(0, 3) & ") " & Digits.Substring(3, 3) & "-" & Digits.Substring(6)
+            Case 7 : Return Digits.Substring(0, 3) & "-" & Digits.Substring(3)
+        End Select
+        Return Number
+    End Function
+
     Public Function Is64Bit() As Boolean
         Return IntPtr.Size = 8
     End Function
@@ -378,17 +426,22 @@ Public Module dtFunctions
     ''' </summary>
     Public Sub SortColumn(ByVal Column As Integer, ByVal ListView As ListView, Optional ByVal Toggle As Boolean = True)
         Dim Current As ListViewColumnSorter = TryCast(ListView.ListViewItemSorter, ListViewColumnSorter)
-        Dim Descending As Boolean = Toggle AndAlso Current IsNot Nothing AndAlso Current.Column = Column AndAlso Not Current.Descending
-        ListView.ListViewItemSorter = New ListViewColumnSorter With {.Column = Column, .Descending = Descending}
+        Dim Descending As Boolean = Toggle AndAlso Current IsNot Nothing AndAlso Current.SortColumn = Column AndAlso Current.Order = SortOrder.Ascending
+        ListView.ListViewItemSorter = New ListViewColumnSorter With {.SortColumn = Column, .Order = If(Descending, SortOrder.Descending, SortOrder.Ascending)}
         ListView.Sort()
     End Sub
 
-    Private Class ListViewColumnSorter
+    ''' <summary>
+    ''' Sorts list rows by the text of one column (SortColumn) in Order; numbers and dates compare by
+    ''' value, and Order None leaves the rows as they are.
+    ''' </summary>
+    Public Class ListViewColumnSorter
         Implements IComparer
-        Public Column As Integer
-        Public Descending As Boolean
+        Public SortColumn As Integer
+        Public Order As SortOrder = SortOrder.None
 
         Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
+            If Order = SortOrder.None Then Return 0
             Dim TextX As String = ColumnText(CType(x, ListViewItem)), TextY As String = ColumnText(CType(y, ListViewItem))
             Dim Result As Integer
             If IsNumeric(TextX) AndAlso IsNumeric(TextY) Then
@@ -398,11 +451,11 @@ Public Module dtFunctions
             Else
                 Result = String.Compare(TextX, TextY, StringComparison.CurrentCultureIgnoreCase)
             End If
-            Return If(Descending, -Result, Result)
+            Return If(Order = SortOrder.Descending, -Result, Result)
         End Function
 
         Private Function ColumnText(ByVal Item As ListViewItem) As String
-            If Column < Item.SubItems.Count Then Return Item.SubItems(Column).Text
+            If SortColumn < Item.SubItems.Count Then Return Item.SubItems(SortColumn).Text
             Return ""
         End Function
     End Class

@@ -5,15 +5,38 @@ Imports FendeTix.DranoTro.Forms
 Namespace DranoTro.Management.Favorites
 Module ModFavorites
 #Region "Main Import"
-    Private Sub PopulateNode(ByVal TreeNode As TreeNode, ByVal Folder As Components.Folder, Optional ByVal ShowFavoriteItems As Boolean = True)
-
+    Private Sub PopulateNode(ByVal TreeNode As TreeNode, ByVal Folder As Components.Folder_OLDVERSION, Optional ByVal ShowFavoriteItems As Boolean = True)
+        TreeNode.Tag = Folder
+        For Each TF As Components.Folder_OLDVERSION In Folder.Folders
+            ' ParentFolder is not saved with the settings, so it is joined again here.
+            TF.ParentFolder = Folder
+            Dim FolderNode As New TreeNode(TF.FolderName)
+            PopulateNode(FolderNode, TF, ShowFavoriteItems)
+            TreeNode.Nodes.Add(FolderNode)
+        Next
+        If ShowFavoriteItems Then
+            For Each TN As Favorite In Folder.FolderItems
+                TreeNode.Nodes.Add(New TreeNode(CStr(TN.ItemCaption)) With {.Tag = TN})
+            Next
+        End If
+    End Sub
+    ''' <summary>
+    ''' Fills the tree with one root node, "Favorites", holding the favorites folder's subfolders
+    ''' and, with ShowFavoriteItems, its favorites; Expand opens the root.
+    ''' </summary>
+    Public Sub Favorites_Populate(ByVal Tree As TreeView, ByVal ShowFavoriteItems As Boolean, ByVal Expand As Boolean)
+        Tree.Nodes.Clear()
+        Dim Root As New TreeNode("Favorites")
+        PopulateNode(Root, FendeTix.DranoTro.Settings.ModSettings.FavoritesFolder, ShowFavoriteItems)
+        Tree.Nodes.Add(Root)
+        If Expand Then Root.Expand()
     End Sub
     ''' <summary>
     ''' Subfolders are added before favorites, so folders always appear above items at each level.
     ''' Each folder entry keeps its Folder in Tag and gets no Click handler.
     ''' </summary>
-    Private Sub PopulateMenuItem(ByVal Menu As FendeTix.Components.Toolbar.MagnoBarItem, ByVal Folder As Components.Folder, Optional ByVal OnlySearchFavorites As Boolean = False)
-        For Each TF As Components.Folder In Folder.Folders
+    Private Sub PopulateMenuItem(ByVal Menu As FendeTix.Components.Toolbar.MagnoBarItem, ByVal Folder As Components.Folder_OLDVERSION, Optional ByVal OnlySearchFavorites As Boolean = False)
+        For Each TF As Components.Folder_OLDVERSION In Folder.Folders
             Dim TreeMenuItem As New FendeTix.Components.Toolbar.MagnoBarItem(TF.FolderName)
             TreeMenuItem.Image = modForms.frmMain.ImagingComponent.img16Folder.ItemImage
             TreeMenuItem.Tag = TF
@@ -73,12 +96,12 @@ Module ModFavorites
     ''' Collection is Nothing, when the folder is not found, or when any exception occurs, for
     ''' example an item that is not a Folder.
     ''' </summary>
-    Public Function Locate(ByVal Folder As Components.Folder, ByVal Collection As ArrayList) As Components.Folder
-        Dim xFolder As Components.Folder
+    Public Function Locate(ByVal Folder As Components.Folder_OLDVERSION, ByVal Collection As ArrayList) As Components.Folder_OLDVERSION
+        Dim xFolder As Components.Folder_OLDVERSION
         Try
             If Not Collection Is Nothing Then
                 For I As Integer = 0 To Collection.Count - 1
-                    Dim _TF As Components.Folder = Collection.Item(I)
+                    Dim _TF As Components.Folder_OLDVERSION = Collection.Item(I)
                     If _TF Is Folder Then
                         Return _TF
                     End If
@@ -93,7 +116,19 @@ Module ModFavorites
             Return Nothing
         End Try
     End Function
-    Public Function GetFolderPath(ByVal Folder As Components.Folder) As String
+    ''' <summary>
+    ''' The folder whose GetFolderPath is Path (case ignored), searched depth-first; Nothing if none.
+    ''' </summary>
+    Public Function Locate(ByVal Path As String, ByVal Collection As ArrayList) As Components.Folder_OLDVERSION
+        If Collection Is Nothing Then Return Nothing
+        For Each TF As Components.Folder_OLDVERSION In Collection
+            If String.Equals(TF.GetFolderPath, Path, StringComparison.OrdinalIgnoreCase) Then Return TF
+            Dim Found As Components.Folder_OLDVERSION = Locate(Path, TF.Folders)
+            If Found IsNot Nothing Then Return Found
+        Next
+        Return Nothing
+    End Function
+    Public Function GetFolderPath(ByVal Folder As Components.Folder_OLDVERSION) As String
 
     End Function
     ''' <summary>

@@ -230,7 +230,7 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
                 Next
             Next
             For varHost As Long = varBounds(0) To varBounds(1)
-                varIPs.Add(String.Join(".", {varHost >> 24 And 255, varHost >> 16 And 255, varHost >> 8 And 255, varHost And 255}))
+                varIPs.Add((varHost >> 24 And 255) & "." & (varHost >> 16 And 255) & "." & (varHost >> 8 And 255) & "." & (varHost And 255))
             Next
             Return varIPs
         End Function

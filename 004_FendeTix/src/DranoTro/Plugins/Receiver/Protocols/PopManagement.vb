@@ -141,7 +141,7 @@ Public Class PopManagement
                             Exit Sub
                         End Try
 
-                        If DataManagement.DataProvider = Components.Data.DbProvider.MicrosoftAccess Then
+                        If DataManagement.DataProvider = Components.Data.DbProvider.OLEDB Then
                             'Allow access db time to process data
                             System.Threading.Thread.Sleep(1000)
                         End If
