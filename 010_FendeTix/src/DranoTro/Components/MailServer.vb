@@ -14,6 +14,7 @@ Namespace DranoTro.Components
     Public MailMessageIDCache As New ArrayList
     Public MailRules As New ArrayList
     Public MailSMTPMessageError As String
+    Public MailServer As String
     Public MailServerPort As String = 110
     Public MailUsername As String
     Public MailPassword As String
@@ -50,6 +51,7 @@ Namespace DranoTro.Components
         SSL = 1
         TLS = 2
         None = 3
+        TLS1_1 = 4
     End Enum
 
     Public Enum AccountTLSCipherSuite
