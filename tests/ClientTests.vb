@@ -68,6 +68,35 @@ Public Class ClientTests
         Window.Dispose()
     End Sub
 
+    ' Asset audit: a range of addresses names every host in it, and a bad address is refused with
+    ' its message.
+    <Fact>
+    Public Sub AuditRangeListsEveryHost()
+        Using Audit As New frmAssetAudit
+            Audit.txtIps.Text = "127.0.0.1-127.0.0.3"
+            Assert.Equal(New String() {"127.0.0.1", "127.0.0.2", "127.0.0.3"}, Audit.GenerateIps().Cast(Of String)())
+            Audit.txtIps.Text = "127.0.0.1-127.0.0.300"
+            Assert.Null(Audit.GenerateIps())
+            Assert.Contains("second IP address", Audit.txtAuditIpConfirm.Text)
+        End Using
+    End Sub
+
+    ' Organize Favorites: a new folder goes under the selected one with the first free name.
+    <Fact>
+    Public Sub NewFavoritesFolderTakesFreeName()
+        DranoTro.Settings.ModSettings.FavoritesFolder = New DranoTro.Components.Folder_OLDVERSION
+        Using Organize As New frmFavoritesOrganize
+            Organize.CreateControl()
+            DranoTro.Management.Favorites.Favorites_Populate(Organize.lstFolders, True, True)
+            For i As Integer = 1 To 2
+                Organize.lstFolders.SelectedNode = Organize.lstFolders.Nodes(0)
+                Organize.NewFolder()
+            Next
+            Dim Paths = DranoTro.Settings.ModSettings.FavoritesFolder.Folders.Cast(Of DranoTro.Components.Folder_OLDVERSION).Select(Function(f) f.GetFolderPath)
+            Assert.Equal(New String() {"\New Folder", "\New Folder (1)"}, Paths)
+        End Using
+    End Sub
+
 End Class
 
 ' Jobs that need the server: it is started from the folder of the client when nothing listens on

@@ -18,11 +18,13 @@ Public Class ctrlPanelHeader
         lblTitle.TextAlign = ContentAlignment.MiddleLeft
         lblTitle.Font = New Font(Me.Font, FontStyle.Bold)
         lblTitle.BackColor = Color.Transparent
-        CloseBox.Dock = DockStyle.Right
-        CloseBox.Width = 20
+        ' The close box keeps its own 13 by 13 size, so it is anchored at the right, not docked
+        ' (docking would stretch it and its Resize handler would shrink it again, without end).
+        CloseBox.Location = New Point(Me.Width - 17, (Me.Height - 13) \ 2)
+        CloseBox.Anchor = AnchorStyles.Top Or AnchorStyles.Right
         CloseBox.Visible = False
-        Me.Controls.Add(lblTitle)
         Me.Controls.Add(CloseBox)
+        Me.Controls.Add(lblTitle)
         Me.BackColor = ColorScheme.Color_SubColor
     End Sub
 
