@@ -522,9 +522,12 @@ Partial Public Class frmMain
         End Try
 
         ' This is called from FormClosing, so it runs while this form is already closing.
-        ' Application.Exit closes any other open forms and ends the message loops.
-        System.Windows.Forms.Application.Exit()
+        ' Application.Exit closes any other open forms and ends the message loops. It raises this
+        ' form's FormClosing again, which comes back here: .NET ignores that second Exit, Mono
+        ' does not, so it is made only once.
+        If Not ExitRequested Then ExitRequested = True : System.Windows.Forms.Application.Exit()
     End Sub
+    Private Shared ExitRequested As Boolean
 
 
     Private Sub mnuResetColumns_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResetColumns.Click

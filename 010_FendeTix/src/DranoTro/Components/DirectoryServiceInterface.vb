@@ -139,7 +139,7 @@ Public Class DirectoryServiceInterface
         Try
 
             'make sure everything is going right so far
-            If varDirectoryEntry.NativeObject IsNot Nothing Then
+            If varDirectoryEntry.Name IsNot Nothing Then
                 'return success
                 Return DatabaseOperation.Successful
             Else

@@ -169,10 +169,10 @@ Public Enum TheDataMode
 End Enum
 
 Public Enum TheUserType
-    Administrator
-    Customer
     Staff
+    Administrator
     Technician
+    Customer
     AllUsers
     Manager
     None
