@@ -98,7 +98,7 @@ Public Class ConfigureNotificationsManagementControl
             btnNotificationConfig.Enabled = False
             btnNotificationDisable.Enabled = False
         Else
-            Dim item As MagnoListBoxItem = lstNotifications.ConvertToDraderelListBoxItem(lstNotifications.SelectedItem)
+            Dim item As MagnoListBoxItem = lstNotifications.ConvertToMagnoListBoxItem(lstNotifications.SelectedItem)
             ' Clearing the selection raises this event again, which takes the first branch and
             ' disables both buttons.
             If item.Text = "" Or item.IsGroupHeader Then
@@ -113,7 +113,7 @@ Public Class ConfigureNotificationsManagementControl
     Private Sub btnNotificationConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNotificationConfig.Click
         Cursor.Current = Cursors.WaitCursor
         If lstNotifications.SelectedIndex > -1 Then
-            Dim item As MagnoListBoxItem = lstNotifications.ConvertToDraderelListBoxItem(lstNotifications.SelectedItem)
+            Dim item As MagnoListBoxItem = lstNotifications.ConvertToMagnoListBoxItem(lstNotifications.SelectedItem)
 
             Dim f As New NotificationSetupWizard
             ' Tag holds the notification type given when the item was built; headers and blank
@@ -134,7 +134,7 @@ Public Class ConfigureNotificationsManagementControl
 
         If lstNotifications.SelectedIndex > -1 Then
             If MessageBox.Show("Are you sure you would like to disable the selected notification?  If in the future you would like to re-enable the selected notification, simply click Setup and follow the onscreen instructions.", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
-                Dim item As MagnoListBoxItem = lstNotifications.ConvertToDraderelListBoxItem(lstNotifications.SelectedItem)
+                Dim item As MagnoListBoxItem = lstNotifications.ConvertToMagnoListBoxItem(lstNotifications.SelectedItem)
                 For Each Notification As Notification In Data.DataManagement.Session.Notifications.Items
                     ' Every notification of the selected type is disabled, not just the first
                     ' match.

@@ -8,7 +8,7 @@ Partial Public Class frmAccountSettings
     ''' because Load copies it into the controls.
     ''' </summary>
     Private varCurrentAccount As MailServer = New MailServer()
-    Private varCurrentMode As TheCurrentMode = TheCurrentMode.Create
+    Private varCurrentMode As TheCurrentMode = TheCurrentMode.Add
 
     Public Property CurrentAccount() As MailServer
         Get
@@ -271,7 +271,7 @@ Partial Public Class frmAccountSettings
         'Go ahead and attempt to save the account
         If IsCriteriaFilledIn() = True Then
             Select Case CurrentMode
-                Case TheCurrentMode.Create
+                Case TheCurrentMode.Add
                     CurrentAccount = GenerateAccount(False)
                 Case TheCurrentMode.Edit
                     CurrentAccount = GenerateAccount(False)

@@ -62,7 +62,7 @@ Public Class frmReceive
     Private Sub btnAccountAdd_LinkClicked(ByVal Sender As Object) Handles btnAccountAdd.LinkClicked
         Cursor.Current = Cursors.WaitCursor
         Dim frm As New frmAccountSettings
-        frm.CurrentMode = TheCurrentMode.Create
+        frm.CurrentMode = TheCurrentMode.Add
         Dim result As DialogResult = frm.ShowDialog
         If result = DialogResult.OK Then
             Plugin.Settings.PluginEmailAccounts.Add(frm.CurrentAccount)

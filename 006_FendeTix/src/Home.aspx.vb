@@ -297,7 +297,7 @@ Public Class Home
             CurrentPage = TheNavigation.Submit
         End Try
         If Not CurrentUser Is Nothing Then
-            If CurrentUser.User_Type = TheDTUserType.Support Or CurrentUser.User_Type = TheDTUserType.Admin Then
+            If CurrentUser.User_Type = TheUserType.Technician Or CurrentUser.User_Type = TheUserType.Administrator Then
                 tdWorkOrders.Visible = CurrentServerProperties(False).Settings_WebClientAllowUsersTraverseFileSystem
             Else
                 tdWorkOrders.Visible = True

@@ -321,7 +321,7 @@ Public Class ctrlSearch
         If CurrentEnableSearchOptions = True Then
             ' Technicians, administrators, or any user when file-system traversal is allowed, may
             ' pick a search type. All three operands are evaluated.
-            If dtMain.CurrentUser.User_Type = UserTypes.Technician Or dtMain.CurrentUser.User_Type = UserTypes.Administrator Or dtMain.CurrentServerProperties.Settings_WebClientAllowUsersTraverseFileSystem = True Then
+            If dtMain.CurrentUser.User_Type = TheUserType.Technician Or dtMain.CurrentUser.User_Type = TheUserType.Administrator Or dtMain.CurrentServerProperties.Settings_WebClientAllowUsersTraverseFileSystem = True Then
                 lstSearchType.Visible = True
             Else
                 ' Everyone else is limited to the knowledge base, and the mode is written back to

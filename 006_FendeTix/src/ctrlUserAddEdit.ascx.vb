@@ -56,7 +56,7 @@ Public Class ctrlUserAddEdit
             CurrentFieldFormControl.CurrentMode = Value
 
             Select Case Value
-                Case TheCurrentMode.Create
+                Case TheCurrentMode.Add
                     lblTitle.Text = "Create New Account"
                     btnSave.Enabled = True
                     btnSave.Text = "Create"
@@ -101,7 +101,7 @@ Public Class ctrlUserAddEdit
             End If
 
             'Set the appropriate server and security settings
-            If CurrentMode = TheCurrentMode.Create Then
+            If CurrentMode = TheCurrentMode.Add Then
                 'Assigned the correct user account level
                 CurrentUpdatedUser.User_Type = CInt(dtMain.CurrentServerProperties.Settings_WebClientDefaultRegistrationAccountType)
 
@@ -227,7 +227,7 @@ Public Class ctrlUserAddEdit
         ' registration.
         If Not Page.IsPostBack Then
             If CurrentUserName = "" Then
-                CurrentMode = TheCurrentMode.Create
+                CurrentMode = TheCurrentMode.Add
                 CurrentFieldFormControl.CurrentObjectType = TheObjectType.User
                 CurrentFieldFormControl.RenderForm()
             Else
@@ -267,7 +267,7 @@ Public Class ctrlUserAddEdit
             GenerateUser()
 
             Select Case CurrentMode
-                Case TheCurrentMode.Create
+                Case TheCurrentMode.Add
                     AddUser()
                 Case TheCurrentMode.Edit
                     EditUser()

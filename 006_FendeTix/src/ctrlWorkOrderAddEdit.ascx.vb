@@ -41,7 +41,7 @@ Public Class ctrlWorkOrderAddEdit
             Session("CurrentMode") = Value
             Me.CurrentFieldFormControl.CurrentMode = Value
             Select Case Value
-                Case TheCurrentMode.SingleView
+                Case TheCurrentMode.Add
                     Session("CurrentAttachments") = New AttachmentCollection
                     Me.CurrentWorkOrder = New WorkOrder
                     Me.lblTitle.Text = "Submit Request"
@@ -122,7 +122,7 @@ Public Class ctrlWorkOrderAddEdit
                 Me.RetrieveWorkOrder(Me.CurrentWorkOrderID)
             Else
                 'We are currently adding a new work order
-                Me.CurrentMode = TheCurrentMode.SingleView
+                Me.CurrentMode = TheCurrentMode.Add
                 Me.CurrentFieldFormControl.CurrentObjectType = TheObjectType.WorkOrder
                 Me.CurrentFieldFormControl.RenderForm()
             End If
@@ -215,7 +215,7 @@ Public Class ctrlWorkOrderAddEdit
         Me.CurrentWorkOrder.HighlightColor = "Bold"
 
         'Add in extra work order information (fields which may not be in the layout)
-        If Me.CurrentMode = TheCurrentMode.SingleView Then
+        If Me.CurrentMode = TheCurrentMode.Add Then
             ' Always the submitting user, whatever the form held.
             Me.CurrentWorkOrder.WoCreatedBy = dtMain.CurrentUser.User_Name
             ' The = Nothing test also treats an empty or default value as unset, so a blank field
@@ -321,7 +321,7 @@ Public Class ctrlWorkOrderAddEdit
         If Me.CurrentFieldFormControl.CheckDataIntegrity = True Then
             Me.GenerateWorkOrder()
             ' Any other mode value saves nothing.
-            If Me.CurrentMode = TheCurrentMode.SingleView Then
+            If Me.CurrentMode = TheCurrentMode.Add Then
                 Me.AddWorkOrder()
             ElseIf Me.CurrentMode = TheCurrentMode.Edit Then
                 Me.EditWorkOrder()

@@ -75,7 +75,7 @@ Public Class frmConfig
 
         Dim objAddEdit As New frmNetworkAddEdit
         objAddEdit.CurrentPlugin = Me.CurrentPlugin
-        objAddEdit.CurrentMode = TheCurrentMode.AddNew
+        objAddEdit.CurrentMode = TheCurrentMode.Add
 
         Dim frmResult As DialogResult = objAddEdit.ShowDialog
         If frmResult = DialogResult.OK Then

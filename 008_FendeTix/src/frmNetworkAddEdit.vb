@@ -5,7 +5,7 @@ Public Class frmNetworkAddEdit
     ''' <summary>
     ''' Defaults to AddNew, so OK adds a network unless the caller sets Edit.
     ''' </summary>
-    Private varCurrentMode As TheCurrentMode = TheCurrentMode.AddNew
+    Private varCurrentMode As TheCurrentMode = TheCurrentMode.Add
 
     Public Property CurrentMode() As TheCurrentMode
         Get
@@ -158,7 +158,7 @@ Public Class frmNetworkAddEdit
 
         ' A mode other than AddNew or Edit does nothing, and the dialog stays open.
         Select Case CurrentMode
-            Case TheCurrentMode.AddNew
+            Case TheCurrentMode.Add
                 Network_Add()
             Case TheCurrentMode.Edit
                 Network_Edit()

@@ -24,6 +24,10 @@ Public Class DranoTroPanel
         End Set
     End Property
 
+    ''' <summary>The largest and the smallest height the bottom edge can be dragged to (0: no bound).</summary>
+    Public Shadows Property MaximumSize As Integer
+    Public Shadows Property MinimumSize As Integer
+
     Public Property MinimizationMode() As TheMinimizationMode
         Get
             Return varMinimizationMode
@@ -62,7 +66,8 @@ Public Class DranoTroPanel
         MyBase.OnMouseMove(e)
         If varMinimizationMode <> TheMinimizationMode.PanelResize Then Return
         If varDragStart <> -1 Then
-            Me.Height = Math.Max(HeaderHeight() + Me.Padding.Vertical + GripSize, e.Y - varDragStart)
+            Dim NewHeight As Integer = Math.Max(Math.Max(HeaderHeight() + Me.Padding.Vertical + GripSize, MinimumSize), e.Y - varDragStart)
+            Me.Height = If(MaximumSize > 0, Math.Min(NewHeight, MaximumSize), NewHeight)
             RaiseEvent PanelResizing()
         End If
         Me.Cursor = If(varDragStart <> -1 OrElse e.Y >= Me.Height - GripSize, Cursors.SizeNS, Cursors.Default)

@@ -3,6 +3,7 @@
 ''' <summary>Colour of a DraderelPanel or DraderelLabel; resolved by name in DraderelPanel.ColorFromMode.</summary>
 Public Enum TheDraderelPanelColor
     None
+    [Default]
     Accent
     AntiqueWhite
     BackColor

@@ -531,6 +531,21 @@ Namespace DranoTro.Components
         End Sub
 
         ''' <summary>
+        ''' Lists the contents of the folder at Path that the user may see; an unknown or denied
+        ''' folder gives an empty list.
+        ''' </summary>
+        Public Shared Function Folder_RetrieveContentsList(UserName As String, Password As String, Path As String, FieldNames() As String) As ArrayList
+            Dim FolderCollection As New ArrayList
+            Dim FolderResponseRequest As TheRequestResponse
+            Dim RequestedFolder As Folder = Folder_Retrieve(UserName, Password, Path)
+
+            If Not IsNothing(RequestedFolder) Then
+                Folder_RetrieveContentsListSub(RequestedFolder, FolderCollection, UserName, Password, FieldNames, FolderResponseRequest, Session.DisableFolderRestrictions)
+            End If
+            Return FolderCollection
+        End Function
+
+        ''' <summary>
         ''' Fills FolderCollection with visible subfolders first, then the folder's items, so
         ''' folders always lead the list.
         ''' </summary>

@@ -127,6 +127,11 @@ Public Class Plugin
 
     End Sub
 
+    ''' <summary>Reads the plug-in's state again (SpecialMethod5, as loading does), e.g. after it is registered.</summary>
+    Public Sub InitializePlugin()
+        SpecialMethod5(Nothing)
+    End Sub
+
     Public Overridable Function SpecialMethod1(ByVal Arguments As Object()) As Object
 
     End Function

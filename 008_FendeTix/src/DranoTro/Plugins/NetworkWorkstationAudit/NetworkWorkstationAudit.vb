@@ -216,26 +216,6 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
         End Sub
 
         ''' <summary>
-        ''' Every IPv4 address from IP1 to IP2, both included, as text: "127.0.0.1" to "127.0.0.3" gives three
-        ''' hosts. A reversed range or an address that does not parse gives none.
-        ''' </summary>
-        Public Function Audit_GetIPs(ByVal IP1 As String, ByVal IP2 As String) As ArrayList
-            Dim varIPs As New ArrayList
-            Dim varBounds(1) As Long
-            For varIndex As Integer = 0 To 1
-                Dim varAddress As Net.IPAddress = Nothing
-                If Not Net.IPAddress.TryParse({IP1, IP2}(varIndex).Trim, varAddress) OrElse varAddress.AddressFamily <> Net.Sockets.AddressFamily.InterNetwork Then Return varIPs
-                For Each varByte As Byte In varAddress.GetAddressBytes
-                    varBounds(varIndex) = varBounds(varIndex) * 256 + varByte
-                Next
-            Next
-            For varHost As Long = varBounds(0) To varBounds(1)
-                varIPs.Add((varHost >> 24 And 255) & "." & (varHost >> 16 And 255) & "." & (varHost >> 8 And 255) & "." & (varHost And 255))
-            Next
-            Return varIPs
-        End Function
-
-        ''' <summary>
         ''' All exceptions are swallowed, so one failing host does not stop the rest of the range.
         ''' </summary>
         Public Sub Audit_Workstation(ByVal Hostname As String, ByVal ServerIpAddress As String, ByVal Network_Username As String, ByVal Network_Password As String, Optional ByVal Network_KeepUpToDate As Boolean = False)
@@ -254,7 +234,7 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
                 ' result is not stored, but if the lookup throws, the outer Catch ends this host's
                 ' audit.
                 If ServerIpAddress = Hostname Then varCurrentHostname = "localhost" Else varCurrentHostname = Hostname : GetHostByAddress(varCurrentHostname)
-                Dim varMode As TheCurrentMode = TheCurrentMode.Create
+                Dim varMode As TheCurrentMode = TheCurrentMode.Add
                 Dim varRetrievedAsset As Asset
                 Dim varExistingCheck As Response
                 Try
@@ -276,7 +256,7 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
                 ' Edit keeps the retrieved asset, so the audit overwrites its fields while its
                 ' Identifier is kept.
                 Select Case varMode
-                    Case TheCurrentMode.Create
+                    Case TheCurrentMode.Add
                         varRetrievedAsset = New Asset
                     Case TheCurrentMode.Edit
                 End Select
@@ -304,12 +284,12 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
                     End If
 
                     'What should the  asset be kept up to date AKA audited again?
-                    If varMode = TheCurrentMode.Create Then varRetrievedAsset.Asset_KeepUpToDate = Network_KeepUpToDate
+                    If varMode = TheCurrentMode.Add Then varRetrievedAsset.Asset_KeepUpToDate = Network_KeepUpToDate
 
                     'Save the details of the asset
                     Dim varSerializedObject As String = GetSerializedClass(varRetrievedAsset, varRetrievedAsset.GetType())
                     ' Results of the create and edit calls are not checked.
-                    If varMode = TheCurrentMode.Create Then
+                    If varMode = TheCurrentMode.Add Then
                         AssetManagement.Asset_Create(PluginServerUsername, PluginServerPassword, varRetrievedAsset)
                     ElseIf varMode = TheCurrentMode.Edit Then
                         ' Identifier must convert to Integer, or the Catch ends this host's audit.

@@ -11,6 +11,7 @@ Namespace DranoTro.Components.Data
         ODBC
         SqlServer
         MySql
+        SQLitePlatform
     End Enum
 
     ''' <summary>

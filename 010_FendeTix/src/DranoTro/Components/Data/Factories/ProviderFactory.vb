@@ -187,6 +187,9 @@ Public Class ProviderFactory
             Case DbProvider.ODBC
                 Return New OdbcConnection(ConnectionString)
             Case DbProvider.OLEDB
+                ' Mono has no OLE DB: its OleDbConnection throws from the constructor and again from
+                ' the finalizer, which ends the process.
+                If Type.GetType("Mono.Runtime") IsNot Nothing Then Throw New PlatformNotSupportedException("OLE DB")
                 Return New OleDbConnection(ConnectionString)
             Case DbProvider.SqlServer
                 Return New SqlConnection(ConnectionString)
