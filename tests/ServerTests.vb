@@ -1,4 +1,9 @@
 Imports System.IO
+Imports System.Reflection
+Imports FendeTix
+Imports FendeTix.DranoTro.Components
+Imports FendeTix.DranoTro.Components.Data
+Imports FendeTix.DranoTro.Components.Fields
 Imports Xunit
 
 Public Class ServerTests
@@ -62,6 +67,58 @@ Public Class ServerTests
         Assert.Equal("IT", Result.Tables("departments").Rows(0)("Department"))
         Assert.Equal(1, Result.Tables("settings").Select("Setting = 'Settings_RecentlyUpgraded' AND Data = 'True'").Length)
         Directory.Delete(Work, True)
+    End Sub
+
+End Class
+
+' The server's own start pieces on the database that the shared CoreDatabase fixture creates
+' through DatabaseManagement; the server's files are in bin/, one folder above the tests.
+<Collection("CoreDatabase")>
+Public Class ServerDatabaseTests
+    Private Shared ReadOnly ServerFolder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..")
+
+    Public Sub New(Database As CoreDatabase)
+        Assert.Equal(DatabaseManagement.CreationStatus.Complete, Database.Status)
+    End Sub
+
+    ' The wizard restores database_template.xml into a new database as a backup; its field
+    ' definitions are what the forms and the directory plug-in read an object's fields by.
+    <Fact>
+    Public Sub TemplateRestoresTheFieldDefinitions()
+        Dim Template As New DataSet
+        Template.ReadXml(Path.Combine(ServerFolder, "database_template.xml"))
+        ' Only the definition tables: the whole template would empty the fixture's folders.
+        For I As Integer = Template.Tables.Count - 1 To 0 Step -1
+            If Not Template.Tables(I).TableName.EndsWith("_fields_definitions") Then Template.Tables.RemoveAt(I)
+        Next
+        ' One definition table for each object type with a form.
+        Assert.Equal(6, Template.Tables.Count)
+        Assert.True(BackupManagement.Restore_DataSet(Template))
+
+        Dim Username As FieldDefinition = FieldManagement.Field_Retrieve("User_Name", TheObjectType.User)
+        Assert.Equal("Username", Username.Field_Name)
+        Assert.Equal("users", Username.Field_Table)
+        Assert.Equal("work_orders", FieldManagement.Field_Retrieve("Work_Order_Summary", TheObjectType.WorkOrder).Field_Table)
+    End Sub
+
+    ' The remoting endpoint DranoTro.soap on the settings' port answers 010's SOAP proxy: the
+    ' connection check, and a user's password, a wrong one refused.
+    <Fact>
+    Public Sub RemotingEndpointAnswersTheProxy()
+        Dim Name As String = "server" & Guid.NewGuid.ToString("N").Substring(0, 12)
+        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = Name, .User_Password = "secret", .Path = "\Users"}).Response)
+        DataManagement.Session.Settings_WebServerEnabled = False
+        Dim Server As Object = Assembly.LoadFrom(Path.Combine(ServerFolder, "DranoTro Server.exe")).CreateInstance("FendeTix.DranoTro.Server.RemotingServer")
+        Server.StartServer()
+        Try
+            Assert.True(Server.ServerStarted)
+            Dim Proxy As New Services.Server.ServerComponentService
+            Assert.True(Proxy.IsConnected())
+            Assert.True(Proxy.User_Authenticate(Name, "secret"))
+            Assert.False(Proxy.User_Authenticate(Name, "wrong"))
+        Finally
+            Server.StopServer()
+        End Try
     End Sub
 
 End Class

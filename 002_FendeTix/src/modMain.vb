@@ -84,7 +84,7 @@ Module modMain
 
         ' The data mode is set before CheckForDatabase, which reads the configuration and tests
         ' the connection.
-        FendeTix.DranoTro.Components.Data.DataManagement.CurrentDataMode = TheDataMode.Operations
+        FendeTix.DranoTro.Components.Data.DataManagement.CurrentDataMode = TheDataMode.Database
 
         CheckForDatabase(True, args)
 
