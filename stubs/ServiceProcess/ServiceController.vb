@@ -88,7 +88,10 @@ Namespace System.ServiceProcess
         Public Sub Start()
             If Status <> ServiceControllerStatus.Stopped Then Throw New InvalidOperationException("Cannot start service " & ServiceName & ": it is already running.")
             Dim Folder As String = AppDomain.CurrentDomain.BaseDirectory
-            Dim Host As String = Path.Combine(Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory(), "mono-service.exe")
+            ' The service's Application.StartupPath is the folder of its host program, so mono-service runs
+            ' from a copy beside the service's program.
+            Dim Host As String = Path.Combine(Folder, "mono-service.exe")
+            If Not File.Exists(Host) Then File.Copy(Path.Combine(Runtime.InteropServices.RuntimeEnvironment.GetRuntimeDirectory(), "mono-service.exe"), Host)
             Dim Info As New ProcessStartInfo(Process.GetCurrentProcess().MainModule.FileName,
                 String.Format("""{0}"" ""-l:{1}"" ""-n:{2}"" ""-d:{3}"" ""{4}"" {5}", Host, LockFile, InstalledServices(Index, 0), Folder, Path.Combine(Folder, InstalledServices(Index, 1)), InstalledServices(Index, 2)))
             Info.UseShellExecute = False
