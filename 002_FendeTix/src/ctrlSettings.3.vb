@@ -675,7 +675,7 @@ Partial Public Class ctrlSettings
         Cursor.Current = Cursors.WaitCursor
 
         Dim dlgFieldDefinition As New frmUserDefinedFieldAddEdit
-        dlgFieldDefinition.CurrentMode = TheCurrentMode.AddMode
+        dlgFieldDefinition.CurrentMode = TheCurrentMode.Add
 
         Dim DialogResult As DialogResult
         DialogResult = dlgFieldDefinition.ShowDialog()
@@ -737,7 +737,7 @@ Partial Public Class ctrlSettings
             Dim objField As Fields.FieldDefinition = selectedItem.Tag
 
             Dim dlgEditField As New frmUserDefinedFieldAddEdit
-            dlgEditField.CurrentMode = TheCurrentMode.EditMode
+            dlgEditField.CurrentMode = TheCurrentMode.Edit
             dlgEditField.CurrentFieldDefinition = objField
 
             ' Only user-defined fields can be edited; other fields just get a warning.

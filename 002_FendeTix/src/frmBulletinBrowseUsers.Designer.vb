@@ -20,8 +20,8 @@ Partial Class frmBulletinBrowseUsers
     Friend WithEvents DraderelPanel2 As FendeTix.DraderelPanel
     Friend WithEvents DraderelPanel1 As FendeTix.DraderelPanel
     Friend WithEvents lblTitle As System.Windows.Forms.Label
-    Friend WithEvents CtrlSeparator_Standard2 As FendeTix.ctrlSeparator_Standard
-    Friend WithEvents CtrlSeparator_Standard1 As FendeTix.ctrlSeparator_Standard
+    Friend WithEvents CtrlSeparator_Standard2 As FendeTix.ctrlSeparator
+    Friend WithEvents CtrlSeparator_Standard1 As FendeTix.ctrlSeparator
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents colUsers As System.Windows.Forms.ColumnHeader
@@ -34,8 +34,8 @@ Partial Class frmBulletinBrowseUsers
         Me.colType = New System.Windows.Forms.ColumnHeader
         Me.DraderelPanel1 = New FendeTix.DraderelPanel
         Me.lblTitle = New System.Windows.Forms.Label
-        Me.CtrlSeparator_Standard2 = New FendeTix.ctrlSeparator_Standard
-        Me.CtrlSeparator_Standard1 = New FendeTix.ctrlSeparator_Standard
+        Me.CtrlSeparator_Standard2 = New FendeTix.ctrlSeparator
+        Me.CtrlSeparator_Standard1 = New FendeTix.ctrlSeparator
         Me.btnOK = New System.Windows.Forms.Button
         Me.btnCancel = New System.Windows.Forms.Button
         Me.DraderelPanel2.SuspendLayout()

@@ -17,7 +17,7 @@ Public Class frmUserDefinedFieldAddEdit
 
 #Region " Private Form Variables "
 
-    Private xCurrentMode As TheCurrentMode = TheCurrentMode.AddNew
+    Private xCurrentMode As TheCurrentMode = TheCurrentMode.Add
     Private xCurrentFieldName As String
     Private varCurrentFieldDefinition As FendeTix.DranoTro.Components.Fields.FieldDefinition
 
@@ -79,7 +79,7 @@ Public Class frmUserDefinedFieldAddEdit
             xCurrentMode = Value
 
             Select Case Value
-                Case TheCurrentMode.AddNew
+                Case TheCurrentMode.Add
                     Me.Text = "Add User-defined Field"
                     btnOK.Text = "&Add"
 
@@ -185,7 +185,7 @@ Public Class frmUserDefinedFieldAddEdit
         SetFormLocation(Me, False, -1, -1, -1, -1, 0, 0)
 
         ' In Edit mode the CurrentFieldDefinition setter has already chosen the object type.
-        If Me.CurrentMode = TheCurrentMode.AddNew Then
+        If Me.CurrentMode = TheCurrentMode.Add Then
             lstObjectType.SelectedIndex = 0
         End If
 
@@ -225,7 +225,7 @@ Public Class frmUserDefinedFieldAddEdit
         Next
 
         Select Case Me.CurrentMode
-            Case TheCurrentMode.AddNew
+            Case TheCurrentMode.Add
                 xFieldDefinition.Field_ObjectType = Me.ConvertListToObjectType
 
                 xResult = FendeTix.DranoTro.Components.FieldManagement.Field_Add(xFieldDefinition)

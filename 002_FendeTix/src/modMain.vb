@@ -476,7 +476,7 @@ ExitMe:
             Else
                 Dim LookupForm As New QuickSearchDialog
                 LookupForm.CurrentObjectType = ObjectType
-                LookupForm.CurrentMode = QuickSearchDialog.TheCurrentMode.Lookup
+                LookupForm.CurrentMode = QuickSearchDialog.TheCurrentMode.[Select]
                 FieldControl.OnLookUpFieldRemoveHandle = AddressOf OnLookupFieldInvoked
 
                 Dim Choice As DialogResult = LookupForm.ShowDialog()

@@ -57,8 +57,6 @@ Public Class QuickSearchDialog
         Link
         Open
         [Select]
-        ' A name that 002 still uses for Select.
-        Lookup = [Select]
     End Enum
 
     Dim varCurrentMode As TheCurrentMode = TheCurrentMode.Open

@@ -11,8 +11,3 @@ Public Class ctrlSeparator
     End Sub
 
 End Class
-
-''' <summary>The name that 002's dialogs still use for ctrlSeparator.</summary>
-Public Class ctrlSeparator_Standard
-    Inherits ctrlSeparator
-End Class

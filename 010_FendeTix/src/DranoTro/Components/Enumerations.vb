@@ -410,12 +410,6 @@ Public Enum TheCurrentMode
     Add
     Edit
     Close
-    ' Names that other parts (002, 004, 006, 008) still use for Add and Edit.
-    AddNew = Add
-    AddMode = Add
-    Create = Add
-    SingleView = Add
-    EditMode = Edit
 End Enum
 
 Public Enum TimeUnit
