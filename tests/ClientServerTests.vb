@@ -4,42 +4,73 @@ Imports System.Threading
 Imports System.Windows.Forms
 Imports FendeTix
 Imports FendeTix.Components.Toolbar
+Imports FendeTix.DranoTro.Components.Data
 Imports FendeTix.DranoTro.Forms
 Imports Xunit
 
-' Jobs that need the server: it is started from the folder of the client when nothing listens on
-' 127.0.0.1:1988 (the server needs its database, see .ci/run).
-Public Class ClientServerTests
+' Jobs that need the server: it is started from bin/ (the tests are built into bin/tests), on the
+' database that the shared CoreDatabase fixture creates, when nothing listens on 127.0.0.1:1988, and
+' ended with the tests.
+Public Class RunningServer
+    Implements IDisposable
+    Public Shared ReadOnly Folder As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, ".."))
+    Private ReadOnly ConfigFile As String = IO.Path.Combine(Folder, "Database Configuration Settings.xml")
+    Private ReadOnly SavedConfig As Byte() = If(IO.File.Exists(ConfigFile), IO.File.ReadAllBytes(ConfigFile), Nothing)
+    Private Started As Diagnostics.Process
+    ' A user of the Administrator type, as the template's Administrator, on the shared database.
+    Public ReadOnly UserName As String = "admin" & Guid.NewGuid.ToString("N").Substring(0, 12)
 
-    Private Shared Sub StartServer()
+    Private Shared Function Listening() As Boolean
         Using Probe As New TcpClient
             Try
                 Probe.Connect("127.0.0.1", 1988)
-                Exit Sub
+                Return True
             Catch ex As SocketException
+                Return False
             End Try
         End Using
-        Dim Folder As String = IO.Path.GetDirectoryName(GetType(frmLogin).Assembly.Location)
+    End Function
+
+    Public Sub New()
+        Assert.Equal(TheRequestResponse.True, DranoTro.Components.UserManagement.User_Create(New DranoTro.Components.User With {
+            .User_Name = UserName, .User_Password = "secret", .User_Type = TheUserType.Administrator, .Path = "\Users"}).Response)
+        If Listening() Then Exit Sub
+        Dim Settings As New DatabaseConfigurationSettings With {.DatabaseType = DbType.MySql, .DatabaseProvider = DbProvider.MySql,
+            .DatabaseAuthenticationType = DatabaseConfigurationSettings.AuthenticationType.DatabaseAuthentication,
+            .DatabaseServer = "127.0.0.1", .DatabaseUsername = "root", .DatabasePassword = "", .DatabaseName = "dranotro"}
+        Using Writer As New IO.StreamWriter(ConfigFile)
+            Dim Serializer As New Xml.Serialization.XmlSerializer(GetType(DatabaseConfigurationSettings))
+            Serializer.Serialize(Writer, Settings)
+        End Using
         Dim Start As New Diagnostics.ProcessStartInfo("mono", """" & IO.Path.Combine(Folder, "DranoTro Server.exe") & """")
         Start.UseShellExecute = False
         Start.EnvironmentVariables("MONO_IOMAP") = "all"
-        Diagnostics.Process.Start(Start)
+        Started = Diagnostics.Process.Start(Start)
         For i As Integer = 1 To 120
             Thread.Sleep(1000)
-            Using Probe As New TcpClient
-                Try
-                    Probe.Connect("127.0.0.1", 1988)
-                    Exit Sub
-                Catch ex As SocketException
-                End Try
-            End Using
+            If Listening() Then Exit Sub
         Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Started Is Nothing Then Exit Sub
+        If Not Started.HasExited Then Started.Kill()
+        If SavedConfig Is Nothing Then IO.File.Delete(ConfigFile) Else IO.File.WriteAllBytes(ConfigFile, SavedConfig)
+    End Sub
+End Class
+
+<Collection("CoreDatabase")>
+Public Class ClientServerTests
+    Implements IClassFixture(Of RunningServer)
+    Private ReadOnly UserName As String
+
+    Public Sub New(Database As CoreDatabase, Server As RunningServer)
+        UserName = Server.UserName
     End Sub
 
     ' Logs on through the log-on window, as its Log On button does, and waits until the main
     ' window shows or the window is ready for another try.
     Private Shared Function LogOn(ByVal UserName As String, ByVal Password As String) As frmLogin
-        StartServer()
         modForms.frmMain = Nothing
         DranoTro.Management.CurrentSession.modCurrentSession.CurrentUser = Nothing
         DranoTro.Settings.ModSettings.Host = "127.0.0.1"
@@ -66,22 +97,41 @@ Public Class ClientServerTests
     ' are listed.
     <Fact>
     Public Sub LogOnListsFolderAgainstServer()
-        LogOn("Administrator", "")
+        LogOn(UserName, "secret")
         Assert.NotNull(DranoTro.Management.CurrentSession.modCurrentSession.CurrentUser)
         Dim Main As frmMain = modForms.frmMain
         Assert.True(Main.Visible)
         WaitFor(Function() Main.pnlFenraNor.lstFolders.Nodes.Count > 0, 60)
         Main.SetCurrentDirectory("\Users")
-        WaitFor(Function() Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "Administrator"), 60)
-        Assert.Contains(Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem), Function(i) i.Text = "Administrator")
+        WaitFor(Function() Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = UserName), 60)
+        Assert.Contains(Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem), Function(i) i.Text = UserName)
         Main.LogOff()
+    End Sub
+
+    ' The launcher (009) finds the running server under Mono and hands it "Server-Add-User" over the
+    ' pipe: the server opens its Add User window, and no second server starts.
+    <Fact>
+    Public Sub LauncherAddUserReachesRunningServer()
+        Dim Servers As Integer = DranoTro.Components.NamedPipeManagement.GetProcessesByName("DranoTro Server").Length
+        Assert.NotEqual(0, Servers)
+        Dim Start As New Diagnostics.ProcessStartInfo("mono", """" & IO.Path.Combine(RunningServer.Folder, "DranoTro Launcher.exe") & """ Server-Add-User")
+        Start.UseShellExecute = False
+        Using Launcher As Diagnostics.Process = Diagnostics.Process.Start(Start)
+            Assert.True(Launcher.WaitForExit(60000))
+        End Using
+        Assert.Equal(Servers, DranoTro.Components.NamedPipeManagement.GetProcessesByName("DranoTro Server").Length)
+        Dim Search As New Diagnostics.ProcessStartInfo("xdotool", "search --sync --name ""^Add User$""") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using Found As Diagnostics.Process = Diagnostics.Process.Start(Search)
+            Assert.True(Found.WaitForExit(30000))
+            Assert.NotEmpty(Found.StandardOutput.ReadToEnd().Trim())
+        End Using
     End Sub
 
     ' Log in: the server answers, refuses a wrong password, and no session starts.
     <Fact>
     Public Sub WrongPasswordIsRefusedAgainstServer()
-        Dim Window As frmLogin = LogOn("Administrator", "not the password")
-        Assert.Equal("Authenticating Administrator...", Window.lblStat.Text)
+        Dim Window As frmLogin = LogOn(UserName, "not the password")
+        Assert.Equal("Authenticating " & UserName & "...", Window.lblStat.Text)
         Assert.Null(modForms.frmMain)
         Assert.Null(DranoTro.Management.CurrentSession.modCurrentSession.CurrentUser)
         Assert.True(Window.btnLogin.Enabled)

@@ -25,12 +25,12 @@ Public Class dtService
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.ServiceControllerMain = New System.ServiceProcess.ServiceController()
+        Me.ServiceControllerMain = New System.ServiceProcess.ServiceController("DranoTro Server Service")
         Me.DatabaseManager = New DranoTro.Components.Data.DatabaseManagement
         '
         'ServiceControllerMain
         '
-        Me.ServiceControllerMain.ServiceName = "DranoTro Server Service"
+        ' The name goes to the constructor: on Mono the ServiceName setter is not implemented.
         '
         'DatabaseManager
         '
@@ -72,8 +72,8 @@ Public Class dtService
             AutoRestartInitiated = True
             Dim sp As New Process
             ' The console must sit beside the service executable. It is given "restart" as its
-            ' only argument.
-            Process.Start(Application.StartupPath & "\Service Management Console.exe", "restart")
+            ' only argument. Path.Combine: Mono takes the program's folder from a path joined with "/".
+            Process.Start(IO.Path.Combine(Application.StartupPath, "Service Management Console.exe"), "restart")
         End If
     End Sub
 

@@ -335,7 +335,7 @@ ExitMe:
     Public Sub CheckForExistingInstance()
         Try
             Dim CurrentProcess As Process = Process.GetCurrentProcess()
-            Dim Processes() As Process = Process.GetProcessesByName(CurrentProcess.ProcessName)
+            Dim Processes() As Process = NamedPipeManagement.GetProcessesByName(CurrentProcess.ProcessName)
             If Not Processes Is Nothing Then
                 Try
                     For Each Process As Process In Processes

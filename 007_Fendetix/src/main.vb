@@ -70,7 +70,8 @@ Public Class Main
 
                                 'Start the other server
                                 Dim var As New System.Diagnostics.Process
-                                System.Diagnostics.Process.Start(Application.StartupPath & "\" & "DranoTro Server.exe")
+                                ' Joined with Path.Combine: Mono takes the program's folder from a path joined with "/".
+                                System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "DranoTro Server.exe"))
 
                             End If
 

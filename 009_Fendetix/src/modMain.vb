@@ -6,22 +6,12 @@ Imports FendeTix.DranoTro.Components
 Public Module modMain
 
     ''' <summary>
-    ''' Under Mono another program's process is named after the runtime (mono-sgen), so a Mono process
-    ''' also counts when its command line runs the program InstanceName.exe.
-    ''' </summary>
-    Function GetProcessesByName(ByVal InstanceName As String) As System.Diagnostics.Process()
-        Return System.Diagnostics.Process.GetProcesses().Where(Function(p) p.ProcessName = InstanceName OrElse
-            (p.ProcessName.StartsWith("mono") AndAlso IO.File.Exists("/proc/" & p.Id & "/cmdline") AndAlso
-             IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Split(ChrW(0)).Any(Function(a) IO.Path.GetFileName(a.Replace("\", "/")) = InstanceName & ".exe"))).ToArray()
-    End Function
-
-    ''' <summary>
     ''' Any failure here reports no instance, so the caller falls back to starting the program.
     ''' </summary>
     Function ExistingInstance(Optional ByVal InstanceName As String = "DranoTro Server") As Object
         Try
             Dim Processes As System.Diagnostics.Process() _
-                = GetProcessesByName(InstanceName)
+                = NamedPipeManagement.GetProcessesByName(InstanceName)
             If Not Processes Is Nothing Then
                 If Processes.Length > 0 Then
                     Return True
@@ -39,7 +29,7 @@ Public Module modMain
     Function IsSecondInstanceAvailable(Optional ByVal InstanceName As String = "DranoTro Server") As Boolean
         Try
             Dim Processes As System.Diagnostics.Process() _
-                = GetProcessesByName(InstanceName)
+                = NamedPipeManagement.GetProcessesByName(InstanceName)
             If Not Processes Is Nothing Then
                 ' More than one process is needed because one of them is the service itself. Two
                 ' processes return True, one returns False.

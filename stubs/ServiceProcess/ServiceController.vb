@@ -87,6 +87,8 @@ Namespace System.ServiceProcess
 
         Public Sub Start()
             If Status <> ServiceControllerStatus.Stopped Then Throw New InvalidOperationException("Cannot start service " & ServiceName & ": it is already running.")
+            ' mono-service refuses to start while a lock file is left from a run that has ended.
+            File.Delete(LockFile)
             Dim Folder As String = AppDomain.CurrentDomain.BaseDirectory
             ' The service's Application.StartupPath is the folder of its host program, so mono-service runs
             ' from a copy beside the service's program.

@@ -23,7 +23,11 @@ Namespace DranoTro.Server
                 'Start DranoTro Server
                 'Option(1) Lan/Wan http
                 'Create, register and start Remoting Channel
-                httpChannel = New HttpServerChannel(FendeTix.DranoTro.Session.CurrentSession.Settings_DefaultTCPipPort)
+                Dim ChannelProperties As New Hashtable
+                ChannelProperties("port") = FendeTix.DranoTro.Session.CurrentSession.Settings_DefaultTCPipPort
+                Dim SinkProvider As New SoapIdSinkProvider
+                SinkProvider.Next = New SoapServerFormatterSinkProvider
+                httpChannel = New HttpServerChannel(ChannelProperties, SinkProvider)
                 ChannelServices.RegisterChannel(httpChannel, False)
                 If RemotingConfiguration.ApplicationName <> "Fendetix" Then RemotingConfiguration.ApplicationName = "Fendetix"
 

@@ -1064,7 +1064,7 @@ Namespace DranoTro.Server
             Try
                 If ProgramGUID = modMain.AssemblyCompatibleClientGUID Then
                     If ClientVersion >= modMain.AssemblyClientCompatibility Then
-                        Return 1
+                        Return TheRequestResponse.[True]
                     Else
                         Return 20 'DranoTroClientTypeCompatibility.UpdateNeeded
                     End If

@@ -459,9 +459,9 @@ Public Enum TheDataType
     TheDirectoryField = DranoTro.Components.Fields.FieldDataType.FolderLookup
     TheAssetField = DranoTro.Components.Fields.FieldDataType.AssetLookup
     Node_Variable = 100
-    TheMultiObjectField
-    TheSingleObjectField
-    TheObjectDefinitionField
+    TheMultiObjectField = DranoTro.Components.Fields.FieldDataType.UserLookup
+    TheSingleObjectField = DranoTro.Components.Fields.FieldDataType.CompanyLookup
+    TheObjectDefinitionField = 103
 End Enum
 
 Public Enum ReferenceDataType

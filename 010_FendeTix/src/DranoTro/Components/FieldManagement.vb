@@ -372,7 +372,7 @@ Public Class FieldManagement
                     'Retrieves collection as a serialized collection
                     For Each SerializedClass As String In DataCollection
                         Try
-                            RetrievedFields.Add(GetDeserializedClass(SerializedClass, GetType(FieldDefinition)))
+                            CType(RetrievedFields, ArrayList).Add(GetDeserializedClass(SerializedClass, GetType(FieldDefinition)))
                         Catch ex As Exception
                         End Try
                     Next

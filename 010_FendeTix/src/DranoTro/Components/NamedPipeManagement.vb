@@ -77,6 +77,16 @@ Public Class NamedPipeManagement
         Return ReturnString
     End Function
 
+    ''' <summary>
+    ''' Under Mono another program's process is named after the runtime (mono-sgen), so a Mono process
+    ''' also counts when its command line runs the program InstanceName.exe.
+    ''' </summary>
+    Public Shared Function GetProcessesByName(ByVal InstanceName As String) As System.Diagnostics.Process()
+        Return System.Diagnostics.Process.GetProcesses().Where(Function(p) p.ProcessName = InstanceName OrElse
+            (p.ProcessName.StartsWith("mono") AndAlso IO.File.Exists("/proc/" & p.Id & "/cmdline") AndAlso
+             IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Split(ChrW(0)).Any(Function(a) IO.Path.GetFileName(a.Replace("\", "/")) = InstanceName & ".exe"))).ToArray()
+    End Function
+
     Public ServerThread As Thread
 
     Public Sub PipehandlerServerThread(ByVal ServerThread As Thread)

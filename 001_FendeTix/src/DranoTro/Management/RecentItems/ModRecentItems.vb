@@ -18,10 +18,10 @@ Module ModRecentItems
         Try
             Dim FinalList As New ArrayList
             If frmMain Is Nothing = False Then
-                For Each Item As String In frmMain.WindowList_RecentFolders
+                For Each Item As String In DranoTro.Forms.modForms.frmMain.WindowList_RecentFolders
                     ' IndexOf finds the first occurrence, so a repeated folder whose first copy is
                     ' at index 0 or 1 is added again.
-                    If CInt(frmMain.WindowList_RecentFolders.IndexOf(Item)) < 2 Then
+                    If CInt(DranoTro.Forms.modForms.frmMain.WindowList_RecentFolders.IndexOf(Item)) < 2 Then
                         FinalList.Add(Item)
                     End If
                 Next
@@ -66,7 +66,7 @@ Module ModRecentItems
                 Exit For
             End If
         Next
-        FendeTix.DranoTro.Components.TaskBarProgressController.EnableDesktopClientJumpList(frmMain.Handle, GetRecentItems(), GetRecentFolders())
+        FendeTix.DranoTro.Components.TaskBarProgressController.EnableDesktopClientJumpList(DranoTro.Forms.modForms.frmMain.Handle, GetRecentItems(), GetRecentFolders())
     End Sub
     Public Sub RecentItems_Add(ByVal Favorite As FendeTix.DranoTro.Management.Favorites.Favorite)
         If FendeTix.DranoTro.Settings.ModSettings.EnableRecentMenuItems = True Then
@@ -87,7 +87,7 @@ Module ModRecentItems
             End If
         End If
         ' This runs even when recent items are disabled, so the jump list is still rebuilt.
-        FendeTix.DranoTro.Components.TaskBarProgressController.EnableDesktopClientJumpList(frmMain.Handle, GetRecentItems(), GetRecentFolders())
+        FendeTix.DranoTro.Components.TaskBarProgressController.EnableDesktopClientJumpList(DranoTro.Forms.modForms.frmMain.Handle, GetRecentItems(), GetRecentFolders())
     End Sub
     Public Sub RecentItems_Clear()
         FendeTix.DranoTro.Settings.ModSettings.RecentMenuItems.Clear()
@@ -103,7 +103,7 @@ Module ModRecentItems
                     ' The leading & makes the 1-based position an access key, for example "&1
                     ' Work Order #42: Pump".
                     Dim myCommandItem As New MagnoBarItem(CStr("&" & CStr(CInt(FendeTix.DranoTro.Settings.ModSettings.RecentMenuItems.IndexOf(myItem)) + 1) & "  Work Order #" & CStr(myItem.ItemID) & ": " & myItem.ItemCaption))
-                    myCommandItem.Image = frmMain.ImagingComponent.img16WorkOrder.ItemImage
+                    myCommandItem.Image = DranoTro.Forms.modForms.frmMain.ImagingComponent.img16WorkOrder.ItemImage
                     ' mnu_OpenRecentItem reads the Favorite back from Tag.
                     myCommandItem.Tag = myItem
                     AddHandler myCommandItem.Click, AddressOf mnu_OpenRecentItem
@@ -122,7 +122,7 @@ Module ModRecentItems
         Cursor.Current = Cursors.WaitCursor
         Dim myCommandItem As MagnoBarItem = CType(Sender, MagnoBarItem)
         Dim myItem As FendeTix.DranoTro.Management.Favorites.Favorite = CType(myCommandItem.Tag, FendeTix.DranoTro.Management.Favorites.Favorite)
-        frmMain.Open_WorkOrderItem(myItem.ItemID, True)
+        DranoTro.Forms.modForms.frmMain.Open_WorkOrderItem(myItem.ItemID, True)
         Cursor.Current = Cursors.Default
     End Sub
 End Module

@@ -19,7 +19,7 @@ Module modService
     ''' </summary>
     Function System_GetInitialCollection(ByVal Path As String) As Object
         Try
-            Return FendeTix.DranoTro.Components.WebServicesLayer.Services.Service.System_GetInitialCollection(modCurrentSession.CurrentUser.User_Name, modCurrentSession.CurrentUser.User_Password, Path, frmMain.GenerateListViewFieldNames())
+            Return FendeTix.DranoTro.Components.WebServicesLayer.Services.Service.System_GetInitialCollection(modCurrentSession.CurrentUser.User_Name, modCurrentSession.CurrentUser.User_Password, Path, DranoTro.Forms.modForms.frmMain.GenerateListViewFieldNames())
         Catch ex As Exception
             Return Nothing
         End Try
