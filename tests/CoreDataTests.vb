@@ -23,6 +23,14 @@ Public Class CoreDatabase
         Database.CreateDatabase()
         Finished.WaitOne(120000)
         DataManagement.CurrentDataMode = TheDataMode.Database
+        ' The server's wizard then restores its database_template.xml, whose field definitions are
+        ' what an object's fields are read and set by (the rest would empty the folders made here).
+        Dim Template As New DataSet
+        Template.ReadXml(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "database_template.xml"))
+        For I As Integer = Template.Tables.Count - 1 To 0 Step -1
+            If Not Template.Tables(I).TableName.EndsWith("_fields_definitions") Then Template.Tables.RemoveAt(I)
+        Next
+        BackupManagement.Restore_DataSet(Template)
     End Sub
 End Class
 
