@@ -64,8 +64,17 @@ Public Class ClientServerTests
     Implements IClassFixture(Of RunningServer)
     Private ReadOnly UserName As String
 
+    ' Window errors, which the client's Main hands to its log, fail the test that raised them
+    ' instead of ending the run.
+    Private Shared ReadOnly WindowErrors As New List(Of Exception)
+
+    Shared Sub New()
+        AddHandler Application.ThreadException, Sub(s, e) WindowErrors.Add(e.Exception)
+    End Sub
+
     Public Sub New(Database As CoreDatabase, Server As RunningServer)
         UserName = Server.UserName
+        WindowErrors.Clear()
     End Sub
 
     ' Logs on through the log-on window, as its Log On button does, and waits until the main
@@ -82,8 +91,24 @@ Public Class ClientServerTests
         Window.txtPassword.Text = Password
         Window.btnLogin.PerformClick()
         WaitFor(Function() (modForms.frmMain IsNot Nothing AndAlso modForms.frmMain.Visible) OrElse Window.btnLogin.Enabled, 180)
+        Assert.Empty(WindowErrors)
         Return Window
     End Function
+
+    ' Runs Action, answering each message box it shows with Answer; any other window still open
+    ' after a minute is closed, so that no test waits on a dialog.
+    Private Shared Sub Answering(ByVal Answer As DialogResult, ByVal Action As Action)
+        Dim Until As Date = Now.AddSeconds(60)
+        Using Closer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Closer.Tick, Sub()
+                                        For Each Box As Form In Application.OpenForms.Cast(Of Form).Where(Function(F) F.Modal).ToArray
+                                            If Box.GetType.Name = "MessageBoxForm" Then Box.DialogResult = Answer Else If Now > Until Then Box.Close()
+                                        Next
+                                    End Sub
+            Closer.Start()
+            Action()
+        End Using
+    End Sub
 
     Private Shared Sub WaitFor(ByVal Condition As Func(Of Boolean), ByVal Seconds As Integer)
         Dim Until As Date = Now.AddSeconds(Seconds)

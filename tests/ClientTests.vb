@@ -81,6 +81,33 @@ Public Class ClientTests
         End Using
     End Sub
 
+    ' Connection settings: OK stays off for a port that is no number; otherwise the host, ports and
+    ' auto log-on go into the settings file and come back at the next start.
+    <Fact>
+    Public Sub ConnectionSettingsAreSavedAndReadBack()
+        Dim File As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Configuration Settings.xml"
+        Dim Saved As Byte() = If(IO.File.Exists(File), IO.File.ReadAllBytes(File), Nothing)
+        Try
+            Using Window As New frmConnectionSettings
+                Window.Show()
+                Window.txtHost.Text = "127.0.0.1"
+                Window.txtPort.Text = "port"
+                Assert.False(Window.btnOK.Enabled)
+                Window.txtPort.Text = "2988"
+                Window.txtAuxPort.Text = "2989"
+                Window.chkAutoConnect.Checked = True
+                Window.btnOK.PerformClick()
+            End Using
+            DranoTro.Settings.ModSettings.Port = 1988
+            DranoTro.Settings.ModSettings.EnableAutoLogOn = False
+            DranoTro.Settings.ModSettings.LoadSettings()
+            Assert.Equal({"127.0.0.1", "2988", "2989", "True"}, {DranoTro.Settings.ModSettings.Host, CStr(DranoTro.Settings.ModSettings.Port), CStr(DranoTro.Settings.ModSettings.AuxPort), CStr(DranoTro.Settings.ModSettings.EnableAutoLogOn)})
+        Finally
+            If Saved Is Nothing Then IO.File.Delete(File) Else IO.File.WriteAllBytes(File, Saved)
+            DranoTro.Settings.ModSettings.LoadSettings()
+        End Try
+    End Sub
+
     ' Organize Favorites: a new folder goes under the selected one with the first free name.
     <Fact>
     Public Sub NewFavoritesFolderTakesFreeName()

@@ -4,6 +4,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports System.Xml
 Imports FendeTix.DranoTro.Components
+Imports FendeTix.DranoTro.Components.Data
 Imports Microsoft.Win32
 Imports Xunit
 
@@ -53,40 +54,152 @@ Partial Public Class ConsoleLauncherTests
         End Try
     End Sub
 
+    ' With no client running, the launcher starts the client from its own folder with the command; the
+    ' next command goes over the running client's pipe, and no second client starts.
+    <Fact>
+    Public Sub LauncherStartsTheClientThenHandsItTheNextCommand()
+        Dim Clients = Function() NamedPipeManagement.GetProcessesByName("DranoTro Desktop Client")
+        Assert.Empty(Clients())
+        Try
+            RunLauncher("Client-New-WO")
+            For i As Integer = 1 To 120
+                If Clients().Length > 0 Then Exit For
+                Threading.Thread.Sleep(250)
+            Next
+            Dim Client As Process = Assert.Single(Clients())
+            Assert.Contains("Client-New-WO", File.ReadAllText("/proc/" & Client.Id & "/cmdline").Split(ChrW(0)))
+            RunLauncher("Client-New-KB")
+            Assert.Equal({Client.Id}, Clients().Select(Function(p) p.Id).ToArray())
+        Finally
+            For Each Client As Process In Clients()
+                Client.Kill()
+            Next
+        End Try
+    End Sub
+
+    ' With no server running, the launcher starts the server with its command: "dbconfig" opens the
+    ' server's database configuration on a configured database, in place of its main window.
+    <Fact>
+    Public Sub LauncherStartsTheServerWithItsCommand()
+        Dim Servers = Function() NamedPipeManagement.GetProcessesByName("DranoTro Server")
+        Assert.Empty(Servers())
+        SaveConfig(DbType.MySql, DbProvider.MySql, "127.0.0.1")
+        Try
+            RunLauncher("dbconfig")
+            Dim Shown As Boolean = False
+            For i As Integer = 1 To 120
+                Threading.Thread.Sleep(1000)
+                Shown = XdoTool("search --onlyvisible --name ""^Database Configuration$""") <> ""
+                If Shown Then Exit For
+            Next
+            Assert.True(Shown)
+        Finally
+            For Each Server As Process In Servers()
+                If Not Server.HasExited Then Server.Kill()
+            Next
+        End Try
+    End Sub
+
+    Private Shared Sub RunLauncher(ByVal Command As String)
+        Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Bin, "DranoTro Launcher.exe") & """ " & Command) With {.UseShellExecute = False}
+        Info.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using Launcher As Process = Process.Start(Info)
+            Assert.True(Launcher.WaitForExit(60000))
+        End Using
+    End Sub
+
 #End Region
 
 #Region " Enterprise Database Connector (005) "
 
-    ' The server's loader reads the plug-in's assembly attributes and asks SpecialMethod5 for its licence
-    ' state: within the trial it is live (which lets the database wizard create server databases), after
-    ' the stored trial date it is expired.
+    ' The server's loader reads the connector's assembly attributes and asks it for its licence state:
+    ' within the trial the database wizard goes on to a MySQL database, after the stored trial date it
+    ' shows its disabled panel.
     <Fact>
-    Public Sub EdcPluginIsLiveWithinTheTrialAndExpiredAfterIt()
-        Dim PluginAssembly = Assembly.LoadFrom(Path.Combine(Bin, "Plugins", "DranoTro.Plugins.EnterpriseDatabaseConnector.dll"))
-        Assert.Equal("DranoTro Plugin", PluginAssembly.GetCustomAttribute(Of AssemblyDescriptionAttribute).Description)
-        Assert.Equal("DranoTro Enterprise Database Connector", PluginAssembly.GetCustomAttribute(Of AssemblyTitleAttribute).Title)
-        Dim Connector = CType(PluginAssembly.CreateInstance(PluginAssembly.GetCustomAttribute(Of AssemblyProductAttribute).Product), Plugin)
-
+    Public Sub EdcLoadedByTheServerGatesTheWizardsServerDatabases()
         Dim Key As RegistryKey = Registry.CurrentUser.CreateSubKey(RegistrationManagement.RegistrationPath(RegistrationManagement.RegisteredProduct.EnterpriseDatabaseConnector))
         Dim Names As String() = {"SystemProvider1", "SystemProvider2", "SystemProvider3"}
         Dim Saved As Object() = Names.Select(Function(Name) Key.GetValue(Name)).ToArray()
         Try
             Key.SetValue("SystemProvider1", False)
             Key.SetValue("SystemProvider3", False)
-            Key.SetValue("SystemProvider2", Now.AddDays(10))
-            Assert.False(CBool(Connector.SpecialMethod5(Nothing)))
-            Assert.False(Connector.PluginExpired)
-
             Key.SetValue("SystemProvider2", Now.AddDays(-1))
-            Assert.True(CBool(Connector.SpecialMethod5(Nothing)))
-            Assert.True(Connector.PluginExpired)
-            Assert.False(Connector.PluginEnabled)
+            FendeTix.DranoTro.Components.Data.DataManagement.EdcEnabled = False
+            Assert.True(LoadedByServer("DranoTro.Plugins.EnterpriseDatabaseConnector.dll", True).PluginExpired)
+            Assert.Equal("pnlEdcDisabled", WizardPanelForMySql())
+
+            Key.SetValue("SystemProvider2", Now.AddDays(10))
+            Assert.False(LoadedByServer("DranoTro.Plugins.EnterpriseDatabaseConnector.dll", True).PluginExpired)
+            Assert.Equal("pnlMySqlSpecifyDatabase", WizardPanelForMySql())
         Finally
+            FendeTix.DranoTro.Components.Data.DataManagement.EdcEnabled = False
             For i As Integer = 0 To Names.Length - 1
                 If Saved(i) Is Nothing Then Key.DeleteValue(Names(i), False) Else Key.SetValue(Names(i), Saved(i))
             Next
         End Try
     End Sub
+
+    ' Once the connector's trial is over, the server's start shows its expired-plug-in notice for a SQL
+    ' Server or Access configuration. There is no Jet (OLE DB) here: the start's error messages are
+    ' answered first.
+    <Fact>
+    Public Sub ServerStartShowsTheExpiredConnectorNotice()
+        Dim Key As RegistryKey = Registry.CurrentUser.CreateSubKey(RegistrationManagement.RegistrationPath(RegistrationManagement.RegisteredProduct.EnterpriseDatabaseConnector))
+        Dim Names As String() = {"SystemProvider1", "SystemProvider2", "SystemProvider3"}
+        Dim Saved As Object() = Names.Select(Function(Name) Key.GetValue(Name)).ToArray()
+        Key.SetValue("SystemProvider1", False)
+        Key.SetValue("SystemProvider3", False)
+        Key.SetValue("SystemProvider2", Now.AddDays(-1))
+        SaveConfig(DbType.Access, DbProvider.OLEDB, Path.Combine(Path.GetTempPath(), "dranotro.mdb"))
+        Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Bin, "DranoTro Server.exe") & """") With {.UseShellExecute = False}
+        Info.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim Server As Process = Process.Start(Info)
+        Try
+            Dim Shown As Boolean = False
+            For i As Integer = 1 To 90
+                Threading.Thread.Sleep(1000)
+                Shown = XdoTool("search --onlyvisible --name ""^Plugin Expired$""") <> ""
+                If Shown Then Exit For
+                For Each Window As String In XdoTool("search --onlyvisible --name ""^(DranoTro Server|Plugins Expired)$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                    XdoTool("key --window " & Window & " Return")
+                Next
+            Next
+            Assert.True(Shown)
+        Finally
+            If Not Server.HasExited Then Server.Kill() : Server.WaitForExit()
+            For i As Integer = 0 To Names.Length - 1
+                If Saved(i) Is Nothing Then Key.DeleteValue(Names(i), False) Else Key.SetValue(Names(i), Saved(i))
+            Next
+        End Try
+    End Sub
+
+    ' The server's database configuration in bin/, as its wizard saves it.
+    Private Shared Sub SaveConfig(ByVal Type As DbType, ByVal Provider As DbProvider, ByVal Server As String)
+        Using Writer As New StreamWriter(ConfigFile)
+            Call New Serialization.XmlSerializer(GetType(DatabaseConfigurationSettings)).Serialize(Writer, New DatabaseConfigurationSettings With {
+                .DatabaseType = Type, .DatabaseProvider = Provider, .DatabaseServer = Server, .DatabaseUsername = "root", .DatabasePassword = "",
+                .DatabaseName = "dranotro", .DatabaseAuthenticationType = DatabaseConfigurationSettings.AuthenticationType.DatabaseAuthentication})
+        End Using
+    End Sub
+
+    Private Shared Function XdoTool(ByVal Arguments As String) As String
+        Using Tool As Process = Process.Start(New ProcessStartInfo("xdotool", Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim Output As String = Tool.StandardOutput.ReadToEnd()
+            Tool.WaitForExit()
+            Return Output.Trim()
+        End Using
+    End Function
+
+    ' The wizard's panel after choosing to create a MySQL database.
+    Private Shared Function WizardPanelForMySql() As String
+        Using Wizard As New FendeTix.frmDatabaseWizard
+            Wizard.Show()
+            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(Of Control)(Wizard, "imgCreateDatabase"), {EventArgs.Empty})
+            Find(Of RadioButton)(Wizard, "chkCreateMySQL").Checked = True
+            Find(Of Button)(Wizard, "btnNext").PerformClick()
+            Return Find(Of Control)(Wizard, "pnlBackground").Controls(0).Name
+        End Using
+    End Function
 
 #End Region
 

@@ -200,17 +200,43 @@ Public Class MailReceiverTests
                      MessagesShownBy(Sub() PluginReceiver.Server_TestMailServerConnection(Account)))
     End Sub
 
+    ' The server loads the receiver from bin/Plugins into its plug-in list and sends a reply through the
+    ' plug-in's account that has SMTP: it reaches an SMTP sink (Python's smtpd) on 127.0.0.1. An account
+    ' without SMTP is not handed to the server.
     <Fact>
-    Public Sub OnlySmtpAccountsAreHandedToTheServerForReplies()
-        Dim Plugin As New PluginReceiver
+    Public Sub ServerSendsRepliesThroughThePluginsSmtpAccount()
+        Dim Listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Listener.Start()
+        Dim Port As Integer = CType(Listener.LocalEndpoint, Net.IPEndPoint).Port
+        Listener.Stop()
+        Dim Plugin As PluginReceiver = LoadedByServer("DranoTro.Plugins.Receiver.dll")
+        Plugin.Settings.PluginEnabled = True
         Plugin.Settings.PluginEmailAccounts.Clear()
-        Dim Replying As MailServer = DovecotFixture.Account(MailServer.AccountType.POP3, "popuser")
-        Replying.MailSMTP = True
-        Plugin.Settings.PluginEmailAccounts.Add(Replying)
-        Plugin.Settings.PluginEmailAccounts.Add(DovecotFixture.Account(MailServer.AccountType.IMAP, "imapuser"))
-        Dim Handed As ArrayList = Plugin.SpecialMethod1(Nothing)
-        Assert.Equal(1, Handed.Count)
-        Assert.Same(Replying, Handed(0))
+        For Each Name As String In {"Support", "Incoming"}
+            Dim Account As MailServer = DovecotFixture.Account(MailServer.AccountType.POP3, "popuser")
+            Account.MailAccountName = Name
+            Account.MailEmailAddress = "help@example.test"
+            Account.MailSMTPServer = "127.0.0.1"
+            Account.MailSMTPPort = Port
+            Account.MailSMTP = (Name = "Support")
+            Plugin.Settings.PluginEmailAccounts.Add(Account)
+        Next
+        Dim Sink As Process = Process.Start(New ProcessStartInfo("python3", "-u -m smtpd -n -c DebuggingServer 127.0.0.1:" & Port) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        Try
+            Threading.Thread.Sleep(1000)
+            Dim Server As Object = ServerComponent()
+            Assert.False(Server.Server_SendMail("Re: printer", "Fixed.", {"alice@example.test"}, "Incoming", Nothing))
+            Assert.True(Server.Server_SendMail("Re: printer", "Fixed.", {"alice@example.test"}, "Support", Nothing))
+            Threading.Thread.Sleep(1000)
+            Sink.Kill()
+            Dim Received As String = Sink.StandardOutput.ReadToEnd()
+            Assert.Contains("'Subject: Re: printer'", Received)
+            Assert.Contains("'To: alice@example.test'", Received)
+        Finally
+            If Not Sink.HasExited Then Sink.Kill()
+            Plugin.Settings.PluginEnabled = False
+        End Try
     End Sub
 
     <Fact>

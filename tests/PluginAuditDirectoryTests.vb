@@ -45,15 +45,20 @@ Public Class PluginAuditTests
         End Using
     End Sub
 
-    ' The server's audit of one host: this machine is answered with its name and processors; a
-    ' host WMI cannot reach gives the audit's own failure.
+    ' The server's audit of one host, which the client's Audit Now asks for, runs through the plug-in
+    ' the server loaded: this machine is answered with its name and processors; a host WMI cannot
+    ' reach gives the audit's own failure.
     <Fact>
-    Public Sub AuditOfOneHostAnswersForThisMachineOnly()
-        Dim Plugin As New PluginNetworkStationAudit
-        Dim Audited As Asset = CType(Plugin.SpecialMethod1(New Object() {"localhost", "", ""}), Asset)
+    Public Sub ServerAuditsOneHostThroughTheLoadedPlugin()
+        Assert.NotNull(LoadedByServer("DranoTro.Plugins.NetworkWorkstationAudit.dll"))
+        Dim Server As Object = ServerComponent()
+        Dim Answer As Response = Response.FromSerializedArray(Server.Asset_Audit("localhost", "", ""), GetType(Asset))
+        Assert.Equal(TheRequestResponse.True, Answer.Response)
+        Dim Audited As Asset = CType(Answer.ReturnObject, Asset)
         Assert.Equal(Environment.MachineName, Audited.Asset_ComputerName)
         Assert.NotEqual(0, Audited.Asset_Processors.Count)
-        Assert.Equal(TheRequestResponse.WmiAudit_Failure_RpcUnavailable, Plugin.SpecialMethod1(New Object() {"nohost.invalid", "auditor", "secret"}))
+        Assert.Equal(TheRequestResponse.WmiAudit_Failure_RpcUnavailable,
+                     Response.FromSerializedArray(Server.Asset_Audit("nohost.invalid", "auditor", "secret"), GetType(Asset)).Response)
     End Sub
 
     ' The audit over a range saves each answering host as an asset, with the account the server's
@@ -248,6 +253,26 @@ Public Class PrivateDirectory
 End Class
 
 Public Module PluginFormHelpers
+
+    ' The tests are built into bin/tests: the server and bin/Plugins are one folder up.
+    Public ReadOnly ServerFolder As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, ".."))
+
+    ''' <summary>
+    ''' Loads one plug-in of bin/Plugins as the server's loader does (in the connector-only pass when
+    ''' OnlyEdc), into the server's emptied plug-in list, and returns what the list then holds.
+    ''' </summary>
+    Public Function LoadedByServer(ByVal FileName As String, ByVal Optional OnlyEdc As Boolean = False) As Plugin
+        Dim Server As Reflection.Assembly = Reflection.Assembly.LoadFrom(Path.Combine(ServerFolder, "DranoTro Server.exe"))
+        Dim Loaded As Hashtable = Server.GetType("FendeTix.DranoTro.Session.Server").GetProperty("CurrentLoadedPlugins").GetValue(Nothing)
+        Loaded.Clear()
+        Server.GetType("FendeTix.DranoTro.Plugins.Plugins").GetMethod("Plugin_LoadPlugin").Invoke(Nothing, {Path.Combine(ServerFolder, "Plugins", FileName), OnlyEdc})
+        Return Loaded.Values.Cast(Of Plugin).SingleOrDefault()
+    End Function
+
+    ' The server's remoting object, whose methods the clients call.
+    Public Function ServerComponent() As Object
+        Return Reflection.Assembly.LoadFrom(Path.Combine(ServerFolder, "DranoTro Server.exe")).CreateInstance("FendeTix.DranoTro.Server.ServerComponent")
+    End Function
 
     ' Both plug-ins hold a FendeTix.frmConfig, so each is taken from its own assembly.
     Public Function PluginForm(ByVal PluginType As Type, ByVal Name As String) As Form

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports FendeTix
 Imports FendeTix.DranoTro.Components
 Imports FendeTix.DranoTro.Components.Data
@@ -72,29 +71,22 @@ Public Class ServerTests
 End Class
 
 ' The server's own start pieces on the database that the shared CoreDatabase fixture creates
-' through DatabaseManagement; the server's files are in bin/, one folder above the tests.
+' through DatabaseManagement; the server as its program starts it (RunningServer, beside the
+' client's tests).
 <Collection("CoreDatabase")>
 Public Class ServerDatabaseTests
-    Private Shared ReadOnly ServerFolder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..")
+    Implements IClassFixture(Of RunningServer)
+    Private ReadOnly Name As String
 
-    Public Sub New(Database As CoreDatabase)
+    Public Sub New(Database As CoreDatabase, Server As RunningServer)
         Assert.Equal(DatabaseManagement.CreationStatus.Complete, Database.Status)
+        Name = Server.UserName
     End Sub
 
-    ' The wizard restores database_template.xml into a new database as a backup; its field
-    ' definitions are what the forms and the directory plug-in read an object's fields by.
+    ' A new database gets database_template.xml restored as a backup, as the wizard does it; its
+    ' field definitions are what the forms and the directory plug-in read an object's fields by.
     <Fact>
     Public Sub TemplateRestoresTheFieldDefinitions()
-        Dim Template As New DataSet
-        Template.ReadXml(Path.Combine(ServerFolder, "database_template.xml"))
-        ' Only the definition tables: the whole template would empty the fixture's folders.
-        For I As Integer = Template.Tables.Count - 1 To 0 Step -1
-            If Not Template.Tables(I).TableName.EndsWith("_fields_definitions") Then Template.Tables.RemoveAt(I)
-        Next
-        ' One definition table for each object type with a form.
-        Assert.Equal(6, Template.Tables.Count)
-        Assert.True(BackupManagement.Restore_DataSet(Template))
-
         Dim Username As FieldDefinition = FieldManagement.Field_Retrieve("User_Name", TheObjectType.User)
         Assert.Equal("Username", Username.Field_Name)
         Assert.Equal("users", Username.Field_Table)
@@ -102,23 +94,26 @@ Public Class ServerDatabaseTests
     End Sub
 
     ' The remoting endpoint DranoTro.soap on the settings' port answers 010's SOAP proxy: the
-    ' connection check, and a user's password, a wrong one refused.
+    ' connection check, a user's password (a wrong one refused), and a folder's contents, asked
+    ' for with an array of field names.
     <Fact>
     Public Sub RemotingEndpointAnswersTheProxy()
-        Dim Name As String = "server" & Guid.NewGuid.ToString("N").Substring(0, 12)
-        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = Name, .User_Password = "secret", .Path = "\Users"}).Response)
-        DataManagement.Session.Settings_WebServerEnabled = False
-        Dim Server As Object = Assembly.LoadFrom(Path.Combine(ServerFolder, "DranoTro Server.exe")).CreateInstance("FendeTix.DranoTro.Server.RemotingServer")
-        Server.StartServer()
-        Try
-            Assert.True(Server.ServerStarted)
-            Dim Proxy As New Services.Server.ServerComponentService
-            Assert.True(Proxy.IsConnected())
-            Assert.True(Proxy.User_Authenticate(Name, "secret"))
-            Assert.False(Proxy.User_Authenticate(Name, "wrong"))
-        Finally
-            Server.StopServer()
-        End Try
+        Dim Proxy As New Services.Server.ServerComponentService
+        Assert.True(Proxy.IsConnected())
+        Assert.True(Proxy.User_Authenticate(Name, "secret"))
+        Assert.False(Proxy.User_Authenticate(Name, "wrong"))
+        Dim Contents As Object() = Proxy.Folders_GetFolderContentsList(Name, "secret", "\Users", {"Username", "Identifier"})
+        Assert.Contains(Contents.OfType(Of Object()), Function(Row) Row.Contains(Name))
+    End Sub
+
+    ' What the proxy writes and Mono's reader does not take as it is: an empty array, and a
+    ' parameter that is Nothing, which the proxy leaves out.
+    <Fact>
+    Public Sub RemotingEndpointReadsEmptyArraysAndLeftOutParameters()
+        Dim Proxy As New Services.Server.ServerComponentService
+        Dim Contents As Object() = Proxy.Folders_GetFolderContentsList(Name, "secret", "\Users", New String() {})
+        Assert.Contains(Contents.OfType(Of Object()), Function(Row) Row.Contains("User"))
+        Assert.False(Proxy.User_Authenticate(Name, Nothing))
     End Sub
 
 End Class

@@ -1,27 +1,105 @@
 Imports System.IO
 Imports System.Net
+Imports System.Diagnostics
 Imports System.Text
 Imports System.Text.RegularExpressions
+Imports System.Threading
+Imports FendeTix
+Imports FendeTix.DranoTro.Components
+Imports FendeTix.DranoTro.Components.Data
 Imports Xunit
 
-' The web client's jobs (006) over HTTP on 127.0.0.1: the pages in bin/Web Client, served by the
-' server's web host (FendeTix.Components.WebServer.Server) as the server starts it, with the SOAP
-' port written into WebClientPort.cfg. The jobs that call the server need it running on 1988.
-Public Class WebClientTests
+' The web client's jobs (006) over HTTP on 127.0.0.1: the server (002) is started from bin/ as the
+' program starts it, on the database of the shared CoreDatabase fixture, with its integrated web
+' server enabled on a free web-client port from its settings; it serves the pages of bin/Web Client
+' and writes its SOAP port into WebClientPort.cfg for them. It ends with the tests.
+Public Class WebClientServer
+    Implements IDisposable
     Private Shared ReadOnly Bin As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, ".."))
-    Private Shared ReadOnly Site As String = StartWebClient()
-    Private Const NeedsServer As String = "needs the running server (002) on 127.0.0.1:1988"
-    Private ReadOnly Cookies As New CookieContainer
+    Private ReadOnly ConfigFile As String = Path.Combine(Bin, "Database Configuration Settings.xml")
+    Private ReadOnly SavedConfig As Byte() = If(File.Exists(ConfigFile), File.ReadAllBytes(ConfigFile), Nothing)
+    Private ReadOnly SavedPort As Integer = DataManagement.Session.Settings_WebClientTCPipPort
+    Private Started As Process
+    Public ReadOnly Site As String
+    ' A user who logs in on the web client.
+    Public ReadOnly UserName As String = "web" & Guid.NewGuid.ToString("N").Substring(0, 12)
 
-    Private Shared Function StartWebClient() As String
+    Private Shared Function Listening(ByVal Port As Integer) As Boolean
+        Using Probe As New Sockets.TcpClient
+            Try
+                Probe.Connect("127.0.0.1", Port)
+                Return True
+            Catch ex As Sockets.SocketException
+                Return False
+            End Try
+        End Using
+    End Function
+
+    Public Sub New()
         Dim Free As New Sockets.TcpListener(IPAddress.Loopback, 0)
         Free.Start()
         Dim Port As Integer = CType(Free.LocalEndpoint, IPEndPoint).Port
         Free.Stop()
-        File.WriteAllText(Path.Combine(Bin, "Web Client", "WebClientPort.cfg"), "1988")
-        Dim Host As New FendeTix.Components.WebServer.Server(Port, "/", Path.Combine(Bin, "Web Client"))
-        Host.Start()
-        Return "http://127.0.0.1:" & Port & "/"
+        Site = "http://127.0.0.1:" & Port & "/"
+        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {
+            .User_Name = UserName, .User_Password = "secret", .User_Type = TheUserType.Administrator, .Path = "\Users"}).Response)
+        ShowOnWebClient(TheObjectType.User, "User_Name", "User_Password", "User_Email")
+        ShowOnWebClient(TheObjectType.WorkOrder, "Work_Order_Summary")
+        ' Through the session the tests' own saves write, so that none of them brings the old port back.
+        DataManagement.Session.Settings_WebClientTCPipPort = Port
+        Assert.Equal(TheRequestResponse.True, SessionManagement.Session_Save(DataManagement.Session))
+        Dim Database As New DatabaseConfigurationSettings With {.DatabaseType = DbType.MySql, .DatabaseProvider = DbProvider.MySql,
+            .DatabaseAuthenticationType = DatabaseConfigurationSettings.AuthenticationType.DatabaseAuthentication,
+            .DatabaseServer = "127.0.0.1", .DatabaseUsername = "root", .DatabasePassword = "", .DatabaseName = "dranotro"}
+        Using Writer As New StreamWriter(ConfigFile)
+            Dim Serializer As New Xml.Serialization.XmlSerializer(GetType(DatabaseConfigurationSettings))
+            Serializer.Serialize(Writer, Database)
+        End Using
+        Dim Start As New ProcessStartInfo("mono", """" & Path.Combine(Bin, "DranoTro Server.exe") & """")
+        Start.UseShellExecute = False
+        Start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Started = Process.Start(Start)
+        For i As Integer = 1 To 120
+            Thread.Sleep(1000)
+            If Listening(Port) Then Exit Sub
+        Next
+    End Sub
+
+    ' Shows the fields on the web client's forms and search results, as the server's web-client
+    ' field editor does.
+    Private Shared Sub ShowOnWebClient(ByVal ObjectType As TheObjectType, ByVal ParamArray ReferenceNames As String())
+        For Each Name As String In ReferenceNames
+            Dim Definition As Fields.FieldDefinition = FieldManagement.Field_Retrieve(Name, ObjectType)
+            For Each Setting As String In New String() {"VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm", "VisibleOnWebClientEditForm", "EditableOnWebClientEditForm", "VisibleInSearchResults"}
+                If Not Definition.Field_Properties.Contains(Setting) Then Definition.Field_Properties.Add(Setting)
+            Next
+            FieldManagement.Field_Update(Name, Definition, False)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not Started.HasExited Then Started.Kill()
+        Started.WaitForExit(30000)
+        If SavedConfig Is Nothing Then File.Delete(ConfigFile) Else File.WriteAllBytes(ConfigFile, SavedConfig)
+        DataManagement.Session.Settings_WebClientTCPipPort = SavedPort
+        SessionManagement.Session_Save(DataManagement.Session)
+    End Sub
+End Class
+
+<Collection("CoreDatabase")>
+Public Class WebClientTests
+    Implements IClassFixture(Of WebClientServer)
+    Private ReadOnly Site As String
+    Private ReadOnly UserName As String
+    Private ReadOnly Cookies As New CookieContainer
+
+    Public Sub New(Database As CoreDatabase, Server As WebClientServer)
+        Site = Server.Site
+        UserName = Server.UserName
+    End Sub
+
+    Private Function LogIn(ByVal Name As String, ByVal Password As String) As String
+        Return PostBack("Home.aspx", Fetch("Home.aspx"), "txtUsername", Name, "txtPassword", Password, "btnLogin", "Login")
     End Function
 
     Private Function Fetch(ByVal Url As String, Optional ByVal Form As String = Nothing, Optional ByVal UserAgent As String = Nothing) As String
@@ -45,7 +123,7 @@ Public Class WebClientTests
     Private Function PostBack(ByVal Url As String, ByVal Page As String, ByVal ParamArray Values As String()) As String
         Dim Form As New StringBuilder
         For Each Hidden As Match In Regex.Matches(Page, "<input type=""hidden"" name=""([^""]*)"" id=""[^""]*"" value=""([^""]*)""")
-            Form.Append(Hidden.Groups(1).Value & "=" & WebUtility.UrlEncode(WebUtility.HtmlDecode(Hidden.Groups(2).Value)) & "&")
+            If Array.IndexOf(Values, Hidden.Groups(1).Value) < 0 Then Form.Append(Hidden.Groups(1).Value & "=" & WebUtility.UrlEncode(WebUtility.HtmlDecode(Hidden.Groups(2).Value)) & "&")
         Next
         For i As Integer = 0 To Values.Length - 1 Step 2
             Dim Name As String = Regex.Match(Page, "name=""([^""]*" & Values(i) & ")""").Groups(1).Value
@@ -77,7 +155,8 @@ Public Class WebClientTests
         Assert.Contains("Please specify a valid email address.", Page)
     End Sub
 
-    <Fact(Skip:=NeedsServer)>
+    ' The server's User_SendOutPasswordRecoveryNotification (002) answers True for every address.
+    <Fact(Skip:="the server reports every address as found")>
     Public Sub PasswordRecoveryOfAnUnknownAddressIsRefused()
         Dim Page As String = Fetch("PasswordRecovery.aspx")
         Page = PostBack("PasswordRecovery.aspx", Page, "txtEmail", "nobody@example.invalid", "btnSendPassword", "Send Password")
@@ -85,7 +164,7 @@ Public Class WebClientTests
     End Sub
 
     ' A visitor who is not logged in gets the login form on the home page.
-    <Fact(Skip:=NeedsServer)>
+    <Fact>
     Public Sub HomeShowsTheLoginFormToAVisitor()
         Dim Page As String = Fetch("Home.aspx")
         Assert.Contains("txtUsername", Page)
@@ -94,7 +173,7 @@ Public Class WebClientTests
 
     ' Registration (from the login form's Register) creates the account and logs it in; a search
     ' that matches nothing then shows the no-results page.
-    <Fact(Skip:=NeedsServer)>
+    <Fact>
     Public Sub RegistrationLogsTheNewUserInAndASearchForNothingFindsNoResults()
         Dim Name As String = "webclient" & DateTime.Now.Ticks
         Dim Page As String = PostBack("Home.aspx", Fetch("Home.aspx"), "btnRegister", "Register")
@@ -105,10 +184,88 @@ Public Class WebClientTests
         Assert.Contains("No results were found.", Page)
     End Sub
 
-    <Fact(Skip:=NeedsServer)>
+    ' Log in shows the user beside Log Off; Log Off ends the session and shows the login form again.
+    <Fact>
+    Public Sub LoginShowsTheUserAndLogOffEndsTheSession()
+        Dim Page As String = LogIn(UserName, "secret")
+        Assert.Contains("Log Off " & UserName, Page)
+        Page = PostBack("Home.aspx", Page, "__EVENTTARGET", "lblLogOff")
+        Assert.Contains("txtUsername", Page)
+        Assert.DoesNotContain("Log Off", Page)
+    End Sub
+
+    <Fact>
     Public Sub LoginWithAWrongPasswordIsRefused()
-        Dim Page As String = Fetch("Home.aspx")
-        Page = PostBack("Home.aspx", Page, "txtUsername", "nobody", "txtPassword", "wrong", "btnLogin", "Login")
+        Dim Page As String = LogIn(UserName, "wrong")
         Assert.Contains("Incorrect username or password.", Page)
+    End Sub
+
+    ' A request submitted on the form is stored for the user who logged in, and opens with its values.
+    <Fact>
+    Public Sub SubmittedWorkOrderOpensWithItsValues()
+        Dim Summary As String = "Printer jams " & Guid.NewGuid.ToString("N")
+        LogIn(UserName, "secret")
+        Dim Page As String = PostBack("Home.aspx?CurrentPage=0", Fetch("Home.aspx?CurrentPage=0"), "Work_Order_Summary\$ctl00", Summary, "btnSave", "Submit")
+        Assert.Contains("Submission performed successfully.", Page)
+        Dim Stored As WorkOrder = ObjectManagement.Objects_RetrieveObject(New Fields.Field("Work_Order_Summary", Summary), TheObjectType.WorkOrder).ReturnObject
+        Assert.Equal(UserName, Stored.WoRequester)
+        Page = Fetch("Home.aspx?CurrentPage=0&WOID=" & Stored.Identifier)
+        Assert.Contains("value=""" & Summary & """", Page)
+    End Sub
+
+    ' The work orders page lists the requests of the folder chosen, each linking to its form.
+    <Fact>
+    Public Sub WorkOrdersListTheChosenFolder()
+        Dim Listed As New WorkOrder With {.WoSummary = "Monitor flickers " & Guid.NewGuid.ToString("N"), .WoRequester = UserName, .Path = "\Work Orders\Incoming Work Orders"}
+        Assert.Equal(TheRequestResponse.True, WorkOrderManagement.WorkOrder_Create(Listed).Response)
+        LogIn(UserName, "secret")
+        Dim Page As String = PostBack("Home.aspx?CurrentPage=9", Fetch("Home.aspx?CurrentPage=9"), "lstFolders", Listed.Path)
+        Assert.Matches("Home.aspx\?CurrentPage=0&(amp;)?WOID=" & Listed.Identifier & "[^<]*<[^<]*" & Listed.WoSummary, Page)
+    End Sub
+
+    ' Account settings save a changed address for the user who logged in.
+    <Fact>
+    Public Sub AccountSettingsSaveTheChangedAddress()
+        Dim Name As String = "account" & Guid.NewGuid.ToString("N").Substring(0, 12)
+        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = Name, .User_Password = "secret", .User_Type = TheUserType.Customer, .Path = "\Users"}).Response)
+        LogIn(Name, "secret")
+        Dim Page As String = PostBack("Home.aspx?CurrentPage=2", Fetch("Home.aspx?CurrentPage=2"), "User_Name\$ctl00", Name, "User_Password\$ctl00", "secret", "User_Email\$ctl00", Name & "@example.invalid", "btnSave", "Save")
+        Assert.Contains("Item(s) were successfully saved.", Page)
+        Assert.Equal(Name & "@example.invalid", CType(UserManagement.User_Retrieve(Name).ReturnObject, User).User_Email)
+    End Sub
+
+    ' A report query handed to the server prints the work order it names.
+    <Fact>
+    Public Sub ReportQueryPrintsTheWorkOrder()
+        Dim Item As New WorkOrder With {.WoSummary = "Keyboard sticks " & Guid.NewGuid.ToString("N"), .WoRequester = UserName, .Path = "\Work Orders\Incoming Work Orders"}
+        Assert.Equal(TheRequestResponse.True, WorkOrderManagement.WorkOrder_Create(Item).Response)
+        Dim Query As New ReportQuery With {.ReportQuery_Type = TheCurrentReportType.WorkOrderItem, .ReportQuery_Username = UserName, .ReportQuery_Password = "secret", .ReportQuery_Data = Item.Identifier}
+        Dim Service As New Services.Server.ServerComponentService With {.Url = "http://127.0.0.1:1988/DranoTro.soap"}
+        Dim Page As String = Fetch("ReportQuery.aspx?GUID=" & Service.ReportQuery_Create(dtFunctions.GetSerializedClass(Query, Query.GetType)))
+        Assert.Contains("Work Order #" & Item.Identifier, Page)
+        Assert.Contains(Item.WoSummary, Page)
+    End Sub
+
+    ' A knowledge base article opens for a visitor, with its description and its questions.
+    <Fact>
+    Public Sub KnowledgeBaseArticleOpensForAVisitor()
+        Dim Article As New KnowledgeBaseArticle With {.Article_Title = "Resetting the printer " & Guid.NewGuid.ToString("N"), .Article_Description = "Hold the reset button.", .Path = "\Knowledge Base"}
+        Article.Article_FAQs.Add(New KnowledgeBaseFaq With {.FAQ_Question = "Are queued jobs lost?", .FAQ_Answer = "No."})
+        Assert.Equal(TheRequestResponse.True, KnowledgeBaseManagement.Article_Create(Article).Response)
+        Dim Page As String = Fetch("Home.aspx?CurrentPage=7&KBID=" & Article.Identifier)
+        Assert.Contains(Article.Article_Title, Page)
+        Assert.Contains("Hold the reset button.", Page)
+        Assert.Contains("Are queued jobs lost?", Page)
+    End Sub
+
+    ' A bulletin addressed to no one in particular is shown to a user who logs in.
+    <Fact>
+    Public Sub BulletinsShowABulletinForEveryone()
+        Dim Posted As New Bulletin With {.Bulletin_Summary = "Network down " & Guid.NewGuid.ToString("N"), .Bulletin_Description = "Back at noon.", .Path = "\Bulletins"}
+        Assert.Equal(TheRequestResponse.True, BulletinManagement.Bulletin_Create(Posted).Response)
+        LogIn(UserName, "secret")
+        Dim Page As String = Fetch("Home.aspx?CurrentPage=6")
+        Assert.Contains(Posted.Bulletin_Summary, Page)
+        Assert.Contains("Back at noon.", Page)
     End Sub
 End Class

@@ -541,12 +541,16 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' The menu bar is built once the form is shown, when modForms.frmMain already holds this form;
-    ''' then the tray icon shows.
+    ''' then the tray icon shows, and the log-on's loading window goes.
     ''' </summary>
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         InitializeMenus()
         notificationIcon.Icon = Me.Icon
         notificationIcon.Visible = True
+        If modForms.frmLoading IsNot Nothing Then
+            modForms.frmLoading.Close()
+            modForms.frmLoading = Nothing
+        End If
     End Sub
 
 End Class

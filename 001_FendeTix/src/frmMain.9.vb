@@ -569,7 +569,7 @@ NextItem:
                         ' Only work order deletes set UndoRedoItems. Assets, articles, companies
                         ' and users are deleted with the flag left unset.
                         frmDel.UndoRedoItems = True
-                        frmDel.OperationMode = TheOperationMode.DeleteWorkOrder
+                        frmDel.OperationMode = TheOperationMode.Delete
                         frmDel.ShowDialog()
                     End If
                 Else

@@ -134,7 +134,7 @@ Public Class frmOperations
                     Me.Text = "Deleting..."
                     lblheader.Text = "Deleting..."
                     imgStatus.Image = imgDelete.Image
-                Case TheOperationMode.DeleteArticle
+                Case TheOperationMode.DeleteArticle, TheOperationMode.DeleteAsset
                     Me.Text = "Deleting..."
                     lblheader.Text = "Deleting..."
                     imgStatus.Image = imgDelete.Image
@@ -193,7 +193,7 @@ Public Class frmOperations
                 progMain.Maximum = modForms.frmMain.CenterListViewPanel.lstMain.SelectedItems.Count
                 tempThread = New Thread(AddressOf Item_Delete)
                 tempThread.Start()
-            Case TheOperationMode.DeleteArticle
+            Case TheOperationMode.DeleteArticle, TheOperationMode.DeleteAsset
                 progMain.Maximum = modForms.frmMain.CenterListViewPanel.lstMain.SelectedItems.Count
                 tempThread = New Thread(AddressOf Item_Delete)
                 tempThread.Start()

@@ -124,8 +124,10 @@ Public Class UserGenerator
             txtLastName.Text = Value.User_LastName
             txtEmail.Text = Value.User_Email
             txtPhone.Text = Value.User_Phone
-            If Not lstDepartment.Items.Contains(Value.User_Department) Then lstDepartment.Items.Add(Value.User_Department)
-            lstDepartment.SelectedItem = Value.User_Department
+            ' A user without a department has Nothing there; the list's blank entry stands for it.
+            Dim Department As String = "" & Value.User_Department
+            If Not lstDepartment.Items.Contains(Department) Then lstDepartment.Items.Add(Department)
+            lstDepartment.SelectedItem = Department
             txtLocation.Text = Value.User_Location
             boxCompany.Items.Clear()
             If Value.User_Company <> "" Then boxCompany.Items.Add(New DraderelBoxSubItem(Value.User_Company))

@@ -28,7 +28,8 @@ Public Class ctrlFolders
 
             Dim theFolder As DranoTro.Components.Folder = e.Node.Tag
             Select Case theFolder.FolderType
-                Case TheFolderType.Folder
+                ' The work-orders root holds folders as a folder does (Delete spares it by path).
+                Case TheFolderType.Folder, TheFolderType.WorkOrders
                     Me.btnFolderNew.Enabled = True
                     Me.btnFolderDelete.Enabled = True
                     Me.btnProperties.Enabled = True

@@ -86,7 +86,7 @@ Public Module modMain
             ' config pipe does not answer "OK". A new server is then started with the command as
             ' its argument.
             Dim oProc As New Diagnostics.ProcessStartInfo
-            oProc.FileName = Application.StartupPath & "\DranoTro Server.exe"
+            oProc.FileName = IO.Path.Combine(Application.StartupPath, "DranoTro Server.exe")
             oProc.Arguments = Command
             ' Errors from Start are swallowed by the outer Catch, so nothing is shown to the user.
             Process.Start(oProc)
@@ -112,7 +112,7 @@ Public Module modMain
                 End Try
             End If
             Dim oProc As New Diagnostics.ProcessStartInfo
-            oProc.FileName = Application.StartupPath & "\DranoTro Desktop Client.exe"
+            oProc.FileName = IO.Path.Combine(Application.StartupPath, "DranoTro Desktop Client.exe")
             oProc.Arguments = Command
             Process.Start(oProc)
         Catch ex As Exception

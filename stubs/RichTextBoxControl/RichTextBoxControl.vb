@@ -18,6 +18,18 @@ Public Class RichTextBoxControl
         End Set
     End Property
 
+    ''' <summary>The client's forms give it a transparent colour, which a text box does not take:
+    ''' it shows the window colour then.</summary>
+    Public Overrides Property BackColor() As Color
+        Get
+            Return MyBase.BackColor
+        End Get
+        Set(ByVal Value As Color)
+            If Value.A < 255 Then Value = SystemColors.Window
+            MyBase.BackColor = Value
+        End Set
+    End Property
+
     Public Property TextOnly() As String
         Get
             Return Me.Text

@@ -154,6 +154,8 @@ Namespace TD.SandDock
                 Return varRenderer
             End Get
             Set(ByVal value As Rendering.Office2003Renderer)
+                ' The client sets the same renderer again on every paint: that repaints nothing.
+                If value IsNot Nothing AndAlso value Is varRenderer Then Exit Property
                 varRenderer = If(value, New Rendering.Office2003Renderer)
                 Invalidate()
             End Set

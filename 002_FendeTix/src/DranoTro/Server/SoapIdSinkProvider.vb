@@ -55,9 +55,43 @@ Public Class SoapIdSink
         If RequestStream IsNot Nothing Then
             Dim Request As String = New StreamReader(RequestStream).ReadToEnd()
             Request = Request.Replace("href=""#id", "href=""#ref-").Replace(" id=""id", " id=""ref-")
+            ' An empty array comes as one empty element, which the reader steps past.
+            Request = Text.RegularExpressions.Regex.Replace(Request, "<(\w+):Array\b([^>]*?)\s*/>", "<$1:Array$2></$1:Array>")
+            Request = AddLeftOutParameters(Request)
             RequestStream = New MemoryStream(System.Text.Encoding.UTF8.GetBytes(Request))
         End If
         Return xNext.ProcessMessage(SinkStack, RequestMsg, RequestHeaders, RequestStream, ResponseMsg, ResponseHeaders, ResponseStream)
+    End Function
+
+    ''' <summary>
+    ''' The web-services proxy leaves out a parameter that is Nothing, and the remoting reader takes
+    ''' the parameters by their place, so each one left out is written back in its place as a null.
+    ''' </summary>
+    Private Shared Function AddLeftOutParameters(ByVal Request As String) As String
+        Dim Document As New Xml.XmlDocument
+        Try
+            Document.LoadXml(Request)
+        Catch ex As Xml.XmlException
+            Return Request
+        End Try
+        Dim Body As Xml.XmlElement = Document.DocumentElement("Body", "http://schemas.xmlsoap.org/soap/envelope/")
+        If Body Is Nothing OrElse Not TypeOf Body.FirstChild Is Xml.XmlElement Then Return Request
+        Dim MethodCall As Xml.XmlElement = Body.FirstChild
+        Dim Given As List(Of Xml.XmlElement) = MethodCall.ChildNodes.OfType(Of Xml.XmlElement).ToList
+        For Each Method As Reflection.MethodInfo In GetType(ServerComponent).GetMethods
+            If Not String.Equals(Method.Name, MethodCall.LocalName, StringComparison.OrdinalIgnoreCase) Then Continue For
+            Dim Names As List(Of String) = Method.GetParameters.Select(Function(Parameter) Parameter.Name.ToLower).ToList
+            If Given.Count >= Names.Count OrElse Not Given.All(Function(Element) Names.Contains(Element.LocalName.ToLower)) Then Continue For
+            For Index As Integer = 0 To Names.Count - 1
+                Dim Name As String = Names(Index)
+                If Given.Any(Function(Element) Element.LocalName.ToLower = Name) Then Continue For
+                Dim LeftOut As Xml.XmlElement = Document.CreateElement(Method.GetParameters(Index).Name)
+                LeftOut.SetAttribute("null", "http://www.w3.org/2001/XMLSchema-instance", "1")
+                If Index < MethodCall.ChildNodes.Count Then MethodCall.InsertBefore(LeftOut, MethodCall.ChildNodes(Index)) Else MethodCall.AppendChild(LeftOut)
+            Next
+            Return Document.OuterXml
+        Next
+        Return Request
     End Function
 
     Public Sub AsyncProcessResponse(ByVal SinkStack As IServerResponseChannelSinkStack, ByVal State As Object, ByVal Msg As IMessage, ByVal Headers As ITransportHeaders, ByVal Stream As Stream) Implements IServerChannelSink.AsyncProcessResponse

@@ -531,17 +531,24 @@ Namespace DranoTro.Components
         End Sub
 
         ''' <summary>
-        ''' Lists the contents of the folder at Path that the user may see; an unknown or denied
-        ''' folder gives an empty list.
+        ''' Lists the contents of the folder at Path that the user may see, after the serialized
+        ''' FolderHeader that the client reads first; an unknown or denied folder gives the header
+        ''' alone.
         ''' </summary>
         Public Shared Function Folder_RetrieveContentsList(UserName As String, Password As String, Path As String, FieldNames() As String) As ArrayList
             Dim FolderCollection As New ArrayList
-            Dim FolderResponseRequest As TheRequestResponse
+            Dim FolderResponseRequest As TheRequestResponse = TheRequestResponse.Restricted
             Dim RequestedFolder As Folder = Folder_Retrieve(UserName, Password, Path)
+            Dim Header As New FolderHeader With {.Folder_Path = Path}
 
             If Not IsNothing(RequestedFolder) Then
+                FolderResponseRequest = TheRequestResponse.True
                 Folder_RetrieveContentsListSub(RequestedFolder, FolderCollection, UserName, Password, FieldNames, FolderResponseRequest, Session.DisableFolderRestrictions)
+                Header.Folder_Type = RequestedFolder.FolderType
+                Header.Folder_ParentPath = RequestedFolder.GetParentFolderPath(Path)
             End If
+            Header.Folder_RequestResponse = FolderResponseRequest
+            FolderCollection.Insert(0, dtFunctions.GetSerializedClass(Header, GetType(FolderHeader)))
             Return FolderCollection
         End Function
 
