@@ -61,7 +61,7 @@ End Class
 
 <Collection("CoreDatabase")>
 Public Class ClientServerTests
-    Implements IClassFixture(Of RunningServer)
+    Implements IClassFixture(Of RunningServer), IDisposable
     Private ReadOnly UserName As String
 
     ' Window errors, which the client's Main hands to its log, fail the test that raised them
@@ -77,11 +77,18 @@ Public Class ClientServerTests
         WindowErrors.Clear()
     End Sub
 
+    ' The shared database's tests read it directly again.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DranoTro.Components.Data.DataManagement.CurrentDataMode = TheDataMode.Database
+    End Sub
+
     ' Logs on through the log-on window, as its Log On button does, and waits until the main
     ' window shows or the window is ready for another try.
     Private Shared Function LogOn(ByVal UserName As String, ByVal Password As String) As frmLogin
         modForms.frmMain = Nothing
         DranoTro.Management.CurrentSession.modCurrentSession.CurrentUser = Nothing
+        ' As the client's Main: its data classes ask the server.
+        DranoTro.Components.Data.DataManagement.CurrentDataMode = TheDataMode.WebService
         DranoTro.Settings.ModSettings.Host = "127.0.0.1"
         DranoTro.Settings.ModSettings.Port = 1988
         modForms.frmLogin = New frmLogin
@@ -131,6 +138,103 @@ Public Class ClientServerTests
         WaitFor(Function() Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = UserName), 60)
         Assert.Contains(Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem), Function(i) i.Text = UserName)
         Main.LogOff()
+    End Sub
+
+    ' Work orders: New opens a tab whose Create saves the order on the server and lists it in its
+    ' folder, and Delete, answered Yes, removes it through the operations window.
+    <Fact>
+    Public Sub WorkOrderIsCreatedAndDeletedAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Main.SetCurrentDirectory("\Work Orders")
+        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        Main.WorkOrder_Add()
+        Dim Window As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
+        Window.txtSummary.Text = "Printer jams " & UserName
+        Window.btnOK.PerformClick()
+        Assert.Empty(WindowErrors)
+        Assert.True(Window.CurrentChangesSaved)
+        Dim Saved As DranoTro.Components.WorkOrder = DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Window.CurrentWorkOrderID).ReturnObject
+        Assert.Equal("Printer jams " & UserName, Saved.WoSummary)
+        Dim Column As Integer = Main.GenerateListViewFieldIndex("Identifier")
+        Dim Row As ListViewItem = Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(Column).Text = CStr(Window.CurrentWorkOrderID))
+        Main.CenterDocumentContainer.ActiveDocument = Main.CenterDocument
+        Row.Selected = True
+        Answering(DialogResult.Yes, AddressOf Main.Item_Delete)
+        Assert.DoesNotContain(Row, Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem))
+        Assert.Null(DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Window.CurrentWorkOrderID).ReturnObject)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Companies: the company window adds a company on the server, and opened by the company's
+    ' name it shows what was saved.
+    <Fact>
+    Public Sub CompanyIsAddedAgainstServer()
+        LogOn(UserName, "secret")
+        Using Window As New frmCompanyAddEdit With {.CurrentMode = TheCurrentMode.Add}
+            Window.Show()
+            Window.Controls.OfType(Of TextBox).First.Text = "Acme " & UserName
+            Answering(DialogResult.OK, AddressOf Window.btnOK.PerformClick)
+            Assert.Equal(DialogResult.OK, Window.DialogResult)
+        End Using
+        Using Window As New frmCompanyAddEdit With {.CurrentCompanyName = "Acme " & UserName}
+            Window.Show()
+            Assert.Equal("Acme " & UserName, Window.CurrentCompany.Company_Name)
+            Assert.Equal("Acme " & UserName & " - Company Properties", Window.Text)
+        End Using
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
+    ' Users: New User opens a tab whose Create adds the user on the server and names the tab.
+    <Fact>
+    Public Sub NewUserIsCreatedAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Main.User_Add()
+        Dim Window As ctrlUser = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlUser)
+        Window.txtUsername.Text = "tech" & UserName
+        Window.btnOK.PerformClick()
+        Assert.Empty(WindowErrors)
+        Assert.True(Window.CurrentChangesSaved)
+        Assert.Equal("tech" & UserName, Main.CenterDocumentContainer.ActiveDocument.Text)
+        Assert.NotNull(DranoTro.Components.UserManagement.User_Retrieve("tech" & UserName).ReturnObject)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Tools > Manage Departments: an added department is kept by the server and listed again
+    ' when the window opens next.
+    <Fact>
+    Public Sub DepartmentIsAddedAgainstServer()
+        LogOn(UserName, "secret")
+        Using Window As New frmCollectionManagement
+            Window.CurrentMode = TheObjectType.Department
+            Window.Show()
+            Window.txtItem.Text = "Dept " & UserName
+            Window.btnItemAdd.PerformClick()
+        End Using
+        Using Window As New frmCollectionManagement
+            Window.CurrentMode = TheObjectType.Department
+            Assert.Contains("Dept " & UserName, Window.lstItems.Items.Cast(Of Object).Select(Function(i) CStr(i)))
+        End Using
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
+    ' Search: View > Search looks in the shown folder, and the server's folder search lists the
+    ' work order whose summary holds the words.
+    <Fact>
+    Public Sub SearchListsMatchingWorkOrderAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(UserName, "secret", New DranoTro.Components.WorkOrder With {.WoSummary = "Scanner " & UserName, .Path = "\Work Orders"})
+        Main.SetCurrentDirectory("\Work Orders")
+        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        Main.CurrentManagementMode = TheCurrentManagementMode.Search
+        Assert.Equal("\Work Orders", Main.pnlFenraNor.MagnoSearchPanel.txtDirectory.Text)
+        Main.pnlFenraNor.MagnoSearchPanel.txtCriteria.Text = "Scanner " & UserName
+        Main.pnlFenraNor.MagnoSearchPanel.btnSearch.PerformClick()
+        Dim Column As Integer = Main.GenerateListViewFieldIndex("Identifier")
+        Assert.Equal({CStr(Created.ReturnID)}, Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(Column).Text))
+        Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
     ' The launcher (009) finds the running server under Mono and hands it "Server-Add-User" over the

@@ -78,7 +78,8 @@ Partial Public Class ConsoleLauncherTests
     End Sub
 
     ' With no server running, the launcher starts the server with its command: "dbconfig" opens the
-    ' server's database configuration on a configured database, in place of its main window.
+    ' server's database configuration (or its wizard, when the database is missing) on a configured
+    ' database, in place of its main window.
     <Fact>
     Public Sub LauncherStartsTheServerWithItsCommand()
         Dim Servers = Function() NamedPipeManagement.GetProcessesByName("DranoTro Server")
@@ -89,7 +90,7 @@ Partial Public Class ConsoleLauncherTests
             Dim Shown As Boolean = False
             For i As Integer = 1 To 120
                 Threading.Thread.Sleep(1000)
-                Shown = XdoTool("search --onlyvisible --name ""^Database Configuration$""") <> ""
+                Shown = XdoTool("search --onlyvisible --name ""^Database (Configuration|Setup Wizard)$""") <> ""
                 If Shown Then Exit For
             Next
             Assert.True(Shown)
@@ -104,7 +105,9 @@ Partial Public Class ConsoleLauncherTests
         Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Bin, "DranoTro Launcher.exe") & """ " & Command) With {.UseShellExecute = False}
         Info.EnvironmentVariables("MONO_IOMAP") = "all"
         Using Launcher As Process = Process.Start(Info)
-            Assert.True(Launcher.WaitForExit(60000))
+            Dim Ended As Boolean = Launcher.WaitForExit(60000)
+            If Not Ended Then Launcher.Kill()
+            Assert.True(Ended)
         End Using
     End Sub
 
@@ -117,26 +120,20 @@ Partial Public Class ConsoleLauncherTests
     ' shows its disabled panel.
     <Fact>
     Public Sub EdcLoadedByTheServerGatesTheWizardsServerDatabases()
-        Dim Key As RegistryKey = Registry.CurrentUser.CreateSubKey(RegistrationManagement.RegistrationPath(RegistrationManagement.RegisteredProduct.EnterpriseDatabaseConnector))
-        Dim Names As String() = {"SystemProvider1", "SystemProvider2", "SystemProvider3"}
-        Dim Saved As Object() = Names.Select(Function(Name) Key.GetValue(Name)).ToArray()
-        Try
-            Key.SetValue("SystemProvider1", False)
-            Key.SetValue("SystemProvider3", False)
-            Key.SetValue("SystemProvider2", Now.AddDays(-1))
-            FendeTix.DranoTro.Components.Data.DataManagement.EdcEnabled = False
-            Assert.True(LoadedByServer("DranoTro.Plugins.EnterpriseDatabaseConnector.dll", True).PluginExpired)
-            Assert.Equal("pnlEdcDisabled", WizardPanelForMySql())
+        WithConnectorTrial(Sub(Key)
+                               Try
+                                   Key.SetValue("SystemProvider2", Now.AddDays(-1))
+                                   DataManagement.EdcEnabled = False
+                                   Assert.True(LoadedByServer("DranoTro.Plugins.EnterpriseDatabaseConnector.dll", True).PluginExpired)
+                                   Assert.Equal("pnlEdcDisabled", WizardPanelForMySql())
 
-            Key.SetValue("SystemProvider2", Now.AddDays(10))
-            Assert.False(LoadedByServer("DranoTro.Plugins.EnterpriseDatabaseConnector.dll", True).PluginExpired)
-            Assert.Equal("pnlMySqlSpecifyDatabase", WizardPanelForMySql())
-        Finally
-            FendeTix.DranoTro.Components.Data.DataManagement.EdcEnabled = False
-            For i As Integer = 0 To Names.Length - 1
-                If Saved(i) Is Nothing Then Key.DeleteValue(Names(i), False) Else Key.SetValue(Names(i), Saved(i))
-            Next
-        End Try
+                                   Key.SetValue("SystemProvider2", Now.AddDays(10))
+                                   Assert.False(LoadedByServer("DranoTro.Plugins.EnterpriseDatabaseConnector.dll", True).PluginExpired)
+                                   Assert.Equal("pnlMySqlSpecifyDatabase", WizardPanelForMySql())
+                               Finally
+                                   DataManagement.EdcEnabled = False
+                               End Try
+                           End Sub)
     End Sub
 
     ' Once the connector's trial is over, the server's start shows its expired-plug-in notice for a SQL
@@ -144,29 +141,41 @@ Partial Public Class ConsoleLauncherTests
     ' answered first.
     <Fact>
     Public Sub ServerStartShowsTheExpiredConnectorNotice()
+        WithConnectorTrial(Sub(Key)
+                               Key.SetValue("SystemProvider2", Now.AddDays(-1))
+                               SaveConfig(DbType.Access, DbProvider.OLEDB, Path.Combine(Path.GetTempPath(), "dranotro.mdb"))
+                               Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Bin, "DranoTro Server.exe") & """") With {.UseShellExecute = False}
+                               Info.EnvironmentVariables("MONO_IOMAP") = "all"
+                               Using Server As Process = Process.Start(Info)
+                                   Try
+                                       Dim Shown As Boolean = False
+                                       For i As Integer = 1 To 90
+                                           Threading.Thread.Sleep(1000)
+                                           Shown = XdoTool("search --onlyvisible --name ""^Plugin Expired$""") <> ""
+                                           If Shown Then Exit For
+                                           For Each Window As String In XdoTool("search --onlyvisible --name ""^(DranoTro Server|Plugins Expired)$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                                               XdoTool("key --window " & Window & " Return")
+                                           Next
+                                       Next
+                                       Assert.True(Shown)
+                                   Finally
+                                       If Not Server.HasExited Then Server.Kill() : Server.WaitForExit()
+                                   End Try
+                               End Using
+                           End Sub)
+    End Sub
+
+    ' Runs a test on the connector's stored registration (unregistered, past its first run), which is
+    ' restored afterwards.
+    Private Shared Sub WithConnectorTrial(ByVal Test As Action(Of RegistryKey))
         Dim Key As RegistryKey = Registry.CurrentUser.CreateSubKey(RegistrationManagement.RegistrationPath(RegistrationManagement.RegisteredProduct.EnterpriseDatabaseConnector))
         Dim Names As String() = {"SystemProvider1", "SystemProvider2", "SystemProvider3"}
         Dim Saved As Object() = Names.Select(Function(Name) Key.GetValue(Name)).ToArray()
-        Key.SetValue("SystemProvider1", False)
-        Key.SetValue("SystemProvider3", False)
-        Key.SetValue("SystemProvider2", Now.AddDays(-1))
-        SaveConfig(DbType.Access, DbProvider.OLEDB, Path.Combine(Path.GetTempPath(), "dranotro.mdb"))
-        Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Bin, "DranoTro Server.exe") & """") With {.UseShellExecute = False}
-        Info.EnvironmentVariables("MONO_IOMAP") = "all"
-        Dim Server As Process = Process.Start(Info)
         Try
-            Dim Shown As Boolean = False
-            For i As Integer = 1 To 90
-                Threading.Thread.Sleep(1000)
-                Shown = XdoTool("search --onlyvisible --name ""^Plugin Expired$""") <> ""
-                If Shown Then Exit For
-                For Each Window As String In XdoTool("search --onlyvisible --name ""^(DranoTro Server|Plugins Expired)$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
-                    XdoTool("key --window " & Window & " Return")
-                Next
-            Next
-            Assert.True(Shown)
+            Key.SetValue("SystemProvider1", False)
+            Key.SetValue("SystemProvider3", False)
+            Test(Key)
         Finally
-            If Not Server.HasExited Then Server.Kill() : Server.WaitForExit()
             For i As Integer = 0 To Names.Length - 1
                 If Saved(i) Is Nothing Then Key.DeleteValue(Names(i), False) Else Key.SetValue(Names(i), Saved(i))
             Next

@@ -116,4 +116,36 @@ Public Class ServerDatabaseTests
         Assert.False(Proxy.User_Authenticate(Name, Nothing))
     End Sub
 
+    ' A second start while the server runs offers Configuration Mode; declining the offer ends the
+    ' second start, and the first server goes on serving.
+    <Fact>
+    Public Sub SecondStartOffersConfigurationMode()
+        Dim Start As New ProcessStartInfo("mono", """" & Path.Combine(RunningServer.Folder, "DranoTro Server.exe") & """") With {.UseShellExecute = False}
+        Start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using Second As Process = Process.Start(Start)
+            Try
+                Dim Offer As String = ""
+                For Attempt As Integer = 1 To 60
+                    Threading.Thread.Sleep(1000)
+                    Offer = XdoTool("search --onlyvisible --name ""^Configuration Mode$""").Split({vbLf}, StringSplitOptions.None)(0)
+                    If Offer <> "" OrElse Second.HasExited Then Exit For
+                Next
+                Assert.NotEqual("", Offer)
+                XdoTool("key --window " & Offer & " Escape")
+                Assert.True(Second.WaitForExit(30000))
+            Finally
+                If Not Second.HasExited Then Second.Kill()
+            End Try
+        End Using
+        Assert.True(New Services.Server.ServerComponentService().IsConnected())
+    End Sub
+
+    Private Shared Function XdoTool(ByVal Arguments As String) As String
+        Using Tool As Process = Process.Start(New ProcessStartInfo("xdotool", Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim Output As String = Tool.StandardOutput.ReadToEnd()
+            Tool.WaitForExit()
+            Return Output.Trim()
+        End Using
+    End Function
+
 End Class

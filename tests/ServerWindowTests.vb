@@ -121,11 +121,14 @@ Public Class ServerWindowTests
         Assert.Equal(Summary, CType(BulletinManagement.Bulletin_Retrieve(Identifier).ReturnObject, Bulletin).Bulletin_Summary)
 
         Bulletins.SelectedIndex = Row
+        Dim Shown As String = Nothing
         WhenShown("frmBulletinAddEdit", Sub(Dialog)
+                                            Shown = Find(Of TextBox)(Dialog, "txtSummary").Text
                                             Find(Of TextBox)(Dialog, "txtSummary").Text = Summary & " over"
                                             Find(Of Button)(Dialog, "btnOK").PerformClick()
                                         End Sub)
         Find(Of Button)(Main, "btnBulletinEdit").PerformClick()
+        Assert.Equal(Summary, Shown)
         Assert.Equal(Summary & " over", CType(BulletinManagement.Bulletin_Retrieve(Identifier).ReturnObject, Bulletin).Bulletin_Summary)
         Assert.StartsWith(Summary & " over|", BulletinRows(Row))
 

@@ -36,6 +36,24 @@ Partial Public Class ConsoleLauncherTests
         Assert.Equal("3", ReadConfig("ServiceAutoRestartCount"))
     End Sub
 
+    ' A service whose database is gone has the console restart it, with no window on the way, until
+    ' the count reaches the maximum; then it stays stopped.
+    <Fact>
+    Public Sub ServiceWithoutItsDatabaseIsRestartedUpToTheMaximum()
+        SetRestarts(0, 2)
+        Dim Doc As New Xml.XmlDocument
+        Doc.Load(ConfigFile)
+        Doc.DocumentElement("DatabaseName").InnerText = "dranotro_gone"
+        Doc.Save(ConfigFile)
+        RunConsole("restart")
+        Dim Until As Date = Now.AddSeconds(60)
+        Do
+            Threading.Thread.Sleep(500)
+        Loop Until (ReadConfig("ServiceAutoRestartCount") = "2" AndAlso ServiceProcessId() = 0) OrElse Now > Until
+        Assert.Equal("2", ReadConfig("ServiceAutoRestartCount"))
+        Assert.Equal(0, ServiceProcessId())
+    End Sub
+
     ' "start" (from the desktop-mode server on a management error) starts the server program again,
     ' counting the start as "restart" does; the server clears the count once it has connected.
     <Fact>

@@ -43,8 +43,10 @@ Public Class WebClientServer
         Site = "http://127.0.0.1:" & Port & "/"
         Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {
             .User_Name = UserName, .User_Password = "secret", .User_Type = TheUserType.Administrator, .Path = "\Users"}).Response)
-        ShowOnWebClient(TheObjectType.User, "User_Name", "User_Password", "User_Email")
-        ShowOnWebClient(TheObjectType.WorkOrder, "Work_Order_Summary")
+        Dim OnForms As String() = {"VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm", "VisibleOnWebClientEditForm", "EditableOnWebClientEditForm", "VisibleInSearchResults"}
+        ShowOnWebClient(TheObjectType.User, OnForms, "User_Name", "User_Password", "User_Email")
+        ShowOnWebClient(TheObjectType.WorkOrder, OnForms, "Work_Order_Summary")
+        ShowOnWebClient(TheObjectType.WorkOrder, {"VisibleInSearchResults"}, "Identifier")
         ' Through the session the tests' own saves write, so that none of them brings the old port back.
         DataManagement.Session.Settings_WebClientTCPipPort = Port
         Assert.Equal(TheRequestResponse.True, SessionManagement.Session_Save(DataManagement.Session))
@@ -67,10 +69,10 @@ Public Class WebClientServer
 
     ' Shows the fields on the web client's forms and search results, as the server's web-client
     ' field editor does.
-    Private Shared Sub ShowOnWebClient(ByVal ObjectType As TheObjectType, ByVal ParamArray ReferenceNames As String())
+    Private Shared Sub ShowOnWebClient(ByVal ObjectType As TheObjectType, ByVal Settings As String(), ByVal ParamArray ReferenceNames As String())
         For Each Name As String In ReferenceNames
             Dim Definition As Fields.FieldDefinition = FieldManagement.Field_Retrieve(Name, ObjectType)
-            For Each Setting As String In New String() {"VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm", "VisibleOnWebClientEditForm", "EditableOnWebClientEditForm", "VisibleInSearchResults"}
+            For Each Setting As String In Settings
                 If Not Definition.Field_Properties.Contains(Setting) Then Definition.Field_Properties.Add(Setting)
             Next
             FieldManagement.Field_Update(Name, Definition, False)
@@ -118,10 +120,11 @@ Public Class WebClientTests
         End Using
     End Function
 
-    ' Posts a page back as a browser does: its hidden fields, and the given values under the full
-    ' names the page gives those controls.
+    ' Posts a page back as a browser does: the hidden fields of its first form, and the given values
+    ' under the full names the page gives those controls.
     Private Function PostBack(ByVal Url As String, ByVal Page As String, ByVal ParamArray Values As String()) As String
         Dim Form As New StringBuilder
+        Page = Page.Substring(0, Page.IndexOf("</form>"))
         For Each Hidden As Match In Regex.Matches(Page, "<input type=""hidden"" name=""([^""]*)"" id=""[^""]*"" value=""([^""]*)""")
             If Array.IndexOf(Values, Hidden.Groups(1).Value) < 0 Then Form.Append(Hidden.Groups(1).Value & "=" & WebUtility.UrlEncode(WebUtility.HtmlDecode(Hidden.Groups(2).Value)) & "&")
         Next
@@ -213,6 +216,18 @@ Public Class WebClientTests
         Assert.Contains("value=""" & Summary & """", Page)
     End Sub
 
+    ' A work order opened on the form is saved with the changed value.
+    <Fact>
+    Public Sub EditedWorkOrderIsSaved()
+        Dim Item As New WorkOrder With {.WoSummary = "Mouse lost " & Guid.NewGuid.ToString("N"), .WoRequester = UserName, .Path = "\Work Orders\Incoming Work Orders"}
+        Assert.Equal(TheRequestResponse.True, WorkOrderManagement.WorkOrder_Create(Item).Response)
+        LogIn(UserName, "secret")
+        Dim Url As String = "Home.aspx?CurrentPage=0&WOID=" & Item.Identifier
+        Dim Page As String = PostBack(Url, Fetch(Url), "Work_Order_Summary\$ctl00", "Mouse found", "btnSave", "Save Changes")
+        Assert.Contains("Submission performed successfully.", Page)
+        Assert.Equal("Mouse found", CType(WorkOrderManagement.WorkOrder_Retrieve(Item.Identifier).ReturnObject, WorkOrder).WoSummary)
+    End Sub
+
     ' The work orders page lists the requests of the folder chosen, each linking to its form.
     <Fact>
     Public Sub WorkOrdersListTheChosenFolder()
@@ -220,7 +235,7 @@ Public Class WebClientTests
         Assert.Equal(TheRequestResponse.True, WorkOrderManagement.WorkOrder_Create(Listed).Response)
         LogIn(UserName, "secret")
         Dim Page As String = PostBack("Home.aspx?CurrentPage=9", Fetch("Home.aspx?CurrentPage=9"), "lstFolders", Listed.Path)
-        Assert.Matches("Home.aspx\?CurrentPage=0&(amp;)?WOID=" & Listed.Identifier & "[^<]*<[^<]*" & Listed.WoSummary, Page)
+        Assert.Contains("WOID=" & Listed.Identifier & """>" & Listed.WoSummary & "</a>", Page)
     End Sub
 
     ' Account settings save a changed address for the user who logged in.
@@ -234,7 +249,8 @@ Public Class WebClientTests
         Assert.Equal(Name & "@example.invalid", CType(UserManagement.User_Retrieve(Name).ReturnObject, User).User_Email)
     End Sub
 
-    ' A report query handed to the server prints the work order it names.
+    ' A report query handed to the server prints the work order it names (with the fields of the
+    ' report policy, which the template gives none).
     <Fact>
     Public Sub ReportQueryPrintsTheWorkOrder()
         Dim Item As New WorkOrder With {.WoSummary = "Keyboard sticks " & Guid.NewGuid.ToString("N"), .WoRequester = UserName, .Path = "\Work Orders\Incoming Work Orders"}
@@ -243,7 +259,6 @@ Public Class WebClientTests
         Dim Service As New Services.Server.ServerComponentService With {.Url = "http://127.0.0.1:1988/DranoTro.soap"}
         Dim Page As String = Fetch("ReportQuery.aspx?GUID=" & Service.ReportQuery_Create(dtFunctions.GetSerializedClass(Query, Query.GetType)))
         Assert.Contains("Work Order #" & Item.Identifier, Page)
-        Assert.Contains(Item.WoSummary, Page)
     End Sub
 
     ' A knowledge base article opens for a visitor, with its description and its questions.
@@ -256,6 +271,25 @@ Public Class WebClientTests
         Assert.Contains(Article.Article_Title, Page)
         Assert.Contains("Hold the reset button.", Page)
         Assert.Contains("Are queued jobs lost?", Page)
+    End Sub
+
+    ' A knowledge base search finds the article by its title and links to it.
+    <Fact>
+    Public Sub KnowledgeBaseSearchFindsTheArticle()
+        Dim Article As New KnowledgeBaseArticle With {.Article_Title = "Toner smudges " & Guid.NewGuid.ToString("N"), .Article_Description = "Replace the drum.", .Path = "\Knowledge Base"}
+        Assert.Equal(TheRequestResponse.True, KnowledgeBaseManagement.Article_Create(Article).Response)
+        LogIn(UserName, "secret")
+        Dim Page As String = PostBack("Home.aspx?CurrentPage=5", Fetch("Home.aspx?CurrentPage=5"), "lstSearchType", "Knowledge Base", "txtCriteria", Article.Article_Title, "btnSeachItems", "Search")
+        Assert.Contains("KBID=" & Article.Identifier & """>" & Article.Article_Title & "</a>", Page)
+    End Sub
+
+    ' The item lookup of a form's requester field finds the user by name.
+    <Fact>
+    Public Sub ItemLookupFindsTheRequester()
+        LogIn(UserName, "secret")
+        Dim Url As String = "ItemLookup.aspx?Lookup=" & CInt(TheCurrentReportType.SearchRequester) & "&FieldName=work_order_requester"
+        Dim Page As String = PostBack(Url, Fetch(Url), "txtCriteria", UserName, "btnSeachItems", "Search")
+        Assert.Contains("item_value=""" & UserName & """", Page)
     End Sub
 
     ' A bulletin addressed to no one in particular is shown to a user who logs in.

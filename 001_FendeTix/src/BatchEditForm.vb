@@ -32,7 +32,7 @@ Public Class BatchEditForm
     CurrentPolicyRenderer.CurrentSecurityPolicy = CurrentUser.User_SecurityRestrictions
 
     ' Any folder type not listed here is edited as work orders.
-    Select Case frmMain.CurrentFolderHeader.Folder_Type
+    Select Case DranoTro.Forms.modForms.frmMain.CurrentFolderHeader.Folder_Type
       Case TheFolderType.Asset
         Me.CurrentObjectType = TheObjectType.Asset
       Case TheFolderType.Company
@@ -84,9 +84,9 @@ Public Class BatchEditForm
     Threading.Thread.Sleep(100)
     ' One step per selected item: both branches below call UpdateStatus exactly once per item, so
     ' Value ends at Maximum.
-    Me.ProgressBar.Maximum = frmMain.CenterListViewPanel.lstMain.SelectedItems.Count
+    Me.ProgressBar.Maximum = DranoTro.Forms.modForms.frmMain.CenterListViewPanel.lstMain.SelectedItems.Count
 
-    For Each varItem As ListViewItem In frmMain.CenterListViewPanel.lstMain.SelectedItems
+    For Each varItem As ListViewItem In DranoTro.Forms.modForms.frmMain.CenterListViewPanel.lstMain.SelectedItems
       Try
         If TypeOf varItem.Tag Is String Then
           ' The worker thread must not update the label or the progress bar directly, so
@@ -120,7 +120,7 @@ Public Class BatchEditForm
   Public Function RetrieveSelectedItem(ByVal ListViewItem As ListViewItem) As Response
     With ListViewItem
       If TypeOf ListViewItem.Tag Is String Then
-        Dim varIdentifierIndex As Integer = frmMain.GenerateListViewFieldIndex("Identifier")
+        Dim varIdentifierIndex As Integer = DranoTro.Forms.modForms.frmMain.GenerateListViewFieldIndex("Identifier")
         Return ObjectManagement.Objects_RetrieveObject(New Field("Identifier", .SubItems(varIdentifierIndex).Text), Me.CurrentObjectType)
       End If
     End With
@@ -149,19 +149,19 @@ Public Class BatchEditForm
 
     Dim varResponse As Response = ObjectManagement.Objects_Save(Item, Item.GetFieldByReference("Identifier"), Item.ObjectType)
     If varResponse.Response = TheRequestResponse.[True] Then
-      Dim varContent() As Object = Item.GenerateContentListItem(frmMain.GenerateListViewFieldNames)
+      Dim varContent() As Object = Item.GenerateContentListItem(DranoTro.Forms.modForms.frmMain.GenerateListViewFieldNames)
       Select Case Me.CurrentObjectType
         Case TheObjectType.Asset
-          frmMain.EditAssetToListView(varContent)
+          DranoTro.Forms.modForms.frmMain.EditAssetToListView(varContent)
         Case TheObjectType.Company
-          frmMain.EditCompanyToListView(varContent)
+          DranoTro.Forms.modForms.frmMain.EditCompanyToListView(varContent)
         Case TheObjectType.KnowledgeBase
-          frmMain.EditKbArticleToListView(varContent)
+          DranoTro.Forms.modForms.frmMain.EditKbArticleToListView(varContent)
         Case TheObjectType.User
           ' User rows are matched by user name, not by identifier.
-          frmMain.EditUserToListView(DirectCast(Item, DranoTro.Components.User).User_Name, varContent)
+          DranoTro.Forms.modForms.frmMain.EditUserToListView(DirectCast(Item, DranoTro.Components.User).User_Name, varContent)
         Case TheObjectType.WorkOrder
-          frmMain.EditWorkOrderToListView(varContent)
+          DranoTro.Forms.modForms.frmMain.EditWorkOrderToListView(varContent)
       End Select
     Else
       Dim varMessage As String

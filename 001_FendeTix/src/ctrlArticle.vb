@@ -62,7 +62,7 @@ Public Class ctrlArticle
         RenderSecurityPolicy()
 
         'Set the balloon tab page.
-        MagnoBalloon.TabDocumentContainer = frmMain.CenterDocumentContainer()
+        MagnoBalloon.TabDocumentContainer = modForms.frmMain.CenterDocumentContainer()
 
         'Set the tab image.
         GenerateTabImage()
@@ -261,10 +261,10 @@ Public Class ctrlArticle
         Next
 
         'Do we need to render the item in the side panel.
-        If Not frmMain.pnlFenraNor.txtArticleDatePublished.Tag Is Nothing AndAlso frmMain.pnlFenraNor.txtArticleDatePublished.Tag Is Me Then
+        If Not modForms.frmMain.pnlFenraNor.txtArticleDatePublished.Tag Is Nothing AndAlso modForms.frmMain.pnlFenraNor.txtArticleDatePublished.Tag Is Me Then
 
-            frmMain.pnlFenraNor.txtArticleDatePublished.Value = CurrentArticle.Article_PublishDate
-            frmMain.pnlFenraNor.txtArticlePublisher.Text = CurrentArticle.Article_PublishedBy
+            modForms.frmMain.pnlFenraNor.txtArticleDatePublished.Value = CurrentArticle.Article_PublishDate
+            modForms.frmMain.pnlFenraNor.txtArticlePublisher.Text = CurrentArticle.Article_PublishedBy
 
         End If
 
@@ -282,11 +282,11 @@ Public Class ctrlArticle
     Public Sub RenderSidePanel()
 
         'Next render the article to the side panel.
-        frmMain.pnlFenraNor.txtArticleDatePublished.Tag = Me
-        frmMain.pnlFenraNor.txtArticlePublisher.Tag = Me
+        modForms.frmMain.pnlFenraNor.txtArticleDatePublished.Tag = Me
+        modForms.frmMain.pnlFenraNor.txtArticlePublisher.Tag = Me
 
-        frmMain.pnlFenraNor.txtArticleDatePublished.Value = CurrentArticle.Article_PublishDate
-        frmMain.pnlFenraNor.txtArticlePublisher.Text = CurrentArticle.Article_PublishedBy
+        modForms.frmMain.pnlFenraNor.txtArticleDatePublished.Value = CurrentArticle.Article_PublishDate
+        modForms.frmMain.pnlFenraNor.txtArticlePublisher.Text = CurrentArticle.Article_PublishedBy
 
         RenderSecurityPolicy()
 
@@ -297,8 +297,8 @@ Public Class ctrlArticle
 
         ' The current user's restrictions are applied to both the shared side panel and this
         ' control, so fields and buttons follow the same permissions.
-        frmMain.pnlFenraNor.CurrentPolicyRenderer.CurrentSecurityPolicy = CurrentUser.User_SecurityRestrictions
-        frmMain.pnlFenraNor.CurrentPolicyRenderer.Refresh()
+        modForms.frmMain.pnlFenraNor.CurrentPolicyRenderer.CurrentSecurityPolicy = CurrentUser.User_SecurityRestrictions
+        modForms.frmMain.pnlFenraNor.CurrentPolicyRenderer.Refresh()
 
         CurrentPolicyRenderer.CurrentSecurityPolicy = CurrentUser.User_SecurityRestrictions
         CurrentPolicyRenderer.Refresh()
@@ -388,10 +388,10 @@ Public Class ctrlArticle
                 CurrentArticle.GUID = KbManagementResponse.ReturnGUID
 
                 'Do we need to add this article to the list.
-                If frmMain.CurrentFolderType = TheFolderType.KnowledgeBase Then
+                If modForms.frmMain.CurrentFolderType = TheFolderType.KnowledgeBase Then
                     ' The list view is updated only while the knowledge base folder is the current
                     ' folder.
-                    frmMain.AddKbArticleToListView(CType(CurrentArticle.GenerateContentListItem(frmMain.GenerateListViewFieldNames()), Object()), -1)
+                    modForms.frmMain.AddKbArticleToListView(CType(CurrentArticle.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames()), Object()), -1)
                 End If
 
 
@@ -436,8 +436,8 @@ Public Class ctrlArticle
                 txtActivityLog.Text = DecodeString(KbManagementResponse.ReturnObject2)
 
                 'Do we need to update this listview item.
-                If frmMain.CurrentFolderType = TheFolderType.KnowledgeBase Then
-                    frmMain.EditKbArticleToListView(CType(CurrentArticle.GenerateContentListItem(frmMain.GenerateListViewFieldNames()), Object()))
+                If modForms.frmMain.CurrentFolderType = TheFolderType.KnowledgeBase Then
+                    modForms.frmMain.EditKbArticleToListView(CType(CurrentArticle.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames()), Object()))
                 End If
 
             Else
@@ -489,7 +489,7 @@ Public Class ctrlArticle
 
                         'Remove the current tab.
                         Me.Dispose()
-                        frmMain.CenterDocumentContainer.RemoveDocument(CurrentTabPage)
+                        modForms.frmMain.CenterDocumentContainer.RemoveDocument(CurrentTabPage)
                         Return True
 
                         'Generate cancel.
@@ -504,7 +504,7 @@ Public Class ctrlArticle
 
                 'Remove the current tab.
                 Me.Dispose()
-                frmMain.CenterDocumentContainer.RemoveDocument(CurrentTabPage)
+                modForms.frmMain.CenterDocumentContainer.RemoveDocument(CurrentTabPage)
                 Return True
 
         End Select
@@ -811,7 +811,7 @@ Public Class ctrlArticle
 
 
                 Case QuickSearchDialog.TheCurrentMode.Open
-                    frmMain.Item_Open(ObjectType, Identifier)
+                    modForms.frmMain.Item_Open(ObjectType, Identifier)
 
             End Select
 

@@ -61,7 +61,7 @@ Public Class ctrlAsset
         ' when the data arrives.
         RenderSecurityPolicy()
 
-        MagnoBalloon.TabDocumentContainer = frmMain.CenterDocumentContainer
+        MagnoBalloon.TabDocumentContainer = modForms.frmMain.CenterDocumentContainer
         GenerateTabImage()
 
         CurrentAsset = New DranoTro.Components.Asset

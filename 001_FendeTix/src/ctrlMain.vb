@@ -30,7 +30,7 @@ Public Class ctrlMain
     Public Sub SetSortColumn(ColumnIndex As Integer)
         ' Entries have the form "directory|column|order". Picking a new column for a folder keeps
         ' that folder's stored order; GetSortColumn then flips it.
-        Dim NewList As String = frmMain.CurrentDirectory.ToString & "|" & ColumnIndex.ToString & "|"
+        Dim NewList As String = DranoTro.Forms.modForms.frmMain.CurrentDirectory.ToString & "|" & ColumnIndex.ToString & "|"
         Dim directory As String
         Dim sort As String
 
@@ -39,7 +39,7 @@ Public Class ctrlMain
             directory = str(0).ToString
             sort = "ascending"
             If str.Length = 3 Then sort = str(2).ToString
-            If directory = frmMain.CurrentDirectory Then
+            If directory = DranoTro.Forms.modForms.frmMain.CurrentDirectory Then
                 ' Leaving right after the write keeps the loop from going on over a list that has
                 ' just changed.
                 ModSettings.SortedColumns(ModSettings.SortedColumns.IndexOf(item)) = NewList & sort
@@ -70,14 +70,14 @@ Public Class ctrlMain
             If str.Length = 3 Then sort = str(2).ToString
 
 
-            If directory = frmMain.CurrentDirectory Then
+            If directory = DranoTro.Forms.modForms.frmMain.CurrentDirectory Then
                 If SetSortOrder = True Then
                     Select Case sort
                         Case "ascending"
-                            NewList = frmMain.CurrentDirectory.ToString & "|" & column.ToString & "|descending"
+                            NewList = DranoTro.Forms.modForms.frmMain.CurrentDirectory.ToString & "|" & column.ToString & "|descending"
                             sort = "descending"
                         Case Else
-                            NewList = frmMain.CurrentDirectory.ToString & "|" & column.ToString & "|ascending"
+                            NewList = DranoTro.Forms.modForms.frmMain.CurrentDirectory.ToString & "|" & column.ToString & "|ascending"
                             sort = "ascending"
                     End Select
                     NewKey = CStr(item)
@@ -119,8 +119,8 @@ Public Class ctrlMain
 
     Private Sub lstMain_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstMain.SelectedIndexChanged
         ' Feature checks are skipped while frmMain reports an operation in progress.
-        If frmMain.IsOperating = False Then
-            frmMain.CheckFeatures()
+        If DranoTro.Forms.modForms.frmMain.IsOperating = False Then
+            DranoTro.Forms.modForms.frmMain.CheckFeatures()
         End If
     End Sub
 
@@ -131,7 +131,7 @@ Public Class ctrlMain
             ' Folder" marks a folder whose path is in element 2.
             If TypeOf lstMain.SelectedItems(0).Tag Is String Then
                 Cursor.Current = Cursors.WaitCursor
-                frmMain.Item_Open()
+                DranoTro.Forms.modForms.frmMain.Item_Open()
                 Cursor.Current = Cursors.Default
             ElseIf TypeOf lstMain.SelectedItems(0).Tag Is Object Then
 
@@ -143,10 +143,10 @@ Public Class ctrlMain
                             Select Case objarr(0).ToString
                                 Case "File Folder"
                                     ' The origin is set before the directory changes.
-                                    frmMain.CurrentDirectoryCreatedFrom = TheCreatedFrom.FromListView
+                                    DranoTro.Forms.modForms.frmMain.CurrentDirectoryCreatedFrom = TheCreatedFrom.FromListView
                                     Dim strCurrentDirectory As Object()
                                     strCurrentDirectory = CType(lstMain.SelectedItems(0).Tag, Object())
-                                    frmMain.SetCurrentDirectory(CStr(strCurrentDirectory(2)))
+                                    DranoTro.Forms.modForms.frmMain.SetCurrentDirectory(CStr(strCurrentDirectory(2)))
                             End Select
                         End If
                     End If
@@ -215,9 +215,9 @@ NoDrag:
 
                         ' The target folder path is the current directory joined with the target
                         ' item's text.
-                        Dim strNewFolder As String = dtFunctions.FormatPath(frmMain.CurrentDirectory & "\" & selectedItem.Text)
-                        frmMain.WorkOrder_Cut()
-                        frmMain.WorkOrder_Paste(Directory:=strNewFolder, UndoRedoItems:=True)
+                        Dim strNewFolder As String = dtFunctions.FormatPath(DranoTro.Forms.modForms.frmMain.CurrentDirectory & "\" & selectedItem.Text)
+                        DranoTro.Forms.modForms.frmMain.WorkOrder_Cut()
+                        DranoTro.Forms.modForms.frmMain.WorkOrder_Paste(Directory:=strNewFolder, UndoRedoItems:=True)
 
                         Cursor.Current = Cursors.Default
                     End If

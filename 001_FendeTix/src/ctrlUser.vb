@@ -47,16 +47,16 @@ Public Class ctrlUser
                 ' boxes: 0 requester, 1 administrator, 2 technician, 3 customer. Customers get the
                 ' requester profile's restrictions. If none is checked, both keep the values of a
                 ' new User.
-                If frmMain.pnlFenraNor.chkUserRequester.Checked Then
+                If DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserRequester.Checked Then
                     Me.CurrentUser.User_SecurityRestrictions = Profiles_Requester.User_SecurityRestrictions
                     Me.CurrentUser.User_Type = 0
-                ElseIf frmMain.pnlFenraNor.chkUserAdministrator.Checked Then
+                ElseIf DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserAdministrator.Checked Then
                     Me.CurrentUser.User_SecurityRestrictions = Profiles_Administrator.User_SecurityRestrictions
                     Me.CurrentUser.User_Type = 1
-                ElseIf frmMain.pnlFenraNor.chkUserTechnician.Checked Then
+                ElseIf DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserTechnician.Checked Then
                     Me.CurrentUser.User_SecurityRestrictions = Profiles_Technician.User_SecurityRestrictions
                     Me.CurrentUser.User_Type = 2
-                ElseIf frmMain.pnlFenraNor.chkUserCustomer.Checked Then
+                ElseIf DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserCustomer.Checked Then
                     Me.CurrentUser.User_SecurityRestrictions = Profiles_Requester.User_SecurityRestrictions
                     Me.CurrentUser.User_Type = 3
                 End If
@@ -112,10 +112,10 @@ Public Class ctrlUser
             ' frmMain.mnuSaveUser enabled exactly when changes are unsaved.
             If Value = Not Saved Then
                 btnOK.Enabled = True
-                frmMain.mnuSaveUser.Enabled = True
+                DranoTro.Forms.modForms.frmMain.mnuSaveUser.Enabled = True
             ElseIf Value = Saved Then
                 btnOK.Enabled = False
-                frmMain.mnuSaveUser.Enabled = False
+                DranoTro.Forms.modForms.frmMain.mnuSaveUser.Enabled = False
             End If
         End Set
     End Property
@@ -178,9 +178,9 @@ Public Class ctrlUser
 
                 ' The list view row is added only when the main window is showing the Users
                 ' folder.
-                If FormatPath(frmMain.CurrentDirectory) = "\Users" Then
-                    frmMain.AddUserToListView(Me.CurrentUser.GenerateContentListItem(frmMain.GenerateListViewFieldNames), True, -1)
-                    RefreshListView(frmMain.CenterListViewPanel.lstMain)
+                If FormatPath(DranoTro.Forms.modForms.frmMain.CurrentDirectory) = "\Users" Then
+                    DranoTro.Forms.modForms.frmMain.AddUserToListView(Me.CurrentUser.GenerateContentListItem(DranoTro.Forms.modForms.frmMain.GenerateListViewFieldNames), True, -1)
+                    RefreshListView(DranoTro.Forms.modForms.frmMain.CenterListViewPanel.lstMain)
                 End If
 
                 If UseDocumentTitlesForTabs Then Me.Parent.Text = ObjectParent.GenerateCaption(CurrentUser, True)
@@ -214,9 +214,9 @@ Public Class ctrlUser
             Dim ReturnResponse As Response = UserManagement.User_Edit(Me.CurrentTemporaryUserName, Me.CurrentUser)
 
             If ReturnResponse.Response = TheRequestResponse.[True] Then
-                If FormatPath(frmMain.CurrentDirectory) = "\Users" Then
-                    frmMain.EditUserToListView(Me.CurrentTemporaryUserName, Me.CurrentUser.GenerateContentListItem(frmMain.GenerateListViewFieldNames))
-                    RefreshListView(frmMain.CenterListViewPanel.lstMain)
+                If FormatPath(DranoTro.Forms.modForms.frmMain.CurrentDirectory) = "\Users" Then
+                    DranoTro.Forms.modForms.frmMain.EditUserToListView(Me.CurrentTemporaryUserName, Me.CurrentUser.GenerateContentListItem(DranoTro.Forms.modForms.frmMain.GenerateListViewFieldNames))
+                    RefreshListView(DranoTro.Forms.modForms.frmMain.CenterListViewPanel.lstMain)
                 End If
 
                 Me.CurrentTemporaryUserName = Me.CurrentUser.User_Name
@@ -254,7 +254,7 @@ Public Class ctrlUser
             Select Case Me.CurrentChangesSaved
                 Case True
                     Me.Dispose()
-                    frmMain.CenterDocumentContainer.RemoveDocument(Me.CurrentUserTabPage)
+                    DranoTro.Forms.modForms.frmMain.CenterDocumentContainer.RemoveDocument(Me.CurrentUserTabPage)
                     Close = True
                 Case Else
                 Select Case MessageBox.Show("Would you like to save changes made to " & Me.CurrentTemporaryUserName & "?", Application.ProductName, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
@@ -267,7 +267,7 @@ Public Class ctrlUser
                         ' Discarding counts as saved so nothing later prompts for this tab again.
                         Me.CurrentChangesSaved = True
                         Me.Dispose()
-                        frmMain.CenterDocumentContainer.RemoveDocument(Me.CurrentUserTabPage)
+                        DranoTro.Forms.modForms.frmMain.CenterDocumentContainer.RemoveDocument(Me.CurrentUserTabPage)
                         Return True
                     Case DialogResult.Cancel
                         Return False
@@ -314,8 +314,8 @@ Public Class ctrlUser
     Sub RenderSecurityPolicy()
         ' The policy is pushed to the sidebar renderer, this control's renderer and the
         ' user-defined field collection, so all three show the same restrictions.
-        frmMain.pnlFenraNor.CurrentPolicyRenderer.CurrentSecurityPolicy = Me.CurrentUserSecurityRestrictions
-        frmMain.pnlFenraNor.CurrentPolicyRenderer.Refresh()
+        DranoTro.Forms.modForms.frmMain.pnlFenraNor.CurrentPolicyRenderer.CurrentSecurityPolicy = Me.CurrentUserSecurityRestrictions
+        DranoTro.Forms.modForms.frmMain.pnlFenraNor.CurrentPolicyRenderer.Refresh()
         Me.CurrentPolicyRenderer.CurrentSecurityPolicy = Me.CurrentUserSecurityRestrictions
         Me.CurrentPolicyRenderer.Refresh()
         Me.FieldControlCollection.CurrentPolicyRenderer.CurrentSecurityPolicy = Me.CurrentUserSecurityRestrictions
@@ -362,16 +362,16 @@ Public Class ctrlUser
         ' Sidebar Type
         Select Case Me.CurrentUser.User_Type
             Case 1 ' Administrator
-                frmMain.pnlFenraNor.chkUserAdministrator.Checked = True
+                DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserAdministrator.Checked = True
             Case 0 ' Requester
-                frmMain.pnlFenraNor.chkUserRequester.Checked = True
+                DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserRequester.Checked = True
             Case 2 'Technician
-                frmMain.pnlFenraNor.chkUserTechnician.Checked = True
+                DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserTechnician.Checked = True
             Case 3
-                frmMain.pnlFenraNor.chkUserCustomer.Checked = True
+                DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserCustomer.Checked = True
         End Select
 
-        frmMain.pnlFenraNor.pnlMidUserInformation.Refresh()
+        DranoTro.Forms.modForms.frmMain.pnlFenraNor.pnlMidUserInformation.Refresh()
 
         ' Render Company
         RenderCompany()
@@ -430,8 +430,8 @@ Public Class ctrlUser
         Me.CurrentUser = New User
         Me.btnClose.Enabled = True
         Me.pnlUserInformation.Enabled = False
-        frmMain.pnlFenraNor.pnlMidUserInformation.Enabled = False
-        frmMain.pnlFenraNor.lblUserRestrictions.Enabled = False
+        DranoTro.Forms.modForms.frmMain.pnlFenraNor.pnlMidUserInformation.Enabled = False
+        DranoTro.Forms.modForms.frmMain.pnlFenraNor.lblUserRestrictions.Enabled = False
         Me.lblStat.Text = ErrorGenerator(RequestResponse)
         Me.imgWarning.Visible = True
         Me.CurrentChangesSaved = True
@@ -444,13 +444,13 @@ Public Class ctrlUser
         ' Sidebar Type
         Select Case Me.CurrentUser.User_Type
             Case 0
-                frmMain.pnlFenraNor.chkUserRequester.Checked = True
+                DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserRequester.Checked = True
             Case 1
-                frmMain.pnlFenraNor.chkUserAdministrator.Checked = True
+                DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserAdministrator.Checked = True
             Case 2 ' Technician
-                frmMain.pnlFenraNor.chkUserTechnician.Checked = True
+                DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserTechnician.Checked = True
             Case 3
-                frmMain.pnlFenraNor.chkUserCustomer.Checked = True
+                DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserCustomer.Checked = True
         End Select
 
         ' "Set" the current changes so as to refresh the sidepanel
@@ -895,7 +895,7 @@ Public Class ctrlUser
                     End If
                 Case QuickSearchDialog.TheCurrentMode.Open
                     ' View mode opens the item in its own tab instead of linking it.
-                    frmMain.Item_Open(ObjectType, Identifier)
+                    DranoTro.Forms.modForms.frmMain.Item_Open(ObjectType, Identifier)
             End Select
         Catch ex As Exception
             MessageBox.Show("An error occurred while accessing the remote item.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)

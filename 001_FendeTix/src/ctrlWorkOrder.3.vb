@@ -80,8 +80,8 @@ Partial Public Class ctrlWorkOrder
 
             ' This is written after RelatedItems is replaced from LinkCollection above; setting it
             ' earlier would lose it.
-            CurrentWorkOrder.RelatedItems("Automation_Exclude") = frmMain.pnlFenraNor.chkWorkOrderExcludeAutomation.Checked.ToString
-            CurrentWorkOrder.WoApproved = frmMain.pnlFenraNor.chkApproved.Checked
+            CurrentWorkOrder.RelatedItems("Automation_Exclude") = modForms.frmMain.pnlFenraNor.chkWorkOrderExcludeAutomation.Checked.ToString
+            CurrentWorkOrder.WoApproved = modForms.frmMain.pnlFenraNor.chkApproved.Checked
             ' The notes are rebuilt from lstItems on every save. Without this clear, each save
             ' would append the same notes again.
             CurrentWorkOrder.WoItems.Clear()
@@ -137,15 +137,15 @@ Partial Public Class ctrlWorkOrder
 
                     ' The new order is added to the main list only when it belongs to the folder
                     ' currently shown.
-                    If dtFunctions.FormatPath(frmMain.CurrentDirectory) = dtFunctions.FormatPath(CurrentWorkOrder.Path) Then
+                    If dtFunctions.FormatPath(modForms.frmMain.CurrentDirectory) = dtFunctions.FormatPath(CurrentWorkOrder.Path) Then
 
                         ' Existing selections are cleared before the new row is added.
-                        For Each LVI As ListViewItem In frmMain.CenterListViewPanel.lstMain.SelectedItems
+                        For Each LVI As ListViewItem In modForms.frmMain.CenterListViewPanel.lstMain.SelectedItems
                             LVI.Selected = False
                         Next
 
 
-                        frmMain.AddWorkOrderToListView(CurrentWorkOrder.GenerateContentListItem(frmMain.GenerateListViewFieldNames), -1)
+                        modForms.frmMain.AddWorkOrderToListView(CurrentWorkOrder.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames), -1)
 
                     End If
 
@@ -170,7 +170,7 @@ Partial Public Class ctrlWorkOrder
 
                     End If
 
-                    frmMain.RenderDetails()
+                    modForms.frmMain.RenderDetails()
 
                 Else
 
@@ -209,14 +209,14 @@ Partial Public Class ctrlWorkOrder
 
                         ' Both paths go through FormatPath so that formatting differences alone do
                         ' not count as a different folder.
-                        If dtFunctions.FormatPath(frmMain.CurrentDirectory) = dtFunctions.FormatPath(CurrentWorkOrder.Path) Then
+                        If dtFunctions.FormatPath(modForms.frmMain.CurrentDirectory) = dtFunctions.FormatPath(CurrentWorkOrder.Path) Then
                             ' If the row is not in the visible list it is added. If the order now
                             ' lives in another folder, its row is removed from the current view.
-                            If Not frmMain.EditWorkOrderToListView(CurrentWorkOrder.GenerateContentListItem(frmMain.GenerateListViewFieldNames)) Then
-                                frmMain.AddWorkOrderToListView(CurrentWorkOrder.GenerateContentListItem(frmMain.GenerateListViewFieldNames), -1)
+                            If Not modForms.frmMain.EditWorkOrderToListView(CurrentWorkOrder.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames)) Then
+                                modForms.frmMain.AddWorkOrderToListView(CurrentWorkOrder.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames), -1)
                             End If
                         Else
-                            frmMain.DeleteWorkOrderToListView(CurrentWorkOrder.GenerateContentListItem(frmMain.GenerateListViewFieldNames))
+                            modForms.frmMain.DeleteWorkOrderToListView(CurrentWorkOrder.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames))
                         End If
 
                         CurrentChangesSaved = True
@@ -332,8 +332,8 @@ Partial Public Class ctrlWorkOrder
                             DisableFeatures()
                         Else
                             btnOK.Enabled = True
-                            frmMain.mnuSave.Enabled = True
-                            frmMain.mnuSaveAs.Enabled = False
+                            modForms.frmMain.mnuSave.Enabled = True
+                            modForms.frmMain.mnuSaveAs.Enabled = False
                         End If
                     Else
                         btnOK.Enabled = True
@@ -416,8 +416,8 @@ Partial Public Class ctrlWorkOrder
         End Sub
 
         Sub DisableFeatures()
-            frmMain.mnuSave.Enabled = False
-            frmMain.mnuSaveAs.Enabled = False
+            modForms.frmMain.mnuSave.Enabled = False
+            modForms.frmMain.mnuSaveAs.Enabled = False
             btnOK.Enabled = False
         End Sub
 
@@ -565,8 +565,8 @@ Partial Public Class ctrlWorkOrder
 
         RenderUserDefinedStatuses()
         RenderUserDefinedCategories()
-        frmMain.pnlFenraNor.RenderDepartments()
-        frmMain.pnlFenraNor.RenderLocations()
+        modForms.frmMain.pnlFenraNor.RenderDepartments()
+        modForms.frmMain.pnlFenraNor.RenderLocations()
         ' Setting the default priority raises SelectedIndexChanged, which marks the form unsaved
         ' and rechecks the save buttons.
         lstPriority.SelectedIndex = 1

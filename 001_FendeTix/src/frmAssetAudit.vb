@@ -285,10 +285,10 @@ Create:
                                 ' was already created, and Error_Msg stays empty, so it still
                                 ' counts as a success.
                                 Try
-                                    If frmMain.CurrentFolderType = TheFolderType.Asset Then
+                                    If modForms.frmMain.CurrentFolderType = TheFolderType.Asset Then
                                         thisAsset.Identifier = CStr(thisResponse.ReturnID)
 
-                                        frmMain.AddAssetToListView(thisAsset.GenerateContentListItem(frmMain.GenerateListViewFieldNames), -1)
+                                        modForms.frmMain.AddAssetToListView(thisAsset.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames), -1)
                                     End If
                                 Catch ex As Exception
                                 End Try
@@ -314,8 +314,8 @@ Create:
                                                                      thisExistingAsset)
 
                             If thisResponse.Response = TheRequestResponse.[True] Then
-                                If frmMain.CurrentFolderType = TheFolderType.Asset Then
-                                    frmMain.EditAssetToListView(thisExistingAsset.GenerateContentListItem(frmMain.GenerateListViewFieldNames))
+                                If modForms.frmMain.CurrentFolderType = TheFolderType.Asset Then
+                                    modForms.frmMain.EditAssetToListView(thisExistingAsset.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames))
                                 End If
                             Else
                                 Error_Msg = thisResponse.ToErrorMessage

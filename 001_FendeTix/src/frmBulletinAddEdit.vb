@@ -25,6 +25,9 @@ Public Class frmBulletinAddEdit
         End Get
         Set(ByVal Value As DranoTro.Components.Bulletin)
             Me.varCurrentBulletin = Value
+            ' A bulletin handed in by the caller is shown at once; the loading thread shows its own
+            ' through Invoke.
+            If Not Me.InvokeRequired Then SetStatus(0)
         End Set
     End Property
 

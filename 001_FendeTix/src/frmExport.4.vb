@@ -19,7 +19,7 @@ Partial Public Class frmExport
     Private Sub chkExportEntireFolder_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkExportEntireFolder.Click
         ' Fill the default only when blank, so a typed path is kept.
         If txtExportFolderPath.Text = "" Then
-            txtExportFolderPath.Text = frmMain.CurrentDirectory
+            txtExportFolderPath.Text = modForms.frmMain.CurrentDirectory
         End If
     End Sub
 

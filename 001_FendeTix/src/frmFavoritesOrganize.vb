@@ -101,7 +101,7 @@ Public Class frmFavoritesOrganize
     End Function
 
     Private Sub frmFavoritesOrganize_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.lstFolders.ImageList = frmMain.lstImages16
+        Me.lstFolders.ImageList = DranoTro.Forms.modForms.frmMain.lstImages16
         Favorites_Populate(Me.lstFolders, True, True)
         ' Needs at least one node from Favorites_Populate. Selecting it fires AfterSelect, which
         ' enables the buttons the designer leaves disabled.

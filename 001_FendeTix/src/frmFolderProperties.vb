@@ -23,7 +23,7 @@ Public Class frmFolderProperties
                     Me.txtFolderPath.Text = "\Search Results"
                     ' The count is read from the main window's list once, at construction, so it
                     ' shows what that list held when the dialog opened.
-                    Me.txtFolderContains.Text = frmMain.CenterListViewPanel.lstMain.Items.Count & " Item(s)"
+                    Me.txtFolderContains.Text = DranoTro.Forms.modForms.frmMain.CenterListViewPanel.lstMain.Items.Count & " Item(s)"
                     ' Search Results shows today's date instead of a stored creation date.
                     Me.txtFolderDate.Text = FormatDateTime(Now, DateFormat.LongDate)
             End Select

@@ -69,7 +69,7 @@ Public Class frmNoteNew
         Select Case SelectionType
             Case QuickSearchDialog.TheCurrentMode.Open
                 'Opens the object to whatever node was specified
-                frmMain.Item_Open(ObjectType, Identifier)
+                modForms.frmMain.Item_Open(ObjectType, Identifier)
 
             Case QuickSearchDialog.TheCurrentMode.Link
                 Dim varResponse As Response

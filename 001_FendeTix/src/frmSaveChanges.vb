@@ -19,7 +19,7 @@ Public Class frmSaveChanges
         ' Only Controls(0) of each document is checked. Any exception skips that document alone,
         ' so one bad tab cannot stop the list from filling. Every unsaved item starts selected, so
         ' Yes saves them all unless the user deselects some.
-        For Each objDocument As DockControl In frmMain.CenterDocumentContainer.Documents
+        For Each objDocument As DockControl In modForms.frmMain.CenterDocumentContainer.Documents
             Try
                 If (TypeOf objDocument.Controls(0) Is ctrlWorkOrder) Then
                     Dim objControl As ctrlWorkOrder = DirectCast(objDocument.Controls(0), ctrlWorkOrder)
@@ -118,7 +118,7 @@ Public Class frmSaveChanges
                             ' Choosing No shows the incomplete tab and sets Cancel. btnYes_Click
                             ' checks for Cancel after each work order and stops, so later selected
                             ' items stay unsaved.
-                            frmMain.CenterDocumentContainer.ActiveDocument = ctrlWorkOrder.CurrentTabPage
+                            modForms.frmMain.CenterDocumentContainer.ActiveDocument = ctrlWorkOrder.CurrentTabPage
 
                             'Break out of form closing and this loop
                             DialogResult = Windows.Forms.DialogResult.Cancel

@@ -75,7 +75,7 @@ Public Class frmSettings
         If theResult = Windows.Forms.DialogResult.OK Then
             CurrentInstallationHistory.Add(theForm.CurrentProductUpdateName)
             Process.Start(theForm.CurrentDownloadPath)
-            frmMain.Close()
+            modForms.frmMain.Close()
         End If
         Cursor.Current = Cursors.Default
     End Sub
@@ -118,7 +118,7 @@ Public Class frmSettings
         If theResult = Windows.Forms.DialogResult.OK Then
             CurrentInstallationHistory.Add(theForm.CurrentProductUpdateName)
             Process.Start(theForm.CurrentDownloadPath)
-            frmMain.Close()
+            modForms.frmMain.Close()
         End If
         Cursor.Current = Cursors.Default
     End Sub

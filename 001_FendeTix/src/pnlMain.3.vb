@@ -79,7 +79,7 @@ Partial Public Class pnlMain
     End Sub
 
     Private Sub lblLogOff_Click()
-        With frmMain
+        With DranoTro.Forms.modForms.frmMain
             Cursor.Current = Cursors.WaitCursor
             .LogOff()
             Cursor.Current = Cursors.Default
@@ -87,7 +87,7 @@ Partial Public Class pnlMain
     End Sub
 
     Private Sub lblNewWorkOrder_Click(ByVal sender As Object) Handles lblNewWorkOrder.LinkClicked
-        With frmMain
+        With DranoTro.Forms.modForms.frmMain
             Cursor.Current = Cursors.WaitCursor
             .WorkOrder_Add()
             Cursor.Current = Cursors.Default
@@ -95,15 +95,15 @@ Partial Public Class pnlMain
     End Sub
 
     Private Sub lblOpenWorkOrder_Click(ByVal sender As Object) Handles lblOpenWorkOrder.LinkClicked
-        With frmMain
+        With DranoTro.Forms.modForms.frmMain
             Cursor.Current = Cursors.WaitCursor
-            frmMain.Item_Open()
+            DranoTro.Forms.modForms.frmMain.Item_Open()
             Cursor.Current = Cursors.Default
         End With
     End Sub
 
     Private Sub lblDeleteWorkOrder_Click(ByVal sender As Object) Handles lblDeleteWorkOrder.LinkClicked
-        With frmMain
+        With DranoTro.Forms.modForms.frmMain
             ' Deletion is requested only when the center list has at least one selected item.
             If .CenterListViewPanel.lstMain.SelectedItems.Count > 0 Then
                 .Item_Delete()
@@ -112,7 +112,7 @@ Partial Public Class pnlMain
     End Sub
 
     Private Sub lblWorkOrderProperties_Click(ByVal sender As Object)
-        frmMain.ViewProperties(Nothing)
+        DranoTro.Forms.modForms.frmMain.ViewProperties(Nothing)
     End Sub
 
     Private Sub txtQuickFilter_KeyPress(ByVal sender As System.Object, ByVal e As KeyPressEventArgs)
@@ -135,15 +135,15 @@ Partial Public Class pnlMain
             ' Selections that happen while SetCurrentDirectory is the recorded origin are ignored
             ' here. The tree only starts navigation for selections it did not receive from
             ' SetCurrentDirectory.
-            If frmMain.CurrentDirectoryCreatedFrom <> TheCreatedFrom.SetCurrentDirectory Then
+            If DranoTro.Forms.modForms.frmMain.CurrentDirectoryCreatedFrom <> TheCreatedFrom.SetCurrentDirectory Then
                 ' FullPath joins node texts from the root with the tree's PathSeparator. A leading
                 ' backslash is added to form a folder path.
                 Dim mypath As String = "\" & e.Node.FullPath
-                If frmMain.CurrentDirectory <> mypath Then
+                If DranoTro.Forms.modForms.frmMain.CurrentDirectory <> mypath Then
                     ' The origin is recorded before navigating, so SetCurrentDirectory can tell
                     ' the change came from the tree.
-                    frmMain.CurrentDirectoryCreatedFrom = TheCreatedFrom.lstFolders_AfterSelect
-                    frmMain.SetCurrentDirectory("\" & e.Node.FullPath)
+                    DranoTro.Forms.modForms.frmMain.CurrentDirectoryCreatedFrom = TheCreatedFrom.lstFolders_AfterSelect
+                    DranoTro.Forms.modForms.frmMain.SetCurrentDirectory("\" & e.Node.FullPath)
                 End If
 
             End If
@@ -159,11 +159,11 @@ Partial Public Class pnlMain
 
                 ' DragEventArgs gives X and Y in screen coordinates. They must be converted to the
                 ' tree's client coordinates before hit-testing a node.
-                Dim MyPoint As Point = frmMain.pnlFenraNor.lstFolders.PointToClient(New Point(e.X, e.Y))
+                Dim MyPoint As Point = DranoTro.Forms.modForms.frmMain.pnlFenraNor.lstFolders.PointToClient(New Point(e.X, e.Y))
                 ' GetNodeAt returns Nothing when the drop lands on empty space below the last
                 ' node. The next line then throws, the Catch below absorbs it, and the drop does
                 ' nothing.
-                Dim FolderNode As TreeNode = frmMain.pnlFenraNor.lstFolders.GetNodeAt(MyPoint.X, MyPoint.Y)
+                Dim FolderNode As TreeNode = DranoTro.Forms.modForms.frmMain.pnlFenraNor.lstFolders.GetNodeAt(MyPoint.X, MyPoint.Y)
                 Dim item As ListViewItem = DirectCast(e.Data.GetData(GetType(ListViewItem)), ListViewItem)
 
                 If Not FolderNode.Equals(item) Then
@@ -176,11 +176,11 @@ Partial Public Class pnlMain
                         Dim _path As String = "\" & FolderNode.FullPath
 
                         'Do nothing if destination path equals the source path
-                        If FormatPath(_path) <> FormatPath(frmMain.CurrentDirectory) Then
+                        If FormatPath(_path) <> FormatPath(DranoTro.Forms.modForms.frmMain.CurrentDirectory) Then
                             ' The move runs as a cut followed by a paste into the target folder
                             ' path, in that order.
-                            frmMain.WorkOrder_Cut()
-                            frmMain.WorkOrder_Paste(_path, True)
+                            DranoTro.Forms.modForms.frmMain.WorkOrder_Cut()
+                            DranoTro.Forms.modForms.frmMain.WorkOrder_Paste(_path, True)
                         End If
                         Cursor.Current = Cursors.Default
                     Else
@@ -214,15 +214,15 @@ Partial Public Class pnlMain
 
         ' Index 0 is a blank entry for no department and index 1 is the create sentinel.
         ' Department names follow from index 2, with Nothing entries skipped.
-        frmMain.pnlFenraNor.lstDepartment.Items.Clear()
-        frmMain.pnlFenraNor.lstDepartment.Items.Add("")
-        frmMain.pnlFenraNor.lstDepartment.Items.Add("<Create New Department>")
+        DranoTro.Forms.modForms.frmMain.pnlFenraNor.lstDepartment.Items.Clear()
+        DranoTro.Forms.modForms.frmMain.pnlFenraNor.lstDepartment.Items.Add("")
+        DranoTro.Forms.modForms.frmMain.pnlFenraNor.lstDepartment.Items.Add("<Create New Department>")
 
         Dim item As String
 
         For Each item In CurrentDepartments
             If item IsNot Nothing Then
-                frmMain.pnlFenraNor.lstDepartment.Items.Add(item)
+                DranoTro.Forms.modForms.frmMain.pnlFenraNor.lstDepartment.Items.Add(item)
             End If
         Next
 
@@ -232,15 +232,15 @@ Partial Public Class pnlMain
 
         ' Index 0 is a blank entry for no location and index 1 is the create sentinel. Location
         ' names follow from index 2, with Nothing entries skipped.
-        frmMain.pnlFenraNor.lstLocation.Items.Clear()
-        frmMain.pnlFenraNor.lstLocation.Items.Add("")
-        frmMain.pnlFenraNor.lstLocation.Items.Add("<Create New Location>")
+        DranoTro.Forms.modForms.frmMain.pnlFenraNor.lstLocation.Items.Clear()
+        DranoTro.Forms.modForms.frmMain.pnlFenraNor.lstLocation.Items.Add("")
+        DranoTro.Forms.modForms.frmMain.pnlFenraNor.lstLocation.Items.Add("<Create New Location>")
 
         Dim item As String
 
         For Each item In CurrentLocations
             If item IsNot Nothing Then
-                frmMain.pnlFenraNor.lstLocation.Items.Add(item)
+                DranoTro.Forms.modForms.frmMain.pnlFenraNor.lstLocation.Items.Add(item)
             End If
         Next
 
@@ -574,7 +574,7 @@ Partial Public Class pnlMain
     Private Sub chkUserRequester_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkUserRequester.Click
         ' The type is written only when the first control of the active document is a ctrlUser.
         ' Other document kinds are left alone.
-        Dim ActiveControl As DockControl = frmMain.CenterDocumentContainer.ActiveDocument
+        Dim ActiveControl As DockControl = DranoTro.Forms.modForms.frmMain.CenterDocumentContainer.ActiveDocument
         If ActiveControl.Controls.Count > 0 Then
 
             If TypeOf ActiveControl.Controls.Item(0) Is ctrlUser Then
@@ -590,7 +590,7 @@ Partial Public Class pnlMain
     End Sub
 
     Private Sub chkUserAdministrator_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkUserAdministrator.Click
-        Dim ActiveControl As DockControl = frmMain.CenterDocumentContainer.ActiveDocument
+        Dim ActiveControl As DockControl = DranoTro.Forms.modForms.frmMain.CenterDocumentContainer.ActiveDocument
         If ActiveControl.Controls.Count > 0 Then
 
             If TypeOf ActiveControl.Controls.Item(0) Is ctrlUser Then
@@ -604,7 +604,7 @@ Partial Public Class pnlMain
     End Sub
 
     Private Sub chkUserTechnician_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkUserTechnician.Click
-        Dim ActiveControl As DockControl = frmMain.CenterDocumentContainer.ActiveDocument
+        Dim ActiveControl As DockControl = DranoTro.Forms.modForms.frmMain.CenterDocumentContainer.ActiveDocument
         If ActiveControl.Controls.Count > 0 Then
 
             If TypeOf ActiveControl.Controls.Item(0) Is ctrlUser Then
@@ -620,7 +620,7 @@ Partial Public Class pnlMain
     Private Sub lblUserRestrictions_LinkClicked(ByVal Sender As Object) Handles lblUserRestrictions.LinkClicked
         Cursor.Current = Cursors.WaitCursor
 
-        Dim ActiveControl As DockControl = frmMain.CenterDocumentContainer.ActiveDocument
+        Dim ActiveControl As DockControl = DranoTro.Forms.modForms.frmMain.CenterDocumentContainer.ActiveDocument
 
         If TypeOf ActiveControl.Controls(0) Is ctrlUser Then
             Dim ctrlUser As ctrlUser = ActiveControl.Controls(0)
@@ -684,7 +684,7 @@ Partial Public Class pnlMain
     Private Sub lblUserEdit_LinkClicked(ByVal Sender As Object) Handles lblUserEdit.LinkClicked
 
         Cursor.Current = Cursors.WaitCursor
-        frmMain.Item_Open()
+        DranoTro.Forms.modForms.frmMain.Item_Open()
         Cursor.Current = Cursors.Default
 
     End Sub
@@ -692,7 +692,7 @@ Partial Public Class pnlMain
     Private Sub lblUserDelete_LinkClicked(ByVal Sender As Object) Handles lblUserDelete.LinkClicked
 
         Cursor.Current = Cursors.WaitCursor
-        frmMain.Item_Delete()
+        DranoTro.Forms.modForms.frmMain.Item_Delete()
         Cursor.Current = Cursors.Default
 
     End Sub
@@ -721,7 +721,7 @@ Partial Public Class pnlMain
     Private Sub lblUserNew_LinkClicked(ByVal Sender As Object) Handles lblUserNew.LinkClicked
 
         Cursor.Current = Cursors.WaitCursor
-        frmMain.User_Add()
+        DranoTro.Forms.modForms.frmMain.User_Add()
 
         Cursor.Current = Cursors.WaitCursor
 
@@ -733,8 +733,8 @@ Partial Public Class pnlMain
 
             ' The typed text is stored only when the active document is the work order bound to
             ' lstLocation.Tag. This keeps it from being written into a different open document.
-            If TypeOf frmMain.CenterDocumentContainer.ActiveDocument.Controls(0) Is ctrlWorkOrder Then
-                Dim MyWorkOrder As ctrlWorkOrder = CType(frmMain.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
+            If TypeOf DranoTro.Forms.modForms.frmMain.CenterDocumentContainer.ActiveDocument.Controls(0) Is ctrlWorkOrder Then
+                Dim MyWorkOrder As ctrlWorkOrder = CType(DranoTro.Forms.modForms.frmMain.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
                 If lstLocation.Tag Is MyWorkOrder Then
                     MyWorkOrder.CurrentWorkOrder.WoDepartment = lstDepartment.Text
                     ' The filled state is rechecked after the department changes.
@@ -750,28 +750,28 @@ Partial Public Class pnlMain
     Private Sub ctrlSearch_CloseBoxClicked() Handles ctrlSearch.CloseBoxClicked
         ' Both close boxes reset the search and folder menu items and buttons and set the mode to
         ' None. Closing either one leaves both unchecked.
-        frmMain.CurrentManagementMode = TheCurrentManagementMode.None
-        frmMain.mnuSearch.Checked = False
-        frmMain.btnSearch.Pushed = False
+        DranoTro.Forms.modForms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+        DranoTro.Forms.modForms.frmMain.mnuSearch.Checked = False
+        DranoTro.Forms.modForms.frmMain.btnSearch.Pushed = False
 
 
-        frmMain.CurrentManagementMode = TheCurrentManagementMode.None
-        frmMain.mnuFolders.Checked = False
-        frmMain.btnFolders.Pushed = False
+        DranoTro.Forms.modForms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+        DranoTro.Forms.modForms.frmMain.mnuFolders.Checked = False
+        DranoTro.Forms.modForms.frmMain.btnFolders.Pushed = False
 
-        frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+        DranoTro.Forms.modForms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
     End Sub
 
     Private Sub ctrlFolders_CloseBoxClicked() Handles ctrlFolders.CloseBoxClicked
 
-        frmMain.CurrentManagementMode = TheCurrentManagementMode.None
-        frmMain.mnuSearch.Checked = False
-        frmMain.btnSearch.Pushed = False
+        DranoTro.Forms.modForms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+        DranoTro.Forms.modForms.frmMain.mnuSearch.Checked = False
+        DranoTro.Forms.modForms.frmMain.btnSearch.Pushed = False
 
-        frmMain.CurrentManagementMode = TheCurrentManagementMode.None
-        frmMain.mnuFolders.Checked = False
-        frmMain.btnFolders.Pushed = False
-        frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+        DranoTro.Forms.modForms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+        DranoTro.Forms.modForms.frmMain.mnuFolders.Checked = False
+        DranoTro.Forms.modForms.frmMain.btnFolders.Pushed = False
+        DranoTro.Forms.modForms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
 
     End Sub
 
@@ -782,7 +782,7 @@ Partial Public Class pnlMain
         If e.Button = MouseButtons.Right Then
             Dim SelectedNode As TreeNode = lstFolders.GetNodeAt(e.X, e.Y)
             If SelectedNode IsNot Nothing Then
-                frmMain.EnableTreeViewContext(SelectedNode, New Point(e.X, e.Y))
+                DranoTro.Forms.modForms.frmMain.EnableTreeViewContext(SelectedNode, New Point(e.X, e.Y))
             Else
                 lstFolders.ContextMenu = Nothing
             End If

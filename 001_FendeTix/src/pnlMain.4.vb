@@ -15,7 +15,7 @@ Inherits System.Windows.Forms.UserControl
 
 #Region " Business Logic "
     Private Sub chkUserCustomer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkUserCustomer.Click
-        Dim currentDock As DockControl = frmMain.CenterDocumentContainer.ActiveDocument
+        Dim currentDock As DockControl = modForms.frmMain.CenterDocumentContainer.ActiveDocument
         ' Acts only when the active document's first control is a ctrlUser. The type is changed on
         ' the in-memory user and marked unsaved; saving is left to that editor.
         If (TypeOf currentDock.Controls.Item(0) Is ctrlUser) Then
@@ -27,7 +27,7 @@ Inherits System.Windows.Forms.UserControl
 
     Private Sub lblCompanyNew_LinkClicked(ByVal Sender As Object) Handles lblCompanyNew.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.Company_Add()
+        modForms.frmMain.Company_Add()
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -35,7 +35,7 @@ Inherits System.Windows.Forms.UserControl
         ' Editing a company requires Request_Companies_Edit. Without it, the security dialog is
         ' shown and nothing is opened.
         If CurrentSession.CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.Request_Companies_Edit) Then
-            frmMain.Open_CompanyItem()
+            modForms.frmMain.Open_CompanyItem()
         Else
             Dim newSecurityViolationDialog As New frmSecurityDialog
             newSecurityViolationDialog.ShowDialog()
@@ -46,13 +46,13 @@ Inherits System.Windows.Forms.UserControl
         Cursor.Current = Cursors.WaitCursor
         ' Delete works on whatever frmMain.Item_Delete targets; this link passes no company of its
         ' own.
-        frmMain.Item_Delete()
+        modForms.frmMain.Item_Delete()
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblKbArticleAdd_LinkClicked(ByVal Sender As Object) Handles lblKbArticleAdd.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.Article_Add()
+        modForms.frmMain.Article_Add()
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -68,7 +68,7 @@ Inherits System.Windows.Forms.UserControl
     ''' </summary>
     Private Sub txtArticleDatePublished_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtArticleDatePublished.ValueChanged
         Try
-            Dim currentDock As DockControl = frmMain.CenterDocumentContainer.ActiveDocument
+            Dim currentDock As DockControl = modForms.frmMain.CenterDocumentContainer.ActiveDocument
             If currentDock.Controls.Count > 0 Then
                 Dim currentContainer As Control = currentDock.Controls.Item(0)
                 If TypeOf currentContainer Is ctrlArticle Then
@@ -89,13 +89,13 @@ Inherits System.Windows.Forms.UserControl
 
     Private Sub lblKBDelete_LinkClicked(ByVal Sender As Object) Handles lblKBDelete.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.Item_Delete()
+        modForms.frmMain.Item_Delete()
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblKBEdit_LinkClicked(ByVal Sender As Object) Handles lblKBEdit.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.Open_ArticleItem()
+        modForms.frmMain.Open_ArticleItem()
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -111,7 +111,7 @@ Inherits System.Windows.Forms.UserControl
 
     Private Sub lblAssetCreateNew_LinkClicked(ByVal Sender As Object) Handles lblAssetCreateNew.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.Asset_Add()
+        modForms.frmMain.Asset_Add()
         Cursor.Current = Cursors.Default
     End Sub
     Public Sub LookupAsset()
@@ -173,8 +173,8 @@ Inherits System.Windows.Forms.UserControl
             ' AndAlso matters here: Item(0) is only read once the document is known to hold at
             ' least one control. If ActiveDocument is Nothing or not a DockControl, the Catch
             ' below drops the lookup without a message.
-            If CType(frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Count > 0 AndAlso TypeOf CType(frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Item(0) Is ctrlArticle Then
-                Dim tmpCtrlArticle As ctrlArticle = TryCast(CType(frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Item(0), ctrlArticle)
+            If CType(modForms.frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Count > 0 AndAlso TypeOf CType(modForms.frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Item(0) Is ctrlArticle Then
+                Dim tmpCtrlArticle As ctrlArticle = TryCast(CType(modForms.frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Item(0), ctrlArticle)
                 Dim newObjectBrowser As New frmObjectBrowser
                 newObjectBrowser.CurrentBrowseMode = TheObjectType.User
                 newObjectBrowser.CurrentSelectionMode = TheCurrentSelectionMode.Single_Select
@@ -361,8 +361,8 @@ Inherits System.Windows.Forms.UserControl
         Try
             ' Removal only clears the publisher when the active document is an article. Otherwise,
             ' or on an exception, the article keeps its publisher.
-            If CType(frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Count > 0 AndAlso TypeOf CType(frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Item(0) Is ctrlArticle Then
-                Dim tmpCtrlArticle As ctrlArticle = TryCast(CType(frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Item(0), ctrlArticle)
+            If CType(modForms.frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Count > 0 AndAlso TypeOf CType(modForms.frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Item(0) Is ctrlArticle Then
+                Dim tmpCtrlArticle As ctrlArticle = TryCast(CType(modForms.frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Item(0), ctrlArticle)
                 tmpCtrlArticle.CurrentArticle.Article_PublishedBy = ""
                 tmpCtrlArticle.CurrentChangesSaved = False
             End If
@@ -515,13 +515,13 @@ Inherits System.Windows.Forms.UserControl
 
     Private Sub lblAssetViewSelected_LinkClicked(ByVal Sender As Object) Handles lblAssetViewSelected.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.Open_AssetItem()
+        modForms.frmMain.Open_AssetItem()
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblAssetDelete_LinkClicked(ByVal Sender As Object) Handles lblAssetDelete.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.Item_Delete()
+        modForms.frmMain.Item_Delete()
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -532,21 +532,21 @@ Inherits System.Windows.Forms.UserControl
     Public Sub GoSearch()
         Application.DoEvents()
         Cursor.Current = Cursors.WaitCursor
-        If frmMain.mnuSearch.Enabled = True Then
-            Select Case frmMain.mnuSearch.Checked
+        If modForms.frmMain.mnuSearch.Enabled = True Then
+            Select Case modForms.frmMain.mnuSearch.Checked
                 Case True
-                    frmMain.CurrentManagementMode = TheCurrentManagementMode.None
-                    frmMain.mnuSearch.Checked = False
-                    frmMain.btnSearch.Pushed = False
+                    modForms.frmMain.CurrentManagementMode = TheCurrentManagementMode.None
+                    modForms.frmMain.mnuSearch.Checked = False
+                    modForms.frmMain.btnSearch.Pushed = False
                 Case False
                     ' Turning search on also clears the folders menu and button, because
                     ' CurrentManagementMode holds one mode at a time. Turning search off does not
                     ' restore folders.
-                    frmMain.CurrentManagementMode = TheCurrentManagementMode.Search
-                    frmMain.mnuSearch.Checked = True
-                    frmMain.btnSearch.Pushed = True
-                    frmMain.btnFolders.Pushed = False
-                    frmMain.mnuFolders.Checked = False
+                    modForms.frmMain.CurrentManagementMode = TheCurrentManagementMode.Search
+                    modForms.frmMain.mnuSearch.Checked = True
+                    modForms.frmMain.btnSearch.Pushed = True
+                    modForms.frmMain.btnFolders.Pushed = False
+                    modForms.frmMain.mnuFolders.Checked = False
             End Select
         End If
         Cursor.Current = Cursors.Default
@@ -557,25 +557,25 @@ Inherits System.Windows.Forms.UserControl
         ' These section paths are passed to frmMain.SetCurrentDirectory as written. The same four
         ' paths repeat across every section's links, so a change to one must be made in all of
         ' them.
-        frmMain.SetCurrentDirectory("\Work Orders")
+        modForms.frmMain.SetCurrentDirectory("\Work Orders")
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblGoCompaniesUsers_LinkClicked(ByVal Sender As Object) Handles lblGoCompaniesUsers.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Companies")
+        modForms.frmMain.SetCurrentDirectory("\Companies")
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblGoKnowledgeBaseUsers_LinkClicked(ByVal Sender As Object) Handles lblGoKnowledgeBaseUsers.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Knowledge Base")
+        modForms.frmMain.SetCurrentDirectory("\Knowledge Base")
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblGoAssetsUsers_LinkClicked(ByVal Sender As Object) Handles lblGoAssetsUsers.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Assets")
+        modForms.frmMain.SetCurrentDirectory("\Assets")
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -587,25 +587,25 @@ Inherits System.Windows.Forms.UserControl
 
     Private Sub lblGoUsersWorkOrders_LinkClicked(ByVal Sender As Object) Handles lblGoUsersWorkOrders.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Users")
+        modForms.frmMain.SetCurrentDirectory("\Users")
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblGoCompaniesWorkOrders_LinkClicked(ByVal Sender As Object) Handles lblGoCompaniesWorkOrders.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Companies")
+        modForms.frmMain.SetCurrentDirectory("\Companies")
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblGoKnowledgeBaseWorkOrders_LinkClicked(ByVal Sender As Object) Handles lblGoKnowledgeBaseWorkOrders.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Knowledge Base")
+        modForms.frmMain.SetCurrentDirectory("\Knowledge Base")
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblGoAssetsWorkOrders_LinkClicked(ByVal Sender As Object) Handles lblGoAssetsWorkOrders.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Assets")
+        modForms.frmMain.SetCurrentDirectory("\Assets")
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -615,25 +615,25 @@ Inherits System.Windows.Forms.UserControl
 
     Private Sub lblGoWorkOrdersCompanies_LinkClicked(ByVal Sender As Object) Handles lblGoWorkOrdersCompanies.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Work Orders")
+        modForms.frmMain.SetCurrentDirectory("\Work Orders")
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblGoUsersCompanies_LinkClicked(ByVal Sender As Object) Handles lblGoUsersCompanies.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Users")
+        modForms.frmMain.SetCurrentDirectory("\Users")
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblGoKnowledgeBaseCompanies_LinkClicked(ByVal Sender As Object) Handles lblGoKnowledgeBaseCompanies.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Knowledge Base")
+        modForms.frmMain.SetCurrentDirectory("\Knowledge Base")
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblGoAssetsCompanies_LinkClicked(ByVal Sender As Object) Handles lblGoAssetsCompanies.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Assets")
+        modForms.frmMain.SetCurrentDirectory("\Assets")
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -643,25 +643,25 @@ Inherits System.Windows.Forms.UserControl
 
     Private Sub lblGoWorkOrdersAssets_LinkClicked(ByVal Sender As Object) Handles lblGoWorkOrdersAssets.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Work Orders")
+        modForms.frmMain.SetCurrentDirectory("\Work Orders")
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblGoUsersAssets_LinkClicked(ByVal Sender As Object) Handles lblGoUsersAssets.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Users")
+        modForms.frmMain.SetCurrentDirectory("\Users")
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblGoCompaniesAssets_LinkClicked(ByVal Sender As Object) Handles lblGoCompaniesAssets.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Companies")
+        modForms.frmMain.SetCurrentDirectory("\Companies")
         Cursor.Current = Cursors.Default
     End Sub
 
     Private Sub lblGoKnowledgeBaseAssets_LinkClicked(ByVal Sender As Object) Handles lblGoKnowledgeBaseAssets.LinkClicked
         Cursor.Current = Cursors.WaitCursor
-        frmMain.SetCurrentDirectory("\Knowledge Base")
+        modForms.frmMain.SetCurrentDirectory("\Knowledge Base")
         Cursor.Current = Cursors.Default
     End Sub
 

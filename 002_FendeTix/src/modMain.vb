@@ -64,9 +64,10 @@ Module modMain
     Sub Main(ByVal args() As String)
 
         ' Visual styles must be enabled before the first form is created, and the splash is shown
-        ' first so something is visible during the checks below.
+        ' first so something is visible during the checks below. A service has no desktop: with no
+        ' window open, an error on its way is logged without a message box that would stop it.
         Application.EnableVisualStyles()
-        FendeTix.DranoTro.Forms.modForms.frmSplash.Show()
+        If args Is Nothing OrElse args.Length = 0 OrElse args(0) <> "service" Then FendeTix.DranoTro.Forms.modForms.frmSplash.Show()
 
         ' Lets the splash paint before the blocking checks start.
         Application.DoEvents()

@@ -41,14 +41,14 @@ Public Class ReportItem
         Dim oControl As ctrlFieldView
         If CurrentItem Is Nothing Then Exit Sub
 
-        ' CurrentItem is typed Object, so GenerateFieldList and ParseContentListItem are bound at
-        ' run time, and an item without them throws here.
-        Dim sList() As String = CurrentItem.GenerateFieldList
+        ' CurrentItem is typed Object, so GenerateFieldList and GetValue are bound at run time,
+        ' and an item without them throws here. The fields are those of the report policy.
+        Dim sList() As String = CurrentItem.GenerateFieldList(DranoTro.Components.Fields.FieldQueryPolicy.Report)
         ' Adds one bold field view per field name, in list order, with that field's parsed value.
         For Each sItem As String In sList
             oControl = CType(Me.LoadControl("ctrlFieldView.ascx"), ctrlFieldView)
             oControl.CurrentFieldName = sItem
-            oControl.CurrentValue = CurrentItem.ParseContentListItem(sItem)
+            oControl.CurrentValue = CurrentItem.GetValue(sItem)
             oControl.SetBold()
 
             Me.Controls.Add(oControl)

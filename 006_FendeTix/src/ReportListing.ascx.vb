@@ -342,7 +342,7 @@ Public Class ReportListing
         If ShowSeparatorLine Then
             ' The separator row is added only when the first value column is "Summary". It spans
             ' Content.Length - 1 columns, the same for both row layouts.
-            If CurrentColumns(xItemOffSet) = "Summary" Then
+            If CurrentColumns(0) = "Summary" Then
                 Dim xHtmlTableRow2 As New HtmlControls.HtmlTableRow
                 Dim xHtmlTableCell As New HtmlControls.HtmlTableCell
                 xHtmlTableCell.InnerHtml = "<img src='Images/imgSep2.gif' style='width:100%;height:1px' >"

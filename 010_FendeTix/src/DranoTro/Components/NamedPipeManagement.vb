@@ -79,12 +79,19 @@ Public Class NamedPipeManagement
 
     ''' <summary>
     ''' Under Mono another program's process is named after the runtime (mono-sgen), so a Mono process
-    ''' also counts when its command line runs the program InstanceName.exe.
+    ''' also counts when its command line runs the program InstanceName.exe. A process that ends while
+    ''' the list is read does not count.
     ''' </summary>
     Public Shared Function GetProcessesByName(ByVal InstanceName As String) As System.Diagnostics.Process()
-        Return System.Diagnostics.Process.GetProcesses().Where(Function(p) p.ProcessName = InstanceName OrElse
+        Return System.Diagnostics.Process.GetProcesses().Where(Function(p)
+                                                                   Try
+                                                                       Return p.ProcessName = InstanceName OrElse
             (p.ProcessName.StartsWith("mono") AndAlso IO.File.Exists("/proc/" & p.Id & "/cmdline") AndAlso
-             IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Split(ChrW(0)).Any(Function(a) IO.Path.GetFileName(a.Replace("\", "/")) = InstanceName & ".exe"))).ToArray()
+             IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Split(ChrW(0)).Any(Function(a) IO.Path.GetFileName(a.Replace("\", "/")) = InstanceName & ".exe"))
+                                                                   Catch ex As Exception
+                                                                       Return False
+                                                                   End Try
+                                                               End Function).ToArray()
     End Function
 
     Public ServerThread As Thread

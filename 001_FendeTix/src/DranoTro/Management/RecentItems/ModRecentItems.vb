@@ -17,7 +17,7 @@ Module ModRecentItems
     Function GetRecentFolders() As ArrayList
         Try
             Dim FinalList As New ArrayList
-            If frmMain Is Nothing = False Then
+            If DranoTro.Forms.modForms.frmMain Is Nothing = False Then
                 For Each Item As String In DranoTro.Forms.modForms.frmMain.WindowList_RecentFolders
                     ' IndexOf finds the first occurrence, so a repeated folder whose first copy is
                     ' at index 0 or 1 is added again.
