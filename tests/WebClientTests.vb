@@ -158,8 +158,8 @@ Public Class WebClientTests
         Assert.Contains("Please specify a valid email address.", Page)
     End Sub
 
-    ' The server's User_SendOutPasswordRecoveryNotification (002) answers True for every address.
-    <Fact(Skip:="the server reports every address as found")>
+    ' An address that no user holds is reported as not located.
+    <Fact>
     Public Sub PasswordRecoveryOfAnUnknownAddressIsRefused()
         Dim Page As String = Fetch("PasswordRecovery.aspx")
         Page = PostBack("PasswordRecovery.aspx", Page, "txtEmail", "nobody@example.invalid", "btnSendPassword", "Send Password")

@@ -39,7 +39,8 @@ Namespace DranoTro.Plugins
                             Plugin_LoadPlugin(df.FullName, LoadOnlyEDC)
                         Next
                         If Session.Server.CurrentSession.Settings_DontShowPluginExiry = False Then
-                            If ExpiredPlugins.Count > 0 Then
+                            ' A service has no window to show the notice in.
+                            If ExpiredPlugins.Count > 0 And Not Session.Server.IsServiceMode Then
                                 Dim pluginExpired As Forms.frmPluginsExpired = New Forms.frmPluginsExpired
                                 pluginExpired.ExpiredPlugins = ExpiredPlugins
                                 pluginExpired.ShowDialog()

@@ -818,6 +818,8 @@ Namespace DranoTro.Server
         ''' </summary>
         Function User_SendOutPasswordRecoveryNotification(ByVal Email As String) As Boolean
             Try
+                ' An address that no user holds is reported as not found.
+                If Components.UserManagement.User_Retrieve_ByEmail(Email).Response <> TheRequestResponse.True Then Return False
                 Components.NotificationManagement.Send_PasswordRecoveryNotification(Email)
                 Return True
             Catch ex As Exception

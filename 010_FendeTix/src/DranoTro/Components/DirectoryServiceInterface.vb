@@ -127,9 +127,13 @@ Public Class DirectoryServiceInterface
 
     Public Function OpenConnection() As DatabaseOperation
 
+        ' Closing the last entry can fail under Mono's LDAP client; it is let go as CloseConnection does.
         If varDirectoryEntry IsNot Nothing Then
-            varDirectoryEntry.Close()
-            varDirectoryEntry.Dispose()
+            Try
+                varDirectoryEntry.Close()
+                varDirectoryEntry.Dispose()
+            Catch ex As Exception
+            End Try
             varDirectoryEntry = Nothing
         End If
 
