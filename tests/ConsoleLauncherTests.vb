@@ -191,14 +191,6 @@ Partial Public Class ConsoleLauncherTests
         End Using
     End Sub
 
-    Private Shared Function XdoTool(ByVal Arguments As String) As String
-        Using Tool As Process = Process.Start(New ProcessStartInfo("xdotool", Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-            Dim Output As String = Tool.StandardOutput.ReadToEnd()
-            Tool.WaitForExit()
-            Return Output.Trim()
-        End Using
-    End Function
-
     ' The wizard's panel after choosing to create a MySQL database.
     Private Shared Function WizardPanelForMySql() As String
         Using Wizard As New FendeTix.frmDatabaseWizard

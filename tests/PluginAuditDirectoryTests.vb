@@ -254,6 +254,15 @@ End Class
 
 Public Module PluginFormHelpers
 
+    ' What xdotool prints, to find and answer the programs' windows.
+    Public Function XdoTool(ByVal Arguments As String) As String
+        Using Tool As Process = Process.Start(New ProcessStartInfo("xdotool", Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim Output As String = Tool.StandardOutput.ReadToEnd()
+            Tool.WaitForExit()
+            Return Output.Trim()
+        End Using
+    End Function
+
     ' The tests are built into bin/tests: the server and bin/Plugins are one folder up.
     Public ReadOnly ServerFolder As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, ".."))
 

@@ -140,12 +140,4 @@ Public Class ServerDatabaseTests
         Assert.True(New Services.Server.ServerComponentService().IsConnected())
     End Sub
 
-    Private Shared Function XdoTool(ByVal Arguments As String) As String
-        Using Tool As Process = Process.Start(New ProcessStartInfo("xdotool", Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-            Dim Output As String = Tool.StandardOutput.ReadToEnd()
-            Tool.WaitForExit()
-            Return Output.Trim()
-        End Using
-    End Function
-
 End Class
