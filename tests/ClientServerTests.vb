@@ -54,7 +54,7 @@ Public Class RunningServer
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Started Is Nothing Then Exit Sub
-        If Not Started.HasExited Then Started.Kill()
+        If Not Started.HasExited Then Started.Kill() : Started.WaitForExit()
         If SavedConfig Is Nothing Then IO.File.Delete(ConfigFile) Else IO.File.WriteAllBytes(ConfigFile, SavedConfig)
     End Sub
 End Class
@@ -66,7 +66,7 @@ Public Class ClientServerTests
 
     ' Window errors, which the client's Main hands to its log, fail the test that raised them
     ' instead of ending the run.
-    Private Shared ReadOnly WindowErrors As New List(Of Exception)
+    Friend Shared ReadOnly WindowErrors As New List(Of Exception)
 
     Shared Sub New()
         AddHandler Application.ThreadException, Sub(s, e) WindowErrors.Add(e.Exception)
@@ -86,7 +86,7 @@ Public Class ClientServerTests
 
     ' Logs on through the log-on window, as its Log On button does, and waits until the main
     ' window shows or the window is ready for another try.
-    Private Shared Function LogOn(ByVal UserName As String, ByVal Password As String) As frmLogin
+    Friend Shared Function LogOn(ByVal UserName As String, ByVal Password As String) As frmLogin
         modForms.frmMain = Nothing
         DranoTro.Management.CurrentSession.modCurrentSession.CurrentUser = Nothing
         ' As the client's Main: its data classes ask the server.
@@ -106,7 +106,7 @@ Public Class ClientServerTests
 
     ' Runs Action, answering each message box it shows with Answer; any other window still open
     ' after a minute is closed, so that no test waits on a dialog.
-    Private Shared Sub Answering(ByVal Answer As DialogResult, ByVal Action As Action)
+    Friend Shared Sub Answering(ByVal Answer As DialogResult, ByVal Action As Action)
         Dim Until As Date = Now.AddSeconds(60)
         Using Closer As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler Closer.Tick, Sub()
@@ -119,7 +119,7 @@ Public Class ClientServerTests
         End Using
     End Sub
 
-    Private Shared Sub WaitFor(ByVal Condition As Func(Of Boolean), ByVal Seconds As Integer)
+    Friend Shared Sub WaitFor(ByVal Condition As Func(Of Boolean), ByVal Seconds As Integer)
         Dim Until As Date = Now.AddSeconds(Seconds)
         While Not Condition() AndAlso Now < Until
             Application.DoEvents()

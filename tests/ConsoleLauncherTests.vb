@@ -101,6 +101,47 @@ Partial Public Class ConsoleLauncherTests
         End Try
     End Sub
 
+    ' "migrate <file>" (as the upgrade tool starts the server) restores the file through the backup
+    ' window before the start goes on: once its Close is pressed, the server serves on the restored
+    ' database.
+    <Fact>
+    Public Sub MigrateRestoresTheFileBeforeTheServerStarts()
+        Dim FileName As String = Path.Combine(Path.GetTempPath(), "migrate" & Guid.NewGuid.ToString("N") & ".xml")
+        Dim Name As String = "Migrated " & Guid.NewGuid.ToString("N")
+        Dim Created As Response = CompanyManagement.Company_Create(New Company With {.Company_Name = Name, .Path = "\Companies"})
+        Assert.True(BackupManagement.Backup(FileName))
+        Assert.Equal(FendeTix.TheRequestResponse.True, CompanyManagement.Company_Delete(Created.ReturnID).Response)
+        SaveConfig(DbType.MySql, DbProvider.MySql, "127.0.0.1")
+        Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Bin, "DranoTro Server.exe") & """ migrate """ & FileName & """") With {.UseShellExecute = False}
+        Info.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using Server As Process = Process.Start(Info)
+            Try
+                Dim Serving As Boolean = False
+                For i As Integer = 1 To 120
+                    Threading.Thread.Sleep(1000)
+                    ' The window's Close button (at 333,84 in it) is pressed until the restore has
+                    ' enabled it and the window goes.
+                    For Each Window As String In XdoTool("search --onlyvisible --name ""^Backup and Restore$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                        XdoTool("mousemove --window " & Window & " 370 96 click 1")
+                    Next
+                    Using Probe As New Net.Sockets.TcpClient
+                        Try
+                            Probe.Connect("127.0.0.1", 1988)
+                            Serving = True
+                            Exit For
+                        Catch ex As Net.Sockets.SocketException
+                        End Try
+                    End Using
+                Next
+                Assert.True(Serving)
+                Assert.Equal(FendeTix.TheRequestResponse.True, CompanyManagement.Company_Retrieve(Name).Response)
+            Finally
+                If Not Server.HasExited Then Server.Kill() : Server.WaitForExit()
+                File.Delete(FileName)
+            End Try
+        End Using
+    End Sub
+
     Private Shared Sub RunLauncher(ByVal Command As String)
         Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Bin, "DranoTro Launcher.exe") & """ " & Command) With {.UseShellExecute = False}
         Info.EnvironmentVariables("MONO_IOMAP") = "all"

@@ -160,18 +160,29 @@ Public Class PluginDirectoryTests
         Assert.Equal({"IMPORTED USER: " & Directory.Logon("jdoe") & " imported from Active Directory."}, Logged)
     End Sub
 
-    ' Directory log-on: the plug-in binds with the user's credentials. (slapd wants the entry's DN
-    ' where a domain controller also takes the bare logon name.)
+    ' Directory log-on through the server's own log-on code and the plug-in it loaded: an account
+    ' that authenticates against the directory is let in with the directory's password only, and
+    ' not while the plug-in is disabled; once deleted on the server it is no longer let in. (slapd
+    ' binds by the entry's DN, where a domain controller also takes the bare logon name, so the
+    ' account is named by its DN.)
     <Fact>
-    Public Sub LogOnNeedsTheDirectoryPassword()
+    Public Sub DirectoryUserLogsOnToTheServer()
         Dim Settings = PluginActiveDirectoryIntegration.Settings
         Settings.AdServer = Directory.Server
         Settings.PluginEnabled = True
         Try
-            Dim Plugin As New PluginActiveDirectoryIntegration
-            Plugin.Disable()
-            Assert.True(Plugin.SpecialMethod1(New Object() {"cn=Jane Doe,ou=People,dc=dranotro,dc=test", "jdoepass"}))
-            Assert.False(Plugin.SpecialMethod1(New Object() {"cn=Jane Doe,ou=People,dc=dranotro,dc=test", "rroepass"}))
+            LoadedByServer("DranoTro.Plugins.ActiveDirectoryIntegration.dll").Disable()
+            Dim Name As String = "cn=Jane Doe,ou=People,dc=dranotro,dc=test"
+            UserManagement.User_Delete(Name)
+            Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = Name, .User_Password = "helpdesk", .User_AuthenticateActiveDirectory = True, .Path = "\Users"}).Response)
+            Dim Server As Object = ServerComponent()
+            Assert.True(Server.User_Authenticate(Name, "jdoepass"))
+            Assert.False(Server.User_Authenticate(Name, "helpdesk"))
+            Settings.PluginEnabled = False
+            Assert.False(Server.User_Authenticate(Name, "jdoepass"))
+            Settings.PluginEnabled = True
+            Assert.Equal(TheRequestResponse.True, UserManagement.User_Delete(Name).Response)
+            Assert.False(Server.User_Authenticate(Name, "jdoepass"))
         Finally
             Settings.PluginEnabled = False
         End Try

@@ -166,15 +166,7 @@ Public Class ServerWindowTests
         Dim Management As Object = ServerType("DranoTro.Session.Server").GetProperty("CurrentManagement").GetValue(Nothing)
         Management.TCPServer.Server_Start()
         Try
-            Dim Desk As New Net.Sockets.TcpClient
-            For Attempt As Integer = 1 To 50
-                Try
-                    Desk.Connect("127.0.0.1", DataManagement.Session.Settings_AuxiliarTCPipPort)
-                    Exit For
-                Catch ex As Net.Sockets.SocketException
-                    Threading.Thread.Sleep(100)
-                End Try
-            Next
+            Dim Desk As Net.Sockets.TcpClient = ConnectToMessagePort()
             Dim Received As New Text.StringBuilder
             Dim ReadUntil = Function(Expected As String)
                                 Dim Buffer(4095) As Byte
@@ -213,6 +205,238 @@ Public Class ServerWindowTests
         End Try
     End Sub
 
+    ' Properties on a folder with a subfolder: its Permissions tab restricts the folder and adds a
+    ' permission, which OK writes to the subfolder too when the apply dialog says so; an edited
+    ' permission applied to this folder only leaves the subfolder's as it was.
+    <Fact>
+    Public Sub FolderPermissionsAreAddedEditedAndAppliedToSubfolders()
+        Dim Name As String = "Restricted " & Guid.NewGuid.ToString("N")
+        Dim Path As String = "\Work Orders\" & Name
+        FolderManagement.Folder_Retrieve("\Work Orders").CreateSubFolder(Name).CreateSubFolder("Inner")
+        Dim Folders As Object = Member(Main, "pnlFolders")
+        MessagesShownBy(Sub() Find(Of Button)(Main, "btnRefresh").PerformClick())
+        Dim OpenProperties = Function() As Form
+                                 Dim Tree As TreeView = Member(Folders, "lstFolders")
+                                 Tree.SelectedNode = Tree.Nodes.Cast(Of TreeNode).First(Function(Node) Node.Text = "Work Orders").Nodes.Cast(Of TreeNode).First(Function(Node) Node.Text = Name)
+                                 Find(Of Button)(Main, "btnProperties").PerformClick()
+                                 Dim Window As Form = CType(Member(Folders, "WindowsList_Properties"), ArrayList).Cast(Of Form).Last
+                                 CType(Member(Window, "TabControl1"), TabControl).SelectedTab = Member(Window, "tbPermissions")
+                                 Return Window
+                             End Function
+        Dim ApplyTo = Sub(Window As Form, Choice As String)
+                          WhenShown("frmApplyChanges", Sub(Dialog)
+                                                           Find(Of RadioButton)(Dialog, Choice).Checked = True
+                                                           Find(Of Button)(Dialog, "btnOK").PerformClick()
+                                                       End Sub)
+                          Find(Of Button)(Window, "btnOK").PerformClick()
+                      End Sub
+        Dim Entries = Function(FolderPath As String) FolderManagement.Folder_Retrieve(FolderPath).FolderPermissionEntries.Cast(Of FolderPermissionEntry).Select(Function(Entry) Entry.User & " " & Entry.Read & " " & Entry.Write).ToArray
+
+        ' Folder permissions are turned on for the server as a whole; that is put back for the other tests.
+        Dim RestrictionsOff As Boolean = DataManagement.Session.DisableFolderRestrictions
+        Try
+            Dim Properties As Form = OpenProperties()
+            Find(Of CheckBox)(Properties, "chkEnableFolderPermission").Checked = True
+            Find(Of RadioButton)(Properties, "chkRestrictedFolder").Checked = True
+            WhenShown("frmPermissionAddEdit", Sub(Dialog)
+                                                  Find(Of TextBox)(Dialog, "txtName").Text = "Tester"
+                                                  Member(Dialog, "chkRead").Checked = True
+                                                  Member(Dialog, "chkWrite").Checked = False
+                                                  Find(Of Button)(Dialog, "btnOK").PerformClick()
+                                              End Sub)
+            Find(Of Button)(Properties, "btnAdd").PerformClick()
+            ApplyTo(Properties, "chkFolderAndSubfolders")
+            For Each FolderPath As String In {Path, Path & "\Inner"}
+                Assert.True(FolderManagement.Folder_Retrieve(FolderPath).FolderIsRestricted)
+                Assert.Equal({"Tester True False"}, Entries(FolderPath))
+            Next
+
+            Properties = OpenProperties()
+            Find(Of ListBox)(Properties, "lstPermissions").SelectedIndex = 0
+            WhenShown("frmPermissionAddEdit", Sub(Dialog)
+                                                  Member(Dialog, "chkWrite").Checked = True
+                                                  Find(Of Button)(Dialog, "btnOK").PerformClick()
+                                              End Sub)
+            Find(Of Button)(Properties, "btnEdit").PerformClick()
+            ApplyTo(Properties, "chkFolderOnly")
+            Assert.Equal({"Tester True True"}, Entries(Path))
+            Assert.Equal({"Tester True False"}, Entries(Path & "\Inner"))
+        Finally
+            DataManagement.Session.DisableFolderRestrictions = RestrictionsOff
+            FolderManagement.Folder_Delete(Path & "\Inner")
+            FolderManagement.Folder_Delete(Path)
+        End Try
+    End Sub
+
+    ' The startup password set through Configure Server Options (frmSetPassword) locks the next
+    ' server window, which opens only for that password; hidden to the tray with the lock on, it is
+    ' locked again when shown.
+    <Fact>
+    Public Sub StartupPasswordLocksTheWindowUntilGiven()
+        Try
+            WhenShown("frmSettings", Sub(Options)
+                                         WhenShown("frmSetPassword", Sub(Dialog)
+                                                                         Member(Dialog, "txtPassword").Text = "open sesame"
+                                                                         Member(Dialog, "txtConfirm").Text = "open sesame"
+                                                                         Member(Dialog, "btnOK").PerformClick()
+                                                                     End Sub)
+                                         Raise(Find(Of CheckBox)(Options, "chkStartupSecurity"), "OnClick", EventArgs.Empty)
+                                         Find(Of CheckBox)(Options, "chkLockServer").Checked = True
+                                         Raise(Find(Of Button)(Options, "btnOK"), "OnClick", EventArgs.Empty)
+                                     End Sub)
+            Raise(Member(Member(Main, "pnlMain"), "lblConfigSettings"), "OnClick", EventArgs.Empty)
+            Assert.True(SessionManagement.Session_Retrieve.Settings_StartupSecurity)
+
+            Using Locked As Form = OpenServerWindow()
+                Dim Lock As Control = Member(Locked, "pnlLock")
+                Assert.True(Lock.Visible)
+                Member(Lock, "txtPassword").Text = "wrong"
+                Assert.Equal({"Incorrect password.  Please try again."}, MessagesShownBy(Sub() Member(Lock, "btnOK").PerformClick()))
+                Assert.True(Lock.Visible)
+                Member(Lock, "txtPassword").Text = "open sesame"
+                Member(Lock, "btnOK").PerformClick()
+                Assert.False(Lock.Visible)
+                Assert.True(Member(Locked, "pnlMain").Enabled)
+
+                Dim ShowHide As MenuItem = Member(Locked, "mnuShow")
+                ShowHide.PerformClick()
+                ShowHide.PerformClick()
+                Assert.True(Locked.Visible)
+                Assert.True(Lock.Visible)
+                Assert.Equal("", Member(Lock, "txtPassword").Text)
+                Assert.False(Member(Locked, "pnlMain").Enabled)
+            End Using
+        Finally
+            DataManagement.Session.Settings_StartupSecurity = False
+            DataManagement.Session.Settings_LockServer = False
+            DataManagement.Session.Organization_Password = ""
+            SettingsManagement.Settings_SaveNow()
+        End Try
+    End Sub
+
+    ' The tray menu's Show/Hide hides the window to the tray and shows it again; Hide When
+    ' Minimized turns its setting over (minimizing needs a window manager, which Xvfb has not).
+    <Fact>
+    Public Sub TrayMenuHidesAndShowsTheWindow()
+        Dim ShowHide As MenuItem = Member(Main, "mnuShow")
+        ShowHide.PerformClick()
+        Assert.False(Main.Visible)
+        ShowHide.PerformClick()
+        Assert.True(Main.Visible)
+
+        Dim HideWhenMinimized As MenuItem = Member(Main, "mnuHideWhenMinimized")
+        Dim Before As Boolean = DataManagement.Session.Settings_HideToTrayWhenMinimized
+        HideWhenMinimized.PerformClick()
+        Assert.Equal(Not Before, DataManagement.Session.Settings_HideToTrayWhenMinimized)
+        Assert.Equal(Not Before, HideWhenMinimized.Checked)
+        HideWhenMinimized.PerformClick()
+        Assert.Equal(Before, DataManagement.Session.Settings_HideToTrayWhenMinimized)
+    End Sub
+
+    ' The toolbar's Help opens the Help Center, which is not installed here and says so; About
+    ' opens the About box; with Tip of the Day on, the start shows a tip, whose check box turns the
+    ' setting off.
+    <Fact>
+    Public Sub HelpAboutAndTipOfTheDayOpen()
+        Assert.Equal({"The DranoTro Help Center is either missing or is not presently installed.  Please contact your system administrator or reinstall the DranoTro System software."},
+                     MessagesShownBy(Sub() Raise(Member(Main, "lnkHelpCenter"), "OnClick", EventArgs.Empty)))
+        Dim About As Form = Nothing
+        WhenShown("frmAbout", Sub(Dialog) About = Dialog)
+        Raise(Member(Main, "lnkAbout"), "OnClick", EventArgs.Empty)
+        Assert.NotNull(About)
+
+        Dim Tip As String = Nothing
+        WhenShown("frmTipOfTheDay", Sub(Dialog)
+                                        Tip = Find(Of TextBox)(Dialog, "txtTip").Text
+                                        Find(Of CheckBox)(Dialog, "chkEnableTips").Checked = False
+                                    End Sub)
+        Using Started As Form = OpenServerWindow(TipOfTheDay:=True)
+            Dim Until As Date = Now.AddSeconds(30)
+            While Tip Is Nothing AndAlso Now < Until
+                Application.DoEvents()
+            End While
+        End Using
+        Assert.Contains(Tip, CStr(ServerType("modMain").GetField("AssemblyTips", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)).Split("|"c))
+        Assert.False(SessionManagement.Session_Retrieve.Settings_TipOfTheDay)
+    End Sub
+
+    ' Closing the server's window asks through frmServerClose: Cancel keeps it serving; Exit tells
+    ' each connected client to disconnect and ends the server.
+    <Fact>
+    Public Sub ClosingTheWindowAsksThenDisconnectsClientsAndExits()
+        ' This process's own server window is hidden, so the only one shown is the started server's.
+        Main.Hide()
+        Application.DoEvents()
+        Using Started As New RunningServer
+            Dim Server As Diagnostics.Process = NamedPipeManagement.GetProcessesByName("DranoTro Server").Single
+            Dim WindowOf = Function(Title As String) As String
+                               For Attempt As Integer = 1 To 30
+                                   Dim Found As String = XdoTool("search --onlyvisible --name ""^" & Title & "$""").Split({vbLf}, StringSplitOptions.None)(0)
+                                   ' A window just shown takes keys once it has the focus.
+                                   Threading.Thread.Sleep(1000)
+                                   If Found <> "" Then Return Found
+                               Next
+                               Return ""
+                           End Function
+            Using Desk As Net.Sockets.TcpClient = ConnectToMessagePort()
+                Dim Window As String = WindowOf("DranoTro Server")
+                CloseWindow(Window)
+                XdoTool("key --window " & WindowOf("Exit DranoTro Server") & " Escape")
+                Threading.Thread.Sleep(2000)
+                Assert.False(Server.HasExited)
+
+                CloseWindow(Window)
+                ' A click: after a cancelled close, keys sent to the second prompt do not reach it.
+                XdoTool("mousemove --window " & WindowOf("E&xit") & " 10 10 click 1")
+                Assert.True(Server.WaitForExit(30000))
+                Assert.Contains("Disconnect|System Disconnected", New IO.StreamReader(Desk.GetStream).ReadToEnd)
+            End Using
+        End Using
+    End Sub
+
+    ' A desktop client's connection to the TCP message port, tried until the server listens there.
+    Private Shared Function ConnectToMessagePort() As Net.Sockets.TcpClient
+        Dim Desk As New Net.Sockets.TcpClient
+        For Attempt As Integer = 1 To 50
+            Try
+                Desk.Connect("127.0.0.1", DataManagement.Session.Settings_AuxiliarTCPipPort)
+                Exit For
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        Return Desk
+    End Function
+
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XOpenDisplay(ByVal Name As IntPtr) As IntPtr
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XInternAtom(ByVal Display As IntPtr, ByVal Name As String, ByVal OnlyIfExists As Boolean) As IntPtr
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XSendEvent(ByVal Display As IntPtr, ByVal Window As IntPtr, ByVal Propagate As Boolean, ByVal Mask As IntPtr, ByRef Message As ClientMessage) As Integer
+    End Function
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XCloseDisplay(ByVal Display As IntPtr) As Integer
+    End Function
+    <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential, Size:=192)>
+    Private Structure ClientMessage
+        Public Type As Integer, Serial As IntPtr, SendEvent As Integer, Display As IntPtr, Window As IntPtr, MessageType As IntPtr, Format As Integer, Data0 As IntPtr
+    End Structure
+
+    ''' <summary>
+    ''' Asks another program's window to close, as a window manager's close button does
+    ''' (WM_DELETE_WINDOW); Mono turns it into the form's Close.
+    ''' </summary>
+    Private Shared Sub CloseWindow(ByVal Window As String)
+        Dim Display As IntPtr = XOpenDisplay(IntPtr.Zero)
+        Dim Message As New ClientMessage With {.Type = 33, .Display = Display, .Window = New IntPtr(CLng(Window)), .Format = 32,
+            .MessageType = XInternAtom(Display, "WM_PROTOCOLS", False), .Data0 = XInternAtom(Display, "WM_DELETE_WINDOW", False)}
+        XSendEvent(Display, Message.Window, False, IntPtr.Zero, Message)
+        XCloseDisplay(Display)
+    End Sub
+
 End Class
 
 Public Module ServerWindowHelpers
@@ -244,9 +468,9 @@ Public Module ServerWindowHelpers
     ''' Starts the server's window as modMain does, in safe mode, and waits until its start
     ''' (ManagementService's LoadProcedure, then RenderStartup) has filled the lists.
     ''' </summary>
-    Public Function OpenServerWindow() As Form
+    Public Function OpenServerWindow(Optional ByVal TipOfTheDay As Boolean = False) As Form
         ServerType("DranoTro.Session.Server").GetProperty("IsSafeMode", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).SetValue(Nothing, True)
-        DataManagement.Session.Settings_TipOfTheDay = False
+        DataManagement.Session.Settings_TipOfTheDay = TipOfTheDay
         Dim Main As Form = CType(Activator.CreateInstance(ServerType("frmMain")), Form)
         ServerType("DranoTro.Forms.modForms").GetField("frmMain", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, Main)
         Main.Show()

@@ -1,3 +1,4 @@
+Imports System.Collections.Generic
 Imports System.IO
 Imports System.Net
 Imports System.Diagnostics
@@ -19,6 +20,10 @@ Public Class WebClientServer
     Private ReadOnly ConfigFile As String = Path.Combine(Bin, "Database Configuration Settings.xml")
     Private ReadOnly SavedConfig As Byte() = If(File.Exists(ConfigFile), File.ReadAllBytes(ConfigFile), Nothing)
     Private ReadOnly SavedPort As Integer = DataManagement.Session.Settings_WebClientTCPipPort
+    Private ReadOnly SavedSmtp As String = DataManagement.Session.Settings_Email_SMTP
+    Private ReadOnly SavedSmtpPort As String = DataManagement.Session.Settings_Email_SMTP_Port
+    ' The server's SMTP setting points at this port on 127.0.0.1, where a test starts a sink.
+    Public ReadOnly SmtpPort As Integer = FreePort()
     Private Started As Process
     Public ReadOnly Site As String
     ' A user who logs in on the web client.
@@ -35,20 +40,26 @@ Public Class WebClientServer
         End Using
     End Function
 
-    Public Sub New()
+    Private Shared Function FreePort() As Integer
         Dim Free As New Sockets.TcpListener(IPAddress.Loopback, 0)
         Free.Start()
-        Dim Port As Integer = CType(Free.LocalEndpoint, IPEndPoint).Port
+        FreePort = CType(Free.LocalEndpoint, IPEndPoint).Port
         Free.Stop()
+    End Function
+
+    Public Sub New()
+        Dim Port As Integer = FreePort()
         Site = "http://127.0.0.1:" & Port & "/"
         Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {
             .User_Name = UserName, .User_Password = "secret", .User_Type = TheUserType.Administrator, .Path = "\Users"}).Response)
         Dim OnForms As String() = {"VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm", "VisibleOnWebClientEditForm", "EditableOnWebClientEditForm", "VisibleInSearchResults"}
         ShowOnWebClient(TheObjectType.User, OnForms, "User_Name", "User_Password", "User_Email")
-        ShowOnWebClient(TheObjectType.WorkOrder, OnForms, "Work_Order_Summary")
+        ShowOnWebClient(TheObjectType.WorkOrder, OnForms, "Work_Order_Summary", "work_orders_attachments")
         ShowOnWebClient(TheObjectType.WorkOrder, {"VisibleInSearchResults"}, "Identifier")
         ' Through the session the tests' own saves write, so that none of them brings the old port back.
         DataManagement.Session.Settings_WebClientTCPipPort = Port
+        DataManagement.Session.Settings_Email_SMTP = "127.0.0.1"
+        DataManagement.Session.Settings_Email_SMTP_Port = SmtpPort
         Assert.Equal(TheRequestResponse.True, SessionManagement.Session_Save(DataManagement.Session))
         Dim Database As New DatabaseConfigurationSettings With {.DatabaseType = DbType.MySql, .DatabaseProvider = DbProvider.MySql,
             .DatabaseAuthenticationType = DatabaseConfigurationSettings.AuthenticationType.DatabaseAuthentication,
@@ -80,11 +91,53 @@ Public Class WebClientServer
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not Started.HasExited Then Started.Kill()
+        If Not Started.HasExited Then Started.Kill() : Started.WaitForExit()
         Started.WaitForExit(30000)
         If SavedConfig Is Nothing Then File.Delete(ConfigFile) Else File.WriteAllBytes(ConfigFile, SavedConfig)
         DataManagement.Session.Settings_WebClientTCPipPort = SavedPort
+        DataManagement.Session.Settings_Email_SMTP = SavedSmtp
+        DataManagement.Session.Settings_Email_SMTP_Port = SavedSmtpPort
         SessionManagement.Session_Save(DataManagement.Session)
+    End Sub
+End Class
+
+' A mail sink on 127.0.0.1 (Python's smtpd), which prints each message it receives.
+Public Class SmtpSink
+    Implements IDisposable
+    Private ReadOnly Sink As Process
+    Private ReadOnly Output As New StringBuilder
+
+    Public Sub New(ByVal Port As Integer)
+        Sink = Process.Start(New ProcessStartInfo("python3", "-u -m smtpd -n -c DebuggingServer 127.0.0.1:" & Port) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        AddHandler Sink.OutputDataReceived, Sub(Sender, Line)
+                                                SyncLock Output
+                                                    Output.AppendLine(Line.Data)
+                                                End SyncLock
+                                            End Sub
+        Sink.BeginOutputReadLine()
+        Thread.Sleep(1000)
+    End Sub
+
+    Public ReadOnly Property Received As String
+        Get
+            SyncLock Output
+                Return Output.ToString
+            End SyncLock
+        End Get
+    End Property
+
+    ' Whether a message holding the text arrives within 30 seconds.
+    Public Function Mailed(ByVal Text As String) As Boolean
+        For i As Integer = 1 To 60
+            If Received.Contains(Text) Then Return True
+            Thread.Sleep(500)
+        Next
+        Return False
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not Sink.HasExited Then Sink.Kill()
     End Sub
 End Class
 
@@ -93,18 +146,20 @@ Public Class WebClientTests
     Implements IClassFixture(Of WebClientServer)
     Private ReadOnly Site As String
     Private ReadOnly UserName As String
+    Private ReadOnly SmtpPort As Integer
     Private ReadOnly Cookies As New CookieContainer
 
     Public Sub New(Database As CoreDatabase, Server As WebClientServer)
         Site = Server.Site
         UserName = Server.UserName
+        SmtpPort = Server.SmtpPort
     End Sub
 
     Private Function LogIn(ByVal Name As String, ByVal Password As String) As String
         Return PostBack("Home.aspx", Fetch("Home.aspx"), "txtUsername", Name, "txtPassword", Password, "btnLogin", "Login")
     End Function
 
-    Private Function Fetch(ByVal Url As String, Optional ByVal Form As String = Nothing, Optional ByVal UserAgent As String = Nothing) As String
+    Private Function Fetch(ByVal Url As String, Optional ByVal Form As String = Nothing, Optional ByVal UserAgent As String = Nothing, Optional ByVal ContentType As String = "application/x-www-form-urlencoded") As String
         Dim Request = CType(WebRequest.Create(Site & Url), HttpWebRequest)
         Request.CookieContainer = Cookies
         Request.Timeout = 120000
@@ -112,7 +167,7 @@ Public Class WebClientTests
         If Form IsNot Nothing Then
             Dim Body As Byte() = Encoding.UTF8.GetBytes(Form)
             Request.Method = "POST"
-            Request.ContentType = "application/x-www-form-urlencoded"
+            Request.ContentType = ContentType
             Request.GetRequestStream().Write(Body, 0, Body.Length)
         End If
         Using Response = Request.GetResponse(), Reader As New StreamReader(Response.GetResponseStream())
@@ -124,15 +179,35 @@ Public Class WebClientTests
     ' under the full names the page gives those controls.
     Private Function PostBack(ByVal Url As String, ByVal Page As String, ByVal ParamArray Values As String()) As String
         Dim Form As New StringBuilder
-        Page = Page.Substring(0, Page.IndexOf("</form>"))
-        For Each Hidden As Match In Regex.Matches(Page, "<input type=""hidden"" name=""([^""]*)"" id=""[^""]*"" value=""([^""]*)""")
-            If Array.IndexOf(Values, Hidden.Groups(1).Value) < 0 Then Form.Append(Hidden.Groups(1).Value & "=" & WebUtility.UrlEncode(WebUtility.HtmlDecode(Hidden.Groups(2).Value)) & "&")
-        Next
-        For i As Integer = 0 To Values.Length - 1 Step 2
-            Dim Name As String = Regex.Match(Page, "name=""([^""]*" & Values(i) & ")""").Groups(1).Value
-            Form.Append(WebUtility.UrlEncode(Name) & "=" & WebUtility.UrlEncode(Values(i + 1)) & "&")
+        For Each Field As KeyValuePair(Of String, String) In FormFields(Page, Values)
+            Form.Append(WebUtility.UrlEncode(Field.Key) & "=" & WebUtility.UrlEncode(Field.Value) & "&")
         Next
         Return Fetch(Url, Form.ToString)
+    End Function
+
+    ' The hidden fields of the page's first form, and the given values under the full names the
+    ' page gives those controls.
+    Private Shared Function FormFields(ByVal Page As String, ByVal Values As String()) As List(Of KeyValuePair(Of String, String))
+        Dim Fields As New List(Of KeyValuePair(Of String, String))
+        Page = Page.Substring(0, Page.IndexOf("</form>"))
+        For Each Hidden As Match In Regex.Matches(Page, "<input type=""hidden"" name=""([^""]*)"" id=""[^""]*"" value=""([^""]*)""")
+            If Array.IndexOf(Values, Hidden.Groups(1).Value) < 0 Then Fields.Add(New KeyValuePair(Of String, String)(Hidden.Groups(1).Value, WebUtility.HtmlDecode(Hidden.Groups(2).Value)))
+        Next
+        For i As Integer = 0 To Values.Length - 1 Step 2
+            Fields.Add(New KeyValuePair(Of String, String)(Regex.Match(Page, "name=""([^""]*" & Values(i) & ")""").Groups(1).Value, Values(i + 1)))
+        Next
+        Return Fields
+    End Function
+
+    ' Posts a page back with a file chosen in its file field, as a browser does (multipart).
+    Private Function Upload(ByVal Url As String, ByVal Page As String, ByVal FileField As String, ByVal FileName As String, ByVal Content As String, ByVal ParamArray Values As String()) As String
+        Dim Boundary As String = "----" & Guid.NewGuid.ToString("N")
+        Dim Form As New StringBuilder
+        For Each Field As KeyValuePair(Of String, String) In FormFields(Page, Values)
+            Form.Append("--" & Boundary & vbCrLf & "Content-Disposition: form-data; name=""" & Field.Key & """" & vbCrLf & vbCrLf & Field.Value & vbCrLf)
+        Next
+        Form.Append("--" & Boundary & vbCrLf & "Content-Disposition: form-data; name=""" & FileField & """; filename=""" & FileName & """" & vbCrLf & "Content-Type: application/octet-stream" & vbCrLf & vbCrLf & Content & vbCrLf & "--" & Boundary & "--" & vbCrLf)
+        Return Fetch(Url, Form.ToString, ContentType:="multipart/form-data; boundary=" & Boundary)
     End Function
 
     ' The web host serves the pages of bin/Web Client; a browser it does not support is told so.
@@ -164,6 +239,20 @@ Public Class WebClientTests
         Dim Page As String = Fetch("PasswordRecovery.aspx")
         Page = PostBack("PasswordRecovery.aspx", Page, "txtEmail", "nobody@example.invalid", "btnSendPassword", "Send Password")
         Assert.Contains("could not be located", Page)
+    End Sub
+
+    ' A known address is sent its user's password, by mail through the server's SMTP setting (a sink
+    ' on 127.0.0.1).
+    <Fact>
+    Public Sub PasswordRecoveryMailsThePassword()
+        Dim Name As String = "recover" & Guid.NewGuid.ToString("N").Substring(0, 12)
+        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = Name, .User_Password = "pw" & Name, .User_Email = Name & "@example.test", .User_Type = TheUserType.Customer, .Path = "\Users"}).Response)
+        Using Sink As New SmtpSink(SmtpPort)
+            Dim Page As String = PostBack("PasswordRecovery.aspx", Fetch("PasswordRecovery.aspx"), "txtEmail", Name & "@example.test", "btnSendPassword", "Send Password")
+            Assert.Contains("Your password was sent to your email address.", Page)
+            Assert.True(Sink.Mailed("pw" & Name))
+            Assert.Contains("To: " & Name & "@example.test", Sink.Received)
+        End Using
     End Sub
 
     ' A visitor who is not logged in gets the login form on the home page.
@@ -216,6 +305,23 @@ Public Class WebClientTests
         Assert.Contains("value=""" & Summary & """", Page)
     End Sub
 
+    ' A file added on the request form is stored with the work order, and its form sends it back.
+    <Fact>
+    Public Sub AttachmentAddedToAWorkOrderDownloadsFromIt()
+        Dim Summary As String = "Scanner log " & Guid.NewGuid.ToString("N")
+        Dim Content As String = "Paper feed error " & Guid.NewGuid.ToString("N")
+        LogIn(UserName, "secret")
+        Dim Page As String = Fetch("Home.aspx?CurrentPage=0")
+        Assert.Contains("opener.document.forms[0].submit();self.close();", Upload("AddAttachment.aspx", Fetch("AddAttachment.aspx"), "txtFile", "scanner.log", Content, "btnUpload", "Upload"))
+        Page = PostBack("Home.aspx?CurrentPage=0", Page)
+        Assert.Contains(">scanner</option>", Page)
+        Page = PostBack("Home.aspx?CurrentPage=0", Page, "Work_Order_Summary\$ctl00", Summary, "btnSave", "Submit")
+        Assert.Contains("Submission performed successfully.", Page)
+        Dim Stored As WorkOrder = ObjectManagement.Objects_RetrieveObject(New Fields.Field("Work_Order_Summary", Summary), TheObjectType.WorkOrder).ReturnObject
+        Dim Url As String = "Home.aspx?CurrentPage=0&WOID=" & Stored.Identifier
+        Assert.StartsWith(Content, PostBack(Url, Fetch(Url), "lstAttachments", "scanner", "btnView", "View"))
+    End Sub
+
     ' A work order opened on the form is saved with the changed value.
     <Fact>
     Public Sub EditedWorkOrderIsSaved()
@@ -261,6 +367,17 @@ Public Class WebClientTests
         Assert.Contains("Work Order #" & Item.Identifier, Page)
     End Sub
 
+    ' A report query of a listing lists what its search finds.
+    <Fact>
+    Public Sub ReportQueryListsWhatItsSearchFinds()
+        Dim Query As New ReportQuery With {.ReportQuery_Type = TheCurrentReportType.UserReport, .ReportQuery_Username = UserName, .ReportQuery_Password = "secret"}
+        Query.ReportQuery_Search.Search_Folder = "\Users"
+        Query.ReportQuery_Search.Search_Criteria = UserName
+        Dim Service As New Services.Server.ServerComponentService With {.Url = "http://127.0.0.1:1988/DranoTro.soap"}
+        Dim Page As String = Fetch("ReportQuery.aspx?GUID=" & Service.ReportQuery_Create(dtFunctions.GetSerializedClass(Query, Query.GetType)))
+        Assert.Contains(UserName, Page)
+    End Sub
+
     ' A knowledge base article opens for a visitor, with its description and its questions.
     <Fact>
     Public Sub KnowledgeBaseArticleOpensForAVisitor()
@@ -271,6 +388,20 @@ Public Class WebClientTests
         Assert.Contains(Article.Article_Title, Page)
         Assert.Contains("Hold the reset button.", Page)
         Assert.Contains("Are queued jobs lost?", Page)
+    End Sub
+
+    ' A question of an article shows its answer once it is clicked.
+    <Fact>
+    Public Sub FaqQuestionShowsItsAnswerWhenClicked()
+        Dim Answer As String = "Only the job being printed " & Guid.NewGuid.ToString("N")
+        Dim Article As New KnowledgeBaseArticle With {.Article_Title = "Cancelling a print " & Guid.NewGuid.ToString("N"), .Article_Description = "Press cancel twice.", .Path = "\Knowledge Base"}
+        Article.Article_FAQs.Add(New KnowledgeBaseFaq With {.FAQ_Question = "Is the queue cleared?", .FAQ_Answer = Answer})
+        Assert.Equal(TheRequestResponse.True, KnowledgeBaseManagement.Article_Create(Article).Response)
+        Dim Url As String = "Home.aspx?CurrentPage=7&KBID=" & Article.Identifier
+        Dim Page As String = Fetch(Url)
+        Assert.DoesNotContain(Answer, Page)
+        Page = PostBack(Url, Page, "__EVENTTARGET", Regex.Match(Page, "__doPostBack\(&#39;([^&]*clsLink)&#39;").Groups(1).Value)
+        Assert.Contains(Answer, Page)
     End Sub
 
     ' A knowledge base search finds the article by its title and links to it.

@@ -22,9 +22,10 @@ Public Enum TheOperationMode
     DeleteCompany
     DeleteArticle
     DeleteAsset
-    CutItem
     CopyItem
     MoveItem
+    ' A cut is pasted as a move.
+    CutItem = MoveItem
     Restore
     ImportWorkOrder
     MassOpration_Import

@@ -202,7 +202,7 @@ Partial Public Class frmExport
         Dim xOffset As Integer = If(CurrentFolderType = TheFolderType.WorkOrders Or CurrentFolderType = TheFolderType.None, 3, 1)
         Try
             Dim xWriter As New StreamWriter(txtPath.Text, False)
-            xWriter.WriteLine(CsvLine(modForms.frmMain.GenerateListViewFieldNames(GetExportObjectType(CurrentFolderType)), 0))
+            xWriter.WriteLine(CsvLine(Array.FindAll(modForms.frmMain.GenerateListViewFieldNames(GetExportObjectType(CurrentFolderType)), Function(xName) xName IsNot Nothing), 0))
             For Each xItem As Object() In CurrentExportCollection
                 xWriter.WriteLine(CsvLine(xItem, xOffset))
                 If Not chkDoNothing.Checked Then
@@ -223,7 +223,7 @@ Partial Public Class frmExport
     Private Function CsvLine(ByVal Values As Object(), ByVal FirstIndex As Integer) As String
         Dim xValues As New ArrayList
         For i As Integer = FirstIndex To Values.Length - 1
-            xValues.Add(ControlChars.Quote & CStr(Values(i)).Replace(ControlChars.Quote, ControlChars.Quote & ControlChars.Quote) & ControlChars.Quote)
+            xValues.Add(ControlChars.Quote & Convert.ToString(Values(i)).Replace(ControlChars.Quote, ControlChars.Quote & ControlChars.Quote) & ControlChars.Quote)
         Next
         Return String.Join(",", CType(xValues.ToArray(GetType(String)), String()))
     End Function

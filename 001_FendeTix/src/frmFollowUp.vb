@@ -33,11 +33,10 @@ Public Class frmFollowUp
 
     Public Sub RetrieveFollowUp()
         Dim resp As Response
-        ' The fields are read from CurrentFollowUp, and resp is only checked for success, so
-        ' CurrentFollowUp must already hold this record.
         resp = FollowUpManagement.FollowUp_Retrieve(CurrentFollowUpId)
         If resp.Response = TheRequestResponse.[True] Then
             'We have the record
+            CurrentFollowUp = resp.ReturnObject
             'Populate the fields.
             txtFollowUpID.Text = CurrentFollowUp.Identifier
             ' Only the message goes through DecodeString. The other fields are shown as stored.

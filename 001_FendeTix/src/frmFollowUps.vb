@@ -56,8 +56,8 @@ Public Class frmFollowUps
         lstFollowUps.BeginUpdate()
 
         Dim oCollectionItem() As Object
-        ' Each element must be an Object array of row fields, in the order ID, summary, work order
-        ' and dispatch date.
+        ' Each element is an Object array of the type name, then ID, summary, work order and
+        ' dispatch date.
         For Each oCollectionItem In CurrentFollowUpCollection
             ' Add this particular item to the collection.
             AddFollowUpToList(oCollectionItem)
@@ -101,10 +101,10 @@ Public Class frmFollowUps
         ' This method adds a single instance of the follow-up from a Collection Item to the list.
         On Error Resume Next
         Dim lstItem As New ListViewItem
-        lstItem.Text = CollectionItem(0)
-        lstItem.SubItems.Add(CollectionItem(1))
+        lstItem.Text = CollectionItem(1)
         lstItem.SubItems.Add(CollectionItem(2))
         lstItem.SubItems.Add(CollectionItem(3))
+        lstItem.SubItems.Add(CollectionItem(4))
         lstFollowUps.Items.Add(lstItem)
     End Sub
 

@@ -154,6 +154,33 @@ Partial Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' Adds the open item tab, or the search shown in the list, to the favorites, as the drop-down
+    ''' named it.
+    ''' </summary>
+    Private Sub mnuAddFavorite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddFavorite.Click
+        If Not mnuAddFavorite.Enabled Then Exit Sub
+        Dim NewFavorite As New DranoTro.Management.Favorites.Favorite
+        If Array.IndexOf(CenterDocumentContainer.Documents, CenterDocumentContainer.ActiveDocument) > 0 Then
+            Dim Item As Control = CenterDocumentContainer.ActiveDocument.Controls.Item(0)
+            If TypeOf Item Is ctrlWorkOrder Then
+                NewFavorite.ItemType = TheObjectType.WorkOrder : NewFavorite.ItemID = CType(Item, ctrlWorkOrder).CurrentWorkOrderID
+            ElseIf TypeOf Item Is ctrlAsset Then
+                NewFavorite.ItemType = TheObjectType.Asset : NewFavorite.ItemID = CType(Item, ctrlAsset).CurrentAssetID
+            ElseIf TypeOf Item Is ctrlArticle Then
+                NewFavorite.ItemType = TheObjectType.KnowledgeBase : NewFavorite.ItemID = CType(Item, ctrlArticle).CurrentKBID
+            End If
+            NewFavorite.ItemCaption = CenterDocumentContainer.ActiveDocument.Text
+        Else
+            Dim Search As DranoTro.Components.Search = pnlFenraNor.MagnoSearchPanel.CurrentSearch
+            If Search Is Nothing Then Exit Sub
+            NewFavorite.ItemData = Search
+            NewFavorite.ItemCaption = Search.Search_Criteria & " (" & Search.Search_Folder & ")"
+        End If
+        DranoTro.Settings.ModSettings.FavoritesFolder.FolderItems.Add(NewFavorite)
+        DranoTro.Settings.ModSettings.SaveSettings()
+    End Sub
+
     Private Sub mnuOrganizeFavorites_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOrganizeFavorites.Click
         Dim OrganizeFavorites As New frmFavoritesOrganize
         OrganizeFavorites.ShowDialog(Me)

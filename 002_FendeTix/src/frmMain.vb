@@ -371,6 +371,9 @@ Public Class frmMain
     ''' </summary>
     Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
+        ' Exit is under way: under Mono its Application.Exit raises Closing again, which asks nothing.
+        If modMain.AssemblyExiting Then Exit Sub
+
         If Server.IsSecondInstance Then
             [Exit]("System Disconnected")
         Else
@@ -909,15 +912,17 @@ Public Class frmMain
 
     Private Sub ServerManagement_OnServerInitializing() Handles ServerManagement.OnServerInitializing
 
-        ' Invoke waits for RenderStartup to finish, so the main window exists before a dialog
+        ' EndInvoke waits for RenderStartup to finish, so the main window exists before a dialog
         ' is shown over it. The upgrade notice takes precedence, so at most one of the two
-        ' dialogs appears.
-        Invoke(New RenderStartup_Delegate(AddressOf RenderStartup))
+        ' dialogs appears. BeginInvoke always hands the call to the window's thread: under Mono
+        ' this thread starts from Load while the window's handle is still being created, and
+        ' Invoke would then run the call here, beside the window's thread.
+        EndInvoke(BeginInvoke(New RenderStartup_Delegate(AddressOf RenderStartup)))
 
         If Server.CurrentSession.Settings_RecentlyUpgraded Then
-            Invoke(New RenderUpgradeComplete_Delegate(AddressOf RenderUpgradeComplete))
+            EndInvoke(BeginInvoke(New RenderUpgradeComplete_Delegate(AddressOf RenderUpgradeComplete)))
         ElseIf Server.CurrentSession.Settings_TipOfTheDay Then
-            Invoke(New RenderTipWindow_Delegate(AddressOf RenderTipWindow))
+            EndInvoke(BeginInvoke(New RenderTipWindow_Delegate(AddressOf RenderTipWindow)))
         End If
 
 

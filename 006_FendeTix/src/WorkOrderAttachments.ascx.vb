@@ -61,9 +61,9 @@ Public Class ctrlWorkOrderAttachments
         ' Cleared first because this runs on every load and the list box would otherwise repeat
         ' entries.
         lstAttachments.Items.Clear()
-        Dim LastAttachment As FendeTix.DranoTro.Components.WorkOrderAttachment
+        Dim LastAttachment As FendeTix.DranoTro.Components.Attachment
         For Each LastAttachment In CurrentAttachments
-            lstAttachments.Items.Add(LastAttachment.AttachmentFileName)
+            lstAttachments.Items.Add(LastAttachment.Attachment_FileName)
         Next
     End Sub
 
@@ -103,13 +103,13 @@ Public Class ctrlWorkOrderAttachments
 
                 Dim strSelectedAttachment As String = lstAttachments.SelectedItem.Text
 
-                Dim LastAttachment As FendeTix.DranoTro.Components.WorkOrderAttachment
+                Dim LastAttachment As FendeTix.DranoTro.Components.Attachment
                 For Each LastAttachment In CurrentAttachments
                     ' Entries are matched by file name, so every entry sharing the selected name
                     ' is sent.
-                    If LastAttachment.AttachmentFileName = strSelectedAttachment Then
+                    If LastAttachment.Attachment_FileName = strSelectedAttachment Then
 
-                        Dim buffer As Byte() = dtMain.CurrentService.Attachment_GetFile(LastAttachment.AttachmentGUID)
+                        Dim buffer As Byte() = dtMain.CurrentService.Attachment_GetFile(LastAttachment.Attachment_GUID)
 
                         If buffer Is Nothing = False Then
 
@@ -118,7 +118,7 @@ Public Class ctrlWorkOrderAttachments
                             Response.Clear()
                             Response.ContentType = "application/octet-stream"
                             Response.OutputStream.Write(buffer, 0, buffer.Length)
-                            Response.AppendHeader("Content-Disposition", "attachment; filename=""" & LastAttachment.AttachmentFileName & """")
+                            Response.AppendHeader("Content-Disposition", "attachment; filename=""" & LastAttachment.Attachment_FileName & """")
                             Response.End()
 
                         Else
@@ -148,9 +148,9 @@ Public Class ctrlWorkOrderAttachments
 
             Dim strSelectedAttachment As String = lstAttachments.SelectedItem.Text
 
-            Dim LastAttachment As FendeTix.DranoTro.Components.WorkOrderAttachment
+            Dim LastAttachment As FendeTix.DranoTro.Components.Attachment
             For Each LastAttachment In CurrentAttachments
-                If LastAttachment.AttachmentFileName = strSelectedAttachment Then
+                If LastAttachment.Attachment_FileName = strSelectedAttachment Then
                     lstAttachments.Items.Remove(lstAttachments.SelectedItem)
                     ' Exit Sub right after removing keeps the For Each from advancing over an
                     ' ArrayList that has just changed, which its enumerator would reject with an

@@ -173,9 +173,8 @@ Partial Public Class frmImport
                 'Generate fields by grabbing first line and separating the fields
                 Dim Fields() As String = GenerateSeparatedCSVLine(OldAllLines(0))
 
-                ' The loop also visits the header line, so the first record holds the field names
-                ' as its values.
-                For Each Line As String In OldAllLines
+                ' The header line names the fields; the records start after it.
+                For Each Line As String In OldAllLines.Skip(1)
 
                     Try
 

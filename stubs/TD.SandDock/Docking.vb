@@ -143,6 +143,7 @@ Namespace TD.SandDock
         Private varRenderer As New Rendering.Office2003Renderer
         Private varLayoutSystem As SplitLayoutSystem
         Private tabBounds As New List(Of Rectangle)
+        Private painting As Boolean
         Protected Const StripHeight As Integer = 24
 
         Sub New()
@@ -157,7 +158,9 @@ Namespace TD.SandDock
                 ' The client sets the same renderer again on every paint: that repaints nothing.
                 If value IsNot Nothing AndAlso value Is varRenderer Then Exit Property
                 varRenderer = If(value, New Rendering.Office2003Renderer)
-                Invalidate()
+                ' One set by a Paint handler is used by the paint under way (two clients that
+                ' set theirs in turn would otherwise repaint for ever).
+                If Not painting Then Invalidate()
             End Set
         End Property
 
@@ -241,7 +244,12 @@ Namespace TD.SandDock
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-            MyBase.OnPaint(e)
+            painting = True
+            Try
+                MyBase.OnPaint(e)
+            Finally
+                painting = False
+            End Try
             Dim strip As New Rectangle(0, If(StripOnTop, 0, Height - StripHeight), Width, StripHeight)
             Dim pages As List(Of DockControl) = Me.Pages()
             tabBounds.Clear()

@@ -237,13 +237,21 @@ Namespace Components.Toolbar
             For Each xItem As MagnoBarItem In xItems
                 MyBase.Items.Add(xItem.CreateView())
             Next
-            If Parent IsNot Nothing Then
-                Dim xForm As Form = FindForm()
-                If xForm IsNot Nothing Then
-                    xForm.KeyPreview = True
-                    RemoveHandler xForm.KeyDown, AddressOf OnFormKeyDown
-                    AddHandler xForm.KeyDown, AddressOf OnFormKeyDown
-                End If
+            If Parent IsNot Nothing Then HookForm()
+        End Sub
+
+        ' A bar placed in a band before the band joins its window finds the window once its handle is made.
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            HookForm()
+        End Sub
+
+        Private Sub HookForm()
+            Dim xForm As Form = FindForm()
+            If xForm IsNot Nothing Then
+                xForm.KeyPreview = True
+                RemoveHandler xForm.KeyDown, AddressOf OnFormKeyDown
+                AddHandler xForm.KeyDown, AddressOf OnFormKeyDown
             End If
         End Sub
 

@@ -544,6 +544,13 @@ Namespace DranoTro.Server
             Return Components.AttachmentManagement.Attachment_RetrieveData(CType(dtFunctions.GetDeserializedClass(AttachmentXML, GetType(Attachment)), Attachment))
         End Function
 
+        ''' <summary>
+        ''' Retrieves the data for a work order's file, given its GUID.
+        ''' </summary>
+        Function Attachment_GetFile(ByVal AttachmentGUID As String) As Byte()
+            Return Components.AttachmentManagement.Attachment_RetrieveData(Components.AttachmentManagement.Attachment_Retrieve(TheObjectType.WorkOrder, AttachmentGUID))
+        End Function
+
 #End Region
 
 #Region " User Security Management Functions "

@@ -439,6 +439,7 @@ NextUserDefinedField:
                 If Me.GetType() Is GetType(KnowledgeBaseArticle) Then Return TheObjectType.KnowledgeBase
                 If Me.GetType() Is GetType(Product) Then Return TheObjectType.Product
                 If Me.GetType() Is GetType(Bulletin) Then Return TheObjectType.Bulletin
+                If Me.GetType() Is GetType(FollowUp) Then Return TheObjectType.FollowUp
             End Get
         End Property
 

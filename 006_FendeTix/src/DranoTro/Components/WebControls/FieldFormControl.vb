@@ -50,7 +50,12 @@ Namespace DranoTro.Components.WebControls
 
             Me.Controls.Clear()
             For Each Definition As FieldDefinition In dtMain.CurrentFieldDefinitions(CurrentObjectType)
-                If Definition.Field_Properties.Contains(VisibleProperty) Then
+                If Definition.Field_Properties.Contains(VisibleProperty) And Definition.Field_DataType = TheDataType.FileAttachment Then
+                    Dim Attachments As ctrlWorkOrderAttachments = CType(Me.Page.LoadControl("WorkOrderAttachments.ascx"), ctrlWorkOrderAttachments)
+                    Attachments.ID = Definition.Field_ReferenceName
+                    Me.Controls.Add(Attachments)
+                    If Not Definition.Field_Properties.Contains(EditableProperty) Then Attachments.DisableAttachmentOptions()
+                ElseIf Definition.Field_Properties.Contains(VisibleProperty) Then
                     Dim Item As FieldControl = CType(Me.Page.LoadControl("FieldControl.ascx"), FieldControl)
                     Item.ID = Definition.Field_ReferenceName
                     Item.CurrentEditable = Definition.Field_Properties.Contains(EditableProperty)
@@ -62,6 +67,9 @@ Namespace DranoTro.Components.WebControls
 
         ''' <summary>Shows the values of the object in the fields.</summary>
         Public Sub RenderFieldValues(ByVal Item As ObjectParent)
+            For Each Attachments As ctrlWorkOrderAttachments In Me.Controls.OfType(Of ctrlWorkOrderAttachments)()
+                Attachments.CurrentAttachments = Item.Attachments
+            Next
             For Each Field As FieldControl In FieldControls
                 Try
                     Dim Definition As FieldDefinition = Field.CurrentFieldDefinition
@@ -77,6 +85,9 @@ Namespace DranoTro.Components.WebControls
 
         ''' <summary>Writes the values of the editable fields into the object and returns it.</summary>
         Public Function ConvertToObjectParent(ByVal Item As ObjectParent) As ObjectParent
+            For Each Attachments As ctrlWorkOrderAttachments In Me.Controls.OfType(Of ctrlWorkOrderAttachments)()
+                Item.Attachments = Attachments.CurrentAttachments
+            Next
             For Each Field As FieldControl In FieldControls
                 If Field.CurrentEditable Then
                     Try

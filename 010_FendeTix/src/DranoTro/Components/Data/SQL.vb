@@ -203,9 +203,9 @@ Namespace DranoTro.Components.Data
     End Function
     Private Shared Function GenerateParametersFromSQL(ByVal Criteria As String, ByVal FormatterSymbol As Char) As DataDefinition()
         ' Segment i gives the name of pair i and segment i+1 gives its value, so "Name= Smith"
-        ' yields the name Name and the value Smith. Text with no "=" gives a name with no value,
-        ' and the lookup below then throws.
-        Dim SplitString() As String = Criteria.Split(New Char() {"="c})
+        ' yields the name Name and the value Smith; an "=" inside a double-quoted value stays in
+        ' it. Text with no "=" gives a name with no value, and the lookup below then throws.
+        Dim SplitString() As String = System.Text.RegularExpressions.Regex.Split(Criteria, "=(?=(?:[^""]*""[^""]*"")*[^""]*$)")
         Dim ParamList As New ArrayList
         Dim Values As New ArrayList
         For I As Integer = 0 To SplitString.Length - 1

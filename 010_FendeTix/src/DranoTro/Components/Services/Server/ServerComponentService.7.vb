@@ -174,6 +174,17 @@ Namespace DranoTro.Components.Services.Server
 
 #End Region
 
+#Region " Attachment_GetFile "
+
+        '''<remarks/>
+        <SoapRpcMethodAttribute("http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/DranoTro Server#Attachment_GetFile", RequestNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/DranoTro Server", ResponseNamespace:="http://schemas.microsoft.com/clr/nsassem/FendeTix.DranoTro.Server.ServerComponent/DranoTro Server")> _
+        Public Function Attachment_GetFile(ByVal AttachmentGUID As String) As <SoapElementAttribute("return")> Byte()
+            Dim results() As Object = Me.Invoke("Attachment_GetFile", New Object() {AttachmentGUID})
+            Return CType(results(0), Byte())
+        End Function
+
+#End Region
+
 #Region " Attachment_RetrieveData "
 
         '''<remarks/>

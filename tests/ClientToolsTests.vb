@@ -1,0 +1,480 @@
+Imports System.Windows.Forms
+Imports FendeTix
+Imports FendeTix.DranoTro.Components
+Imports FendeTix.DranoTro.Forms
+Imports Xunit
+
+' The desktop client's tools against the server that RunningServer starts: export, import,
+' prints and reports, settings, favorites, recent items and properties.
+<Collection("CoreDatabase")>
+Public Class ClientToolsTests
+    Implements IClassFixture(Of RunningServer), IDisposable
+    Private ReadOnly UserName As String
+
+    Public Sub New(Database As CoreDatabase, Server As RunningServer)
+        UserName = Server.UserName
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If modForms.frmMain IsNot Nothing Then modForms.frmMain.notificationIcon.Dispose()
+        DranoTro.Components.Data.DataManagement.CurrentDataMode = TheDataMode.Database
+    End Sub
+
+    ' Logs on through the log-on window (ClientServerTests' helpers).
+    Private Sub LogOn()
+        Dim Window As frmLogin = ClientServerTests.LogOn(UserName, "secret")
+        Assert.True(modForms.frmMain IsNot Nothing, Window.lblStat.Text)
+    End Sub
+
+    Private Shared Sub WaitFor(ByVal Condition As Func(Of Boolean))
+        ClientServerTests.WaitFor(Condition, 60)
+    End Sub
+
+    ' Opens File > Import as the main window does, for the logged-on user.
+    Private Function NewImport() As frmImport
+        Dim Import As New frmImport
+        Import.CurrentWebService = WebServicesLayer.Services.Service
+        Import.CurrentUsername = UserName
+        Import.CurrentPassword = "secret"
+        Import.Show()
+        Return Import
+    End Function
+
+    ' The reports are written here, from the templates and style sheet in the program's folder;
+    ' for a test that is the runner's, so they are copied there from the client's.
+    Private Shared ReadOnly Report As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "report_temp.htm")
+
+    Private Shared Sub CopyReportTemplates()
+        FileIO.FileSystem.CopyDirectory(IO.Path.Combine(RunningServer.Folder, "Report Templates"), IO.Path.Combine(Application.StartupPath, "Report Templates"), True)
+        IO.File.Copy(IO.Path.Combine(RunningServer.Folder, "report.css"), IO.Path.Combine(Application.StartupPath, "report.css"), True)
+        IO.File.Delete(Report)
+    End Sub
+
+    ' Runs Action and puts the client's settings file back as it was.
+    Private Shared Sub KeepingSettings(ByVal Action As Action)
+        Dim File As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Configuration Settings.xml")
+        Dim Saved As Byte() = If(IO.File.Exists(File), IO.File.ReadAllBytes(File), Nothing)
+        Try
+            Action()
+        Finally
+            If Saved Is Nothing Then IO.File.Delete(File) Else IO.File.WriteAllBytes(File, Saved)
+            DranoTro.Settings.ModSettings.LoadSettings()
+        End Try
+    End Sub
+
+    ' Runs Action and returns the statistics that the statistics window it opens shows.
+    Private Shared Function StatisticsShownBy(ByVal Action As Action) As ReportQuery
+        Dim Viewed As ReportQuery = Nothing
+        Using Viewer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Viewer.Tick, Sub()
+                                        For Each Box As frmStatisticsViewer In Application.OpenForms.OfType(Of frmStatisticsViewer).ToArray
+                                            Viewed = Box.ReportQuery
+                                            Box.Close()
+                                        Next
+                                    End Sub
+            Viewer.Start()
+            Action()
+        End Using
+        Return Viewed
+    End Function
+
+    ' The count in the statistics' first group, "Totals".
+    Private Shared Function WorkOrdersCounted(ByVal Statistics As ReportQuery) As Integer
+        Dim Totals As ArrayList = Statistics.ReportQuery_Data(0)
+        Assert.Equal("Totals", Totals(0))
+        Return CInt(Totals(1)(0)(1))
+    End Function
+
+    ' The export wizard's first steps, as a user takes them: to a file of the Kind listed (0 CSV,
+    ' 1 XML files, 2 work order archive), the items selected in the list, at Path.
+    Private Shared Sub ExportSelectionToFile(ByVal Export As frmExport, ByVal Kind As Integer, ByVal Path As String)
+        Export.Show()
+        Export.chkExportToFile.Checked = True
+        Export.lstExport.SelectedIndex = Kind
+        Export.btnNext.PerformClick()
+        Export.chkExportCurrentSelection.Checked = True
+        Export.btnNext.PerformClick()
+        Export.txtPath.Text = Path
+        Export.btnNext.PerformClick()
+    End Sub
+
+    ' Shows the work orders and selects the one with Identifier in the list.
+    Private Shared Sub SelectWorkOrder(ByVal Main As frmMain, ByVal Identifier As Integer)
+        Main.SetCurrentDirectory("\Work Orders")
+        WaitFor(Function() Not Main.CurrentIsProcessing)
+        Dim Column As Integer = Main.GenerateListViewFieldIndex("Identifier")
+        Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(Column).Text = CStr(Identifier)).Selected = True
+    End Sub
+
+    ' Export: the wizard writes the selected work order to a CSV file, a header line of the list's
+    ' columns and one quoted line for the order.
+    <Fact>
+    Public Sub ExportWritesSelectionToCsvAgainstServer()
+        LogOn()
+        Dim Main As frmMain = modForms.frmMain
+        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Export " & UserName, .Path = "\Work Orders"})
+        SelectWorkOrder(Main, Created.ReturnID)
+        Dim File As String = IO.Path.Combine(IO.Path.GetTempPath, UserName & ".csv")
+        Using Export As New frmExport
+            ExportSelectionToFile(Export, 0, File)
+            Export.chkDoNothing.Checked = True
+            Export.btnNext.PerformClick()
+            WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish)
+        End Using
+        Dim Lines As String() = IO.File.ReadAllLines(File)
+        Assert.Equal(2, Lines.Length)
+        Assert.Contains("""Summary""", Lines(0))
+        Assert.Contains("""Export " & UserName & """", Lines(1))
+        ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Export to XML: each work order becomes a file named after it, and the option to move the
+    ' exported orders puts them in the chosen folder.
+    <Fact>
+    Public Sub XmlExportWritesFilesAndMovesItemsAgainstServer()
+        LogOn()
+        Dim Main As frmMain = modForms.frmMain
+        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Xml " & UserName, .Path = "\Work Orders"})
+        SelectWorkOrder(Main, Created.ReturnID)
+        Dim Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, UserName)).FullName
+        Using Export As New frmExport
+            ExportSelectionToFile(Export, 1, Folder)
+            Export.chkMoveToFolder.Checked = True
+            Export.txtExportMoveToFolder.Text = "\Work Orders\Completed Work Orders"
+            Export.btnNext.PerformClick()
+            WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish)
+            Assert.Empty(Export.CurrentErrors)
+        End Using
+        Dim Written As String = IO.Directory.GetFiles(Folder).Single
+        Assert.EndsWith(" - ID " & Created.ReturnID & ".xml", Written)
+        Assert.Contains("Xml " & UserName, IO.File.ReadAllText(Written))
+        Assert.Equal("\Work Orders\Completed Work Orders", WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject.Path)
+        ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Export to another server: Test Connection logs on to that server, and tells a refused
+    ' password apart from a server that answers.
+    <Fact>
+    Public Sub ExportServerConnectionIsTestedAgainstServer()
+        LogOn()
+        Using Export As New frmExport
+            Export.Show()
+            Export.txtDtServer.Text = "127.0.0.1"
+            Export.txtDtPort.Text = "1988"
+            Export.txtDtUsername.Text = UserName
+            Export.txtDtPassword.Text = "secret"
+            Assert.Equal({"The connection to the DranoTro Server succeeded."}, MessagesShownBy(AddressOf Export.btnAdTestConnection.PerformClick))
+            Export.txtDtPassword.Text = "not the password"
+            Assert.Equal({"A connection to the DranoTro Server was established, but you did not specify a correct username or password.  Please try again."}, MessagesShownBy(AddressOf Export.btnAdTestConnection.PerformClick))
+        End Using
+        ClientServerTests.Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
+    ' Export to a work order archive with a password, deleting the order afterwards, then File >
+    ' Import of that archive: it is read with the key it was written with, asks for the password
+    ' and puts the order back.
+    <Fact>
+    Public Sub ArchiveExportIsImportedAgainstServer()
+        LogOn()
+        Dim Main As frmMain = modForms.frmMain
+        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Archive " & UserName, .Path = "\Work Orders"})
+        SelectWorkOrder(Main, Created.ReturnID)
+        Dim File As String = IO.Path.Combine(IO.Path.GetTempPath, UserName & ".dtw")
+        Using Export As New frmExport
+            ExportSelectionToFile(Export, 2, File)
+            Export.chkPassword.Checked = True
+            Export.txtPass1.Text = "archive"
+            Export.txtPass2.Text = "archive"
+            Export.btnNext.PerformClick()
+            Export.chkDelete.Checked = True
+            Export.btnNext.PerformClick()
+            WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish)
+            Assert.Empty(Export.CurrentErrors)
+        End Using
+        Assert.Null(WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject)
+        Using Import As frmImport = NewImport(), Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Answer.Tick, Sub()
+                                        For Each Box As frmArchivePassword In Application.OpenForms.OfType(Of frmArchivePassword).ToArray
+                                            Box.CurrentPassword = "archive"
+                                            Box.DialogResult = DialogResult.OK
+                                        Next
+                                    End Sub
+            Import.lstImportOptions.SelectedIndex = 0
+            Import.btnNext.PerformClick()
+            Import.chkWorkOrderArchive.Checked = True
+            Import.btnNext.PerformClick()
+            Import.txtPath.Text = File
+            Import.btnNext.PerformClick()
+            WaitFor(Function() Import.lstFolders.SelectedNode IsNot Nothing)
+            Answer.Start()
+            Import.btnNext.PerformClick()
+            WaitFor(Function() Import.CurrentStep = TheCurrentStep.Finish)
+            Assert.Empty(Import.CurrentErrors)
+            Assert.Equal("Imported 1 items of 1", Import.lblImportSummary.Text)
+        End Using
+        ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Import from CSV: the file's column mapped to Company Name adds one company for each line
+    ' after the header.
+    <Fact(Skip:="The import lists the fields whose query policy is Import; the field definitions of database_template.xml carry no query policies yet.")>
+    Public Sub CsvImportAddsCompaniesAgainstServer()
+        LogOn()
+        Dim File As String = IO.Path.Combine(IO.Path.GetTempPath, UserName & "-companies.csv")
+        IO.File.WriteAllLines(File, {"Name,City", "Importco " & UserName & ",Springfield"})
+        Using Import As frmImport = NewImport()
+            Import.lstImportOptions.SelectedIndex = 2
+            Import.btnNext.PerformClick()
+            Import.btnNext.PerformClick()
+            Import.txtPath.Text = File
+            Import.btnNext.PerformClick()
+            Dim Target As ListViewItem = Import.lstDestination.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Company Name")
+            Dim Source As ListViewItem = Import.lstSourceFields.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Name")
+            ' What dragging the column onto the field does.
+            Target.Tag = Source.Tag
+            Target.SubItems(1).Text = Source.Text
+            Import.btnNext.PerformClick()
+            WaitFor(Function() Import.CurrentStep = TheCurrentStep.Finish)
+            Assert.Empty(Import.CurrentErrors)
+            Assert.Equal("Imported 1 items of 1", Import.lblImportSummary.Text)
+        End Using
+        Assert.NotNull(CompanyManagement.Company_Retrieve("Importco " & UserName).ReturnObject)
+        ClientServerTests.Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
+    ' Print: File > Print Current Listing and Print Selected Item write HTML reports from the
+    ' client's templates (no browser opens them here; its message is answered).
+    <Fact>
+    Public Sub ListingAndItemPrintAsHtmlAgainstServer()
+        CopyReportTemplates()
+        LogOn()
+        Dim Main As frmMain = modForms.frmMain
+        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Report " & UserName, .Path = "\Work Orders"})
+        SelectWorkOrder(Main, Created.ReturnID)
+        ClientServerTests.Answering(DialogResult.OK, AddressOf Main.mnuPrintCurrentListing.PerformClick)
+        Dim Listing As String = IO.File.ReadAllText(Report)
+        Assert.Contains("<h1>Work Order Listing</h1>", Listing)
+        Assert.Contains("<TD>Report " & UserName & "</TD>", Listing)
+        IO.File.Delete(Report)
+        ClientServerTests.Answering(DialogResult.OK, AddressOf Main.Item_Print)
+        Assert.Contains("<h1>Work Order " & Created.ReturnID & ": Report " & UserName & "</h1>", IO.File.ReadAllText(Report))
+        ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Reports (F10): the wizard's standard work order report lists the orders in an HTML report,
+    ' and its statistics count them.
+    <Fact>
+    Public Sub ReportWizardReportsAndCountsWorkOrdersAgainstServer()
+        CopyReportTemplates()
+        LogOn()
+        WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Wizard " & UserName, .Path = "\Work Orders"})
+        Dim Viewed As ReportQuery
+        Using Wizard As New ReportWizardDialog
+            Wizard.Show()
+            Wizard.lstReports.SelectedItem = Wizard.lstReports.Items.Cast(Of MagnoListBoxItem).Single(Function(i) i.Text = "Standard Work Orders report|General report")
+            Wizard.btnNext.PerformClick()
+            Wizard.btnNext.PerformClick()
+            ClientServerTests.Answering(DialogResult.OK, AddressOf Wizard.btnGenerateReport.PerformClick)
+            Viewed = StatisticsShownBy(AddressOf Wizard.btnGenerateStatistics.PerformClick)
+        End Using
+        Dim Html As String = IO.File.ReadAllText(Report)
+        Assert.Contains("<h1>Work Orders Query</h1>", Html)
+        Assert.Contains("Wizard " & UserName, Html)
+        Assert.True(WorkOrdersCounted(Viewed) > 0)
+        ClientServerTests.Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
+    ' Tools > Statistics (F11) counts the work orders on the server.
+    <Fact>
+    Public Sub StatisticsWizardCountsWorkOrdersAgainstServer()
+        LogOn()
+        WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Statistics " & UserName, .Path = "\Work Orders"})
+        Using Wizard As New ReportStatisticsWizard
+            Wizard.Show()
+            Assert.True(WorkOrdersCounted(StatisticsShownBy(AddressOf Wizard.btnGenerate.PerformClick)) > 0)
+        End Using
+        ClientServerTests.Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
+    ' The report wizard's columns (frmChooseDetails) and a report saved under a name
+    ' (frmCustomReportQueryName) come back as a custom report that prints those columns.
+    <Fact>
+    Public Sub CustomReportKeepsItsColumnsAgainstServer()
+        CopyReportTemplates()
+        LogOn()
+        WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Custom " & UserName, .Path = "\Work Orders"})
+        Dim Columns As String = TheObjectType.WorkOrder.ToString & "_ReportColumns"
+        Dim OldColumns As Object = dtFunctions.Settings(Columns)
+        Dim OldQueries As New ArrayList(CType(dtFunctions.Settings("SavedReportQueries", New ArrayList), ArrayList))
+        Try
+            Using Wizard As New ReportWizardDialog, Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler Answer.Tick, Sub()
+                                            For Each Box As frmChooseDetails In Application.OpenForms.OfType(Of frmChooseDetails).ToArray
+                                                For i As Integer = 0 To Box.lstFields.Items.Count - 1
+                                                    Box.lstFields.SetItemChecked(i, {"Identifier", "Summary"}.Contains(CStr(Box.lstFields.Items(i))))
+                                                Next
+                                                Box.btnOK.PerformClick()
+                                            Next
+                                            For Each Box As frmCustomReportQueryName In Application.OpenForms.OfType(Of frmCustomReportQueryName).ToArray
+                                                Box.txtName.Text = "Query " & UserName
+                                                Box.btnOK.PerformClick()
+                                            Next
+                                        End Sub
+                Answer.Start()
+                Wizard.Show()
+                Wizard.btnCustomizeReportColumns.PerformClick()
+                Wizard.lstReports.SelectedItem = Wizard.lstReports.Items.Cast(Of MagnoListBoxItem).Single(Function(i) i.Text = "Standard Work Orders report|General report")
+                Wizard.btnNext.PerformClick()
+                Wizard.btnSaveAsCustomReport.PerformClick()
+                Wizard.lstReports.SelectedItem = Wizard.lstReports.Items.Cast(Of MagnoListBoxItem).Single(Function(i) i.Text = "Query " & UserName)
+                Wizard.btnNext.PerformClick()
+                Wizard.btnNext.PerformClick()
+                ClientServerTests.Answering(DialogResult.OK, AddressOf Wizard.btnGenerateReport.PerformClick)
+            End Using
+            Dim Html As String = IO.File.ReadAllText(Report)
+            Assert.Contains("<TR Class=""CssFieldName""><TD>Identifier</TD><TD>Summary</TD></TR>", Html)
+            Assert.Contains("Custom " & UserName, Html)
+        Finally
+            dtFunctions.Settings(Columns) = OldColumns
+            dtFunctions.Settings("SavedReportQueries") = OldQueries
+        End Try
+        ClientServerTests.Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
+    ' Tools > Settings, which the user's restrictions allow, keeps the organization's name in the
+    ' settings file; Identification gives the server this computer's name.
+    <Fact>
+    Public Sub SettingsAreSavedAndIdentificationReachesServer()
+        KeepingSettings(
+            Sub()
+                LogOn()
+                Dim Main As frmMain = modForms.frmMain
+                Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+                    AddHandler Answer.Tick, Sub()
+                                                ' The client's settings window (004 has one of that name too).
+                                                For Each Box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Assembly Is GetType(frmMain).Assembly AndAlso f.GetType.Name = "frmSettings").ToArray
+                                                    Box.Controls.Find("txtCompanyName", True).Single.Text = "Org " & UserName
+                                                    CType(Box.Controls.Find("btnOK", True).Single, Button).PerformClick()
+                                                Next
+                                            End Sub
+                    Answer.Start()
+                    Main.mnuSettings.PerformClick()
+                End Using
+                DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName = ""
+                DranoTro.Settings.ModSettings.LoadSettings()
+                Assert.Equal("Org " & UserName, DranoTro.Settings.ModSettings.ClientProperties.Client_CompanyName)
+                ' Past the first run, whose identification stays on this computer.
+                DranoTro.Settings.ModSettings.FirstRun = False
+                Using Window As New frmIdentification
+                    Window.Show()
+                    Window.txtName.Text = "Desk " & UserName
+                    Window.btnOK.PerformClick()
+                End Using
+                Dim Listed As Func(Of Boolean) = Function() CType(WebServicesLayer.Services.Service.Server_GetClients(), Object()).Any(Function(c) CStr(CType(c, Object())(1)) = "Desk " & UserName)
+                WaitFor(Listed)
+                Assert.True(Listed())
+                ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+            End Sub)
+    End Sub
+
+    ' Tools > Settings for a user whose restrictions leave settings out shows the security notice
+    ' and not the settings window.
+    <Fact>
+    Public Sub SettingsAreRefusedWithoutTheirPermissionAgainstServer()
+        Dim Restricted As New UserSecurityPolicy
+        Restricted.RestrictedOperations.Add(TheSecurityOperation.SettingsAllowed.ToString)
+        Dim Name As String = "tech" & Guid.NewGuid.ToString("N").Substring(0, 12)
+        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = Name, .User_Password = "secret",
+            .User_Type = TheUserType.Administrator, .Path = "\Users", .User_SecurityRestrictions = Restricted}).Response)
+        ClientServerTests.LogOn(Name, "secret")
+        Dim Shown As New List(Of String)
+        Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Answer.Tick, Sub()
+                                        For Each Box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToArray
+                                            Shown.Add(Box.GetType.Name)
+                                            Box.Close()
+                                        Next
+                                    End Sub
+            Answer.Start()
+            modForms.frmMain.mnuSettings.PerformClick()
+        End Using
+        Assert.Equal({"frmSecurityDialog"}, Shown)
+        ClientServerTests.Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
+    ' Properties: of the selected work order, its folder as the server keeps it; with nothing
+    ' selected, of the shown folder.
+    <Fact>
+    Public Sub ItemAndFolderPropertiesAgainstServer()
+        LogOn()
+        Dim Main As frmMain = modForms.frmMain
+        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Properties " & UserName, .Path = "\Work Orders"})
+        SelectWorkOrder(Main, Created.ReturnID)
+        Main.ViewProperties()
+        Using Item As frmProperties = Application.OpenForms.OfType(Of frmProperties).Single
+            WaitFor(Function() Item.txtLocation.Text <> "")
+            Assert.Equal("\Work Orders", Item.txtLocation.Text)
+        End Using
+        Main.CenterListViewPanel.lstMain.SelectedItems.Clear()
+        Dim Shown As String = Nothing
+        Dim Until As Date = Now.AddSeconds(60)
+        Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Answer.Tick, Sub()
+                                        For Each Box As frmFolderProperties In Application.OpenForms.OfType(Of frmFolderProperties).ToArray
+                                            Shown = Box.txtFolderName.Text & "|" & Box.txtFolderPath.Text
+                                            If Box.txtFolderPath.Text <> "" OrElse Now > Until Then Box.Close()
+                                        Next
+                                    End Sub
+            Answer.Start()
+            Main.ViewProperties()
+        End Using
+        Assert.Equal("Work Orders|\Work Orders", Shown)
+        ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Favorites: the search shown in the list is added from the Favorites menu, and the favorite,
+    ' opened from it, runs that search again.
+    <Fact>
+    Public Sub SearchFavoriteIsAddedAndOpenedAgainstServer()
+        KeepingSettings(
+            Sub()
+                LogOn()
+                Dim Main As frmMain = modForms.frmMain
+                DranoTro.Settings.ModSettings.FavoritesFolder = New Folder_OLDVERSION
+                Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Favorite " & UserName, .Path = "\Work Orders"})
+                Main.SetCurrentDirectory("\Work Orders")
+                WaitFor(Function() Not Main.CurrentIsProcessing)
+                Main.CurrentManagementMode = TheCurrentManagementMode.Search
+                Main.pnlFenraNor.MagnoSearchPanel.txtCriteria.Text = "Favorite " & UserName
+                Main.pnlFenraNor.MagnoSearchPanel.btnSearch.PerformClick()
+                Main.mnuFavorites.PerformDropDown()
+                Main.mnuAddFavorite.PerformClick()
+                Dim Added As DranoTro.Management.Favorites.Favorite = DranoTro.Settings.ModSettings.FavoritesFolder.FolderItems.Cast(Of DranoTro.Management.Favorites.Favorite).Single
+                Main.CenterListViewPanel.lstMain.Items.Clear()
+                DranoTro.Management.Favorites.mnu_OpenFavorite(New Components.Toolbar.MagnoBarItem With {.Tag = Added}, EventArgs.Empty)
+                Dim Column As Integer = Main.GenerateListViewFieldIndex("Identifier")
+                Assert.Equal({CStr(Created.ReturnID)}, Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(Column).Text))
+                ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+            End Sub)
+    End Sub
+
+    ' Recent items: an opened work order is listed under Go > Recent Work Orders, and that entry
+    ' opens it again.
+    <Fact>
+    Public Sub RecentWorkOrderReopensFromGoMenuAgainstServer()
+        KeepingSettings(
+            Sub()
+                LogOn()
+                Dim Main As frmMain = modForms.frmMain
+                Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Recent " & UserName, .Path = "\Work Orders"})
+                Dim Entry As Func(Of Components.Toolbar.MagnoBarItem) = Function() Main.mnuRecentWorkOrders.Items.Cast(Of Components.Toolbar.MagnoBarItem).SingleOrDefault(Function(i) i.Caption.EndsWith("Work Order #" & Created.ReturnID & ": Recent " & UserName))
+                Main.Open_WorkOrderItem(Created.ReturnID, True)
+                WaitFor(Function() Entry() IsNot Nothing)
+                Main.CenterDocumentContainer.ActiveDocument = Main.CenterDocument
+                Entry().PerformClick()
+                Assert.Equal(Created.ReturnID, CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder).CurrentWorkOrderID)
+                ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+            End Sub)
+    End Sub
+
+End Class

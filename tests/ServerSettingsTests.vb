@@ -1,0 +1,518 @@
+Imports System.Windows.Forms
+Imports FendeTix
+Imports FendeTix.DranoTro.Components
+Imports FendeTix.DranoTro.Components.Data
+Imports Xunit
+
+' The server's settings tree (002 frmSettings with ctrlSettings) opened from the server's window in
+' this process, as ServerWindowTests opens it, on the shared CoreDatabase fixture's database.
+<Collection("CoreDatabase")>
+Public Class ServerSettingsTests
+    Implements IDisposable
+
+    Private ReadOnly Main As Form = OpenServerWindow()
+
+    Public Sub New(Database As CoreDatabase)
+        Assert.Equal(DatabaseManagement.CreationStatus.Complete, Database.Status)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Main.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the settings from the task panel's link Link and runs Use on the shown dialog, which
+    ''' is closed afterwards; a failure inside is thrown here.
+    ''' </summary>
+    Private Sub UseSettings(ByVal Link As String, ByVal Use As Action(Of Form))
+        Dim Failure As Exception = Nothing
+        Dim Ticker As New Timer With {.Interval = 200}
+        AddHandler Ticker.Tick, Sub()
+                                    Dim Options As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.GetType.Name = "frmSettings" AndAlso F.Visible)
+                                    If Options Is Nothing Then Exit Sub
+                                    Ticker.Stop()
+                                    Try
+                                        Use(Options)
+                                    Catch ex As Exception
+                                        Failure = ex
+                                    Finally
+                                        If Options.Visible Then Options.Close()
+                                    End Try
+                                End Sub
+        Ticker.Start()
+        Try
+            Raise(Member(Member(Main, "pnlMain"), Link), "OnClick", EventArgs.Empty)
+        Finally
+            Ticker.Dispose()
+        End Try
+        If Failure IsNot Nothing Then Throw Failure
+    End Sub
+
+    ' Configure Server Options: Apply saves a changed setting through SettingsManagement, TCP/IP's
+    ' Default resets the ports, and OK saves and closes, after the restart message a port change
+    ' gives.
+    <Fact>
+    Public Sub ServerOptionsAreSavedOnApplyAndOK()
+        Dim Company As String = "Acme " & Guid.NewGuid.ToString("N")
+        Dim Port As Integer = DataManagement.Session.Settings_AuxiliarTCPipPort
+        Try
+            UseSettings("lblConfigSettings", Sub(Options)
+                                                 Find(Of TextBox)(Options, "txtCompany").Text = Company
+                                                 Raise(Find(Of Button)(Options, "btnApply"), "OnClick", EventArgs.Empty)
+                                                 Assert.Equal(Company, SessionManagement.Session_Retrieve.Organization_Name)
+                                                 Assert.False(Find(Of Button)(Options, "btnApply").Enabled)
+
+                                                 ' TCP/IP Default puts the three ports back to theirs, after asking.
+                                                 Find(Of TextBox)(Options, "txtAuxPort").Text = "2989"
+                                                 AnswerMessage(DialogResult.Yes)
+                                                 Raise(Find(Of Button)(Options, "btnTCPDefault"), "OnClick", EventArgs.Empty)
+                                                 Assert.Equal({"1988", "1989", "80"}, {"txtDefaultPort", "txtAuxPort", "txtWebClient"}.Select(Function(Box) Find(Of TextBox)(Options, Box).Text))
+
+                                                 Find(Of TextBox)(Options, "txtAuxPort").Text = CStr(Port + 100)
+                                                 Dim Shown As String() = MessagesShownBy(Sub() Raise(Find(Of Button)(Options, "btnOK"), "OnClick", EventArgs.Empty))
+                                                 Assert.Equal({"In order for some changes to take effect, you will have to exit the DranoTro Server software and then restart it."}, Shown)
+                                                 Assert.False(Options.Visible)
+                                             End Sub)
+            Assert.Equal(Port + 100, SessionManagement.Session_Retrieve.Settings_AuxiliarTCPipPort)
+        Finally
+            DataManagement.Session.Settings_AuxiliarTCPipPort = Port
+            SettingsManagement.Settings_SaveNow()
+        End Try
+    End Sub
+
+    Private Shared Function RuleNames() As String()
+        Return DataManagement.Session.AutomationRules.Items.Cast(Of Rule).Select(Function(Rule) Rule.RuleName).ToArray
+    End Function
+
+    ' Rules-based Automation (the task panel's link opens its node): Add stores a rule made in the
+    ' rule form, Edit renames it, Up and Down move it in the rules' order, Export and Import copy it
+    ' through a file, Delete removes it.
+    <Fact>
+    Public Sub AutomationRulesAreAddedEditedMovedAndDeleted()
+        Dim Names As String() = {"First " & Guid.NewGuid.ToString("N"), "Second " & Guid.NewGuid.ToString("N")}
+        Try
+            UseSettings("lblAutomationSettings", Sub(Options)
+                                                     Dim Page As Object = Member(Options, "pnlSettings")
+                                                     Dim Rules As ListBox = Member(Page, "lstAutomations")
+                                                     For Each Name As String In {Names(0), "Draft"}
+                                                         WhenShown("frmAutomationAddEdit", Sub(Dialog)
+                                                                                               Member(Dialog, "txtName").Text = Name
+                                                                                               Raise(Member(Dialog, "btnOK"), "OnClick", EventArgs.Empty)
+                                                                                           End Sub)
+                                                         Raise(Member(Page, "btnAutomationAdd"), "OnClick", EventArgs.Empty)
+                                                     Next
+                                                     Dim Shown As String = Nothing
+                                                     WhenShown("frmAutomationAddEdit", Sub(Dialog)
+                                                                                           Shown = Member(Dialog, "txtName").Text
+                                                                                           Member(Dialog, "txtName").Text = Names(1)
+                                                                                           Raise(Member(Dialog, "btnOK"), "OnClick", EventArgs.Empty)
+                                                                                       End Sub)
+                                                     Raise(Member(Page, "btnAutomationEdit"), "OnClick", EventArgs.Empty)
+                                                     Assert.Equal("Draft", Shown)
+                                                     Dim Stored As String() = SessionManagement.Session_Retrieve.AutomationRules.Items.Cast(Of Rule).Select(Function(Rule) Rule.RuleName).ToArray
+                                                     Assert.Equal(Names, Stored.Skip(Stored.Length - 2))
+                                                     Assert.Equal(Names(1), CType(Rules.SelectedItem, MagnoListBoxItem).Text)
+
+                                                     Raise(Member(Page, "btnAutomationUp"), "OnClick", EventArgs.Empty)
+                                                     Assert.Equal({Names(1), Names(0)}, RuleNames.Skip(RuleNames.Length - 2))
+                                                     Assert.Equal(Rules.Items.Count - 2, Rules.SelectedIndex)
+                                                     Raise(Member(Page, "btnAutomationDown"), "OnClick", EventArgs.Empty)
+                                                     Assert.Equal(Names, RuleNames.Skip(RuleNames.Length - 2))
+                                                     Assert.Equal(Rules.Items.Count - 1, Rules.SelectedIndex)
+
+                                                     ' Export writes the selected rule to a file, and Import reads it back under
+                                                     ' a name no rule holds.
+                                                     Dim Exported As String = IO.Path.Combine(IO.Path.GetTempPath, "rule" & Guid.NewGuid.ToString("N") & ".xml")
+                                                     Rules.SelectedIndex = Rules.Items.Cast(Of MagnoListBoxItem).ToList.FindIndex(Function(Item) Item.Text = Names(0))
+                                                     AnswerFileDialog(Exported)
+                                                     Raise(Member(Page, "btnAutomationExport"), "OnClick", EventArgs.Empty)
+                                                     AnswerFileDialog(Exported)
+                                                     Raise(Member(Page, "btnAutomationImport"), "OnClick", EventArgs.Empty)
+                                                     IO.File.Delete(Exported)
+                                                     Assert.Equal(Names(0) & " 2", CType(Rules.SelectedItem, MagnoListBoxItem).Text)
+                                                     Assert.Contains(Names(0) & " 2", SessionManagement.Session_Retrieve.AutomationRules.Items.Cast(Of Rule).Select(Function(Rule) Rule.RuleName))
+
+                                                     For Each Name As String In Names.Concat({Names(0) & " 2"})
+                                                         Rules.SelectedIndex = Rules.Items.Cast(Of MagnoListBoxItem).ToList.FindIndex(Function(Item) Item.Text = Name)
+                                                         AnswerMessage(DialogResult.Yes)
+                                                         Raise(Member(Page, "btnAutomationDelete"), "OnClick", EventArgs.Empty)
+                                                     Next
+                                                     Assert.DoesNotContain(Rules.Items.Cast(Of MagnoListBoxItem), Function(Item) Item.Text.StartsWith(Names(0)) OrElse Item.Text = Names(1))
+                                                     Assert.Empty(SessionManagement.Session_Retrieve.AutomationRules.Items.Cast(Of Rule).Where(Function(Rule) Rule.RuleName.StartsWith(Names(0)) OrElse Rule.RuleName = Names(1)))
+                                                 End Sub)
+        Finally
+            For Each Name As String In Names.Concat({"Draft", Names(0) & " 2"}).Where(Function(Left) RuleNames.Contains(Left))
+                DataManagement.Session.AutomationRules.Remove(Name)
+            Next
+            SettingsManagement.Settings_SaveNow()
+        End Try
+    End Sub
+
+    ' The commands that the launcher (009) hands a running server over its pipe (one pipe server a
+    ' process: each window here starts one, so the command is handed to the current window's
+    ' management as its pipe does) open the settings on a thread of their own at each one's node.
+    <Fact>
+    Public Sub PipeCommandsOpenTheSettingsAtTheirNode()
+        Dim Expected As New Dictionary(Of String, String) From {{"Server-Configure-Server-Options", "General"}, {"Server-Configure-Automation", "Rules-based Automation"},
+            {"Server-Configure-Email-Notifications", "Email Notifications"}, {"dbconfig", "Database"}}
+        ' The settings that the server's management opened (Nothing once closed).
+        Dim Management As Object = ServerType("DranoTro.Session.Server").GetProperty("CurrentManagement").GetValue(Nothing)
+        Dim Settings = Function() CType(Member(Management, "frmSettings"), Form)
+        For Each Command As KeyValuePair(Of String, String) In Expected
+            Management.ProcessStartupCommand(Command.Key)
+            Dim Until As Date = Now.AddSeconds(60)
+            While (Settings() Is Nothing OrElse Not Settings().IsHandleCreated) AndAlso Now < Until
+                Threading.Thread.Sleep(200)
+            End While
+            Dim Options As Form = Settings()
+            Assert.NotNull(Options)
+            Assert.Equal(Command.Value, CStr(Options.Invoke(Function() Find(Of TreeView)(Options, "lstSettings").SelectedNode.Text)))
+            Options.Invoke(Sub() Options.Close())
+            Until = Now.AddSeconds(30)
+            While Settings() IsNot Nothing AndAlso Now < Until
+                Threading.Thread.Sleep(200)
+            End While
+        Next
+    End Sub
+
+    ' With automation on, the server's data-event handler (joined as modMain joins it) runs the rules
+    ' on a new work order: one whose condition the order meets applies its Change Path action; Run
+    ' Now applies them to the stored orders.
+    <Fact>
+    Public Sub AutomationRuleRunsOnWorkOrderCreateAndOnRunNow()
+        Dim Summary As String = "Automated " & Guid.NewGuid.ToString("N")
+        Dim Target As String = "\Work Orders\Rule " & Guid.NewGuid.ToString("N")
+        Assert.Equal(TheRequestResponse.True, FolderManagement.Folder_Create(New Folder(TheFolderType.Folder, Target)))
+        Dim Moving As New Rule With {.RuleName = "Move " & Summary}
+        Moving.RuleConditions.Add(New RuleCondition With {.ConditionFieldDefinition = FieldManagement.Field_Retrieve("Work_Order_Summary", TheObjectType.WorkOrder), .ConditionValue = Summary})
+        Moving.RuleAction.Add(New RuleAction With {.ActionType = TheAutomationAction.ChangePath, .ActionValueInformation = Target})
+        Dim Handler As DataManagement.OnEventInvokedEventHandler = [Delegate].CreateDelegate(GetType(DataManagement.OnEventInvokedEventHandler), ServerType("DranoTro.Session.ManagementService").GetMethod("ServerManagement_OnEventInvoked"))
+        Dim Enabled As Boolean = DataManagement.Session.Settings_AutomationEnabled
+        AddHandler DataManagement.OnEventInvoked, Handler
+        Try
+            DataManagement.Session.AutomationRules.Items.Add(Moving)
+            DataManagement.Session.Settings_AutomationEnabled = False
+            Dim Untouched As Response = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = Summary, .Path = "\Work Orders"})
+            Assert.Equal("\Work Orders", WorkOrderManagement.WorkOrder_Retrieve(Untouched.ReturnID).ReturnObject.Path)
+            DataManagement.Session.Settings_AutomationEnabled = True
+            Dim Created As Response = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = Summary, .Path = "\Work Orders"})
+            Assert.Equal(Target, WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject.Path)
+            Dim Other As Response = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Other " & Summary, .Path = "\Work Orders"})
+            Assert.Equal("\Work Orders", WorkOrderManagement.WorkOrder_Retrieve(Other.ReturnID).ReturnObject.Path)
+
+            ' Run Now (on the automation page) runs the rules over the stored work orders on a
+            ' thread: the order made while automation was off moves too.
+            Dim Shown As String() = Nothing
+            UseSettings("lblAutomationSettings", Sub(Options) Shown = MessagesShownBy(Sub() Raise(Member(Member(Options, "pnlSettings"), "btnAutomationRunNow"), "OnClick", EventArgs.Empty)))
+            Assert.Equal({"The automation rules are presently being processed."}, Shown)
+            Dim Until As Date = Now.AddSeconds(60)
+            While WorkOrderManagement.WorkOrder_Retrieve(Untouched.ReturnID).ReturnObject.Path <> Target AndAlso Now < Until
+                Threading.Thread.Sleep(500)
+            End While
+            Assert.Equal(Target, WorkOrderManagement.WorkOrder_Retrieve(Untouched.ReturnID).ReturnObject.Path)
+            Assert.Equal("\Work Orders", WorkOrderManagement.WorkOrder_Retrieve(Other.ReturnID).ReturnObject.Path)
+        Finally
+            RemoveHandler DataManagement.OnEventInvoked, Handler
+            DataManagement.Session.Settings_AutomationEnabled = Enabled
+            DataManagement.Session.AutomationRules.Remove(Moving.RuleName)
+        End Try
+    End Sub
+
+    ' E-mail Notifications: the SMTP settings (pointed at a sink on 127.0.0.1) send a test mail, the
+    ' setup wizard turns on the submission receipt, and the server's dispatch thread mails it to the
+    ' requester of a new work order (the data-event handler joined as modMain joins it).
+    <Fact>
+    Public Sub EmailNotificationsAreConfiguredTestedAndSent()
+        Dim Session As Session = DataManagement.Session
+        Dim Saved As String() = {Session.Settings_Email_SMTP, Session.Settings_Email_SMTP_Port, Session.Settings_Email_Email}
+        Dim Free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Free.Start()
+        Dim Port As Integer = CType(Free.LocalEndpoint, Net.IPEndPoint).Port
+        Free.Stop()
+        Dim Received As New Text.StringBuilder
+        Dim Sink As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("python3", "-u -m smtpd -n -c DebuggingServer 127.0.0.1:" & Port) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        AddHandler Sink.OutputDataReceived, Sub(Sender, Line)
+                                                SyncLock Received
+                                                    Received.AppendLine(Line.Data)
+                                                End SyncLock
+                                            End Sub
+        Sink.BeginOutputReadLine()
+        Dim Mailed = Function(Text As String)
+                         For i As Integer = 1 To 60
+                             SyncLock Received
+                                 If Received.ToString.Contains(Text) Then Return True
+                             End SyncLock
+                             Threading.Thread.Sleep(500)
+                         Next
+                         Return False
+                     End Function
+        Dim Handler As DataManagement.OnEventInvokedEventHandler = [Delegate].CreateDelegate(GetType(DataManagement.OnEventInvokedEventHandler), ServerType("DranoTro.Session.ManagementService").GetMethod("ServerManagement_OnEventInvoked"))
+        Dim Dispatch As New Threading.Thread(Sub() ServerType("DranoTro.Components.NotificationManagement").GetMethod("NotificationDispatchThread").Invoke(Nothing, Nothing))
+        Try
+            Threading.Thread.Sleep(1000)
+            Dim Shown As String() = Nothing
+            UseSettings("lblEmailSettings", Sub(Options)
+                                                Assert.Equal("Email Notifications", Find(Of TreeView)(Options, "lstSettings").SelectedNode.Text)
+                                                Dim Page As Object = Member(Options, "pnlSettings")
+                                                WhenShown("NotificationSettingsForm", Sub(Dialog)
+                                                                                          Find(Of TextBox)(Dialog, "txtSettingsAdmin").Text = "helpdesk@example.test"
+                                                                                          Find(Of TextBox)(Dialog, "txtSettingsSMTPServer").Text = "127.0.0.1"
+                                                                                          Find(Of TextBox)(Dialog, "txtSettingsSMTPPort").Text = CStr(Port)
+                                                                                          Shown = MessagesShownBy(Sub() Raise(Find(Of Button)(Dialog, "btnTestNotification"), "OnClick", EventArgs.Empty))
+                                                                                          Raise(Find(Of Button)(Dialog, "btnOK"), "OnClick", EventArgs.Empty)
+                                                                                      End Sub)
+                                                Raise(Member(Page, "btnConfigEmailServerSettings"), "OnClick", EventArgs.Empty)
+                                                WhenShown("NotificationSetupWizard", Sub(Dialog)
+                                                                                         Member(Dialog, "lstType").SelectedIndex = 1
+                                                                                         Member(Dialog, "chkEnabled").Checked = True
+                                                                                         Raise(Member(Dialog, "btnOK"), "OnClick", EventArgs.Empty)
+                                                                                     End Sub)
+                                                Raise(Member(Member(Page, "ConfigureNotificationsManagementControl"), "btnNotificationSetup"), "OnClick", EventArgs.Empty)
+                                            End Sub)
+            Assert.Equal({"Message sent!  Please check your inbox."}, Shown)
+            Assert.True(Mailed("Subject: DranoTro Server Test Notification"))
+            Dim Stored As Session = SessionManagement.Session_Retrieve
+            Assert.Equal("127.0.0.1", Stored.Settings_Email_SMTP)
+            Assert.True(Stored.Notifications.IsEnabled(TheNotificationType.WorkOrderSubmissionReceipt))
+
+            Dim Requester As String = "requester" & Guid.NewGuid.ToString("N").Substring(0, 10) & "@example.test"
+            AddHandler DataManagement.OnEventInvoked, Handler
+            Dispatch.Start()
+            WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Receipt " & Requester, .WoRequester = Requester, .Path = "\Work Orders"})
+            Assert.True(Mailed("To: " & Requester))
+        Finally
+            RemoveHandler DataManagement.OnEventInvoked, Handler
+            If Dispatch.IsAlive Then Dispatch.Abort()
+            Sink.Kill()
+            Session.Notifications.Remove(TheNotificationType.WorkOrderSubmissionReceipt)
+            Session.Settings_Email_SMTP = Saved(0) : Session.Settings_Email_SMTP_Port = Saved(1) : Session.Settings_Email_Email = Saved(2)
+            SettingsManagement.Settings_SaveNow()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next file dialog with FileName.
+    ''' </summary>
+    Private Shared Sub AnswerFileDialog(ByVal FileName As String)
+        Dim Ticker As New Timer With {.Interval = 200}
+        AddHandler Ticker.Tick, Sub()
+                                    Dim Shown As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.Visible AndAlso F.GetType.Name = "DialogForm")
+                                    If Shown Is Nothing Then Exit Sub
+                                    Ticker.Stop()
+                                    Dim Dialog As Object = Member(Shown, "owner")
+                                    Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                                    CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dialog), ComboBox).Text = FileName
+                                    CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dialog), Button).PerformClick()
+                                End Sub
+        Ticker.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next file dialog with FileName, then closes the backup window that follows once
+    ''' its operation has finished.
+    ''' </summary>
+    Private Shared Sub AnswerBackupRestore(ByVal FileName As String)
+        AnswerFileDialog(FileName)
+        Dim Ticker As New Timer With {.Interval = 200}
+        AddHandler Ticker.Tick, Sub()
+                                    Dim Shown As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.Visible AndAlso F.GetType.Name = "frmBackupRestore")
+                                    If Shown Is Nothing OrElse Not Member(Shown, "btnClose").Enabled Then Exit Sub
+                                    Ticker.Stop()
+                                    Member(Shown, "btnClose").PerformClick()
+                                End Sub
+        Ticker.Start()
+    End Sub
+
+    ' Backup & Restore: Backup writes the database to the chosen file through the backup window, and
+    ' Restore, after its warning, brings back from it a company deleted since.
+    <Fact>
+    Public Sub DatabaseIsBackedUpToAFileAndRestored()
+        Dim FileName As String = IO.Path.Combine(IO.Path.GetTempPath, "backup" & Guid.NewGuid.ToString("N") & ".xml")
+        Dim Name As String = "Kept " & Guid.NewGuid.ToString("N")
+        Dim Created As Response = CompanyManagement.Company_Create(New Company With {.Company_Name = Name, .Path = "\Companies"})
+        Assert.Equal(TheRequestResponse.True, Created.Response)
+        Try
+            UseSettings("lblConfigSettings", Sub(Options)
+                                                 Dim Page As Object = Member(Options, "pnlSettings")
+                                                 AnswerBackupRestore(FileName)
+                                                 Raise(Member(Page, "btnBackup"), "OnClick", EventArgs.Empty)
+                                                 Assert.Contains(Name, IO.File.ReadAllText(FileName))
+
+                                                 Assert.Equal(TheRequestResponse.True, CompanyManagement.Company_Delete(Created.ReturnID).Response)
+                                                 Assert.NotEqual(TheRequestResponse.True, CompanyManagement.Company_Retrieve(Name).Response)
+                                                 AnswerMessage(DialogResult.Yes)
+                                                 AnswerBackupRestore(FileName)
+                                                 Raise(Member(Page, "btnRestore"), "OnClick", EventArgs.Empty)
+                                             End Sub)
+            Assert.Equal(TheRequestResponse.True, CompanyManagement.Company_Retrieve(Name).Response)
+        Finally
+            IO.File.Delete(FileName)
+        End Try
+    End Sub
+
+    ' Register Product (the task panel's link) asks the Central stand-in on 127.0.0.1, which refuses
+    ' every licence: the server stays unregistered. Check for Updates (General page) finds none there.
+    <Fact>
+    Public Sub RegistrationIsRefusedAndNoUpdateIsFound()
+        Using Central As Net.HttpListener = Global.Central.StandIn.Start(Global.Central.StandIn.DefaultPrefix)
+            Dim Refused As String() = Nothing
+            WhenShown("ProductRegistrationDialog", Sub(Dialog)
+                                                       Find(Of TextBox)(Dialog, "txtLicenseKey").Text = "ABCD1234-EFGH5678"
+                                                       Refused = MessagesShownBy(Sub() CType(Dialog, Object).RegisterOnline())
+                                                       Dialog.Close()
+                                                   End Sub)
+            Raise(Member(Member(Main, "pnlMain"), "lblProductRegistration"), "OnClick", EventArgs.Empty)
+            Assert.Equal({"You have specified an incorrect license for this software.  Please try again."}, Refused)
+            Assert.False(RegistrationManagement.GetRegistered(RegistrationManagement.RegisteredProduct.Server))
+
+            Dim Status As String = Nothing
+            UseSettings("lblConfigSettings", Sub(Options)
+                                                 Dim Ticker As New Timer With {.Interval = 200}
+                                                 AddHandler Ticker.Tick, Sub()
+                                                                             Dim Update As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.GetType.Name = "frmUpdate" AndAlso F.Visible)
+                                                                             If Update Is Nothing OrElse Member(Update, "lblStatus").Text.StartsWith("Checking") Then Exit Sub
+                                                                             Ticker.Stop()
+                                                                             Status = Member(Update, "lblStatus").Text
+                                                                             Update.Close()
+                                                                         End Sub
+                                                 Ticker.Start()
+                                                 Raise(Find(Of Button)(Options, "btnCheckForUpdates"), "OnClick", EventArgs.Empty)
+                                             End Sub)
+            Assert.Equal("No available software updates.", Status)
+        End Using
+    End Sub
+
+    ' User-defined Fields: Add makes a work-order field through the field form, Edit renames it, and
+    ' Remove (after asking) takes it out of the field definitions.
+    <Fact>
+    Public Sub UserDefinedFieldIsAddedRenamedAndRemoved()
+        Dim Name As String = "Cost centre " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim Stored = Function(FieldName As String) FieldManagement.Field_Retrieve(FieldName.Replace(" ", "_"), TheObjectType.WorkOrder)
+        UseSettings("lblConfigSettings", Sub(Options)
+                                             Dim Page As Object = Member(Options, "pnlSettings")
+                                             Dim Fields As ListView = Member(Page, "lstUserFields")
+                                             Dim Row = Function(FieldName As String) Fields.Items.Cast(Of ListViewItem).SingleOrDefault(Function(Item) Item.Text = FieldName)
+                                             WhenShown("frmUserDefinedFieldAddEdit", Sub(Dialog)
+                                                                                         Member(Dialog, "txtFieldName").Text = Name
+                                                                                         Member(Dialog, "txtFieldDataType").SelectedIndex = 0
+                                                                                         Raise(Member(Dialog, "btnOK"), "OnClick", EventArgs.Empty)
+                                                                                     End Sub)
+                                             Raise(Member(Page, "btnUserFieldAdd"), "OnClick", EventArgs.Empty)
+                                             Assert.NotNull(Row(Name))
+                                             Assert.Equal(Name, Stored(Name).Field_Name)
+
+                                             Row(Name).Selected = True
+                                             WhenShown("frmUserDefinedFieldAddEdit", Sub(Dialog)
+                                                                                         Member(Dialog, "txtFieldName").Text = Name & " b"
+                                                                                         Raise(Member(Dialog, "btnOK"), "OnClick", EventArgs.Empty)
+                                                                                     End Sub)
+                                             Raise(Member(Page, "btnUserFieldEdit"), "OnClick", EventArgs.Empty)
+                                             Assert.NotNull(Row(Name & " b"))
+                                             Assert.Equal(Name & " b", Stored(Name & " b").Field_Name)
+
+                                             Row(Name & " b").Selected = True
+                                             AnswerMessage(DialogResult.Yes)
+                                             Raise(Member(Page, "btnUserFieldRemove"), "OnClick", EventArgs.Empty)
+                                             Assert.Null(Row(Name & " b"))
+                                         End Sub)
+        Assert.Null(Stored(Name & " b"))
+    End Sub
+
+    ' The lists (Configure Statuses here; categories, departments, locations and product types share
+    ' its window): Add stores a status in the database's list, Remove (after asking) takes it out.
+    <Fact>
+    Public Sub StatusIsAddedToAndRemovedFromItsList()
+        Dim Status As String = "Waiting " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim Stored = Function() ListManagement.List_GetCollectionList(TheObjectType.WorkOrderStatus).Cast(Of String).ToArray
+        UseSettings("lblConfigSettings", Sub(Options)
+                                             WhenShown("frmCollectionManagement", Sub(Dialog)
+                                                                                      Member(Dialog, "txtItem").Text = Status
+                                                                                      Member(Dialog, "btnItemAdd").PerformClick()
+                                                                                      Assert.Contains(Status, Stored())
+                                                                                      Assert.Contains(Status, CType(Member(Dialog, "lstClosureStatus"), ComboBox).Items.Cast(Of String))
+                                                                                      Dim Items As ListView = Member(Dialog, "lstItems")
+                                                                                      Items.Items.Cast(Of ListViewItem).Single(Function(Item) Item.Text = Status).Selected = True
+                                                                                      AnswerMessage(DialogResult.Yes)
+                                                                                      Member(Dialog, "btnItemRemove").PerformClick()
+                                                                                      Assert.DoesNotContain(Status, Items.Items.Cast(Of ListViewItem).Select(Function(Item) Item.Text))
+                                                                                  End Sub)
+                                             Raise(Member(Member(Options, "pnlSettings"), "btnConfigureStatuses"), "OnClick", EventArgs.Empty)
+                                         End Sub)
+        Assert.DoesNotContain(Status, Stored())
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next message boxes, one answer each, in turn; returns their texts as they come.
+    ''' </summary>
+    Private Shared Function AnswerMessages(ByVal ParamArray Answers As DialogResult()) As List(Of String)
+        Dim Shown As New List(Of String)
+        Dim Ticker As New Timer With {.Interval = 200}
+        Dim Answered As New List(Of Form)
+        AddHandler Ticker.Tick, Sub()
+                                    Dim Box As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.GetType.Name = "MessageBoxForm" AndAlso F.Visible AndAlso Not Answered.Contains(F))
+                                    If Box Is Nothing Then Exit Sub
+                                    Answered.Add(Box)
+                                    Shown.Add(CStr(Box.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box)))
+                                    Box.DialogResult = Answers(Shown.Count - 1)
+                                    If Shown.Count = Answers.Length Then Ticker.Stop()
+                                End Sub
+        Ticker.Start()
+        Return Shown
+    End Function
+
+    ' The Database Viewer shows a table's rows; a cell edited in its grid is written to the table,
+    ' and Delete (after asking) removes the selected row.
+    <Fact>
+    Public Sub DatabaseViewerEditsAndDeletesARow()
+        Dim Name As String = "Viewed " & Guid.NewGuid.ToString("N")
+        Dim Created As Response = CompanyManagement.Company_Create(New Company With {.Company_Name = Name, .Path = "\Companies"})
+        UseSettings("lblConfigSettings", Sub(Options)
+                                             Dim Tree As TreeView = Find(Of TreeView)(Options, "lstSettings")
+                                             Tree.SelectedNode = Tree.Nodes.Cast(Of TreeNode).Single(Function(Node) Node.Text = "Database").Nodes.Cast(Of TreeNode).Single(Function(Node) Node.Text = "Database Viewer")
+                                             Dim Explorer As Object = Member(Member(Options, "pnlSettings"), "DataExplorer")
+                                             Member(Explorer, "lstTypes").SelectedIndex = 2
+                                             Dim Grid As DataGridView = Member(Explorer, "viewDataGrid")
+                                             Dim Row As DataGridViewRow = Grid.Rows.Cast(Of DataGridViewRow).Single(Function(Line) CInt(Line.Cells(0).Value) = Created.ReturnID)
+                                             Dim Column As Integer = Row.Cells.Cast(Of DataGridViewCell).Single(Function(Cell) CStr(If(TypeOf Cell.Value Is String, Cell.Value, "")) = Name).ColumnIndex
+                                             Row.Cells(Column).Value = Name & " edited"
+                                             Dim Shown As List(Of String) = AnswerMessages(DialogResult.OK)
+                                             Raise(Grid, "OnCellEndEdit", New DataGridViewCellEventArgs(Column, Row.Index))
+                                             Assert.Equal({"Update performed successfully."}, Shown)
+                                             Assert.Equal(Name & " edited", Company.FromRecordBase(CompanyManagement.Company_Retrieve(Created.ReturnID).ReturnObject).Company_Name)
+
+                                             Grid.ClearSelection()
+                                             Grid.Rows.Cast(Of DataGridViewRow).Single(Function(Line) CInt(Line.Cells(0).Value) = Created.ReturnID).Selected = True
+                                             Shown = AnswerMessages(DialogResult.Yes, DialogResult.OK)
+                                             Raise(Member(Explorer, "btnDelete"), "OnClick", EventArgs.Empty)
+                                             Assert.Equal("Selected row(s) were deleted.", Shown.Last)
+                                             Assert.DoesNotContain(Grid.Rows.Cast(Of DataGridViewRow), Function(Line) Line.Cells(0).Value IsNot Nothing AndAlso Line.Cells(0).Value IsNot DBNull.Value AndAlso CInt(Line.Cells(0).Value) = Created.ReturnID)
+                                         End Sub)
+        Assert.NotEqual(TheRequestResponse.True, CompanyManagement.Company_Retrieve(Created.ReturnID).Response)
+    End Sub
+
+    ' Plugins: the page lists the plug-ins the server loaded with their state, and the Enable/Disable
+    ' button turns the selected one over and back.
+    <Fact>
+    Public Sub PluginIsListedDisabledAndEnabled()
+        Dim Audit As Plugin = LoadedByServer("DranoTro.Plugins.NetworkWorkstationAudit.dll")
+        Dim Before As Boolean = Audit.PluginEnabled
+        Dim State = Function(Enabled As Boolean) If(Enabled, "Enabled", "Disabled")
+        UseSettings("lblConfigSettings", Sub(Options)
+                                             Dim Page As Object = Member(Options, "pnlSettings")
+                                             Dim Plugins As ListView = Member(Page, "lstPlugins")
+                                             Dim Row As ListViewItem = Assert.Single(Plugins.Items.Cast(Of ListViewItem))
+                                             Assert.Equal({Audit.PluginName, State(Before), Audit.PluginVersion}, Row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(Item) Item.Text))
+                                             Row.Selected = True
+                                             Dim Toggle As Button = Member(Page, "btnPluginEnable")
+                                             Assert.Equal(If(Before, "Disable", "Enable"), Toggle.Text)
+                                             Toggle.PerformClick()
+                                             Assert.Equal(Not Before, Audit.PluginEnabled)
+                                             Assert.Equal({State(Not Before), If(Before, "Enable", "Disable")}, {Row.SubItems(1).Text, Toggle.Text})
+                                             Toggle.PerformClick()
+                                             Assert.Equal(Before, Audit.PluginEnabled)
+                                             Assert.Equal(State(Before), Row.SubItems(1).Text)
+                                         End Sub)
+    End Sub
+
+End Class
