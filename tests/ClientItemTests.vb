@@ -18,8 +18,7 @@ Public Class ClientItemTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If modForms.frmMain IsNot Nothing Then modForms.frmMain.notificationIcon.Dispose()
-        DataManagement.CurrentDataMode = TheDataMode.Database
+        EndClient()
     End Sub
 
     ' Browse: Ctrl+1..5 on the main window go to the five top folders, Back returns to the one
@@ -88,7 +87,7 @@ Public Class ClientItemTests
     End Sub
 
     ' Raises a control's Click as a mouse click does.
-    Private Shared Sub Click(ByVal Target As Control)
+    Friend Shared Sub Click(ByVal Target As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {EventArgs.Empty})
     End Sub
 
@@ -190,18 +189,25 @@ Public Class ClientItemTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
+    ' Logs on with a new work order selected in \Work Orders, after making the folder Target
+    ' when one is named; returns the order's identifier.
+    Private Function SelectNewOrder(ByVal Summary As String, Optional ByVal Target As String = Nothing) As Integer
+        If Target IsNot Nothing Then Assert.Equal(TheRequestResponse.True, DranoTro.Components.FolderManagement.Folder_Create(New DranoTro.Components.Folder(TheFolderType.Folder, Target)))
+        Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(New DranoTro.Components.WorkOrder With {.WoSummary = Summary, .Path = "\Work Orders"})
+        LogOn(UserName, "secret")
+        modForms.frmMain.SetCurrentDirectory("\Work Orders")
+        WaitFor(Function() Not modForms.frmMain.CurrentIsProcessing, 60)
+        SelectRow(modForms.frmMain, Created.ReturnID)
+        Return Created.ReturnID
+    End Function
+
     ' Move to folder: the chosen folder of the browse window receives the selected work order,
     ' and a copy pasted into it adds a second order there.
     <Fact>
     Public Sub WorkOrderIsMovedAndCopiedToFolderAgainstServer()
         Dim Target As String = "\Work Orders\Moved " & UserName
-        Assert.Equal(TheRequestResponse.True, DranoTro.Components.FolderManagement.Folder_Create(New DranoTro.Components.Folder(TheFolderType.Folder, Target)))
-        Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(New DranoTro.Components.WorkOrder With {.WoSummary = "Moving " & UserName, .Path = "\Work Orders"})
-        LogOn(UserName, "secret")
+        Dim Created As Integer = SelectNewOrder("Moving " & UserName, Target)
         Dim Main As frmMain = modForms.frmMain
-        Main.SetCurrentDirectory("\Work Orders")
-        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
-        SelectRow(Main, Created.ReturnID)
         Using Chooser As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler Chooser.Tick, Sub()
                                          For Each Box As frmBrowseForFolder In Application.OpenForms.OfType(Of frmBrowseForFolder).ToArray
@@ -213,10 +219,10 @@ Public Class ClientItemTests
             Answering(DialogResult.OK, AddressOf Main.WorkOrder_MoveToFolder)
         End Using
         Assert.Empty(WindowErrors)
-        Assert.Equal(Target, DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject.Path)
+        Assert.Equal(Target, DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Created).ReturnObject.Path)
         Main.SetCurrentDirectory(Target)
         WaitFor(Function() Not Main.CurrentIsProcessing, 60)
-        SelectRow(Main, Created.ReturnID)
+        SelectRow(Main, Created)
         Main.WorkOrder_Copy()
         Main.WorkOrder_Paste(Target, True)
         Assert.Empty(WindowErrors)
@@ -323,7 +329,7 @@ Public Class ClientItemTests
     End Sub
 
     ' Attachments: a file added on a work order's Attachments tab is uploaded to the server and
-    ' kept with the saved order.
+    ' kept with the saved order, and opened again it is downloaded from the server.
     <Fact>
     Public Sub WorkOrderAttachmentIsUploadedAgainstServer()
         Dim Upload As String = IO.Path.Combine(IO.Path.GetTempPath, "scanner" & UserName & ".log")
@@ -339,6 +345,193 @@ Public Class ClientItemTests
         Dim Saved As DranoTro.Components.WorkOrder = DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Window.CurrentWorkOrderID).ReturnObject
         Assert.Equal("scanner" & UserName, Assert.Single(Saved.Attachments.Cast(Of DranoTro.Components.Attachment)).Attachment_FileName)
         IO.File.Delete(Upload)
+        ' Opened again, the attachment is downloaded from the server, then the open/save question
+        ' is cancelled.
+        Dim Downloaded As String = Nothing
+        Window.AttachmentsControl.lstFileAttachments.Items(0).Selected = True
+        Using Reader As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Reader.Tick, Sub()
+                                        For Each Box As AttachmentOpenSave In Application.OpenForms.OfType(Of AttachmentOpenSave).ToArray
+                                            Downloaded = Application.OpenForms.OfType(Of AttachmentDownload).Single.AttachmentDownloadedPath
+                                            Box.btnCancel.PerformClick()
+                                        Next
+                                    End Sub
+            Reader.Start()
+            Window.AttachmentsControl.OpenAttachment()
+        End Using
+        Assert.Equal("Paper feed error " & UserName, IO.File.ReadAllText(Downloaded))
         Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Open As: a work order selected in its folder opens in a tab under the other user whose
+    ' name and password the authentication window takes.
+    <Fact>
+    Public Sub WorkOrderOpensAsOtherUserAgainstServer()
+        Assert.Equal(TheRequestResponse.True, DranoTro.Components.UserManagement.User_Create(New DranoTro.Components.User With {
+            .User_Name = "other" & UserName, .User_Password = "pw2", .User_Type = TheUserType.Technician, .Path = "\Users"}).Response)
+        SelectNewOrder("Keyboard " & UserName)
+        Dim Main As frmMain = modForms.frmMain
+        Using Filler As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Filler.Tick, Sub()
+                                        For Each Box As frmAuthentication In Application.OpenForms.OfType(Of frmAuthentication).ToArray
+                                            Box.txtUserName.Text = "other" & UserName
+                                            Box.txtPassword.Text = "pw2"
+                                            Box.btnLogin.PerformClick()
+                                        Next
+                                    End Sub
+            Filler.Start()
+            Answering(DialogResult.OK, AddressOf Main.Item_OpenAs)
+        End Using
+        Dim Order As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
+        WaitFor(Function() Order.txtSummary.Text = "Keyboard " & UserName, 60)
+        Assert.Empty(WindowErrors)
+        Assert.Equal("other" & UserName, Order.CurrentUser.User_Name)
+        Assert.Equal("Keyboard " & UserName, Order.txtSummary.Text)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Send To: the folder added to the Send To menu receives the selected work order, moved when
+    ' the copy box is cleared.
+    <Fact>
+    Public Sub WorkOrderIsSentToFolderAgainstServer()
+        Dim Target As String = "\Work Orders\Sent " & UserName
+        Dim Created As Integer = SelectNewOrder("Sending " & UserName, Target)
+        Dim Main As frmMain = modForms.frmMain
+        Dim SavedItems As New ArrayList(DranoTro.Settings.ModSettings.SendToItems)
+        DranoTro.Settings.ModSettings.SendToItems.Add(Target)
+        Main.RenderSendToMenu()
+        DranoTro.Settings.ModSettings.SendToItems = SavedItems
+        Using Chooser As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Chooser.Tick, Sub()
+                                         For Each Box As frmSendToOption In Application.OpenForms.OfType(Of frmSendToOption).ToArray
+                                             Box.chkCopy.Checked = False
+                                             Box.btnOK.PerformClick()
+                                         Next
+                                     End Sub
+            Chooser.Start()
+            Answering(DialogResult.OK, AddressOf Main.mnuSendTo.Items.OfType(Of FendeTix.Components.Toolbar.MagnoBarItem).Single(Function(i) Target.Equals(i.Tag)).PerformClick)
+        End Using
+        Assert.Empty(WindowErrors)
+        Assert.Equal(Target, DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Created).ReturnObject.Path)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Undo and redo: Undo takes a pasted work order back to the folder it was cut from, and Redo
+    ' moves it again.
+    <Fact>
+    Public Sub MoveIsUndoneAndRedoneAgainstServer()
+        Dim Target As String = "\Work Orders\Undo " & UserName
+        Dim Created As Integer = SelectNewOrder("Undoing " & UserName, Target)
+        Dim Main As frmMain = modForms.frmMain
+        Main.WorkOrder_Cut()
+        Main.WorkOrder_Paste(Target, True)
+        Assert.Equal(Target, DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Created).ReturnObject.Path)
+        Main.WorkOrder_Undo()
+        Assert.Equal("\Work Orders", DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Created).ReturnObject.Path)
+        Main.WorkOrder_Redo()
+        Assert.Equal(Target, DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Created).ReturnObject.Path)
+        Assert.Empty(WindowErrors)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Tools > Manage Products: Add in the product browser saves the product named in the product
+    ' window on the server and lists it.
+    <Fact>
+    Public Sub ProductIsAddedAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Listed As Boolean = False
+        Using Adder As New System.Windows.Forms.Timer With {.Interval = 500}, Filler As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Adder.Tick, Sub()
+                                       For Each Browser As frmObjectBrowser In Application.OpenForms.OfType(Of frmObjectBrowser).Where(Function(b) Not b.txtFilter.ReadOnly).ToArray
+                                           Adder.Stop()
+                                           Browser.AddItem()
+                                           Listed = Browser.lstItems.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "Scanner X" & UserName)
+                                           Browser.Close()
+                                       Next
+                                   End Sub
+            AddHandler Filler.Tick, Sub()
+                                        For Each Box As frmProductAddEdit In Application.OpenForms.OfType(Of frmProductAddEdit).ToArray
+                                            If Box.btnOK.Enabled AndAlso Box.lstProductType.Items.Count > 0 Then
+                                                Box.txtProductName.Text = "Scanner X" & UserName
+                                                Box.btnOK.PerformClick()
+                                            End If
+                                        Next
+                                    End Sub
+            Adder.Start()
+            Filler.Start()
+            Answering(DialogResult.OK, AddressOf Main.mnuManageProducts.PerformClick)
+        End Using
+        Assert.Empty(WindowErrors)
+        Assert.True(Listed)
+        Assert.NotNull(DranoTro.Components.ProductManagement.Product_Retrieve("Scanner X" & UserName).ReturnObject)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+End Class
+
+' The server that RunningServer starts, with the mail receiver's settings written beside it first:
+' the plug-in is enabled, and its one account sends through an SMTP sink on this machine.
+Public Class MailingServer
+    Implements IDisposable
+    Private ReadOnly SettingsFile As String = IO.Path.Combine(RunningServer.Folder, "email_receiver_settings.xml")
+    Public ReadOnly SmtpPort As Integer = WebClientServer.FreePort
+    Public ReadOnly Server As RunningServer
+
+    Public Sub New()
+        Dim Settings As New DranoTro.Plugins.Receiver.Accounts.PluginReceiveSettings With {.PluginEnabled = True}
+        Settings.PluginEmailAccounts.Add(New DranoTro.Components.MailServer With {.MailAccountName = "Support", .MailEmailAddress = "help@example.test",
+            .MailSMTP = True, .MailSMTPServer = "127.0.0.1", .MailSMTPPort = SmtpPort})
+        IO.File.WriteAllText(SettingsFile, dtFunctions.GetSerializedClass(Settings, Settings.GetType))
+        Server = New RunningServer
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Server.Dispose()
+        IO.File.Delete(SettingsFile)
+    End Sub
+End Class
+
+<Collection("CoreDatabase")>
+Public Class ClientMailTests
+    Implements IClassFixture(Of MailingServer), IDisposable
+    Private ReadOnly UserName As String
+    Private ReadOnly SmtpPort As Integer
+
+    Public Sub New(Database As CoreDatabase, Server As MailingServer)
+        UserName = Server.Server.UserName
+        SmtpPort = Server.SmtpPort
+        WindowErrors.Clear()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        EndClient()
+    End Sub
+
+    ' Correspondence: New E-mail on an open work order sends through the server's mail account to
+    ' the order's requester, and the sent mail is kept with the order.
+    <Fact>
+    Public Sub EmailIsSentFromWorkOrderAgainstServer()
+        Using Sink As New SmtpSink(SmtpPort)
+            LogOn(UserName, "secret")
+            Dim Main As frmMain = modForms.frmMain
+            Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(UserName, "secret", New DranoTro.Components.WorkOrder With {
+                .WoSummary = "Monitor " & UserName, .WoRequester = "carol@example.test", .Path = "\Work Orders"})
+            Main.Item_Open(TheObjectType.WorkOrder, Created.ReturnID)
+            Dim Order As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
+            WaitFor(Function() Order.txtSummary.Text = "Monitor " & UserName, 60)
+            ClientItemTests.Click(Order.WorkOrderCorrespondence.btnNewEmail)
+            Dim Window As SendEmail = Application.OpenForms.OfType(Of SendEmail).Single
+            WaitFor(Function() Window.lstAccounts.Items.Count > 0 AndAlso Window.lstRecipients.Items.Count > 0, 60)
+            Window.txtSubject.Text = "Replacement monitor " & UserName
+            Window.txtBody.Text = "It ships today."
+            Window.btnSend.PerformClick()
+            WaitFor(Function() Window.IsDisposed, 60)
+            Assert.Empty(WindowErrors)
+            Assert.Contains("Subject: Replacement monitor " & UserName, Sink.Received)
+            Assert.Contains("To: carol@example.test", Sink.Received)
+            Dim Saved As DranoTro.Components.WorkOrder = DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject
+            Assert.True(Assert.Single(Saved.Correspondence.Cast(Of DranoTro.Components.Correspondence)).Correspondence_Sent)
+            Answering(DialogResult.No, AddressOf Main.LogOff)
+        End Using
     End Sub
 End Class

@@ -77,9 +77,13 @@ Public Class ClientServerTests
         WindowErrors.Clear()
     End Sub
 
+    Public Sub Dispose() Implements IDisposable.Dispose
+        EndClient()
+    End Sub
+
     ' The shared database's tests read it directly again. The main window's tray icon goes with the
     ' test, so that no balloon is left for the runner's shutdown.
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Friend Shared Sub EndClient()
         If modForms.frmMain IsNot Nothing Then modForms.frmMain.notificationIcon.Dispose()
         DranoTro.Components.Data.DataManagement.CurrentDataMode = TheDataMode.Database
     End Sub

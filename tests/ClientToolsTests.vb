@@ -3,9 +3,11 @@ Imports FendeTix
 Imports FendeTix.DranoTro.Components
 Imports FendeTix.DranoTro.Forms
 Imports Xunit
+Imports SuiteTests.ClientServerTests
 
 ' The desktop client's tools against the server that RunningServer starts: export, import,
-' prints and reports, settings, favorites, recent items and properties.
+' batch change, prints and reports, settings, favorites, recent items, properties, Quick Find,
+' current connections, the Window menu and the Help items.
 <Collection("CoreDatabase")>
 Public Class ClientToolsTests
     Implements IClassFixture(Of RunningServer), IDisposable
@@ -13,21 +15,12 @@ Public Class ClientToolsTests
 
     Public Sub New(Database As CoreDatabase, Server As RunningServer)
         UserName = Server.UserName
+        WindowErrors.Clear()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If modForms.frmMain IsNot Nothing Then modForms.frmMain.notificationIcon.Dispose()
         DranoTro.Components.Data.DataManagement.CurrentDataMode = TheDataMode.Database
-    End Sub
-
-    ' Logs on through the log-on window (ClientServerTests' helpers).
-    Private Sub LogOn()
-        Dim Window As frmLogin = ClientServerTests.LogOn(UserName, "secret")
-        Assert.True(modForms.frmMain IsNot Nothing, Window.lblStat.Text)
-    End Sub
-
-    Private Shared Sub WaitFor(ByVal Condition As Func(Of Boolean))
-        ClientServerTests.WaitFor(Condition, 60)
     End Sub
 
     ' Opens File > Import as the main window does, for the logged-on user.
@@ -101,7 +94,7 @@ Public Class ClientToolsTests
     ' Shows the work orders and selects the one with Identifier in the list.
     Private Shared Sub SelectWorkOrder(ByVal Main As frmMain, ByVal Identifier As Integer)
         Main.SetCurrentDirectory("\Work Orders")
-        WaitFor(Function() Not Main.CurrentIsProcessing)
+        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
         Dim Column As Integer = Main.GenerateListViewFieldIndex("Identifier")
         Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(Column).Text = CStr(Identifier)).Selected = True
     End Sub
@@ -110,7 +103,7 @@ Public Class ClientToolsTests
     ' columns and one quoted line for the order.
     <Fact>
     Public Sub ExportWritesSelectionToCsvAgainstServer()
-        LogOn()
+        LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
         Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Export " & UserName, .Path = "\Work Orders"})
         SelectWorkOrder(Main, Created.ReturnID)
@@ -119,20 +112,20 @@ Public Class ClientToolsTests
             ExportSelectionToFile(Export, 0, File)
             Export.chkDoNothing.Checked = True
             Export.btnNext.PerformClick()
-            WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish)
+            WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish, 60)
         End Using
         Dim Lines As String() = IO.File.ReadAllLines(File)
         Assert.Equal(2, Lines.Length)
         Assert.Contains("""Summary""", Lines(0))
         Assert.Contains("""Export " & UserName & """", Lines(1))
-        ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
     ' Export to XML: each work order becomes a file named after it, and the option to move the
     ' exported orders puts them in the chosen folder.
     <Fact>
     Public Sub XmlExportWritesFilesAndMovesItemsAgainstServer()
-        LogOn()
+        LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
         Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Xml " & UserName, .Path = "\Work Orders"})
         SelectWorkOrder(Main, Created.ReturnID)
@@ -142,21 +135,21 @@ Public Class ClientToolsTests
             Export.chkMoveToFolder.Checked = True
             Export.txtExportMoveToFolder.Text = "\Work Orders\Completed Work Orders"
             Export.btnNext.PerformClick()
-            WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish)
+            WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish, 60)
             Assert.Empty(Export.CurrentErrors)
         End Using
         Dim Written As String = IO.Directory.GetFiles(Folder).Single
         Assert.EndsWith(" - ID " & Created.ReturnID & ".xml", Written)
         Assert.Contains("Xml " & UserName, IO.File.ReadAllText(Written))
         Assert.Equal("\Work Orders\Completed Work Orders", WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject.Path)
-        ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
     ' Export to another server: Test Connection logs on to that server, and tells a refused
     ' password apart from a server that answers.
     <Fact>
     Public Sub ExportServerConnectionIsTestedAgainstServer()
-        LogOn()
+        LogOn(UserName, "secret")
         Using Export As New frmExport
             Export.Show()
             Export.txtDtServer.Text = "127.0.0.1"
@@ -167,7 +160,7 @@ Public Class ClientToolsTests
             Export.txtDtPassword.Text = "not the password"
             Assert.Equal({"A connection to the DranoTro Server was established, but you did not specify a correct username or password.  Please try again."}, MessagesShownBy(AddressOf Export.btnAdTestConnection.PerformClick))
         End Using
-        ClientServerTests.Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 
     ' Export to a work order archive with a password, deleting the order afterwards, then File >
@@ -175,7 +168,7 @@ Public Class ClientToolsTests
     ' and puts the order back.
     <Fact>
     Public Sub ArchiveExportIsImportedAgainstServer()
-        LogOn()
+        LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
         Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Archive " & UserName, .Path = "\Work Orders"})
         SelectWorkOrder(Main, Created.ReturnID)
@@ -188,7 +181,7 @@ Public Class ClientToolsTests
             Export.btnNext.PerformClick()
             Export.chkDelete.Checked = True
             Export.btnNext.PerformClick()
-            WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish)
+            WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish, 60)
             Assert.Empty(Export.CurrentErrors)
         End Using
         Assert.Null(WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject)
@@ -205,21 +198,21 @@ Public Class ClientToolsTests
             Import.btnNext.PerformClick()
             Import.txtPath.Text = File
             Import.btnNext.PerformClick()
-            WaitFor(Function() Import.lstFolders.SelectedNode IsNot Nothing)
+            WaitFor(Function() Import.lstFolders.SelectedNode IsNot Nothing, 60)
             Answer.Start()
             Import.btnNext.PerformClick()
-            WaitFor(Function() Import.CurrentStep = TheCurrentStep.Finish)
+            WaitFor(Function() Import.CurrentStep = TheCurrentStep.Finish, 60)
             Assert.Empty(Import.CurrentErrors)
             Assert.Equal("Imported 1 items of 1", Import.lblImportSummary.Text)
         End Using
-        ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
     ' Import from CSV: the file's column mapped to Company Name adds one company for each line
     ' after the header.
-    <Fact(Skip:="The import lists the fields whose query policy is Import; the field definitions of database_template.xml carry no query policies yet.")>
+    <Fact>
     Public Sub CsvImportAddsCompaniesAgainstServer()
-        LogOn()
+        LogOn(UserName, "secret")
         Dim File As String = IO.Path.Combine(IO.Path.GetTempPath, UserName & "-companies.csv")
         IO.File.WriteAllLines(File, {"Name,City", "Importco " & UserName & ",Springfield"})
         Using Import As frmImport = NewImport()
@@ -234,12 +227,32 @@ Public Class ClientToolsTests
             Target.Tag = Source.Tag
             Target.SubItems(1).Text = Source.Text
             Import.btnNext.PerformClick()
-            WaitFor(Function() Import.CurrentStep = TheCurrentStep.Finish)
+            WaitFor(Function() Import.CurrentStep = TheCurrentStep.Finish, 60)
             Assert.Empty(Import.CurrentErrors)
             Assert.Equal("Imported 1 items of 1", Import.lblImportSummary.Text)
         End Using
         Assert.NotNull(CompanyManagement.Company_Retrieve("Importco " & UserName).ReturnObject)
-        ClientServerTests.Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
+    ' Batch change: the field ticked in the batch change window gets the value given on each work
+    ' order selected in the list.
+    <Fact>
+    Public Sub BatchChangeSetsFieldOnSelectedWorkOrdersAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Batch " & UserName, .Path = "\Work Orders"})
+        SelectWorkOrder(Main, Created.ReturnID)
+        Using Batch As New BatchEditForm
+            Batch.Show()
+            Dim Row As BatchEditFieldControlTemplate = Batch.pnlFields.Controls.OfType(Of BatchEditFieldControlTemplate).Single(Function(r) r.CurrentFieldDefinition.Field_ReferenceName = "Work_Order_Summary")
+            Row.Checked = True
+            Row.FieldControl.CurrentControlValue = "Batched " & UserName
+            Batch.btnBatch.PerformClick()
+            WaitFor(Function() Batch.DialogResult = DialogResult.OK, 60)
+        End Using
+        Assert.Equal("Batched " & UserName, CType(WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject, WorkOrder).WoSummary)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
     ' Print: File > Print Current Listing and Print Selected Item write HTML reports from the
@@ -247,18 +260,18 @@ Public Class ClientToolsTests
     <Fact>
     Public Sub ListingAndItemPrintAsHtmlAgainstServer()
         CopyReportTemplates()
-        LogOn()
+        LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
         Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Report " & UserName, .Path = "\Work Orders"})
         SelectWorkOrder(Main, Created.ReturnID)
-        ClientServerTests.Answering(DialogResult.OK, AddressOf Main.mnuPrintCurrentListing.PerformClick)
+        Answering(DialogResult.OK, AddressOf Main.mnuPrintCurrentListing.PerformClick)
         Dim Listing As String = IO.File.ReadAllText(Report)
         Assert.Contains("<h1>Work Order Listing</h1>", Listing)
         Assert.Contains("<TD>Report " & UserName & "</TD>", Listing)
         IO.File.Delete(Report)
-        ClientServerTests.Answering(DialogResult.OK, AddressOf Main.Item_Print)
+        Answering(DialogResult.OK, AddressOf Main.Item_Print)
         Assert.Contains("<h1>Work Order " & Created.ReturnID & ": Report " & UserName & "</h1>", IO.File.ReadAllText(Report))
-        ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
     ' Reports (F10): the wizard's standard work order report lists the orders in an HTML report,
@@ -266,7 +279,7 @@ Public Class ClientToolsTests
     <Fact>
     Public Sub ReportWizardReportsAndCountsWorkOrdersAgainstServer()
         CopyReportTemplates()
-        LogOn()
+        LogOn(UserName, "secret")
         WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Wizard " & UserName, .Path = "\Work Orders"})
         Dim Viewed As ReportQuery
         Using Wizard As New ReportWizardDialog
@@ -274,26 +287,26 @@ Public Class ClientToolsTests
             Wizard.lstReports.SelectedItem = Wizard.lstReports.Items.Cast(Of MagnoListBoxItem).Single(Function(i) i.Text = "Standard Work Orders report|General report")
             Wizard.btnNext.PerformClick()
             Wizard.btnNext.PerformClick()
-            ClientServerTests.Answering(DialogResult.OK, AddressOf Wizard.btnGenerateReport.PerformClick)
+            Answering(DialogResult.OK, AddressOf Wizard.btnGenerateReport.PerformClick)
             Viewed = StatisticsShownBy(AddressOf Wizard.btnGenerateStatistics.PerformClick)
         End Using
         Dim Html As String = IO.File.ReadAllText(Report)
         Assert.Contains("<h1>Work Orders Query</h1>", Html)
         Assert.Contains("Wizard " & UserName, Html)
         Assert.True(WorkOrdersCounted(Viewed) > 0)
-        ClientServerTests.Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 
     ' Tools > Statistics (F11) counts the work orders on the server.
     <Fact>
     Public Sub StatisticsWizardCountsWorkOrdersAgainstServer()
-        LogOn()
+        LogOn(UserName, "secret")
         WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Statistics " & UserName, .Path = "\Work Orders"})
         Using Wizard As New ReportStatisticsWizard
             Wizard.Show()
             Assert.True(WorkOrdersCounted(StatisticsShownBy(AddressOf Wizard.btnGenerate.PerformClick)) > 0)
         End Using
-        ClientServerTests.Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 
     ' The report wizard's columns (frmChooseDetails) and a report saved under a name
@@ -301,7 +314,7 @@ Public Class ClientToolsTests
     <Fact>
     Public Sub CustomReportKeepsItsColumnsAgainstServer()
         CopyReportTemplates()
-        LogOn()
+        LogOn(UserName, "secret")
         WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Custom " & UserName, .Path = "\Work Orders"})
         Dim Columns As String = TheObjectType.WorkOrder.ToString & "_ReportColumns"
         Dim OldColumns As Object = dtFunctions.Settings(Columns)
@@ -329,7 +342,7 @@ Public Class ClientToolsTests
                 Wizard.lstReports.SelectedItem = Wizard.lstReports.Items.Cast(Of MagnoListBoxItem).Single(Function(i) i.Text = "Query " & UserName)
                 Wizard.btnNext.PerformClick()
                 Wizard.btnNext.PerformClick()
-                ClientServerTests.Answering(DialogResult.OK, AddressOf Wizard.btnGenerateReport.PerformClick)
+                Answering(DialogResult.OK, AddressOf Wizard.btnGenerateReport.PerformClick)
             End Using
             Dim Html As String = IO.File.ReadAllText(Report)
             Assert.Contains("<TR Class=""CssFieldName""><TD>Identifier</TD><TD>Summary</TD></TR>", Html)
@@ -338,7 +351,7 @@ Public Class ClientToolsTests
             dtFunctions.Settings(Columns) = OldColumns
             dtFunctions.Settings("SavedReportQueries") = OldQueries
         End Try
-        ClientServerTests.Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 
     ' Tools > Settings, which the user's restrictions allow, keeps the organization's name in the
@@ -347,7 +360,7 @@ Public Class ClientToolsTests
     Public Sub SettingsAreSavedAndIdentificationReachesServer()
         KeepingSettings(
             Sub()
-                LogOn()
+                LogOn(UserName, "secret")
                 Dim Main As frmMain = modForms.frmMain
                 Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
                     AddHandler Answer.Tick, Sub()
@@ -371,9 +384,9 @@ Public Class ClientToolsTests
                     Window.btnOK.PerformClick()
                 End Using
                 Dim Listed As Func(Of Boolean) = Function() CType(WebServicesLayer.Services.Service.Server_GetClients(), Object()).Any(Function(c) CStr(CType(c, Object())(1)) = "Desk " & UserName)
-                WaitFor(Listed)
+                WaitFor(Listed, 60)
                 Assert.True(Listed())
-                ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+                Answering(DialogResult.No, AddressOf Main.LogOff)
             End Sub)
     End Sub
 
@@ -386,7 +399,7 @@ Public Class ClientToolsTests
         Dim Name As String = "tech" & Guid.NewGuid.ToString("N").Substring(0, 12)
         Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = Name, .User_Password = "secret",
             .User_Type = TheUserType.Administrator, .Path = "\Users", .User_SecurityRestrictions = Restricted}).Response)
-        ClientServerTests.LogOn(Name, "secret")
+        LogOn(Name, "secret")
         Dim Shown As New List(Of String)
         Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler Answer.Tick, Sub()
@@ -399,20 +412,40 @@ Public Class ClientToolsTests
             modForms.frmMain.mnuSettings.PerformClick()
         End Using
         Assert.Equal({"frmSecurityDialog"}, Shown)
-        ClientServerTests.Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
+    ' View > Session Information opens the settings window on its last tab, the organization's
+    ' contact information.
+    <Fact>
+    Public Sub SessionInformationOpensSettingsOnContactTabAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Shown As String = Nothing
+        Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Answer.Tick, Sub()
+                                        For Each Box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Assembly Is GetType(frmMain).Assembly AndAlso f.GetType.Name = "frmSettings").ToArray
+                                            Shown = CType(Box.Controls.Find("tbMain", True).Single, TabControl).SelectedTab.Text
+                                            Box.Close()
+                                        Next
+                                    End Sub
+            Answer.Start()
+            modForms.frmMain.mnuSessionInformation.PerformClick()
+        End Using
+        Assert.Equal("Reporting and Contact Information", Shown)
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 
     ' Properties: of the selected work order, its folder as the server keeps it; with nothing
     ' selected, of the shown folder.
     <Fact>
     Public Sub ItemAndFolderPropertiesAgainstServer()
-        LogOn()
+        LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
         Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Properties " & UserName, .Path = "\Work Orders"})
         SelectWorkOrder(Main, Created.ReturnID)
         Main.ViewProperties()
         Using Item As frmProperties = Application.OpenForms.OfType(Of frmProperties).Single
-            WaitFor(Function() Item.txtLocation.Text <> "")
+            WaitFor(Function() Item.txtLocation.Text <> "", 60)
             Assert.Equal("\Work Orders", Item.txtLocation.Text)
         End Using
         Main.CenterListViewPanel.lstMain.SelectedItems.Clear()
@@ -429,7 +462,7 @@ Public Class ClientToolsTests
             Main.ViewProperties()
         End Using
         Assert.Equal("Work Orders|\Work Orders", Shown)
-        ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
     ' Favorites: the search shown in the list is added from the Favorites menu, and the favorite,
@@ -438,12 +471,12 @@ Public Class ClientToolsTests
     Public Sub SearchFavoriteIsAddedAndOpenedAgainstServer()
         KeepingSettings(
             Sub()
-                LogOn()
+                LogOn(UserName, "secret")
                 Dim Main As frmMain = modForms.frmMain
                 DranoTro.Settings.ModSettings.FavoritesFolder = New Folder_OLDVERSION
                 Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Favorite " & UserName, .Path = "\Work Orders"})
                 Main.SetCurrentDirectory("\Work Orders")
-                WaitFor(Function() Not Main.CurrentIsProcessing)
+                WaitFor(Function() Not Main.CurrentIsProcessing, 60)
                 Main.CurrentManagementMode = TheCurrentManagementMode.Search
                 Main.pnlFenraNor.MagnoSearchPanel.txtCriteria.Text = "Favorite " & UserName
                 Main.pnlFenraNor.MagnoSearchPanel.btnSearch.PerformClick()
@@ -454,7 +487,7 @@ Public Class ClientToolsTests
                 DranoTro.Management.Favorites.mnu_OpenFavorite(New Components.Toolbar.MagnoBarItem With {.Tag = Added}, EventArgs.Empty)
                 Dim Column As Integer = Main.GenerateListViewFieldIndex("Identifier")
                 Assert.Equal({CStr(Created.ReturnID)}, Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(Column).Text))
-                ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+                Answering(DialogResult.No, AddressOf Main.LogOff)
             End Sub)
     End Sub
 
@@ -464,17 +497,147 @@ Public Class ClientToolsTests
     Public Sub RecentWorkOrderReopensFromGoMenuAgainstServer()
         KeepingSettings(
             Sub()
-                LogOn()
+                LogOn(UserName, "secret")
                 Dim Main As frmMain = modForms.frmMain
                 Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Recent " & UserName, .Path = "\Work Orders"})
                 Dim Entry As Func(Of Components.Toolbar.MagnoBarItem) = Function() Main.mnuRecentWorkOrders.Items.Cast(Of Components.Toolbar.MagnoBarItem).SingleOrDefault(Function(i) i.Caption.EndsWith("Work Order #" & Created.ReturnID & ": Recent " & UserName))
                 Main.Open_WorkOrderItem(Created.ReturnID, True)
-                WaitFor(Function() Entry() IsNot Nothing)
+                WaitFor(Function() Entry() IsNot Nothing, 60)
                 Main.CenterDocumentContainer.ActiveDocument = Main.CenterDocument
                 Entry().PerformClick()
                 Assert.Equal(Created.ReturnID, CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder).CurrentWorkOrderID)
-                ClientServerTests.Answering(DialogResult.No, AddressOf Main.LogOff)
+                Answering(DialogResult.No, AddressOf Main.LogOff)
             End Sub)
+    End Sub
+
+    ' Quick Find (F12): the work order found by its summary opens in a tab.
+    <Fact>
+    Public Sub QuickFindOpensFoundWorkOrderAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Quick " & UserName, .Path = "\Work Orders"})
+        Main.mnuQuickFind.PerformClick()
+        Dim Search As QuickSearchDialog = Application.OpenForms.OfType(Of QuickSearchDialog).Single
+        Search.lstFindType.SelectedIndex = 0
+        Search.txtFindCriteria.Text = "Quick " & UserName
+        Search.btnFind.PerformClick()
+        WaitFor(Function() Search.AcceptButton Is Search.btnOpen, 60)
+        Search.btnOpen.PerformClick()
+        WaitFor(Function() TypeOf Main.CenterDocumentContainer.ActiveDocument.Controls(0) Is ctrlWorkOrder, 60)
+        Assert.Equal(Created.ReturnID, CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder).CurrentWorkOrderID)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' View > Current Connections lists the clients on the server; Message sends a note over the
+    ' server's message channel to the one selected, here a second client on a plain socket.
+    <Fact>
+    Public Sub CurrentConnectionsSendsMessageToClientAgainstServer()
+        LogOn(UserName, "secret")
+        Using Peer As New Net.Sockets.TcpClient("127.0.0.1", 1989)
+            Peer.ReceiveTimeout = 60000
+            Dim Buffer(4095) As Byte
+            Dim Received As Func(Of String) = Function() Text.Encoding.ASCII.GetString(Buffer, 0, Peer.GetStream.Read(Buffer, 0, Buffer.Length))
+            Dim PeerGUID As String = Received().Split("|"c)(1)
+            WebServicesLayer.Services.Service.Server_CreateClient("peer", dtFunctions.GetSerializedClass(New ClientProperties With {.Client_GUID = PeerGUID, .Client_Name = "Peer " & UserName}, GetType(ClientProperties)))
+            Dim Clicked As Boolean = False, Sent As Boolean = False
+            Dim Until As Date = Now.AddSeconds(60)
+            Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler Answer.Tick, Sub()
+                                            For Each Box As frmMessage In Application.OpenForms.OfType(Of frmMessage).ToArray
+                                                Box.txtMessage.Text = "Hello " & UserName
+                                                Box.btnSend.PerformClick()
+                                                Sent = True
+                                                Exit Sub
+                                            Next
+                                            For Each Box As frmClientManager In Application.OpenForms.OfType(Of frmClientManager).ToArray
+                                                Dim Row As ListViewItem = Box.lstClients.Items.Cast(Of ListViewItem).SingleOrDefault(Function(i) i.Text = PeerGUID)
+                                                If Sent OrElse Now > Until Then
+                                                    Box.Close()
+                                                ElseIf Row IsNot Nothing AndAlso Not Clicked Then
+                                                    ' After this tick, which does not run again while it runs.
+                                                    Row.Selected = True
+                                                    Box.BeginInvoke(New Action(AddressOf Box.btnMessage.PerformClick))
+                                                    Clicked = True
+                                                End If
+                                            Next
+                                        End Sub
+                Answer.Start()
+                modForms.frmMain.mnuCurrentConnections.PerformClick()
+            End Using
+            Dim Message As String = ""
+            While Not Message.Contains("Hello " & UserName)
+                Dim Part As String = Received()
+                If Part = "" Then Exit While
+                Message &= Part
+            End While
+            Assert.Equal({"Message", DranoTro.Settings.ModSettings.ClientProperties.Client_GUID, PeerGUID, "Hello " & UserName}, Message.Substring(Message.IndexOf("Message|")).Split("|"c).Take(4))
+        End Using
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
+    ' The Window menu lists the open documents; an entry brings its document to the front.
+    <Fact>
+    Public Sub WindowMenuSwitchesBetweenOpenWorkOrdersAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim First = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "First " & UserName, .Path = "\Work Orders"})
+        Dim Second = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Second " & UserName, .Path = "\Work Orders"})
+        Main.Open_WorkOrderItem(First.ReturnID, True)
+        Main.Open_WorkOrderItem(Second.ReturnID, True)
+        Dim Orders As Func(Of IEnumerable(Of ctrlWorkOrder)) = Function() Main.CenterDocumentContainer.Documents.Select(Function(d) d.Controls(0)).OfType(Of ctrlWorkOrder)()
+        WaitFor(Function() Orders().Count(Function(o) o.txtSummary.Text.EndsWith(" " & UserName)) = 2, 60)
+        Main.mnuWindow.PerformDropDown()
+        Main.mnuWindow.Items.Cast(Of Components.Toolbar.MagnoBarItem).Single(Function(i) i.Caption.EndsWith(":  First " & UserName)).PerformClick()
+        Assert.Equal(First.ReturnID, CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder).CurrentWorkOrderID)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Help > Check for Updates, Register and Submit Feedback ask the Central stand-in on this
+    ' machine: it finds no update, refuses the licence key and receives the feedback.
+    <Fact>
+    Public Sub HelpItemsAskCentralAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Refused As String = "You have specified an incorrect license for this software.  Please try again."
+        Dim Shown As New List(Of String)
+        Using Central As Net.HttpListener = Global.Central.StandIn.Start(Global.Central.StandIn.DefaultPrefix), Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+            ' Whatever shows a message box runs after this tick, which does not run again while it runs.
+            AddHandler Answer.Tick, Sub()
+                                        For Each Box As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                            Select Case Box.GetType.Name
+                                                Case "MessageBoxForm"
+                                                    Shown.Add(CStr(Box.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box)))
+                                                    Box.Close()
+                                                Case "frmUpdate"
+                                                    Dim Status As String = Box.Controls.Find("lblStatus", True).Single.Text
+                                                    If Not Status.StartsWith("Checking") Then Shown.Add(Status) : Box.Close()
+                                                Case "ProductRegistrationDialog"
+                                                    Dim Registration As ProductRegistrationDialog = Box
+                                                    If Shown.Contains(Refused) Then
+                                                        Box.Close()
+                                                    ElseIf Registration.txtLicenseKey.Text = "" Then
+                                                        Registration.txtLicenseKey.Text = "ABCD1234-EFGH5678"
+                                                        Box.BeginInvoke(New Action(AddressOf Registration.RegisterOnline))
+                                                    End If
+                                                Case "frmFeedback"
+                                                    Dim Feedback As frmFeedback = Box
+                                                    If Feedback.txtSummary.Text = "" Then
+                                                        Feedback.txtSummary.Text = "Feedback " & UserName
+                                                        Feedback.txtDescription.Text = "Works"
+                                                        Feedback.txtEmail.Text = "pat@example.com"
+                                                        Box.BeginInvoke(New Action(AddressOf Feedback.btnSubmit.PerformClick))
+                                                    End If
+                                            End Select
+                                        Next
+                                    End Sub
+            Answer.Start()
+            Main.mnuCheckForUpdates.PerformClick()
+            Main.mnuRegister.PerformClick()
+            Main.mnuSubmitFeedback.PerformClick()
+        End Using
+        Assert.Equal({"No available software updates.", Refused, "Thank you for taking the time to submit.  Your submission has been successfully received."}, Shown)
+        Assert.False(RegistrationManagement.GetRegistered(RegistrationManagement.RegisteredProduct.DesktopClient))
+        Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
 End Class

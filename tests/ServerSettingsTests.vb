@@ -4,8 +4,7 @@ Imports FendeTix.DranoTro.Components
 Imports FendeTix.DranoTro.Components.Data
 Imports Xunit
 
-' The server's settings tree (002 frmSettings with ctrlSettings) opened from the server's window in
-' this process, as ServerWindowTests opens it, on the shared CoreDatabase fixture's database.
+' The server's settings tree (002 frmSettings with ctrlSettings), opened from the server's window.
 <Collection("CoreDatabase")>
 Public Class ServerSettingsTests
     Implements IDisposable
@@ -78,6 +77,85 @@ Public Class ServerSettingsTests
             DataManagement.Session.Settings_AuxiliarTCPipPort = Port
             SettingsManagement.Settings_SaveNow()
         End Try
+    End Sub
+
+    ' General: Export writes every field definition to the chosen folder, and Import reads them
+    ' back from it, bringing back a field removed since.
+    <Fact>
+    Public Sub FieldDefinitionsAreExportedAndImportedBack()
+        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath, "fields" & Guid.NewGuid.ToString("N"))
+        Dim Name As String = "Bay " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim Definition As New Fields.FieldDefinition With {.Field_ReferenceName = Name.Replace(" ", "_"), .Field_Name = Name, .Field_IsUserDefined = True, .Field_ObjectType = TheObjectType.WorkOrder}
+        Assert.True(FieldManagement.Field_Add(Definition))
+        Try
+            UseSettings("lblConfigSettings", Sub(Options)
+                                                 Dim Page As Object = Member(Options, "pnlSettings")
+                                                 AnswerFileDialog(Folder)
+                                                 Raise(Member(Page, "btnExport"), "OnClick", EventArgs.Empty)
+                                                 Assert.True(IO.File.Exists(IO.Path.Combine(Folder, "WorkOrder." & Definition.Field_ReferenceName & ".xml")))
+
+                                                 Assert.True(FieldManagement.Field_Remove(Definition.Field_ReferenceName, TheObjectType.WorkOrder))
+                                                 Assert.Null(FieldManagement.Field_Retrieve(Definition.Field_ReferenceName, TheObjectType.WorkOrder))
+                                                 AnswerFileDialog(Folder)
+                                                 Raise(Member(Page, "btnImport"), "OnClick", EventArgs.Empty)
+                                                 Assert.Equal(Name, FieldManagement.Field_Retrieve(Definition.Field_ReferenceName, TheObjectType.WorkOrder).Field_Name)
+                                                 Assert.Contains(Name, CType(Member(Page, "lstUserFields"), ListView).Items.Cast(Of ListViewItem).Select(Function(Item) Item.Text))
+                                             End Sub)
+        Finally
+            FieldManagement.Field_Remove(Definition.Field_ReferenceName, TheObjectType.WorkOrder)
+            If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    ' The attachments folder chosen with Browse is saved on Apply, and an attachment uploaded then
+    ' is stored in it.
+    <Fact>
+    Public Sub AttachmentsFolderIsSavedAndUsed()
+        Dim Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, "attachments" & Guid.NewGuid.ToString("N"))).FullName
+        Dim Saved As String = DataManagement.Session.Settings_AttachmentsSavePath
+        Try
+            UseSettings("lblConfigSettings", Sub(Options)
+                                                 AnswerFileDialog(Folder)
+                                                 Raise(Member(Member(Options, "pnlSettings"), "btnBrowseAttachments"), "OnClick", EventArgs.Empty)
+                                                 Raise(Find(Of Button)(Options, "btnApply"), "OnClick", EventArgs.Empty)
+                                             End Sub)
+            Assert.Equal(Folder, SessionManagement.Session_Retrieve.Settings_AttachmentsSavePath)
+            Dim Stored As New Attachment("log", ".txt", Nothing) With {.Attachment_ObjectType = TheObjectType.WorkOrder, .Attachment_ByteData = {1, 2, 3}}
+            Assert.Equal(TheRequestResponse.True, AttachmentManagement.Attachment_Upload(Stored).Response)
+            Assert.Equal({1, 2, 3}, IO.File.ReadAllBytes(IO.Path.Combine(Folder, Stored.GetFileSystemName)).Select(Function(Value) CInt(Value)))
+        Finally
+            DataManagement.Session.Settings_AttachmentsSavePath = Saved
+            SettingsManagement.Settings_SaveNow()
+            IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    ' In Configuration Mode (a second instance) Apply saves the settings and has the serving
+    ' instance read them again (RefreshSettings over its SOAP port): it then answers with the new
+    ' web client port.
+    <Fact>
+    Public Sub SecondInstancePushesItsSettingsToTheFirst()
+        Dim Second As Reflection.PropertyInfo = ServerType("DranoTro.Session.Server").GetProperty("IsSecondInstance")
+        Dim Port As Integer = DataManagement.Session.Settings_WebClientTCPipPort
+        ' Apply replaces the shared proxy, which the client's tests log on through.
+        Dim Proxy As Services.Server.ServerComponentService = WebServicesLayer.Services.Service
+        Using Primary As New RunningServer
+            Dim Service As New Services.Server.ServerComponentService With {.Url = "http://localhost:" & DataManagement.Session.Settings_DefaultTCPipPort & "/DranoTro.soap"}
+            Assert.Equal(Port, Service.Server_GetWebClientPort)
+            Second.SetValue(Nothing, True)
+            Try
+                UseSettings("lblConfigSettings", Sub(Options)
+                                                     Find(Of TextBox)(Options, "txtWebClient").Text = CStr(Port + 1)
+                                                     MessagesShownBy(Sub() Raise(Find(Of Button)(Options, "btnApply"), "OnClick", EventArgs.Empty))
+                                                 End Sub)
+                Assert.Equal(Port + 1, Service.Server_GetWebClientPort)
+            Finally
+                Second.SetValue(Nothing, False)
+                WebServicesLayer.Services.Service = Proxy
+                DataManagement.Session.Settings_WebClientTCPipPort = Port
+                SettingsManagement.Settings_SaveNow()
+            End Try
+        End Using
     End Sub
 
     Private Shared Function RuleNames() As String()
@@ -225,32 +303,11 @@ Public Class ServerSettingsTests
     Public Sub EmailNotificationsAreConfiguredTestedAndSent()
         Dim Session As Session = DataManagement.Session
         Dim Saved As String() = {Session.Settings_Email_SMTP, Session.Settings_Email_SMTP_Port, Session.Settings_Email_Email}
-        Dim Free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        Free.Start()
-        Dim Port As Integer = CType(Free.LocalEndpoint, Net.IPEndPoint).Port
-        Free.Stop()
-        Dim Received As New Text.StringBuilder
-        Dim Sink As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("python3", "-u -m smtpd -n -c DebuggingServer 127.0.0.1:" & Port) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-        AddHandler Sink.OutputDataReceived, Sub(Sender, Line)
-                                                SyncLock Received
-                                                    Received.AppendLine(Line.Data)
-                                                End SyncLock
-                                            End Sub
-        Sink.BeginOutputReadLine()
-        Dim Mailed = Function(Text As String)
-                         For i As Integer = 1 To 60
-                             SyncLock Received
-                                 If Received.ToString.Contains(Text) Then Return True
-                             End SyncLock
-                             Threading.Thread.Sleep(500)
-                         Next
-                         Return False
-                     End Function
+        Dim Port As Integer = WebClientServer.FreePort
+        Dim Sink As New SmtpSink(Port)
         Dim Handler As DataManagement.OnEventInvokedEventHandler = [Delegate].CreateDelegate(GetType(DataManagement.OnEventInvokedEventHandler), ServerType("DranoTro.Session.ManagementService").GetMethod("ServerManagement_OnEventInvoked"))
         Dim Dispatch As New Threading.Thread(Sub() ServerType("DranoTro.Components.NotificationManagement").GetMethod("NotificationDispatchThread").Invoke(Nothing, Nothing))
         Try
-            Threading.Thread.Sleep(1000)
             Dim Shown As String() = Nothing
             UseSettings("lblEmailSettings", Sub(Options)
                                                 Assert.Equal("Email Notifications", Find(Of TreeView)(Options, "lstSettings").SelectedNode.Text)
@@ -271,7 +328,7 @@ Public Class ServerSettingsTests
                                                 Raise(Member(Member(Page, "ConfigureNotificationsManagementControl"), "btnNotificationSetup"), "OnClick", EventArgs.Empty)
                                             End Sub)
             Assert.Equal({"Message sent!  Please check your inbox."}, Shown)
-            Assert.True(Mailed("Subject: DranoTro Server Test Notification"))
+            Assert.True(Sink.Mailed("Subject: DranoTro Server Test Notification"))
             Dim Stored As Session = SessionManagement.Session_Retrieve
             Assert.Equal("127.0.0.1", Stored.Settings_Email_SMTP)
             Assert.True(Stored.Notifications.IsEnabled(TheNotificationType.WorkOrderSubmissionReceipt))
@@ -280,11 +337,11 @@ Public Class ServerSettingsTests
             AddHandler DataManagement.OnEventInvoked, Handler
             Dispatch.Start()
             WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Receipt " & Requester, .WoRequester = Requester, .Path = "\Work Orders"})
-            Assert.True(Mailed("To: " & Requester))
+            Assert.True(Sink.Mailed("To: " & Requester))
         Finally
             RemoveHandler DataManagement.OnEventInvoked, Handler
             If Dispatch.IsAlive Then Dispatch.Abort()
-            Sink.Kill()
+            Sink.Dispose()
             Session.Notifications.Remove(TheNotificationType.WorkOrderSubmissionReceipt)
             Session.Settings_Email_SMTP = Saved(0) : Session.Settings_Email_SMTP_Port = Saved(1) : Session.Settings_Email_Email = Saved(2)
             SettingsManagement.Settings_SaveNow()
@@ -292,7 +349,7 @@ Public Class ServerSettingsTests
     End Sub
 
     ''' <summary>
-    ''' Answers the next file dialog with FileName.
+    ''' Answers the next file or folder dialog with FileName.
     ''' </summary>
     Private Shared Sub AnswerFileDialog(ByVal FileName As String)
         Dim Ticker As New Timer With {.Interval = 200}
@@ -302,6 +359,11 @@ Public Class ServerSettingsTests
                                     Ticker.Stop()
                                     Dim Dialog As Object = Member(Shown, "owner")
                                     Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                                    If TypeOf Dialog Is FolderBrowserDialog Then
+                                        Dialog.SelectedPath = FileName
+                                        CType(GetType(FolderBrowserDialog).GetField("okButton", Flags).GetValue(Dialog), Button).PerformClick()
+                                        Exit Sub
+                                    End If
                                     CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dialog), ComboBox).Text = FileName
                                     CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dialog), Button).PerformClick()
                                 End Sub
@@ -489,6 +551,83 @@ Public Class ServerSettingsTests
                                              Assert.DoesNotContain(Grid.Rows.Cast(Of DataGridViewRow), Function(Line) Line.Cells(0).Value IsNot Nothing AndAlso Line.Cells(0).Value IsNot DBNull.Value AndAlso CInt(Line.Cells(0).Value) = Created.ReturnID)
                                          End Sub)
         Assert.NotEqual(TheRequestResponse.True, CompanyManagement.Company_Retrieve(Created.ReturnID).Response)
+    End Sub
+
+    ' Plugins: Configure opens the selected plug-in's own settings, whose change the page shows;
+    ' Register opens the registration for it, which the Central stand-in refuses: it stays a trial.
+    <Fact>
+    Public Sub PluginIsConfiguredAndItsRegistrationIsRefused()
+        Dim Audit As Plugin = LoadedByServer("DranoTro.Plugins.NetworkWorkstationAudit.dll")
+        Dim Before As Boolean = Audit.PluginEnabled
+        Try
+            Using Central As Net.HttpListener = Global.Central.StandIn.Start(Global.Central.StandIn.DefaultPrefix)
+                UseSettings("lblConfigSettings", Sub(Options)
+                                                     Dim Page As Object = Member(Options, "pnlSettings")
+                                                     Dim Row As ListViewItem = Assert.Single(CType(Member(Page, "lstPlugins"), ListView).Items.Cast(Of ListViewItem))
+                                                     Row.Selected = True
+                                                     WhenShown("frmConfig", Sub(Dialog)
+                                                                                Member(Dialog, "chkEnableNWA").Checked = Not Before
+                                                                                Raise(Member(Dialog, "btnOK"), "OnClick", EventArgs.Empty)
+                                                                            End Sub)
+                                                     Raise(Member(Page, "btnPluginConfigure"), "OnClick", EventArgs.Empty)
+                                                     Assert.Equal(Not Before, Audit.PluginEnabled)
+                                                     Assert.Equal(If(Before, "Disabled", "Enabled"), Row.SubItems(1).Text)
+
+                                                     Dim Refused As String() = Nothing
+                                                     WhenShown("ProductRegistrationDialog", Sub(Dialog)
+                                                                                                Find(Of TextBox)(Dialog, "txtLicenseKey").Text = "ABCD1234-EFGH5678"
+                                                                                                Refused = MessagesShownBy(Sub() CType(Dialog, Object).RegisterOnline())
+                                                                                                Dialog.Close()
+                                                                                            End Sub)
+                                                     Raise(Member(Page, "btnPluginRegister"), "OnClick", EventArgs.Empty)
+                                                     Assert.Equal({"You have specified an incorrect license for this software.  Please try again."}, Refused)
+                                                 End Sub)
+            End Using
+            Assert.False(RegistrationManagement.GetRegistered(RegistrationManagement.RegisteredProduct.NetworkWorkstationAudit))
+        Finally
+            Audit.PluginEnabled = Before
+        End Try
+    End Sub
+
+    ' Web Client Settings (the task panel's link opens its node): a changed option is saved on
+    ' Apply and shown when the settings open again; in the field editor, a field's box on the
+    ' "Submit Work Order" page stores that the page shows the field.
+    <Fact>
+    Public Sub WebClientSettingsAndFieldsAreSavedAndReadBack()
+        Dim About As Boolean = DataManagement.Session.Settings_WebClientShowAboutLink
+        Dim Name As String = "Dock " & Guid.NewGuid.ToString("N").Substring(0, 8)
+        Dim Definition As New Fields.FieldDefinition With {.Field_ReferenceName = Name.Replace(" ", "_"), .Field_Name = Name, .Field_IsUserDefined = True, .Field_ObjectType = TheObjectType.WorkOrder}
+        Definition.Field_DefinitionQueryPolicy.IsPolicy(Fields.FieldQueryPolicy.VisibleInWebClient) = True
+        Assert.True(FieldManagement.Field_Add(Definition))
+        ' The settings page, with the field editor showing the "Submit Work Order" page's fields.
+        Dim Open = Function(Options As Form) As Object
+                       Dim Page As Object = Member(Member(Options, "pnlSettings"), "SettingsWebClientControl")
+                       Member(Member(Page, "WebClientFieldEditor"), "lstOptions").SelectedIndex = 1
+                       Return Page
+                   End Function
+        Dim Shown = Function(Page As Object) As CheckBox
+                        Dim Rows As Control.ControlCollection = Member(Member(Page, "WebClientFieldEditor"), "pnlControls").Controls
+                        Return Member(Rows.Cast(Of Control).Single(Function(Item) Member(Item, "lblFieldName").Text = Name), "chk1")
+                    End Function
+        Try
+            UseSettings("lblWebClientSettings", Sub(Options)
+                                                    Dim Page As Object = Open(Options)
+                                                    Member(Page, "chkShowAboutLink").Checked = Not About
+                                                    Shown(Page).Checked = True
+                                                    Raise(Find(Of Button)(Options, "btnApply"), "OnClick", EventArgs.Empty)
+                                                End Sub)
+            Assert.Equal(Not About, SessionManagement.Session_Retrieve.Settings_WebClientShowAboutLink)
+            Assert.Contains("VisibleOnWebClientSubmitForm", FieldManagement.Field_Retrieve(Definition.Field_ReferenceName, TheObjectType.WorkOrder).Field_Properties.Cast(Of String))
+            UseSettings("lblWebClientSettings", Sub(Options)
+                                                    Dim Page As Object = Open(Options)
+                                                    Assert.Equal(Not About, CType(Member(Page, "chkShowAboutLink"), CheckBox).Checked)
+                                                    Assert.True(Shown(Page).Checked)
+                                                End Sub)
+        Finally
+            DataManagement.Session.Settings_WebClientShowAboutLink = About
+            SettingsManagement.Settings_SaveNow()
+            FieldManagement.Field_Remove(Definition.Field_ReferenceName, TheObjectType.WorkOrder)
+        End Try
     End Sub
 
     ' Plugins: the page lists the plug-ins the server loaded with their state, and the Enable/Disable

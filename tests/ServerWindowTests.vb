@@ -360,36 +360,247 @@ Public Class ServerWindowTests
         Assert.False(SessionManagement.Session_Retrieve.Settings_TipOfTheDay)
     End Sub
 
-    ' Closing the server's window asks through frmServerClose: Cancel keeps it serving; Exit tells
-    ' each connected client to disconnect and ends the server.
-    <Fact(Skip:="Does not settle yet: on Xvfb (no window manager) the click on the second prompt's Exit does not always reach it.")>
+    ''' <summary>
+    ''' Runs Body while the server mails through a sink on 127.0.0.1: its data-event handler joined
+    ''' as modMain joins it, and its dispatch thread running as the start's management threads run it.
+    ''' </summary>
+    Private Sub WhileServerMails(ByVal Body As Action(Of SmtpSink))
+        Dim Session As Session = DataManagement.Session
+        Dim Saved As String() = {Session.Settings_Email_SMTP, Session.Settings_Email_SMTP_Port, Session.Settings_Email_Email}
+        Dim Free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Free.Start()
+        Dim Port As Integer = CType(Free.LocalEndpoint, Net.IPEndPoint).Port
+        Free.Stop()
+        Dim Handler As DataManagement.OnEventInvokedEventHandler = [Delegate].CreateDelegate(GetType(DataManagement.OnEventInvokedEventHandler), ServerType("DranoTro.Session.ManagementService").GetMethod("ServerManagement_OnEventInvoked"))
+        Dim Dispatch As New Threading.Thread(Sub() ServerType("DranoTro.Components.NotificationManagement").GetMethod("NotificationDispatchThread").Invoke(Nothing, Nothing)) With {.IsBackground = True}
+        Using Sink As New SmtpSink(Port)
+            Try
+                Session.Settings_Email_SMTP = "127.0.0.1" : Session.Settings_Email_SMTP_Port = Port : Session.Settings_Email_Email = "helpdesk@example.test"
+                AddHandler DataManagement.OnEventInvoked, Handler
+                Dispatch.Start()
+                Body(Sink)
+            Finally
+                Dispatch.Abort()
+                RemoveHandler DataManagement.OnEventInvoked, Handler
+                Session.Settings_Email_SMTP = Saved(0) : Session.Settings_Email_SMTP_Port = Saved(1) : Session.Settings_Email_Email = Saved(2)
+            End Try
+        End Using
+    End Sub
+
+    ' A user with an address of their own, on the shared database.
+    Private Shared Function NewMailedUser(ByVal Prefix As String) As String
+        Dim Name As String = Prefix & Guid.NewGuid.ToString("N").Substring(0, 10)
+        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = Name, .User_Email = Name & "@example.test", .User_Type = TheUserType.Customer, .Path = "\Users"}).Response)
+        Return Name
+    End Function
+
+    ' A notice turned on with its default text, as the setup wizard turns it on.
+    Private Shared Function Enabled(ByVal Kind As TheNotificationType) As Notification
+        Return New Notification With {.NotificationType = Kind, .NotificationEnabled = True,
+            .NotificationSubject = Notification.GetDefaultSubjectLine(Kind), .NotificationBody = Notification.GetDefaultBodyLine(Kind)}
+    End Function
+
+    ' A new bulletin with Notify on, for a chosen user, mails that user its notice; the background
+    ' thread's bulletin pass removes a bulletin once it has expired, and leaves the others.
+    <Fact>
+    Public Sub BulletinNoticeIsMailedAndExpiredBulletinsAreRemoved()
+        Dim Name As String = NewMailedUser("notice")
+        ' The forms give every bulletin an expiration date; one that other tests made without it
+        ' stops the removal at its row, so those go first.
+        For Each Undated As Bulletin In ObjectManagement.Objects_RetrieveCollection(TheObjectType.Bulletin, Nothing)
+            If Not IsDate(Undated.Bulletin_ExpirationDate) Then BulletinManagement.Bulletin_Delete(Undated.Identifier)
+        Next
+        Dim Expired As Response = BulletinManagement.Bulletin_Create(New Bulletin With {.Bulletin_Summary = "Expired " & Name, .Bulletin_ExpirationDate = Now.AddDays(-1)})
+        Assert.Equal(TheRequestResponse.True, Expired.Response)
+        WhileServerMails(Sub(Sink)
+                             CType(Main, Object).CurrentMode = 4
+                             WhenShown("frmBulletinAddEdit", Sub(Dialog)
+                                                                 Find(Of TextBox)(Dialog, "txtSummary").Text = "Notice " & Name
+                                                                 Find(Of CheckBox)(Dialog, "chkNotify").Checked = True
+                                                                 ' As the user picker (frmBrowseUsers) hands its choice back.
+                                                                 CType(Dialog, Object).CurrentBulletin.Bulletin_Usernames.Add(Name)
+                                                                 Find(Of Button)(Dialog, "btnOK").PerformClick()
+                                                             End Sub)
+                             Find(Of Button)(Main, "btnBulletinNew").PerformClick()
+                             Assert.True(Sink.Mailed("To: " & Name & "@example.test"))
+                             Assert.Contains("Subject: New Bulletin Posted", Sink.Received)
+
+                             ' What the background thread runs every seventh second.
+                             ServerType("DranoTro.Session.Server").GetProperty("CurrentManagement").GetValue(Nothing).ManageBulletins()
+                             Assert.NotEqual(TheRequestResponse.True, BulletinManagement.Bulletin_Retrieve(Expired.ReturnID).Response)
+                             Assert.Contains(BulletinRows, Function(Text) Text.StartsWith("Notice " & Name & "|"))
+                         End Sub)
+    End Sub
+
+    ' With the assignment and completion notices on, a technician put on a work order is mailed
+    ' once, not again on a later update, and its requester is mailed when it reaches the closure
+    ' status.
+    <Fact>
+    Public Sub WorkOrderAssignmentAndCompletionAreMailed()
+        Dim Technician As String = NewMailedUser("tech")
+        Dim Requester As String = NewMailedUser("requester")
+        Dim Notifications As NotificationCollection = DataManagement.Session.Notifications
+        Notifications.Add(Enabled(TheNotificationType.WorkOrderAssignment))
+        Notifications.Add(Enabled(TheNotificationType.WorkOrderCompletion))
+        Try
+            WhileServerMails(Sub(Sink)
+                                 Dim Identifier As Integer = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Assigned " & Technician, .WoRequester = Requester, .Path = "\Work Orders"}).ReturnID
+                                 Dim Stored As WorkOrder = WorkOrderManagement.WorkOrder_Retrieve(Identifier).ReturnObject
+                                 Stored.WoTechnician.Add(Technician)
+                                 Assert.Equal(TheRequestResponse.True, WorkOrderManagement.WorkOrder_Edit(Stored).Response)
+                                 Assert.True(Sink.Mailed("To: " & Technician & "@example.test"))
+                                 Assert.Contains("Subject: New Work Order Assigned: #" & Identifier & " - Assigned " & Technician, Sink.Received)
+
+                                 Stored = WorkOrderManagement.WorkOrder_Retrieve(Identifier).ReturnObject
+                                 Stored.WoStatus = DataManagement.Session.Settings_ClosureStatus
+                                 Assert.Equal(TheRequestResponse.True, WorkOrderManagement.WorkOrder_Edit(Stored).Response)
+                                 Assert.True(Sink.Mailed("To: " & Requester & "@example.test"))
+                                 Assert.Contains("Subject: Work Order " & Identifier & " Completed", Sink.Received)
+                                 Threading.Thread.Sleep(1000)
+                                 Assert.Single(Text.RegularExpressions.Regex.Matches(Sink.Received, "To: " & Technician))
+                             End Sub)
+        Finally
+            Notifications.Remove(TheNotificationType.WorkOrderAssignment)
+            Notifications.Remove(TheNotificationType.WorkOrderCompletion)
+        End Try
+    End Sub
+
+    ' With the overdue notice on, the notification thread's pass over a work order past due puts
+    ' it with the overdue ones, mails their list to the notice's recipients and marks the order, so
+    ' that the next pass leaves it out.
+    <Fact>
+    Public Sub OverdueWorkOrdersAreMailedByTheNotificationPass()
+        Dim Recipient As String = NewMailedUser("overdue")
+        Dim Overdue As Notification = Enabled(TheNotificationType.WorkOrderOverdue)
+        Overdue.NotificationRecipients.Add(Recipient)
+        DataManagement.Session.Notifications.Add(Overdue)
+        Dim Identifier As Integer = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Late " & Recipient, .WoDateDue = Now.AddDays(-1).ToString, .Path = "\Work Orders"}).ReturnID
+        Dim Management As Type = ServerType("DranoTro.Components.NotificationManagement")
+        ' One order's turn in the thread's pass: its caches of overdue, submitted and followed-up orders.
+        Dim Pass = Function() As ObjectBaseCollection()
+                       Dim Caches As Object() = {WorkOrderManagement.WorkOrder_Retrieve(Identifier).ReturnObject, New ObjectBaseCollection, New ObjectBaseCollection, New ObjectBaseCollection}
+                       Management.GetMethod("NotificationAndAutomationWorkSubroutine").Invoke(Nothing, Caches)
+                       Return {Caches(1), Caches(2), Caches(3)}
+                   End Function
+        Try
+            WhileServerMails(Sub(Sink)
+                                 Dim Found As ObjectBaseCollection() = Pass()
+                                 Assert.Equal(Identifier, CInt(CType(Assert.Single(Found(0)), WorkOrder).Identifier))
+                                 Management.GetMethod("Send_WorkOrderOverdueNotification").Invoke(Nothing, {Found(0)})
+                                 Assert.True(Sink.Mailed("To: " & Recipient & "@example.test"))
+                                 Assert.Contains("Subject: 1 Work Orders Overdue", Sink.Received)
+                                 Assert.Empty(Pass()(0))
+                             End Sub)
+        Finally
+            DataManagement.Session.Notifications.Remove(TheNotificationType.WorkOrderOverdue)
+        End Try
+    End Sub
+
+    ' A rule whose action creates a notification mails the work order's requester its own subject
+    ' when a matching order is made, and keeps the mail with the order.
+    <Fact>
+    Public Sub AutomationRuleNotificationIsMailed()
+        Dim Requester As String = NewMailedUser("ruled")
+        Dim Summary As String = "Ruled " & Requester
+        Dim Notifying As New Rule With {.RuleName = "Notify " & Summary}
+        Notifying.RuleConditions.Add(New RuleCondition With {.ConditionFieldDefinition = FieldManagement.Field_Retrieve("Work_Order_Summary", TheObjectType.WorkOrder), .ConditionValue = Summary})
+        Notifying.RuleAction.Add(New RuleAction With {.ActionType = TheAutomationAction.CreateNotification, .ActionValueInformation = "Notify work order requester",
+                                                      .ActionNotificationSubject = "Rule fired for [Work_Order_Summary]", .ActionNotificationBody = "Dear [USER]"})
+        Dim Automated As Boolean = DataManagement.Session.Settings_AutomationEnabled
+        Try
+            DataManagement.Session.AutomationRules.Items.Add(Notifying)
+            DataManagement.Session.Settings_AutomationEnabled = True
+            WhileServerMails(Sub(Sink)
+                                 Dim Identifier As Integer = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = Summary, .WoRequester = Requester, .Path = "\Work Orders"}).ReturnID
+                                 Assert.True(Sink.Mailed("Subject: Rule fired for " & Summary))
+                                 Assert.Contains("To: " & Requester & "@example.test", Sink.Received)
+                                 Assert.Contains("Dear " & Requester, Sink.Received)
+                                 Dim Stored As WorkOrder = WorkOrderManagement.WorkOrder_Retrieve(Identifier).ReturnObject
+                                 Assert.Contains("Rule fired for " & Summary, Stored.Correspondence.Cast(Of Correspondence).Select(Function(Mail) Mail.Correspondence_Subject))
+                             End Sub)
+        Finally
+            DataManagement.Session.Settings_AutomationEnabled = Automated
+            DataManagement.Session.AutomationRules.Remove(Notifying.RuleName)
+        End Try
+    End Sub
+
+    ' An automatic backup (what the backup thread runs) writes the database into its folder and
+    ' removes the oldest files beyond the maximum count.
+    <Fact>
+    Public Sub AutomaticBackupKeepsTheMaximumCount()
+        Dim Session As Session = DataManagement.Session
+        Dim Saved As Object() = {Session.Settings_AutoBackupPath, Session.Settings_AutoBackupMaxCount}
+        Dim Folder As String = Path.Combine(Path.GetTempPath, "backups" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Try
+            For Each Age As Integer In {3, 2}
+                Dim Older As String = Path.Combine(Folder, "Older" & Age & ".xml")
+                File.WriteAllText(Older, "<old/>")
+                File.SetCreationTime(Older, Now.AddDays(-Age))
+                File.SetLastWriteTime(Older, Now.AddDays(-Age))
+            Next
+            Session.Settings_AutoBackupPath = Folder
+            Session.Settings_AutoBackupMaxCount = 2
+            BackupManagement.Backup_Automatic()
+            Dim Kept As String() = Directory.GetFiles(Folder).Select(Function(File) Path.GetFileName(File)).OrderBy(Function(Name) Name).ToArray
+            Assert.Equal(2, Kept.Length)
+            Assert.StartsWith("Backup_[1]_(", Kept(0))
+            Assert.Equal("Older2.xml", Kept(1))
+            Assert.Contains(DataManagement.Objects_GetTableName(TheObjectType.WorkOrder), File.ReadAllText(Path.Combine(Folder, Kept(0))))
+        Finally
+            Session.Settings_AutoBackupPath = Saved(0)
+            Session.Settings_AutoBackupMaxCount = Saved(1)
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    ' Closing the server's window asks through frmServerClose: Cancel keeps it serving; Exit saves
+    ' the settings, tells each connected client to disconnect and ends the server.
+    <Fact>
     Public Sub ClosingTheWindowAsksThenDisconnectsClientsAndExits()
         ' This process's own server window is hidden, so the only one shown is the started server's.
         Main.Hide()
         Application.DoEvents()
         Using Started As New RunningServer
             Dim Server As Diagnostics.Process = NamedPipeManagement.GetProcessesByName("DranoTro Server").Single
+            Dim Shown = Function(Title As String) XdoTool("search --onlyvisible --name ""^" & Title & "$""").Split({vbLf}, StringSplitOptions.None)(0)
             Dim WindowOf = Function(Title As String) As String
                                For Attempt As Integer = 1 To 30
-                                   Dim Found As String = XdoTool("search --onlyvisible --name ""^" & Title & "$""").Split({vbLf}, StringSplitOptions.None)(0)
-                                   ' A window just shown takes keys once it has the focus.
+                                   If Shown(Title) <> "" Then Return Shown(Title)
                                    Threading.Thread.Sleep(1000)
-                                   If Found <> "" Then Return Found
                                Next
                                Return ""
                            End Function
+            ' The prompt takes keys once it has the focus, which no window manager gives it here: it
+            ' is given the focus and the key until it goes.
+            Dim Answer = Sub(Key As String)
+                             Dim Prompt As String = WindowOf("Exit DranoTro Server")
+                             For Attempt As Integer = 1 To 10
+                                 XdoTool("windowfocus " & Prompt)
+                                 XdoTool("key --window " & Prompt & " " & Key)
+                                 Threading.Thread.Sleep(1000)
+                                 If Shown("Exit DranoTro Server") = "" OrElse Server.HasExited Then Exit For
+                             Next
+                         End Sub
             Using Desk As Net.Sockets.TcpClient = ConnectToMessagePort()
                 Dim Window As String = WindowOf("DranoTro Server")
                 CloseWindow(Window)
-                XdoTool("key --window " & WindowOf("Exit DranoTro Server") & " Escape")
-                Threading.Thread.Sleep(2000)
+                Answer("Escape")
+                Threading.Thread.Sleep(1000)
                 Assert.False(Server.HasExited)
 
+                ' A setting changed in the database behind the server's back is written over with
+                ' the server's own on Exit.
+                Dim Saved As String = SessionManagement.Session_Retrieve.Settings_Email_Email
+                Dim Changed As Session = SessionManagement.Session_Retrieve
+                Changed.SetSettings("Settings_Email_Email", Guid.NewGuid.ToString("N") & "@example.test")
+                Assert.Equal(TheRequestResponse.True, SessionManagement.Session_Save(Changed))
+
                 CloseWindow(Window)
-                ' A click: after a cancelled close, keys sent to the second prompt do not reach it.
-                XdoTool("mousemove --window " & WindowOf("E&xit") & " 10 10 click 1")
+                Answer("Return")
                 Assert.True(Server.WaitForExit(30000))
                 Assert.Contains("Disconnect|System Disconnected", New IO.StreamReader(Desk.GetStream).ReadToEnd)
+                Assert.Equal(Saved, SessionManagement.Session_Retrieve.Settings_Email_Email)
             End Using
         End Using
     End Sub

@@ -40,7 +40,7 @@ Public Class WebClientServer
         End Using
     End Function
 
-    Private Shared Function FreePort() As Integer
+    Public Shared Function FreePort() As Integer
         Dim Free As New Sockets.TcpListener(IPAddress.Loopback, 0)
         Free.Start()
         FreePort = CType(Free.LocalEndpoint, IPEndPoint).Port
@@ -306,7 +306,7 @@ Public Class WebClientTests
     End Sub
 
     ' A file added on the request form is stored with the work order, and its form sends it back.
-    <Fact(Skip:="Does not settle yet: the upload page now and then answers 500, and a download may carry the page after the file.")>
+    <Fact>
     Public Sub AttachmentAddedToAWorkOrderDownloadsFromIt()
         Dim Summary As String = "Scanner log " & Guid.NewGuid.ToString("N")
         Dim Content As String = "Paper feed error " & Guid.NewGuid.ToString("N")
@@ -319,7 +319,7 @@ Public Class WebClientTests
         Assert.Contains("Submission performed successfully.", Page)
         Dim Stored As WorkOrder = ObjectManagement.Objects_RetrieveObject(New Fields.Field("Work_Order_Summary", Summary), TheObjectType.WorkOrder).ReturnObject
         Dim Url As String = "Home.aspx?CurrentPage=0&WOID=" & Stored.Identifier
-        Assert.StartsWith(Content, PostBack(Url, Fetch(Url), "lstAttachments", "scanner", "btnView", "View"))
+        Assert.Equal(Content, PostBack(Url, Fetch(Url), "lstAttachments", "scanner", "btnView", "View"))
     End Sub
 
     ' A work order opened on the form is saved with the changed value.
@@ -426,7 +426,7 @@ Public Class WebClientTests
     ' A bulletin addressed to no one in particular is shown to a user who logs in.
     <Fact>
     Public Sub BulletinsShowABulletinForEveryone()
-        Dim Posted As New Bulletin With {.Bulletin_Summary = "Network down " & Guid.NewGuid.ToString("N"), .Bulletin_Description = "Back at noon.", .Path = "\Bulletins"}
+        Dim Posted As New Bulletin With {.Bulletin_Summary = "Network down " & Guid.NewGuid.ToString("N"), .Bulletin_Description = "Back at noon.", .Path = "\Bulletins", .Bulletin_ExpirationDate = Now.AddDays(7)}
         Assert.Equal(TheRequestResponse.True, BulletinManagement.Bulletin_Create(Posted).Response)
         LogIn(UserName, "secret")
         Dim Page As String = Fetch("Home.aspx?CurrentPage=6")

@@ -182,6 +182,8 @@ Partial Public Class frmExport
     ''' <summary>Shows the other server's folders, to choose where work orders go.</summary>
     Sub GetFolders()
         lstFolders.Nodes.Clear()
+        ' The folders are those of the server given on the step before; BeginExport logs on to it.
+        CurrentRemoteServerWebService = New Services.Server.ServerComponentService With {.Url = "http://" & dtFunctions.FormatHost(txtDtServer.Text) & ":" & txtDtPort.Text & "/DranoTro.soap"}
         Dim xFolders As Object() = CurrentRemoteServerWebService.Folders_GetFolderTreeView(txtDtUsername.Text, txtDtPassword.Text, False)
         modForms.frmMain.RenderFolders(xFolders, lstFolders.Nodes)
         lstFolders.Enabled = True

@@ -90,13 +90,14 @@ Partial Public Class frmMain
             UndoRedoItem = CurrentUndoRedoItems.UndoItems(0)
 
             Select Case UndoRedoItem.UndoRedoOperationType
-                Case TheUndoRedoOperationType.OperationType_Move
+                Case TheUndoRedoOperationType.OperationType_Move, TheUndoRedoOperationType.MoveSpecificObjects, TheUndoRedoOperationType.Undelete, TheUndoRedoOperationType.Delete_Or_Permanent_Delete
                     EmptyClipBoard()
                     ClipBoard = New ClipBoard(UndoRedoItem.UndoRedoSourceDirectory)
                     ClipBoard.ClipBoardType = TheClipBoardType.ClipBoard_Move
                     For Each Work_Order_Object As Object() In UndoRedoItem.UndoRedoObjects
                         ClipBoard.WorkOrderItems.Add(Work_Order_Object)
                     Next
+                    WorkOrder_Paste(UndoRedoItem.UndoRedoDestinationDirectory, False)
                     CurrentUndoRedoItems.UndoItems.Remove(UndoRedoItem)
 
                 Case TheUndoRedoOperationType.OperationType_Rename
@@ -145,7 +146,7 @@ Partial Public Class frmMain
             UndoRedoItem = CurrentUndoRedoItems.RedoItems(0)
 
             Select Case UndoRedoItem.UndoRedoOperationType
-                Case TheUndoRedoOperationType.OperationType_Move
+                Case TheUndoRedoOperationType.OperationType_Move, TheUndoRedoOperationType.MoveSpecificObjects, TheUndoRedoOperationType.Undelete, TheUndoRedoOperationType.Delete_Or_Permanent_Delete
                     EmptyClipBoard()
                     ClipBoard = New ClipBoard(UndoRedoItem.UndoRedoDestinationDirectory)
                     ClipBoard.ClipBoardType = TheClipBoardType.ClipBoard_Move

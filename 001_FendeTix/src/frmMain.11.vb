@@ -377,7 +377,7 @@ Partial Public Class frmMain
     Private Sub mnuSessionInformation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSessionInformation.Click
         Cursor.Current = Cursors.WaitCursor
         Dim frm As New frmSettings
-        frm.tbMain.SelectedIndex = 3
+        frm.tbMain.SelectedIndex = 1
         frm.ShowDialog()
         Cursor.Current = Cursors.Default
     End Sub

@@ -26,13 +26,13 @@ Public Class frmProductAddEdit
         End Get
         Set(ByVal value As TheCurrentMode)
             xCurrentMode = value
-            ' Add mode fetches product types on a worker thread. Edit mode does not, because
-            ' GetProduct loads them itself before rendering the product.
+            ' Add mode fetches product types on a worker thread when the form loads, once its
+            ' window exists for Invoke. Edit mode does not, because GetProduct loads them itself
+            ' before rendering the product.
             Select Case value
                 Case TheCurrentMode.Add
                     lblStatus.Text = "Add Product"
                     Me.Text = "Add Product"
-                    RetrieveProductTypes()
                 Case TheCurrentMode.Edit
                     lblStatus.Text = "Edit Product"
                     Me.Text = "Edit Product"
@@ -211,9 +211,9 @@ Public Class frmProductAddEdit
     Public Sub Product_Add_Thread()
         Dim AddProduct As Response = ProductManagement.Product_Create(GenerateProduct)
         If AddProduct.Response = TheRequestResponse.[True] Then
-            ' Setting DialogResult ends the modal dialog with OK. On failure the message path
-            ' re-enables the controls instead.
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            ' Setting DialogResult, on the window's thread, ends the modal dialog with OK. On
+            ' failure the message path re-enables the controls instead.
+            Me.Invoke(New MethodInvoker(Sub() Me.DialogResult = Windows.Forms.DialogResult.OK))
         Else
             Me.Invoke(New RenderMessage_Delegate(AddressOf RenderMessage), AddProduct.ToErrorMessage)
         End If
@@ -234,7 +234,7 @@ Public Class frmProductAddEdit
     Public Sub Product_Edit_Thead()
         Dim EditProduct As Response = ProductManagement.Product_Edit(GenerateProduct)
         If EditProduct.Response = TheRequestResponse.[True] Then
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.Invoke(New MethodInvoker(Sub() Me.DialogResult = Windows.Forms.DialogResult.OK))
         Else
             Me.Invoke(New RenderMessage_Delegate(AddressOf RenderMessage), EditProduct.ToErrorMessage)
         End If
@@ -276,7 +276,7 @@ Public Class frmProductAddEdit
             MyItem.ForeColor = SystemColors.AppWorkspace
             MyItem.Text = "Click here to add vendor..."
             lstVendors.Items.Add(MyItem)
-
+            RetrieveProductTypes()
         End If
     End Sub
 

@@ -114,7 +114,6 @@ Public Class AttachmentDownload
             ' Clearing AttachmentThread here means the Closing handler will not abort a thread
             ' that has already finished its work.
             If AttachmentThread IsNot Nothing Then
-                AttachmentThread.Suspend()
                 AttachmentThread = Nothing
             End If
         Catch ex As Exception

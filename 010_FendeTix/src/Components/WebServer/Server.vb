@@ -51,12 +51,19 @@ Namespace Components.WebServer
                 Return
             End Try
             Dim Request As New Connection(Context)
-            Try
-                xHost.Process(Request)
-            Catch ex As AppDomainUnloadedException
-                xHost = CreateHost()
-                xHost.Process(Request)
-            End Try
+            ' ASP.NET ends a page by aborting its thread (Response.End, Redirect), and under Mono such
+            ' an abort may outlive the request. Each request runs on a thread of its own, so that no
+            ' abort reaches the pool's other work (the server's SOAP calls, a later page).
+            Dim Worker As New Threading.Thread(Sub()
+                                                   Try
+                                                       xHost.Process(Request)
+                                                   Catch ex As AppDomainUnloadedException
+                                                       xHost = CreateHost()
+                                                       xHost.Process(Request)
+                                                   End Try
+                                               End Sub)
+            Worker.IsBackground = True
+            Worker.Start()
         End Sub
 
         ''' <summary>Lives in the web client's application domain and runs the requests there.</summary>

@@ -173,7 +173,7 @@ Namespace DranoTro.Components
         ''' <summary>
         ''' Each name becomes a new BulletinUser, and duplicates are not checked here.
         ''' </summary>
-        Public Function Add(ByVal Name As String) As Integer
+        Public Overloads Function Add(ByVal Name As String) As Integer
             Dim NewUser As New BulletinUser
             NewUser.Username = Name
             Return MyBase.Add(NewUser)
