@@ -166,13 +166,6 @@ Public Class ClientItemTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
-    ' Selects the row of the main list that shows Identifier.
-    Private Shared Sub SelectRow(ByVal Main As frmMain, ByVal Identifier As Integer)
-        Dim Column As Integer = Main.GenerateListViewFieldIndex("Identifier")
-        WaitFor(Function() Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Any(Function(i) i.SubItems(Column).Text = CStr(Identifier)), 60)
-        Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(Column).Text = CStr(Identifier)).Selected = True
-    End Sub
-
     ' Delete: an article selected in the Knowledge Base folder, answered Yes, is deleted on the
     ' server through the operations window.
     <Fact>

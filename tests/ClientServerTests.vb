@@ -88,6 +88,13 @@ Public Class ClientServerTests
         DranoTro.Components.Data.DataManagement.CurrentDataMode = TheDataMode.Database
     End Sub
 
+    ' Selects the row of the main list that shows Identifier.
+    Friend Shared Sub SelectRow(ByVal Main As frmMain, ByVal Identifier As Integer)
+        Dim Column As Integer = Main.GenerateListViewFieldIndex("Identifier")
+        WaitFor(Function() Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Any(Function(i) i.SubItems(Column).Text = CStr(Identifier)), 60)
+        Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(Column).Text = CStr(Identifier)).Selected = True
+    End Sub
+
     ' Logs on through the log-on window, as its Log On button does, and waits until the main
     ' window shows or the window is ready for another try.
     Friend Shared Function LogOn(ByVal UserName As String, ByVal Password As String) As frmLogin

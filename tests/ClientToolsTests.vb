@@ -19,8 +19,7 @@ Public Class ClientToolsTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If modForms.frmMain IsNot Nothing Then modForms.frmMain.notificationIcon.Dispose()
-        DranoTro.Components.Data.DataManagement.CurrentDataMode = TheDataMode.Database
+        EndClient()
     End Sub
 
     ' Opens File > Import as the main window does, for the logged-on user.
@@ -95,8 +94,7 @@ Public Class ClientToolsTests
     Private Shared Sub SelectWorkOrder(ByVal Main As frmMain, ByVal Identifier As Integer)
         Main.SetCurrentDirectory("\Work Orders")
         WaitFor(Function() Not Main.CurrentIsProcessing, 60)
-        Dim Column As Integer = Main.GenerateListViewFieldIndex("Identifier")
-        Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(Column).Text = CStr(Identifier)).Selected = True
+        SelectRow(Main, Identifier)
     End Sub
 
     ' Export: the wizard writes the selected work order to a CSV file, a header line of the list's
