@@ -244,7 +244,17 @@ Public Class ServerSettingsTests
             End While
             Dim Options As Form = Settings()
             Assert.NotNull(Options)
-            Assert.Equal(Command.Value, CStr(Options.Invoke(Function() Find(Of TreeView)(Options, "lstSettings").SelectedNode.Text)))
+            ' The window may still be adding its controls when first asked (the lookup then sees
+            ' their collection change): it is asked again.
+            Dim Selected As String = Nothing
+            While Selected Is Nothing AndAlso Now < Until
+                Try
+                    Selected = CStr(Options.Invoke(Function() Find(Of TreeView)(Options, "lstSettings").SelectedNode.Text))
+                Catch ex As InvalidOperationException
+                    Threading.Thread.Sleep(200)
+                End Try
+            End While
+            Assert.Equal(Command.Value, Selected)
             Options.Invoke(Sub() Options.Close())
             Until = Now.AddSeconds(30)
             While Settings() IsNot Nothing AndAlso Now < Until
