@@ -263,47 +263,118 @@ Public Class ServerSettingsTests
         Next
     End Sub
 
-    ' With automation on, the server's data-event handler (joined as modMain joins it) runs the rules
-    ' on a new work order: one whose condition the order meets applies its Change Path action; Run
-    ' Now applies them to the stored orders.
+    ''' <summary>
+    ''' A rule named after Summary: a work order whose summary is Summary gets Action.
+    ''' </summary>
+    Private Shared Function SummaryRule(ByVal Summary As String, ByVal Action As RuleAction) As Rule
+        Dim Made As New Rule With {.RuleName = "Rule " & Summary}
+        Made.RuleConditions.Add(New RuleCondition With {.ConditionFieldDefinition = FieldManagement.Field_Retrieve("Work_Order_Summary", TheObjectType.WorkOrder), .ConditionValue = Summary})
+        Made.RuleAction.Add(Action)
+        Return Made
+    End Function
+
+    ''' <summary>
+    ''' The action that the rule form's action dialog makes from its list's entry at Index (Notify,
+    ''' Delete, Move, Modify) and Value.
+    ''' </summary>
+    Private Shared Function ActionMade(ByVal Index As Integer, ByVal Value As String) As RuleAction
+        Using Dialog As Form = CType(Activator.CreateInstance(ServerType("frmAutomationActionCreate")), Form)
+            Member(Dialog, "lstActionTypes").SelectedIndex = Index
+            Member(Dialog, "txtValue").Text = Value
+            Raise(Member(Dialog, "btnActionCreate"), "OnClick", EventArgs.Empty)
+            Return CType(Dialog, Object).CurrentAction
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Runs Act with Rules added and automation on, the server's data-event handler joined as modMain
+    ''' joins it.
+    ''' </summary>
+    Private Shared Sub WithRules(ByVal Rules As Rule(), ByVal Act As Action)
+        Dim Handler As DataManagement.OnEventInvokedEventHandler = [Delegate].CreateDelegate(GetType(DataManagement.OnEventInvokedEventHandler), ServerType("DranoTro.Session.ManagementService").GetMethod("ServerManagement_OnEventInvoked"))
+        Dim Enabled As Boolean = DataManagement.Session.Settings_AutomationEnabled
+        AddHandler DataManagement.OnEventInvoked, Handler
+        Try
+            DataManagement.Session.AutomationRules.Items.AddRange(Rules)
+            DataManagement.Session.Settings_AutomationEnabled = True
+            Act()
+        Finally
+            RemoveHandler DataManagement.OnEventInvoked, Handler
+            DataManagement.Session.Settings_AutomationEnabled = Enabled
+            For Each Added As Rule In Rules
+                DataManagement.Session.AutomationRules.Remove(Added.RuleName)
+            Next
+        End Try
+    End Sub
+
+    ' With automation on, the server's data-event handler runs the rules on a new work order: one
+    ' whose condition the order meets applies its Change Path action; Run Now applies them to the
+    ' stored orders.
     <Fact>
     Public Sub AutomationRuleRunsOnWorkOrderCreateAndOnRunNow()
         Dim Summary As String = "Automated " & Guid.NewGuid.ToString("N")
         Dim Target As String = "\Work Orders\Rule " & Guid.NewGuid.ToString("N")
         Assert.Equal(TheRequestResponse.True, FolderManagement.Folder_Create(New Folder(TheFolderType.Folder, Target)))
-        Dim Moving As New Rule With {.RuleName = "Move " & Summary}
-        Moving.RuleConditions.Add(New RuleCondition With {.ConditionFieldDefinition = FieldManagement.Field_Retrieve("Work_Order_Summary", TheObjectType.WorkOrder), .ConditionValue = Summary})
-        Moving.RuleAction.Add(New RuleAction With {.ActionType = TheAutomationAction.ChangePath, .ActionValueInformation = Target})
-        Dim Handler As DataManagement.OnEventInvokedEventHandler = [Delegate].CreateDelegate(GetType(DataManagement.OnEventInvokedEventHandler), ServerType("DranoTro.Session.ManagementService").GetMethod("ServerManagement_OnEventInvoked"))
-        Dim Enabled As Boolean = DataManagement.Session.Settings_AutomationEnabled
-        AddHandler DataManagement.OnEventInvoked, Handler
-        Try
-            DataManagement.Session.AutomationRules.Items.Add(Moving)
-            DataManagement.Session.Settings_AutomationEnabled = False
-            Dim Untouched As Response = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = Summary, .Path = "\Work Orders"})
-            Assert.Equal("\Work Orders", WorkOrderManagement.WorkOrder_Retrieve(Untouched.ReturnID).ReturnObject.Path)
-            DataManagement.Session.Settings_AutomationEnabled = True
-            Dim Created As Response = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = Summary, .Path = "\Work Orders"})
-            Assert.Equal(Target, WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject.Path)
-            Dim Other As Response = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Other " & Summary, .Path = "\Work Orders"})
-            Assert.Equal("\Work Orders", WorkOrderManagement.WorkOrder_Retrieve(Other.ReturnID).ReturnObject.Path)
+        WithRules({SummaryRule(Summary, New RuleAction With {.ActionType = TheAutomationAction.ChangePath, .ActionValueInformation = Target})},
+                  Sub()
+                      DataManagement.Session.Settings_AutomationEnabled = False
+                      Dim Untouched As Response = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = Summary, .Path = "\Work Orders"})
+                      Assert.Equal("\Work Orders", WorkOrderManagement.WorkOrder_Retrieve(Untouched.ReturnID).ReturnObject.Path)
+                      DataManagement.Session.Settings_AutomationEnabled = True
+                      Dim Created As Response = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = Summary, .Path = "\Work Orders"})
+                      Assert.Equal(Target, WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject.Path)
+                      Dim Other As Response = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Other " & Summary, .Path = "\Work Orders"})
+                      Assert.Equal("\Work Orders", WorkOrderManagement.WorkOrder_Retrieve(Other.ReturnID).ReturnObject.Path)
 
-            ' Run Now (on the automation page) runs the rules over the stored work orders on a
-            ' thread: the order made while automation was off moves too.
-            Dim Shown As String() = Nothing
-            UseSettings("lblAutomationSettings", Sub(Options) Shown = MessagesShownBy(Sub() Raise(Member(Member(Options, "pnlSettings"), "btnAutomationRunNow"), "OnClick", EventArgs.Empty)))
-            Assert.Equal({"The automation rules are presently being processed."}, Shown)
-            Dim Until As Date = Now.AddSeconds(60)
-            While WorkOrderManagement.WorkOrder_Retrieve(Untouched.ReturnID).ReturnObject.Path <> Target AndAlso Now < Until
-                Threading.Thread.Sleep(500)
-            End While
-            Assert.Equal(Target, WorkOrderManagement.WorkOrder_Retrieve(Untouched.ReturnID).ReturnObject.Path)
-            Assert.Equal("\Work Orders", WorkOrderManagement.WorkOrder_Retrieve(Other.ReturnID).ReturnObject.Path)
-        Finally
-            RemoveHandler DataManagement.OnEventInvoked, Handler
-            DataManagement.Session.Settings_AutomationEnabled = Enabled
-            DataManagement.Session.AutomationRules.Remove(Moving.RuleName)
-        End Try
+                      ' Run Now (on the automation page) runs the rules over the stored work orders on a
+                      ' thread: the order made while automation was off moves too.
+                      Dim Shown As String() = Nothing
+                      UseSettings("lblAutomationSettings", Sub(Options) Shown = MessagesShownBy(Sub() Raise(Member(Member(Options, "pnlSettings"), "btnAutomationRunNow"), "OnClick", EventArgs.Empty)))
+                      Assert.Equal({"The automation rules are presently being processed."}, Shown)
+                      Dim Until As Date = Now.AddSeconds(60)
+                      While WorkOrderManagement.WorkOrder_Retrieve(Untouched.ReturnID).ReturnObject.Path <> Target AndAlso Now < Until
+                          Threading.Thread.Sleep(500)
+                      End While
+                      Assert.Equal(Target, WorkOrderManagement.WorkOrder_Retrieve(Untouched.ReturnID).ReturnObject.Path)
+                      Assert.Equal("\Work Orders", WorkOrderManagement.WorkOrder_Retrieve(Other.ReturnID).ReturnObject.Path)
+                  End Sub)
+    End Sub
+
+    ' A client's save reaches the server as its remoting call Objects_Save: a rule that the updated
+    ' work order now meets runs on it (here a Modify Value action from the action dialog).
+    <Fact>
+    Public Sub AutomationRuleRunsWhenAClientSavesAWorkOrder()
+        Dim Summary As String = "Updated " & Guid.NewGuid.ToString("N")
+        Dim Name As String = "saver" & Guid.NewGuid.ToString("N").Substring(0, 12)
+        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = Name, .User_Password = "secret", .User_Type = TheUserType.Administrator, .Path = "\Users"}).Response)
+        WithRules({SummaryRule(Summary, ActionMade(3, "[Priority]=High"))},
+                  Sub()
+                      Dim Identifier As Integer = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Draft " & Summary, .WoPriority = TheWorkOrderPriority.Low, .Path = "\Work Orders"}).ReturnID
+                      Dim Saved As WorkOrder = WorkOrderManagement.WorkOrder_Retrieve(Identifier).ReturnObject
+                      Assert.Equal(TheWorkOrderPriority.Low, Saved.WoPriority)
+                      Saved.WoSummary = Summary
+                      Dim Component As Object = Activator.CreateInstance(ServerType("DranoTro.Server.ServerComponent"))
+                      Dim Answer As Object() = Component.Objects_Save(Name, "secret", dtFunctions.GetSerializedClass(Saved, GetType(WorkOrder)), New Object() {"Identifier", Identifier}, TheObjectType.WorkOrder)
+                      Assert.Equal(CInt(TheRequestResponse.True), CInt(Answer(0)))
+                      Dim Stored As WorkOrder = WorkOrderManagement.WorkOrder_Retrieve(Identifier).ReturnObject
+                      Assert.Equal(Summary, Stored.WoSummary)
+                      Assert.Equal(TheWorkOrderPriority.High, Stored.WoPriority)
+                  End Sub)
+    End Sub
+
+    ' The rule form's actions Delete and Modify Value: a work order that meets the first rule is
+    ' deleted; one that meets the second gets the rule's date, a week from today.
+    <Fact>
+    Public Sub AutomationRuleDeletesOrModifiesTheWorkOrder()
+        Dim Summary As String = "Acted " & Guid.NewGuid.ToString("N")
+        WithRules({SummaryRule("Delete " & Summary, ActionMade(1, "")), SummaryRule("Due " & Summary, ActionMade(3, "[Date Due]=today + 1 week"))},
+                  Sub()
+                      Dim Deleted As Integer = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Delete " & Summary, .Path = "\Work Orders"}).ReturnID
+                      Assert.NotEqual(TheRequestResponse.True, WorkOrderManagement.WorkOrder_Retrieve(Deleted).Response)
+                      Dim Due As Integer = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Due " & Summary, .Path = "\Work Orders"}).ReturnID
+                      Dim Stored As WorkOrder = WorkOrderManagement.WorkOrder_Retrieve(Due).ReturnObject
+                      Assert.Equal(Today.AddDays(7), CDate(Stored.WoDateDue).Date)
+                  End Sub)
     End Sub
 
     ' E-mail Notifications: the SMTP settings (pointed at a sink on 127.0.0.1) send a test mail, the
@@ -423,20 +494,28 @@ Public Class ServerSettingsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Clicks Opener, whose registration dialog registers a key online with the Central stand-in
+    ''' (started by the caller), which refuses it: Product stays unregistered.
+    ''' </summary>
+    Private Shared Sub RegistrationIsRefused(ByVal Opener As Object, ByVal Product As RegistrationManagement.RegisteredProduct)
+        Dim Refused As String() = Nothing
+        WhenShown("ProductRegistrationDialog", Sub(Dialog)
+                                                   Find(Of TextBox)(Dialog, "txtLicenseKey").Text = "ABCD1234-EFGH5678"
+                                                   Refused = MessagesShownBy(Sub() CType(Dialog, Object).RegisterOnline())
+                                                   Dialog.Close()
+                                               End Sub)
+        Raise(Opener, "OnClick", EventArgs.Empty)
+        Assert.Equal({"You have specified an incorrect license for this software.  Please try again."}, Refused)
+        Assert.False(RegistrationManagement.GetRegistered(Product))
+    End Sub
+
     ' Register Product (the task panel's link) asks the Central stand-in on 127.0.0.1, which refuses
     ' every licence: the server stays unregistered. Check for Updates (General page) finds none there.
     <Fact>
     Public Sub RegistrationIsRefusedAndNoUpdateIsFound()
         Using Central As Net.HttpListener = Global.Central.StandIn.Start(Global.Central.StandIn.DefaultPrefix)
-            Dim Refused As String() = Nothing
-            WhenShown("ProductRegistrationDialog", Sub(Dialog)
-                                                       Find(Of TextBox)(Dialog, "txtLicenseKey").Text = "ABCD1234-EFGH5678"
-                                                       Refused = MessagesShownBy(Sub() CType(Dialog, Object).RegisterOnline())
-                                                       Dialog.Close()
-                                                   End Sub)
-            Raise(Member(Member(Main, "pnlMain"), "lblProductRegistration"), "OnClick", EventArgs.Empty)
-            Assert.Equal({"You have specified an incorrect license for this software.  Please try again."}, Refused)
-            Assert.False(RegistrationManagement.GetRegistered(RegistrationManagement.RegisteredProduct.Server))
+            RegistrationIsRefused(Member(Member(Main, "pnlMain"), "lblProductRegistration"), RegistrationManagement.RegisteredProduct.Server)
 
             Dim Status As String = Nothing
             UseSettings("lblConfigSettings", Sub(Options)
@@ -583,17 +662,9 @@ Public Class ServerSettingsTests
                                                      Assert.Equal(Not Before, Audit.PluginEnabled)
                                                      Assert.Equal(If(Before, "Disabled", "Enabled"), Row.SubItems(1).Text)
 
-                                                     Dim Refused As String() = Nothing
-                                                     WhenShown("ProductRegistrationDialog", Sub(Dialog)
-                                                                                                Find(Of TextBox)(Dialog, "txtLicenseKey").Text = "ABCD1234-EFGH5678"
-                                                                                                Refused = MessagesShownBy(Sub() CType(Dialog, Object).RegisterOnline())
-                                                                                                Dialog.Close()
-                                                                                            End Sub)
-                                                     Raise(Member(Page, "btnPluginRegister"), "OnClick", EventArgs.Empty)
-                                                     Assert.Equal({"You have specified an incorrect license for this software.  Please try again."}, Refused)
+                                                     RegistrationIsRefused(Member(Page, "btnPluginRegister"), RegistrationManagement.RegisteredProduct.NetworkWorkstationAudit)
                                                  End Sub)
             End Using
-            Assert.False(RegistrationManagement.GetRegistered(RegistrationManagement.RegisteredProduct.NetworkWorkstationAudit))
         Finally
             Audit.PluginEnabled = Before
         End Try

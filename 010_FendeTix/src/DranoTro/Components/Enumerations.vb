@@ -204,9 +204,9 @@ Public Enum TheCurrentUpdateMode
 End Enum
 
 Public Enum TheWorkOrderPriority
-    Low
-    Medium
     High
+    Medium
+    Low
 End Enum
 
 Public Enum TheSecurityOperation
@@ -418,15 +418,16 @@ Public Enum TimeUnit
     Day
 End Enum
 
+' The first four in the order of frmAutomationActionCreate's list, whose index is the action.
 Public Enum TheAutomationAction
+    CreateNotification
+    Delete
+    ChangePath
+    ModifyValue
     DeleteWorkOrder
     TakeAction
     MoveWorkOrder
     NotifyPersonnel
-    Delete
-    ModifyValue
-    ChangePath
-    CreateNotification
 End Enum
 
 Public Enum TheUndoRedoOperationType
