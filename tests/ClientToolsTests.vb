@@ -161,6 +161,79 @@ Public Class ClientToolsTests
         Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 
+    ' Export to another server: a second install of the server (its own folder, where its database
+    ' settings file lives) on its own copy of the database, with other ports in that copy's
+    ' settings. The selected work order arrives in the folder chosen there and is deleted here.
+    <Fact>
+    Public Sub ExportCopiesSelectionToAnotherServerAgainstServer()
+        Const Copy As String = "dranotro_export"
+        Dim Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, Copy)).FullName
+        Dim Port As Integer = WebClientServer.FreePort
+        Dim Bash = Sub(Command As String) Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("bash", "-c """ & Command & """") With {.UseShellExecute = False}).WaitForExit(120000)
+        Bash("mariadb -h 127.0.0.1 -u root -e 'DROP DATABASE IF EXISTS " & Copy & "; CREATE DATABASE " & Copy & "' && mariadb-dump --single-transaction -h 127.0.0.1 -u root dranotro | mariadb -h 127.0.0.1 -u root " & Copy)
+        Dim Database As New Data.DatabaseManagement With {.DatabaseType = Data.DbType.MySql, .DatabaseProvider = Data.DbProvider.MySql,
+            .DatabaseServer = "127.0.0.1", .DatabaseUsername = "root", .DatabasePassword = "", .DatabaseName = Copy}
+        Dim Settings As New Data.DataAccessLayer(Database.GenerateConnectionString, Data.DbProvider.MySql)
+        Settings.Database_ConnectionOpen(False)
+        Settings.Transaction_START()
+        SessionManagement.Session_UpdateValue("Settings_DefaultTCPipPort", Port, Settings)
+        SessionManagement.Session_UpdateValue("Settings_AuxiliarTCPipPort", WebClientServer.FreePort, Settings)
+        SessionManagement.Session_UpdateValue("Settings_WebClientTCPipPort", WebClientServer.FreePort, Settings)
+        Data.DataManagement.DAL_Close(Settings, "")
+        For Each File As String In IO.Directory.GetFiles(RunningServer.Folder)
+            If IO.Path.GetFileName(File) <> "Database Configuration Settings.xml" Then IO.File.Copy(File, IO.Path.Combine(Folder, IO.Path.GetFileName(File)), True)
+        Next
+        Using Writer As New IO.StreamWriter(IO.Path.Combine(Folder, "Database Configuration Settings.xml"))
+            Dim Serializer As New Xml.Serialization.XmlSerializer(GetType(Data.DatabaseConfigurationSettings))
+            Serializer.Serialize(Writer, New Data.DatabaseConfigurationSettings With {.DatabaseType = Data.DbType.MySql, .DatabaseProvider = Data.DbProvider.MySql,
+                .DatabaseAuthenticationType = Data.DatabaseConfigurationSettings.AuthenticationType.DatabaseAuthentication,
+                .DatabaseServer = "127.0.0.1", .DatabaseUsername = "root", .DatabasePassword = "", .DatabaseName = Copy})
+        End Using
+        Dim Start As New Diagnostics.ProcessStartInfo("mono", """" & IO.Path.Combine(Folder, "DranoTro Server.exe") & """ nocheck") With {.UseShellExecute = False}
+        Start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim Second As Diagnostics.Process = Diagnostics.Process.Start(Start)
+        Dim Remote As New Services.Server.ServerComponentService With {.Url = "http://127.0.0.1:" & Port & "/DranoTro.soap"}
+        Try
+            WaitFor(Function()
+                        Try
+                            Return Remote.IsConnected
+                        Catch ex As Exception
+                            Return False
+                        End Try
+                    End Function, 120)
+            LogOn(UserName, "secret")
+            Dim Main As frmMain = modForms.frmMain
+            Dim Summary As String = "Exported " & UserName
+            Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = Summary, .Path = "\Work Orders"})
+            SelectWorkOrder(Main, Created.ReturnID)
+            Using Export As New frmExport
+                Export.Show()
+                Export.chkExportToServer.Checked = True
+                Export.btnNext.PerformClick()
+                Export.chkExportCurrentSelection.Checked = True
+                Export.btnNext.PerformClick()
+                Export.chkDelete.Checked = True
+                Export.btnNext.PerformClick()
+                Export.txtDtServer.Text = "127.0.0.1"
+                Export.txtDtPort.Text = CStr(Port)
+                Export.txtDtUsername.Text = UserName
+                Export.txtDtPassword.Text = "secret"
+                Export.btnNext.PerformClick()
+                Export.lstFolders.SelectedNode = Export.lstFolders.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Work Orders")
+                Export.btnNext.PerformClick()
+                WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish, 60)
+                Assert.Empty(Export.CurrentErrors)
+            End Using
+            Assert.True(Remote.Objects_Exist({"Work_Order_Summary", Summary}, TheObjectType.WorkOrder))
+            Assert.Null(WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject)
+            Answering(DialogResult.No, AddressOf Main.LogOff)
+        Finally
+            If Not Second.HasExited Then Second.Kill() : Second.WaitForExit()
+            Bash("mariadb -h 127.0.0.1 -u root -e 'DROP DATABASE " & Copy & "'")
+            IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
     ' Export to a work order archive with a password, deleting the order afterwards, then File >
     ' Import of that archive: it is read with the key it was written with, asks for the password
     ' and puts the order back.
