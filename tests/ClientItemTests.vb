@@ -528,3 +528,73 @@ Public Class ClientMailTests
         End Using
     End Sub
 End Class
+
+' The server that RunningServer starts with the workstation-audit plug-in enabled in the settings
+' file beside it, as the plug-in's own Settings_Save writes it; the plug-in's trial still decides.
+Public Class AuditingServer
+    Implements IDisposable
+    Private ReadOnly SettingsFile As String = IO.Path.Combine(RunningServer.Folder, "NWA settings.config")
+    Public ReadOnly Server As RunningServer
+
+    Public Sub New()
+        Dim Settings = DranoTro.Plugins.NetworkWorkstationAudit.PluginNetworkStationAudit.Settings
+        Dim Before As Boolean = Settings.PluginEnabled
+        Settings.PluginEnabled = True
+        DranoTro.Plugins.NetworkWorkstationAudit.PluginNetworkStationAudit.Settings_Save()
+        IO.File.Copy(IO.Path.Combine(Application.StartupPath, "NWA settings.config"), SettingsFile, True)
+        Settings.PluginEnabled = Before
+        DranoTro.Plugins.NetworkWorkstationAudit.PluginNetworkStationAudit.Settings_Save()
+        Server = New RunningServer
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Server.Dispose()
+        IO.File.Delete(SettingsFile)
+    End Sub
+End Class
+
+<Collection("CoreDatabase")>
+Public Class ClientAuditTests
+    Implements IClassFixture(Of AuditingServer), IDisposable
+    Private ReadOnly UserName As String
+
+    Public Sub New(Database As CoreDatabase, Server As AuditingServer)
+        UserName = Server.Server.UserName
+        WindowErrors.Clear()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        EndClient()
+    End Sub
+
+    ' Assets: Audit Now on an asset whose host is this machine runs the audit wizard once, which
+    ' saves the audited computer's details to that asset on the server. The update finds the asset
+    ' by its address, so the address is a loopback one of this run alone.
+    <Fact>
+    Public Sub AssetIsAuditedNowAgainstServer()
+        Dim Host As String = "127." & String.Join(".", Guid.NewGuid.ToByteArray.Take(3))
+        Dim Created = DranoTro.Components.AssetManagement.Asset_Create(New DranoTro.Components.Asset With {.Asset_Name = "Audited " & UserName, .Asset_Host = Host, .Path = "\Assets"})
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Main.Item_Open(TheObjectType.Asset, Created.ReturnID)
+        Dim Window As ctrlAsset = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlAsset)
+        WaitFor(Function() Not Window.CurrentIsLoading, 60)
+        Dim Wizards As Integer = 0
+        Using Driver As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Driver.Tick, Sub()
+                                        For Each Audit As frmAssetAudit In Application.OpenForms.OfType(Of frmAssetAudit).ToArray
+                                            If Audit.CurrentStep = TheCurrentStep.Step_Three Then Audit.txtNetworkUsername.Text = "auditor"
+                                            If Audit.CurrentStep <> TheCurrentStep.Step_Six Then Audit.btnNext.PerformClick() Else Audit.Close() : Wizards += 1
+                                        Next
+                                    End Sub
+            Driver.Start()
+            Answering(DialogResult.OK, Sub() ClientItemTests.Click(Window.ctrlAssetInformation.CtrlAssetAuditOptions.btnAuditNow))
+        End Using
+        Assert.Empty(WindowErrors)
+        Assert.Equal(1, Wizards)
+        Dim Saved As DranoTro.Components.Asset = DranoTro.Components.AssetManagement.Asset_Retrieve(Created.ReturnID).ReturnObject
+        Assert.Equal(Environment.MachineName, Saved.Asset_ComputerName)
+        Assert.NotEmpty(Saved.Asset_Processors)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+End Class

@@ -59,6 +59,7 @@ Imports System.ComponentModel
                 AddHandler CtrlAssetOperatingSystem.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetSoftware.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetAuditOptions.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler CtrlAssetAuditOptions.OnAuditNow, AddressOf OnItemAuditNow_me
                 AddHandler CtrlAssetAuditOptions.OnAuditNow, AddressOf OnItemAuditNow_me
 
             End If
