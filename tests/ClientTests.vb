@@ -5,6 +5,7 @@ Imports System.Windows.Forms
 Imports FendeTix
 Imports FendeTix.Components.Toolbar
 Imports FendeTix.DranoTro.Forms
+Imports FendeTix.DranoTro.Settings
 Imports Xunit
 
 ' The desktop client's jobs, through its own classes. The tests named ...AgainstServer need the
@@ -121,6 +122,76 @@ Public Class ClientTests
             Next
             Dim Paths = DranoTro.Settings.ModSettings.FavoritesFolder.Folders.Cast(Of DranoTro.Components.Folder_OLDVERSION).Select(Function(f) f.GetFolderPath)
             Assert.Equal(New String() {"\New Folder", "\New Folder (1)"}, Paths)
+        End Using
+    End Sub
+
+End Class
+
+' The tray icon's menu and File > Exit, against the server that ClientServerTests' fixture starts.
+Partial Public Class ClientServerTests
+
+    ' Tray icon: its menu's first entry hides the main window, then names and does the opposite.
+    <Fact>
+    Public Sub TrayMenuHidesAndShowsMainWindowAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim ShowHide As MenuItem = Main.notificationIcon.ContextMenu.MenuItems(0)
+        ShowHide.PerformClick()
+        Assert.False(Main.Visible)
+        Assert.Equal("Show the DranoTro", ShowHide.Text)
+        ShowHide.PerformClick()
+        Assert.True(Main.Visible)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' File > Exit in the client program, logged on automatically from its saved settings: the
+    ' program ends by itself, and saves its settings again on the way out.
+    <Fact>
+    Public Sub FileExitEndsTheClientProgramAgainstServer()
+        Dim Own As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Configuration Settings.xml"
+        Dim Saved As Byte() = If(IO.File.Exists(Own), IO.File.ReadAllBytes(Own), Nothing)
+        Dim Config As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "client" & Guid.NewGuid.ToString("N"))).FullName
+        Dim Settings As String = IO.Path.Combine(Config, "Configuration Settings.xml")
+        Try
+            ModSettings.Host = "127.0.0.1"
+            ModSettings.Port = 1988
+            ModSettings.DefaultUserName = UserName
+            ModSettings.DefaultPassword = "secret"
+            ModSettings.AuthenticationRemember2 = True
+            ModSettings.EnableAutoLogOn = True
+            ModSettings.SaveSettings()
+            IO.File.Copy(Own, Settings)
+        Finally
+            If Saved Is Nothing Then IO.File.Delete(Own) Else IO.File.WriteAllBytes(Own, Saved)
+            ModSettings.LoadSettings()
+        End Try
+        ' Mono keeps the application data folder where XDG_CONFIG_HOME names.
+        Dim Start As New Diagnostics.ProcessStartInfo("mono", """" & IO.Path.Combine(RunningServer.Folder, "DranoTro Desktop Client.exe") & """") With {.UseShellExecute = False}
+        Start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Start.EnvironmentVariables("XDG_CONFIG_HOME") = Config
+        Using Client As Diagnostics.Process = Diagnostics.Process.Start(Start)
+            Try
+                ' The main window is the program's only top-level window once its task pane shows.
+                Dim Window As String = ""
+                For i As Integer = 1 To 120
+                    Window = XdoTool("search --onlyvisible --maxdepth 1 --name ""^DranoTro Desktop Client$""")
+                    If XdoTool("search --onlyvisible --name ""^Work Order Tasks$""") <> "" AndAlso Window <> "" AndAlso Not Window.Contains(vbLf) Then Exit For
+                    Thread.Sleep(1000)
+                Next
+                IO.File.Delete(Settings)
+                ' Alt+F opens the File menu and X is Exit's key; keys that a still loading window
+                ' drops are sent again.
+                For i As Integer = 1 To 10
+                    XdoTool("key --window " & Window & " alt+f sleep 1 key --window " & Window & " x")
+                    If Client.WaitForExit(5000) Then Exit For
+                Next
+                Assert.True(Client.WaitForExit(60000))
+                Assert.Equal(0, Client.ExitCode)
+                Assert.Contains(UserName, IO.File.ReadAllText(Settings))
+            Finally
+                If Not Client.HasExited Then Client.Kill()
+                IO.Directory.Delete(Config, True)
+            End Try
         End Using
     End Sub
 

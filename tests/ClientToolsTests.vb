@@ -638,4 +638,31 @@ Public Class ClientToolsTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
+    ' Tools > Launch Web Client opens the web client's Home.aspx on the port the server names. Mono
+    ' hands an address to no browser: it runs it as a file under the current folder where one is
+    ' there, so a script at that path stands for the browser and writes down what it was given.
+    <Fact>
+    Public Sub LaunchWebClientOpensHomePageAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Port As Integer = DranoTro.RemoteAccess.Service.modService.Server_GetWebClientPort()
+        Assert.NotEqual(0, Port)
+        Dim Folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "browser" & Guid.NewGuid.ToString("N"))).FullName
+        Dim Opened As String = IO.Path.Combine(Folder, "opened")
+        Dim Browser As String = IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "http:", "127.0.0.1:" & Port)).FullName, "Home.aspx")
+        IO.File.WriteAllText(Browser, "#!/bin/sh" & vbLf & "echo ""$0"" > """ & Opened & """" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & Browser & """").WaitForExit()
+        Dim Current As String = Environment.CurrentDirectory
+        Try
+            Environment.CurrentDirectory = Folder
+            Main.mnuWebClient.PerformClick()
+            WaitFor(Function() IO.File.Exists(Opened) AndAlso IO.File.ReadAllText(Opened) <> "", 30)
+            Assert.Equal(Folder & "/http://127.0.0.1:" & Port & "/Home.aspx", IO.File.ReadAllText(Opened).Trim())
+        Finally
+            Environment.CurrentDirectory = Current
+            IO.Directory.Delete(Folder, True)
+        End Try
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
 End Class

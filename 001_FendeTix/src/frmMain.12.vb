@@ -648,7 +648,7 @@ Partial Public Class frmMain
 #End Region
 
     ''' <summary>
-    ''' The tray menu is rebuilt with only Exit each time it opens.
+    ''' A menu of Exit alone, rebuilt each time it opens; the tray icon shows cntxtMain (Show/Hide and Exit).
     ''' </summary>
     Private Sub MainContextMenuTray_Popup(ByVal sender As Object, ByVal e As EventArgs) Handles MainContextMenuTray.Popup
         mnuCtxtTrayMenu.Items.Clear()

@@ -521,11 +521,16 @@ Partial Public Class frmMain
         Catch ex As Exception
         End Try
 
+        ' The log-on window ends the program with End when it closes with any other result; under
+        ' Mono, End while Application.Exit closes the forms waits for them forever, so the program
+        ' ends here once they are closed.
+        modForms.frmLogin.DialogResult = Windows.Forms.DialogResult.OK
+
         ' This is called from FormClosing, so it runs while this form is already closing.
         ' Application.Exit closes any other open forms and ends the message loops. It raises this
         ' form's FormClosing again, which comes back here: .NET ignores that second Exit, Mono
         ' does not, so it is made only once.
-        If Not ExitRequested Then ExitRequested = True : System.Windows.Forms.Application.Exit()
+        If Not ExitRequested Then ExitRequested = True : System.Windows.Forms.Application.Exit() : End
     End Sub
     Private Shared ExitRequested As Boolean
 

@@ -361,7 +361,7 @@ Partial Public Class frmMain : Inherits Form
 
         ' The list, the tray icon and the document tabs each get their own context menu.
         CenterListViewPanel.lstMain.ContextMenu = MainContextMenu
-        notificationIcon.ContextMenu = MainContextMenuTray
+        notificationIcon.ContextMenu = cntxtMain
         CenterDocumentContainer.ContextMenu = MainContextMenuTabs
 
         ' Windows versions with major number 5 or higher, which starts at Windows 2000, host the
