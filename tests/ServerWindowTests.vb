@@ -66,6 +66,84 @@ Public Class ServerWindowTests
         Assert.DoesNotContain(Name, UserRows)
     End Sub
 
+    ' A double-click on a user opens the user form on that user. The form's Manage... adds a
+    ' department to its list; the department chosen and the location are saved with the user and
+    ' shown when the form opens again, where Manage... removes the department.
+    <Fact>
+    Public Sub DoubleClickedUserKeepsTheDepartmentAndLocationTheFormGives()
+        Dim Name As String = NewMailedUser("dept")
+        Dim Department As String = "Dept " & Name
+        CType(Main, Object).CurrentMode = 1
+        Dim Users As ListBox = Member(Main, "lstDraderelUsers")
+        Dim Shown As New List(Of String)
+        For Each Adds As Boolean In {True, False}
+            WhenShown("frmUserAddEdit", Sub(Dialog)
+                                            Dim Generator As Object = Member(Dialog, "UserGenerator")
+                                            Dim Departments As ComboBox = Member(Generator, "lstDepartment")
+                                            Shown.AddRange({Dialog.Text, CStr(Departments.SelectedItem), Member(Generator, "txtLocation").Text})
+                                            WhenShown("frmCollectionManagement", Sub(Lists)
+                                                                                     If Adds Then
+                                                                                         Member(Lists, "txtItem").Text = Department
+                                                                                         Member(Lists, "btnItemAdd").PerformClick()
+                                                                                     Else
+                                                                                         CType(Member(Lists, "lstItems"), ListView).Items.Cast(Of ListViewItem).Single(Function(Item) Item.Text = Department).Selected = True
+                                                                                         AnswerMessage(DialogResult.Yes)
+                                                                                         Member(Lists, "btnItemRemove").PerformClick()
+                                                                                     End If
+                                                                                     Lists.Close()
+                                                                                 End Sub)
+                                            Dim Manage As LinkLabel = Member(Generator, "lnkDepartment")
+                                            Raise(Manage, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Manage.Links(0)))
+                                            If Adds Then Departments.SelectedItem = Department : Member(Generator, "txtLocation").Text = "Floor 3"
+                                            Find(Of Button)(Dialog, "btnOK").PerformClick()
+                                        End Sub)
+            Users.SelectedIndex = Array.IndexOf(UserRows, Name)
+            Raise(Users, "OnDoubleClick", EventArgs.Empty)
+        Next
+        Assert.Equal({"Edit " & Name, "", "", "Edit " & Name, Department, "Floor 3"}, Shown)
+        Dim Stored As User = User.FromRecordBase(UserManagement.User_Retrieve(Name).ReturnObject)
+        Assert.Equal("", "" & Stored.User_Department)
+        Assert.Equal("Floor 3", Stored.User_Location)
+        Assert.DoesNotContain(Department, ListManagement.List_GetCollectionList(TheObjectType.Department).Cast(Of String))
+    End Sub
+
+    ' Group Policies on the Users page opens the group policy editor; a policy changed there is
+    ' saved, handed on to the users that inherit it, and listed so when the editor opens again.
+    <Fact>
+    Public Sub GroupPolicyChangedInTheEditorIsSavedWithItsUsers()
+        Dim Name As String = NewMailedUser("policy")
+        Dim Group As New UserSecurityPolicy With {.PolicyName = "Group " & Name}
+        Assert.True(PolicyManagement.Policy_Add(Group))
+        ' As the client's restrictions dialog makes a user inherit a group's policy.
+        Dim Inheriting As User = User.FromRecordBase(UserManagement.User_Retrieve(Name).ReturnObject)
+        Inheriting.User_SecurityRestrictions = New UserSecurityPolicy().InheritFrom(Group)
+        UserManagement.User_Edit(Name, Inheriting)
+        CType(Main, Object).CurrentMode = 1
+        Dim Listed As UserSecurityPolicy = Nothing
+        For Each Changes As Boolean In {True, False}
+            WhenShown("GroupPolicyEditor", Sub(Editor)
+                                               Dim Policies As ListBox = Find(Of ListBox)(Editor, "lstPolicies")
+                                               Policies.SelectedItem = Policies.Items.Cast(Of MagnoListBoxItem).Single(Function(Item) Item.Text = Group.PolicyName)
+                                               Listed = CType(Editor, Object).CurrentSelectedPolicy
+                                               If Not Changes Then Exit Sub
+                                               WhenShown("RestrictionsDialog", Sub(Dialog)
+                                                                                   Dim Operations As CheckedListBox = Find(Of CheckedListBox)(Dialog, "lstOperations")
+                                                                                   Operations.SetItemChecked(Operations.Items.IndexOf(UserSecurityPolicy.GetRestrictionCaption("Users_Delete").Replace("{USER}", "Group")), False)
+                                                                                   Dialog.AcceptButton.PerformClick()
+                                                                               End Sub)
+                                               Find(Of Button)(Editor, "btnModify").PerformClick()
+                                           End Sub)
+            Raise(Member(Main, "btnUserConfigurePolicies"), "OnClick", EventArgs.Empty)
+        Next
+        Try
+            Assert.True(Listed.IsRestricted("Users_Delete"))
+            Assert.True(PolicyManagement.Policy_Retrieve(Group.PolicyName).IsRestricted("Users_Delete"))
+            Assert.True(User.FromRecordBase(UserManagement.User_Retrieve(Name).ReturnObject).User_SecurityRestrictions.IsRestricted("Users_Delete"))
+        Finally
+            PolicyManagement.Policy_Remove(Group.PolicyName)
+        End Try
+    End Sub
+
     ' The folder tree makes a folder under Work Orders with New Folder and renames it through the
     ' tree's label edit; a drop moves it into another, and Delete removes it.
     <Fact>

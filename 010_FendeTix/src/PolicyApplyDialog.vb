@@ -32,6 +32,7 @@ Public Class PolicyApplyDialog
 
     Public Sub Policy_Apply_Thread()
         Thread.Sleep(500)
+        Dim Result As DialogResult
         Try
             Dim currentPolicy As DranoTro.Components.UserSecurityPolicy = DranoTro.Components.PolicyManagement.Policy_Retrieve(CurrentPolicyName)
 
@@ -53,20 +54,22 @@ Public Class PolicyApplyDialog
                         End If
                     Next
                     ' OK is returned even when no user matched.
-                    Me.DialogResult = DialogResult.OK
+                    Result = DialogResult.OK
                 Else
                     'users collection is nothing.
-                    Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                    Result = Windows.Forms.DialogResult.Cancel
                 End If
             Else
                 'there is no policy with the provided policy name
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                Result = Windows.Forms.DialogResult.Cancel
             End If
 
         Catch ex As Exception
             'something went wrong with collecting data.
-            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            Result = Windows.Forms.DialogResult.Cancel
         End Try
+        ' The result is set on the dialog's own thread, so that its modal loop wakes and closes it.
+        Me.BeginInvoke(New MethodInvoker(Sub() Me.DialogResult = Result))
     End Sub
 
     Private Sub PolicyApplyDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
