@@ -169,13 +169,16 @@ Partial Public Class ClientServerTests
         Dim Start As New Diagnostics.ProcessStartInfo("mono", """" & IO.Path.Combine(RunningServer.Folder, "DranoTro Desktop Client.exe") & """") With {.UseShellExecute = False}
         Start.EnvironmentVariables("MONO_IOMAP") = "all"
         Start.EnvironmentVariables("XDG_CONFIG_HOME") = Config
+        ' Windows that this test process already shows (an earlier test's client) are not the program's.
+        Dim Before As String() = XdoTool("search --onlyvisible --name ""^(DranoTro Desktop Client|Work Order Tasks)$""").Split(CChar(vbLf))
         Using Client As Diagnostics.Process = Diagnostics.Process.Start(Start)
             Try
-                ' The main window is the program's only top-level window once its task pane shows.
+                ' The main window is the program's only new top-level window once its task pane shows.
                 Dim Window As String = ""
                 For i As Integer = 1 To 120
-                    Window = XdoTool("search --onlyvisible --maxdepth 1 --name ""^DranoTro Desktop Client$""")
-                    If XdoTool("search --onlyvisible --name ""^Work Order Tasks$""") <> "" AndAlso Window <> "" AndAlso Not Window.Contains(vbLf) Then Exit For
+                    Dim Shown As String() = XdoTool("search --onlyvisible --maxdepth 1 --name ""^DranoTro Desktop Client$""").Split(CChar(vbLf)).Except(Before).ToArray
+                    Window = If(Shown.Length = 1, Shown(0), "")
+                    If Window <> "" AndAlso XdoTool("search --onlyvisible --name ""^Work Order Tasks$""").Split(CChar(vbLf)).Except(Before).Any Then Exit For
                     Thread.Sleep(1000)
                 Next
                 IO.File.Delete(Settings)
