@@ -74,6 +74,9 @@ Public Class ServerWindowTests
         Dim Name As String = NewMailedUser("dept")
         Dim Department As String = "Dept " & Name
         CType(Main, Object).CurrentMode = 1
+        ' The Customers filter fills the list again, this new customer among them (another test may
+        ' have left it on Technicians).
+        CType(Member(Main, "lstType"), ComboBox).SelectedIndex = TheUserType.Customer
         Dim Users As ListBox = Member(Main, "lstDraderelUsers")
         Dim Shown As New List(Of String)
         For Each Adds As Boolean In {True, False}
