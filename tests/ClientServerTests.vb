@@ -82,9 +82,13 @@ Public Class ClientServerTests
     End Sub
 
     ' The shared database's tests read it directly again. The main window's tray icon goes with the
-    ' test, so that no balloon is left for the runner's shutdown.
+    ' test, so that no balloon is left for the runner's shutdown. As when the main window closes,
+    ' background loads still waiting on the server leave the windows alone; those that reached a
+    ' window already run now, while the next test's log-on has not yet dropped the main window.
     Friend Shared Sub EndClient()
         If modForms.frmMain IsNot Nothing Then modForms.frmMain.notificationIcon.Dispose()
+        modForms.MainFormClosed = True
+        WaitFor(Function() False, 1)
         DranoTro.Components.Data.DataManagement.CurrentDataMode = TheDataMode.Database
     End Sub
 

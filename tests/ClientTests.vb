@@ -127,7 +127,7 @@ Public Class ClientTests
 
 End Class
 
-' The tray icon's menu, against the server that ClientServerTests' fixture starts.
+' The tray icon's menu and File > Exit, against the server that ClientServerTests' fixture starts.
 Partial Public Class ClientServerTests
 
     ' Tray icon: its menu's first entry hides the main window, then names and does the opposite.
@@ -142,6 +142,61 @@ Partial Public Class ClientServerTests
         ShowHide.PerformClick()
         Assert.True(Main.Visible)
         Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' File > Exit in the client program, logged on automatically from its saved settings: the
+    ' program ends by itself, and saves its settings again on the way out.
+    <Fact>
+    Public Sub FileExitEndsTheClientProgramAgainstServer()
+        Dim Own As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Configuration Settings.xml"
+        Dim Saved As Byte() = If(IO.File.Exists(Own), IO.File.ReadAllBytes(Own), Nothing)
+        Dim Config As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "client" & Guid.NewGuid.ToString("N"))).FullName
+        Dim Settings As String = IO.Path.Combine(Config, "Configuration Settings.xml")
+        Try
+            ModSettings.Host = "127.0.0.1"
+            ModSettings.Port = 1988
+            ModSettings.DefaultUserName = UserName
+            ModSettings.DefaultPassword = "secret"
+            ModSettings.AuthenticationRemember2 = True
+            ModSettings.EnableAutoLogOn = True
+            ModSettings.SaveSettings()
+            IO.File.Copy(Own, Settings)
+        Finally
+            If Saved Is Nothing Then IO.File.Delete(Own) Else IO.File.WriteAllBytes(Own, Saved)
+            ModSettings.LoadSettings()
+        End Try
+        ' Mono keeps the application data folder where XDG_CONFIG_HOME names.
+        Dim Start As New Diagnostics.ProcessStartInfo("mono", """" & IO.Path.Combine(RunningServer.Folder, "DranoTro Desktop Client.exe") & """") With {.UseShellExecute = False}
+        Start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Start.EnvironmentVariables("XDG_CONFIG_HOME") = Config
+        ' Windows that this test process already shows (an earlier test's client) are not the program's.
+        Dim Before As String() = XdoTool("search --onlyvisible --name ""^(DranoTro Desktop Client|Work Order Tasks)$""").Split(CChar(vbLf))
+        Using Client As Diagnostics.Process = Diagnostics.Process.Start(Start)
+            Try
+                ' The main window is the program's only new top-level window once its task pane shows.
+                Dim Window As String = ""
+                For i As Integer = 1 To 120
+                    Dim Shown As String() = XdoTool("search --onlyvisible --maxdepth 1 --name ""^DranoTro Desktop Client$""").Split(CChar(vbLf)).Except(Before).ToArray
+                    Window = If(Shown.Length = 1, Shown(0), "")
+                    If Window <> "" AndAlso XdoTool("search --onlyvisible --name ""^Work Order Tasks$""").Split(CChar(vbLf)).Except(Before).Any Then Exit For
+                    Thread.Sleep(1000)
+                Next
+                IO.File.Delete(Settings)
+                ' Alt+F opens the File menu and X is Exit's key, typed into the main window once it
+                ' has the keyboard (the runner's own windows may have held it); keys that a still
+                ' loading window drops are sent again.
+                For i As Integer = 1 To 10
+                    XdoTool("windowraise " & Window & " windowfocus --sync " & Window & " key alt+f sleep 1 key x")
+                    If Client.WaitForExit(5000) Then Exit For
+                Next
+                Assert.True(Client.WaitForExit(60000))
+                Assert.Equal(0, Client.ExitCode)
+                Assert.Contains(UserName, IO.File.ReadAllText(Settings))
+            Finally
+                If Not Client.HasExited Then Client.Kill()
+                IO.Directory.Delete(Config, True)
+            End Try
+        End Using
     End Sub
 
 End Class
