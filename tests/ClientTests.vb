@@ -173,21 +173,18 @@ Partial Public Class ClientServerTests
         Dim Before As String() = XdoTool("search --onlyvisible --name ""^(DranoTro Desktop Client|Work Order Tasks)$""").Split(CChar(vbLf))
         Using Client As Diagnostics.Process = Diagnostics.Process.Start(Start)
             Try
-                ' The main window is the program's only new top-level window once its task pane shows.
-                Dim Window As String = ""
+                ' Alt+F opens the File menu and X is Exit's key, typed into the main window: the
+                ' program's only new top-level window shown once its task pane shows (the log-on
+                ' window, hidden by then, has the same title). Keys that a still loading window
+                ' drops are sent again.
+                Dim Found As Boolean = False
                 For i As Integer = 1 To 120
                     Dim Shown As String() = XdoTool("search --onlyvisible --maxdepth 1 --name ""^DranoTro Desktop Client$""").Split(CChar(vbLf)).Except(Before).ToArray
-                    Window = If(Shown.Length = 1, Shown(0), "")
-                    If Window <> "" AndAlso XdoTool("search --onlyvisible --name ""^Work Order Tasks$""").Split(CChar(vbLf)).Except(Before).Any Then Exit For
-                    Thread.Sleep(1000)
-                Next
-                IO.File.Delete(Settings)
-                ' Alt+F opens the File menu and X is Exit's key, typed into the main window once it
-                ' has the keyboard (the runner's own windows may have held it); keys that a still
-                ' loading window drops are sent again.
-                For i As Integer = 1 To 10
-                    XdoTool("windowraise " & Window & " windowfocus --sync " & Window & " key alt+f sleep 1 key x")
-                    If Client.WaitForExit(5000) Then Exit For
+                    If Shown.Length = 1 AndAlso XdoTool("search --onlyvisible --name ""^Work Order Tasks$""").Split(CChar(vbLf)).Except(Before).Any Then
+                        If Not Found Then IO.File.Delete(Settings) : Found = True
+                        XdoTool("windowfocus " & Shown(0) & " key alt+f sleep 1 key x")
+                    End If
+                    If Client.WaitForExit(2000) Then Exit For
                 Next
                 Assert.True(Client.WaitForExit(60000))
                 Assert.Equal(0, Client.ExitCode)
