@@ -220,7 +220,7 @@ Public Class ClientItemTests
         Main.WorkOrder_Paste(Target, True)
         Assert.Empty(WindowErrors)
         Main.GetRefresh()
-        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        WaitFor(Function() Main.CenterListViewPanel.lstMain.Items.Count = 2, 60)
         Assert.Equal(2, Main.CenterListViewPanel.lstMain.Items.Count)
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub

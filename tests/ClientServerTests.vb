@@ -20,10 +20,10 @@ Public Class RunningServer
     ' A user of the Administrator type, as the template's Administrator, on the shared database.
     Public ReadOnly UserName As String = "admin" & Guid.NewGuid.ToString("N").Substring(0, 12)
 
-    Private Shared Function Listening() As Boolean
+    Private Shared Function Listening(Optional ByVal Port As Integer = 1988) As Boolean
         Using Probe As New TcpClient
             Try
-                Probe.Connect("127.0.0.1", 1988)
+                Probe.Connect("127.0.0.1", Port)
                 Return True
             Catch ex As SocketException
                 Return False
@@ -46,9 +46,11 @@ Public Class RunningServer
         Start.UseShellExecute = False
         Start.EnvironmentVariables("MONO_IOMAP") = "all"
         Started = Diagnostics.Process.Start(Start)
+        ' A client logs on through the SOAP port, then connects to the message port, which the
+        ' server may open a little later.
         For i As Integer = 1 To 120
             Thread.Sleep(1000)
-            If Listening() Then Exit Sub
+            If Listening() AndAlso Listening(DataManagement.Session.Settings_AuxiliarTCPipPort) Then Exit Sub
         Next
     End Sub
 
