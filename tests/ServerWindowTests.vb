@@ -653,14 +653,23 @@ Public Class ServerWindowTests
                                Return ""
                            End Function
             ' The prompt takes keys once it has the focus, which no window manager gives it here: it
-            ' is given the focus and the key until it goes.
+            ' is given the focus and the key until it goes. A prompt answered before is left out,
+            ' as it may still be closing when the next one shows.
+            Dim Answered As New List(Of String)
+            Dim Prompts = Function() XdoTool("search --onlyvisible --name ""^Exit DranoTro Server$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
             Dim Answer = Sub(Key As String)
-                             Dim Prompt As String = WindowOf("Exit DranoTro Server")
+                             Dim Prompt As String = ""
+                             For Attempt As Integer = 1 To 30
+                                 Prompt = Prompts().Except(Answered).FirstOrDefault
+                                 If Prompt IsNot Nothing Then Exit For
+                                 Threading.Thread.Sleep(1000)
+                             Next
+                             Answered.Add(Prompt)
                              For Attempt As Integer = 1 To 10
                                  XdoTool("windowfocus " & Prompt)
                                  XdoTool("key --window " & Prompt & " " & Key)
                                  Threading.Thread.Sleep(1000)
-                                 If Shown("Exit DranoTro Server") = "" OrElse Server.HasExited Then Exit For
+                                 If Not Prompts().Contains(Prompt) OrElse Server.HasExited Then Exit For
                              Next
                          End Sub
             Using Desk As Net.Sockets.TcpClient = ConnectToMessagePort()
