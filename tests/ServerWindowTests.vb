@@ -639,6 +639,9 @@ Public Class ServerWindowTests
     ' the settings, tells each connected client to disconnect and ends the server.
     <Fact>
     Public Sub ClosingTheWindowAsksThenDisconnectsClientsAndExits()
+        ' The keyboard follows the pointer (X's PointerRoot, 1), as on a fresh screen: a program
+        ' that an earlier test ended can leave it on the root window, where the prompt gets no keys.
+        XdoTool("windowfocus 1")
         ' This process's own server window is hidden, so the only one shown is the started server's.
         Main.Hide()
         Application.DoEvents()
