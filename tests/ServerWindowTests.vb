@@ -647,7 +647,10 @@ Public Class ServerWindowTests
         Application.DoEvents()
         Using Started As New RunningServer
             Dim Server As Diagnostics.Process = NamedPipeManagement.GetProcessesByName("DranoTro Server").Single
-            Dim Shown = Function(Title As String) XdoTool("search --onlyvisible --name ""^" & Title & "$""").Split({vbLf}, StringSplitOptions.None)(0)
+            ' A prompt answered before is left out, as it may still be closing when the next one shows.
+            Dim Answered As New List(Of String)
+            Dim Visible = Function(Title As String) XdoTool("search --onlyvisible --name ""^" & Title & "$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Dim Shown = Function(Title As String) If(Visible(Title).Except(Answered).FirstOrDefault, "")
             Dim WindowOf = Function(Title As String) As String
                                For Attempt As Integer = 1 To 30
                                    If Shown(Title) <> "" Then Return Shown(Title)
@@ -656,23 +659,15 @@ Public Class ServerWindowTests
                                Return ""
                            End Function
             ' The prompt takes keys once it has the focus, which no window manager gives it here: it
-            ' is given the focus and the key until it goes. A prompt answered before is left out,
-            ' as it may still be closing when the next one shows.
-            Dim Answered As New List(Of String)
-            Dim Prompts = Function() XdoTool("search --onlyvisible --name ""^Exit DranoTro Server$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            ' is given the focus and the key until it goes.
             Dim Answer = Sub(Key As String)
-                             Dim Prompt As String = ""
-                             For Attempt As Integer = 1 To 30
-                                 Prompt = Prompts().Except(Answered).FirstOrDefault
-                                 If Prompt IsNot Nothing Then Exit For
-                                 Threading.Thread.Sleep(1000)
-                             Next
+                             Dim Prompt As String = WindowOf("Exit DranoTro Server")
                              Answered.Add(Prompt)
                              For Attempt As Integer = 1 To 10
                                  XdoTool("windowfocus " & Prompt)
                                  XdoTool("key --window " & Prompt & " " & Key)
                                  Threading.Thread.Sleep(1000)
-                                 If Not Prompts().Contains(Prompt) OrElse Server.HasExited Then Exit For
+                                 If Not Visible("Exit DranoTro Server").Contains(Prompt) OrElse Server.HasExited Then Exit For
                              Next
                          End Sub
             Using Desk As Net.Sockets.TcpClient = ConnectToMessagePort()
