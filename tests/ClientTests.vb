@@ -191,6 +191,9 @@ Partial Public Class ClientServerTests
                 Assert.Contains(UserName, IO.File.ReadAllText(Settings))
             Finally
                 If Not Client.HasExited Then Client.Kill()
+                ' The keyboard goes back to the window under the pointer (X's PointerRoot, 1), as
+                ' the screen had it, instead of the root window that the closed one leaves it to.
+                XdoTool("windowfocus 1")
                 IO.Directory.Delete(Config, True)
             End Try
         End Using
