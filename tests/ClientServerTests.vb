@@ -246,7 +246,8 @@ Public Class ClientServerTests
         Dim Main As frmMain = modForms.frmMain
         Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(UserName, "secret", New DranoTro.Components.WorkOrder With {.WoSummary = "Scanner " & UserName, .Path = "\Work Orders"})
         Main.SetCurrentDirectory("\Work Orders")
-        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        ' The folder's own load, listing the new order, ends first: a later one would replace the results.
+        SelectRow(Main, Created.ReturnID)
         Main.CurrentManagementMode = TheCurrentManagementMode.Search
         Assert.Equal("\Work Orders", Main.pnlFenraNor.MagnoSearchPanel.txtDirectory.Text)
         Main.pnlFenraNor.MagnoSearchPanel.txtCriteria.Text = "Scanner " & UserName

@@ -547,7 +547,7 @@ Public Class ClientToolsTests
                 DranoTro.Settings.ModSettings.FavoritesFolder = New Folder_OLDVERSION
                 Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Favorite " & UserName, .Path = "\Work Orders"})
                 Main.SetCurrentDirectory("\Work Orders")
-                WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+                SelectRow(Main, Created.ReturnID)
                 Main.CurrentManagementMode = TheCurrentManagementMode.Search
                 Main.pnlFenraNor.MagnoSearchPanel.txtCriteria.Text = "Favorite " & UserName
                 Main.pnlFenraNor.MagnoSearchPanel.btnSearch.PerformClick()

@@ -320,7 +320,17 @@ Public Module PluginFormHelpers
                                         If Not Answered.Visible OrElse Ticks > 5 Then Ticker.Stop() : Answered.Close()
                                     End If
                                 End Sub
+        PendingAnswers.Add(Ticker)
         Ticker.Start()
+    End Sub
+
+    ' The answers still waiting for their window. The classes that set them end them after each
+    ' test, so that one a failed test left can't answer a later test's window.
+    Public ReadOnly PendingAnswers As New List(Of Timer)
+
+    Public Sub EndPendingAnswers()
+        PendingAnswers.ForEach(Sub(Ticker) Ticker.Dispose())
+        PendingAnswers.Clear()
     End Sub
 
 End Module

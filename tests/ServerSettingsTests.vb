@@ -16,6 +16,7 @@ Public Class ServerSettingsTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        EndPendingAnswers()
         Main.Dispose()
     End Sub
 

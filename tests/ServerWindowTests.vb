@@ -20,6 +20,7 @@ Public Class ServerWindowTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        EndPendingAnswers()
         Main.Dispose()
     End Sub
 
@@ -686,7 +687,9 @@ Public Class ServerWindowTests
 
                 CloseWindow(Window)
                 Answer("Return")
-                Assert.True(Server.WaitForExit(30000))
+                ' Exit ends with End. Mono's runtime then waits up to 40 seconds for its finalizer
+                ' thread, which can be held in a library's Monitor.Wait, before the process ends.
+                Assert.True(Server.WaitForExit(60000))
                 Assert.Contains("Disconnect|System Disconnected", New IO.StreamReader(Desk.GetStream).ReadToEnd)
                 Assert.Equal(Saved, SessionManagement.Session_Retrieve.Settings_Email_Email)
             End Using
@@ -793,6 +796,7 @@ Public Module ServerWindowHelpers
                                     Ticker.Stop()
                                     Box.DialogResult = Answer
                                 End Sub
+        PendingAnswers.Add(Ticker)
         Ticker.Start()
     End Sub
 
