@@ -667,6 +667,9 @@ Public Class ServerWindowTests
                              For Attempt As Integer = 1 To 10
                                  XdoTool("windowfocus " & Prompt)
                                  XdoTool("key --window " & Prompt & " " & Key)
+                                 ' The prompt goes on the key's press; xdotool then can't find it to release
+                                 ' the key, which would stay down and repeat into later windows.
+                                 XdoTool("keyup " & Key)
                                  Threading.Thread.Sleep(1000)
                                  If Not Visible("Exit DranoTro Server").Contains(Prompt) OrElse Server.HasExited Then Exit For
                              Next
