@@ -196,6 +196,7 @@ Partial Public Class ConsoleLauncherTests
                                            If Shown Then Exit For
                                            For Each Window As String In XdoTool("search --onlyvisible --name ""^(DranoTro Server|Plugins Expired)$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
                                                XdoTool("key --window " & Window & " Return")
+                                               XdoTool("keyup Return")
                                            Next
                                        Next
                                        Assert.True(Shown)

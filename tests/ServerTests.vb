@@ -132,6 +132,8 @@ Public Class ServerDatabaseTests
                 Next
                 Assert.NotEqual("", Offer)
                 XdoTool("key --window " & Offer & " Escape")
+                ' The window goes on the press, so xdotool may leave the key down: it is let go.
+                XdoTool("keyup Escape")
                 Assert.True(Second.WaitForExit(30000))
             Finally
                 If Not Second.HasExited Then Second.Kill()
