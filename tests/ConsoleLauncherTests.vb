@@ -195,8 +195,7 @@ Partial Public Class ConsoleLauncherTests
                                            Shown = XdoTool("search --onlyvisible --name ""^Plugin Expired$""") <> ""
                                            If Shown Then Exit For
                                            For Each Window As String In XdoTool("search --onlyvisible --name ""^(DranoTro Server|Plugins Expired)$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
-                                               XdoTool("key --window " & Window & " Return")
-                                               XdoTool("keyup Return")
+                                               SendKey(Window, "Return")
                                            Next
                                        Next
                                        Assert.True(Shown)

@@ -274,6 +274,13 @@ Public Module PluginFormHelpers
         End Using
     End Function
 
+    ' Sends the key to the window, then lets it go: a window that goes on the key's press leaves
+    ' xdotool unable to release it, and the held key would repeat into later windows.
+    Public Sub SendKey(ByVal Window As String, ByVal Key As String)
+        XdoTool("key --window " & Window & " " & Key)
+        XdoTool("keyup " & Key)
+    End Sub
+
     ' The tests are built into bin/tests: the server and bin/Plugins are one folder up.
     Public ReadOnly ServerFolder As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, ".."))
 

@@ -131,9 +131,7 @@ Public Class ServerDatabaseTests
                     If Offer <> "" OrElse Second.HasExited Then Exit For
                 Next
                 Assert.NotEqual("", Offer)
-                XdoTool("key --window " & Offer & " Escape")
-                ' The window goes on the press, so xdotool may leave the key down: it is let go.
-                XdoTool("keyup Escape")
+                SendKey(Offer, "Escape")
                 Assert.True(Second.WaitForExit(30000))
             Finally
                 If Not Second.HasExited Then Second.Kill()

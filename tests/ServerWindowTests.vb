@@ -666,10 +666,7 @@ Public Class ServerWindowTests
                              Answered.Add(Prompt)
                              For Attempt As Integer = 1 To 10
                                  XdoTool("windowfocus " & Prompt)
-                                 XdoTool("key --window " & Prompt & " " & Key)
-                                 ' The prompt goes on the key's press; xdotool then can't find it to release
-                                 ' the key, which would stay down and repeat into later windows.
-                                 XdoTool("keyup " & Key)
+                                 SendKey(Prompt, Key)
                                  Threading.Thread.Sleep(1000)
                                  If Not Visible("Exit DranoTro Server").Contains(Prompt) OrElse Server.HasExited Then Exit For
                              Next
