@@ -460,6 +460,39 @@ Public Class ClientItemTests
         Assert.NotNull(DranoTro.Components.ProductManagement.Product_Retrieve("Scanner X" & UserName).ReturnObject)
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
+
+    ' Quick Add: Add in the requester's user browser stores the user as the type shown, Customer,
+    ' and OK closes the dialog, so the browser lists the new user.
+    <Fact>
+    Public Sub CustomerIsQuickAddedAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Listed As Boolean = False
+        Using Adder As New System.Windows.Forms.Timer With {.Interval = 500}, Filler As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Adder.Tick, Sub()
+                                       For Each Browser As frmObjectBrowser In Application.OpenForms.OfType(Of frmObjectBrowser).Where(Function(b) Not b.txtFilter.ReadOnly).ToArray
+                                           Adder.Stop()
+                                           Browser.AddItem()
+                                           Listed = Browser.lstItems.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "cust" & UserName)
+                                           Browser.Close()
+                                       Next
+                                   End Sub
+            AddHandler Filler.Tick, Sub()
+                                        For Each Box As frmAddUserLimited In Application.OpenForms.OfType(Of frmAddUserLimited).Where(Function(b) b.btnOK.Enabled).ToArray
+                                            Box.txtUsername.Text = "cust" & UserName
+                                            Box.btnOK.PerformClick()
+                                        Next
+                                    End Sub
+            Adder.Start()
+            Filler.Start()
+            Answering(DialogResult.OK, Sub() Click(Main.pnlFenraNor.btnGetRequester))
+        End Using
+        Assert.Empty(WindowErrors)
+        Assert.True(Listed)
+        Dim Saved As DranoTro.Components.User = DranoTro.Components.UserManagement.User_Retrieve("cust" & UserName).ReturnObject
+        Assert.Equal(TheUserType.Customer, CType(Saved.User_Type, TheUserType))
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
 End Class
 
 ' The server that RunningServer starts, with the mail receiver's settings written beside it first:

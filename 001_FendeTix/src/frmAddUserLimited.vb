@@ -42,13 +42,15 @@ Public Class frmAddUserLimited
         CurrentUser.User_LastName = Me.txtLastName.Text
         CurrentUser.User_Email = Me.txtEmail.Text
         CurrentUser.User_Phone = Me.txtPhone.Text
+        CurrentUser.User_Type = Me.lstUserType.SelectedIndex
         Dim rtn As Response = UserManagement.User_Create(CurrentUser)
         If (rtn.Response = TheRequestResponse.[True]) Then
             ' On success the service's new ID and GUID are copied onto the user, so callers
-            ' reading CurrentUser after OK get the stored identity.
+            ' reading CurrentUser after OK get the stored identity. The dialog is closed on its own
+            ' thread.
             CurrentUser.Identifier = rtn.ReturnID
             CurrentUser.GUID = rtn.ReturnGUID
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Me.BeginInvoke(New MethodInvoker(Sub() Me.DialogResult = Windows.Forms.DialogResult.OK))
         Else
             ' The error is shown through Invoke so the message box and the re-enabling of controls
             ' run on the form's thread.
