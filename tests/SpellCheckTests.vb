@@ -92,6 +92,7 @@ Public Class SpellCheckTests
         Dim box = NewBox("wrld ")
         box.SpellChecking()
         Assert.Empty(box.Selections)
+        Assert.DoesNotContain("Learn Word", box.RightClick(1).Items.Cast(Of ToolStripItem)().Select(Function(i) i.Text))
     End Sub
 
     <Fact>

@@ -469,11 +469,12 @@ Namespace DranoTro.Components
                         If m_strWord.Length > 0 Then
 
                             ' Loaded from en_US.aff and en_US.dic in the application folder on
-                            ' each right-click. The personal word list is not added to this
-                            ' instance.
+                            ' each right-click, with the personal word list as when typing, so
+                            ' only a word that typing marks is offered for correction.
                             Dim spell = New Hunspell(Application.StartupPath & "\en_US.aff", Application.StartupPath & "\en_US.dic")
+                            AddCustomWordsToPresentDictionary(spell)
                             Dim suggestions = spell.Suggest(m_strWord)
-                            If suggestions.Count > 0 Then
+                            If suggestions.Count > 0 AndAlso Not spell.Spell(m_strWord) Then
                                 m_ContextMenuStrip.Items.Add(New ToolStripSeparator())
                                 For Each suggestion As String In suggestions
                                     Dim m_ToolStripMenuItem As ToolStripMenuItem = New ToolStripMenuItem()
