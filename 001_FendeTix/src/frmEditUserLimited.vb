@@ -106,7 +106,8 @@ Public Class frmEditUserLimited
         If CurrentResponse.Response = TheRequestResponse.[True] Then
             CurrentUser.Identifier = CurrentResponse.ReturnID
             CurrentUser.GUID = CurrentResponse.ReturnGUID
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            ' The dialog is closed on its own thread.
+            Me.BeginInvoke(New MethodInvoker(Sub() Me.DialogResult = Windows.Forms.DialogResult.OK))
         Else
             Invoke(New RenderError_Delegate(AddressOf RenderError), CurrentResponse.ToErrorMessage)
         End If
