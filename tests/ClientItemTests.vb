@@ -493,6 +493,39 @@ Public Class ClientItemTests
         Assert.Equal(TheUserType.Customer, CType(Saved.User_Type, TheUserType))
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
+
+    ' The main window with the mouse: the document area leaves the menu bar free, so a click on
+    ' Help's place opens it, and a new work order from the task pane fills its tab in its first
+    ' showing, where its Summary takes typed text and its Create button saves it.
+    <Fact>
+    Public Sub MenuAndNewWorkOrderAreReachedWithTheMouseAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        Dim ClickOn = Sub(Target As Control, Place As Drawing.Rectangle)
+                          Dim Centre As Drawing.Point = Target.PointToScreen(New Drawing.Point(Place.X + Place.Width \ 2, Place.Y + Place.Height \ 2))
+                          XdoTool("mousemove --sync " & Centre.X & " " & Centre.Y & " click 1")
+                          WaitFor(Function() False, 1)
+                      End Sub
+        Dim Help As ToolStripMenuItem = CType(Main.mnubar, MenuStrip).Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Tag Is Main.mnuHelp)
+        ClickOn(Main.mnubar, Help.Bounds)
+        Assert.True(Help.DropDown.Visible)
+        Help.HideDropDown()
+        ClickOn(Main.pnlFenraNor.lblNewWorkOrder, Main.pnlFenraNor.lblNewWorkOrder.ClientRectangle)
+        WaitFor(Function() TypeOf Main.CenterDocumentContainer.ActiveDocument.Controls(0) Is ctrlWorkOrder, 30)
+        Dim Window As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
+        Assert.Equal(Main.CenterDocumentContainer.ActiveDocument.ClientSize, Window.Size)
+        ClickOn(Window.txtSummary, Window.txtSummary.ClientRectangle)
+        XdoTool("type --delay 50 ""Toner low " & UserName & """")
+        WaitFor(Function() Window.txtSummary.Text = "Toner low " & UserName, 10)
+        ClickOn(Window.btnOK, Window.btnOK.ClientRectangle)
+        WaitFor(Function() Window.CurrentWorkOrderID <> 0, 30)
+        Assert.NotEqual(0, Window.CurrentWorkOrderID)
+        Assert.Empty(WindowErrors)
+        Dim Saved As DranoTro.Components.WorkOrder = DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Window.CurrentWorkOrderID).ReturnObject
+        Assert.Equal("Toner low " & UserName, Saved.WoSummary)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
 End Class
 
 ' The server that RunningServer starts, with the mail receiver's settings written beside it first:

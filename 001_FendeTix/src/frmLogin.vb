@@ -207,10 +207,11 @@ Public Class frmLogin
         End If
         MainFormClosed = False
         modForms.frmMain.DisableFeaturesExtended(True, True)
-        UpdateMainForm()
         modForms.frmMain.StartupCommand = StartupCommand
         modForms.frmMain.GetInitialSystem()
         modForms.frmMain.Show()
+        ' Sized to the screen once shown: showing first scales the form to its font.
+        UpdateMainForm()
         System.Windows.Forms.Application.DoEvents()
     End Sub
 

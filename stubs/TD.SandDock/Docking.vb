@@ -229,10 +229,15 @@ Namespace TD.SandDock
             End Get
         End Property
 
+        ''' <summary>Where the selected page is shown: all but the tab strip.</summary>
+        Protected Function PageArea() As Rectangle
+            Return New Rectangle(0, If(StripOnTop, StripHeight, 0), Width, Math.Max(0, Height - StripHeight))
+        End Function
+
         Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
             MyBase.OnLayout(e)
             Dim selected As DockControl = SelectedPage()
-            Dim area As New Rectangle(0, If(StripOnTop, StripHeight, 0), Width, Math.Max(0, Height - StripHeight))
+            Dim area As Rectangle = PageArea()
             For Each page As DockControl In Pages()
                 If page Is selected Then
                     page.Bounds = area
@@ -323,6 +328,11 @@ Namespace TD.SandDock
         Public Event ActiveDocumentChanged(ByVal sender As Object, ByVal e As ActiveDocumentEventArgs)
         Public Event DocumentClosing(ByVal sender As Object, ByVal e As DocumentClosingEventArgs)
 
+        Sub New()
+            ' A document container fills what the form's docked bars and panes leave free.
+            Dock = DockStyle.Fill
+        End Sub
+
         Protected Overrides ReadOnly Property StripOnTop As Boolean
             Get
                 Return True
@@ -356,6 +366,9 @@ Namespace TD.SandDock
 
         Public Sub AddDocument(ByVal document As DockControl)
             ControlLayouts()(0).Add(document)
+            ' The page takes its place before it joins: a control in it that docks itself as it
+            ' loads (which joining starts) then fills the tab at once.
+            document.Bounds = PageArea()
             If Not Controls.Contains(document) Then Controls.Add(document)
             PerformLayout()
             Invalidate()
