@@ -54,7 +54,7 @@ Public Class WebClientServer
             .User_Name = UserName, .User_Password = "secret", .User_Type = TheUserType.Administrator, .Path = "\Users"}).Response)
         Dim OnForms As String() = {"VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm", "VisibleOnWebClientEditForm", "EditableOnWebClientEditForm", "VisibleInSearchResults"}
         ShowOnWebClient(TheObjectType.User, OnForms, "User_Name", "User_Password", "User_Email")
-        ShowOnWebClient(TheObjectType.WorkOrder, OnForms, "Work_Order_Summary", "work_orders_attachments")
+        ShowOnWebClient(TheObjectType.WorkOrder, OnForms, "Work_Order_Summary", "work_orders_attachments", "Work_Order_Priority")
         ShowOnWebClient(TheObjectType.WorkOrder, {"VisibleInSearchResults"}, "Identifier")
         ' Through the session the tests' own saves write, so that none of them brings the old port back.
         DataManagement.Session.Settings_WebClientTCPipPort = Port
@@ -354,6 +354,29 @@ Public Class WebClientTests
         Assert.Contains("Item(s) were successfully saved.", Page)
         Assert.Equal(Name & "@example.invalid", CType(UserManagement.User_Retrieve(Name).ReturnObject, User).User_Email)
     End Sub
+
+    ' A customer's request keeps the priority chosen on the submit form, and the one changed to on
+    ' the edit form, which the form then shows.
+    <Fact>
+    Public Sub ChosenPriorityIsSavedAndShownAgain()
+        Dim Summary As String = "Fan noise " & Guid.NewGuid.ToString("N")
+        LogIn(NewCustomer("priority"), "secret")
+        Dim Page As String = PostBack("Home.aspx?CurrentPage=0", Fetch("Home.aspx?CurrentPage=0"), "Work_Order_Summary\$ctl00", Summary, "Work_Order_Priority\$ctl00", "High", "btnSave", "Submit")
+        Assert.Contains("Submission performed successfully.", Page)
+        Dim Stored As WorkOrder = ObjectManagement.Objects_RetrieveObject(New Fields.Field("Work_Order_Summary", Summary), TheObjectType.WorkOrder).ReturnObject
+        Assert.Equal(TheWorkOrderPriority.High, Stored.WoPriority)
+        Dim Url As String = "Home.aspx?CurrentPage=0&WOID=" & Stored.Identifier
+        Page = PostBack(Url, Fetch(Url), "Work_Order_Priority\$ctl00", "Low", "btnSave", "Save Changes")
+        Assert.Contains("Submission performed successfully.", Page)
+        Assert.Equal(TheWorkOrderPriority.Low, CType(WorkOrderManagement.WorkOrder_Retrieve(Stored.Identifier).ReturnObject, WorkOrder).WoPriority)
+        Assert.Contains("<option selected=""selected"" value=""Low"">", Fetch(Url))
+    End Sub
+
+    ' A customer with the password "secret" and an address of his own; returns his name.
+    Private Shared Function NewCustomer(ByVal Prefix As String) As String
+        NewCustomer = Prefix & Guid.NewGuid.ToString("N").Substring(0, 12)
+        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = NewCustomer, .User_Password = "secret", .User_Email = NewCustomer & "@example.test", .User_Type = TheUserType.Customer, .Path = "\Users"}).Response)
+    End Function
 
     ' A report query handed to the server prints the work order it names (with the fields of the
     ' report policy, which the template gives none).

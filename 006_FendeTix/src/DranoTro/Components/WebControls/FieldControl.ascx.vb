@@ -181,10 +181,11 @@ Namespace DranoTro.Components.WebControls
                 Case "Work_Order_Priority"
 
                     ' The priority name, not its number, is returned, and only when SetValueOK
-                    ' accepts it. Otherwise the function ends and returns Nothing.
+                    ' accepts it; a copy goes to it, so its conversion to the number stays there.
+                    ' Otherwise the function ends and returns Nothing.
                     Dim Value As Object = CType(Me.CurrentControl, DropDownList).SelectedItem.Text
 
-                    If ObjectParent.SetValueOK(Me.CurrentFieldDefinition, Value) = True Then
+                    If ObjectParent.SetValueOK(Me.CurrentFieldDefinition, (Value)) = True Then
                         Return Value
                     End If
 
