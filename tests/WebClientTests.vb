@@ -55,7 +55,7 @@ Public Class WebClientServer
         Dim OnForms As String() = {"VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm", "VisibleOnWebClientEditForm", "EditableOnWebClientEditForm", "VisibleInSearchResults"}
         ShowOnWebClient(TheObjectType.User, OnForms, "User_Name", "User_Password", "User_Email")
         ShowOnWebClient(TheObjectType.WorkOrder, OnForms, "Work_Order_Summary", "work_orders_attachments", "Work_Order_Priority")
-        ShowOnWebClient(TheObjectType.WorkOrder, {"VisibleInSearchResults"}, "Identifier")
+        ShowOnWebClient(TheObjectType.WorkOrder, {"VisibleInSearchResults", "VisibleInHistory"}, "Identifier", "Work_Order_Summary")
         ' Through the session the tests' own saves write, so that none of them brings the old port back.
         DataManagement.Session.Settings_WebClientTCPipPort = Port
         DataManagement.Session.Settings_Email_SMTP = "127.0.0.1"
@@ -370,6 +370,21 @@ Public Class WebClientTests
         Assert.Contains("Submission performed successfully.", Page)
         Assert.Equal(TheWorkOrderPriority.Low, CType(WorkOrderManagement.WorkOrder_Retrieve(Stored.Identifier).ReturnObject, WorkOrder).WoPriority)
         Assert.Contains("<option selected=""selected"" value=""Low"">", Fetch(Url))
+    End Sub
+
+    ' Request History lists the requests of the user who logged in, each linking to its form, and
+    ' not another user's.
+    <Fact>
+    Public Sub RequestHistoryListsOnlyTheUsersOwnRequests()
+        Dim Name As String = NewCustomer("history")
+        Dim Own As New WorkOrder With {.WoSummary = "Phone dead " & Guid.NewGuid.ToString("N"), .WoRequester = Name, .Path = "\Work Orders\Incoming Work Orders"}
+        Dim Other As New WorkOrder With {.WoSummary = "Phone dead " & Guid.NewGuid.ToString("N"), .WoRequester = NewCustomer("other"), .Path = "\Work Orders\Incoming Work Orders"}
+        Assert.Equal(TheRequestResponse.True, WorkOrderManagement.WorkOrder_Create(Own).Response)
+        Assert.Equal(TheRequestResponse.True, WorkOrderManagement.WorkOrder_Create(Other).Response)
+        LogIn(Name, "secret")
+        Dim Page As String = Fetch("Home.aspx?CurrentPage=1")
+        Assert.Contains("WOID=" & Own.Identifier & """>" & Own.WoSummary & "</a>", Page)
+        Assert.DoesNotContain(Other.WoSummary, Page)
     End Sub
 
     ' A customer with the password "secret" and an address of his own; returns his name.
