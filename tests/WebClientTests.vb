@@ -53,7 +53,8 @@ Public Class WebClientServer
         Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {
             .User_Name = UserName, .User_Password = "secret", .User_Type = TheUserType.Administrator, .Path = "\Users"}).Response)
         Dim OnForms As String() = {"VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm", "VisibleOnWebClientEditForm", "EditableOnWebClientEditForm", "VisibleInSearchResults"}
-        ShowOnWebClient(TheObjectType.User, OnForms, "User_Name", "User_Password", "User_Email")
+        ' The editor's one page for users' forms is "Create New Account".
+        ShowOnWebClient(TheObjectType.User, {"VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm"}, "User_Name", "User_Password", "User_Email")
         ShowOnWebClient(TheObjectType.WorkOrder, OnForms, "Work_Order_Summary", "work_orders_attachments", "Work_Order_Priority")
         ShowOnWebClient(TheObjectType.WorkOrder, {"VisibleInSearchResults", "VisibleInHistory"}, "Identifier", "Work_Order_Summary")
         ' Through the session the tests' own saves write, so that none of them brings the old port back.
@@ -344,13 +345,15 @@ Public Class WebClientTests
         Assert.Contains("WOID=" & Listed.Identifier & """>" & Listed.WoSummary & "</a>", Page)
     End Sub
 
-    ' Account settings save a changed address for the user who logged in.
+    ' Account settings show the fields of the "Create New Account" form with the user's values, and
+    ' save a changed address for the user who logged in.
     <Fact>
     Public Sub AccountSettingsSaveTheChangedAddress()
-        Dim Name As String = "account" & Guid.NewGuid.ToString("N").Substring(0, 12)
-        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = Name, .User_Password = "secret", .User_Type = TheUserType.Customer, .Path = "\Users"}).Response)
+        Dim Name As String = NewCustomer("account")
         LogIn(Name, "secret")
-        Dim Page As String = PostBack("Home.aspx?CurrentPage=2", Fetch("Home.aspx?CurrentPage=2"), "User_Name\$ctl00", Name, "User_Password\$ctl00", "secret", "User_Email\$ctl00", Name & "@example.invalid", "btnSave", "Save")
+        Dim Page As String = Fetch("Home.aspx?CurrentPage=2")
+        Assert.Contains("value=""" & Name & "@example.test""", Page)
+        Page = PostBack("Home.aspx?CurrentPage=2", Page, "User_Name\$ctl00", Name, "User_Password\$ctl00", "secret", "User_Email\$ctl00", Name & "@example.invalid", "btnSave", "Save")
         Assert.Contains("Item(s) were successfully saved.", Page)
         Assert.Equal(Name & "@example.invalid", CType(UserManagement.User_Retrieve(Name).ReturnObject, User).User_Email)
     End Sub

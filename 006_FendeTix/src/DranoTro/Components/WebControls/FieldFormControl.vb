@@ -43,7 +43,9 @@ Namespace DranoTro.Components.WebControls
         Public Sub RenderForm()
             Dim VisibleProperty As String = "VisibleOnWebClientSubmitForm"
             Dim EditableProperty As String = "EditableOnWebClientSubmitForm"
-            If CurrentMode = TheCurrentMode.Edit Then
+            ' Users have one form in the server's field editor, its "Create New Account" page,
+            ' which serves the account settings too.
+            If CurrentMode = TheCurrentMode.Edit And CurrentObjectType <> TheObjectType.User Then
                 VisibleProperty = "VisibleOnWebClientEditForm"
                 EditableProperty = "EditableOnWebClientEditForm"
             End If
