@@ -264,9 +264,18 @@ Partial Public Class ConsoleLauncherTests
         Doc.Save(ConfigFile)
     End Sub
 
+    ' The console, the service and the server write the file while the tests read it: a file read
+    ' half-written is read again.
     Private Shared Function ReadConfig(ByVal Name As String) As String
         Dim Doc As New XmlDocument
-        Doc.Load(ConfigFile)
+        For Attempt As Integer = 1 To 50
+            Try
+                Doc.Load(ConfigFile)
+                Exit For
+            Catch ex As XmlException When Attempt < 50
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
         Return Doc.DocumentElement(Name).InnerText
     End Function
 

@@ -46,10 +46,13 @@ Partial Public Class ConsoleLauncherTests
         Doc.DocumentElement("DatabaseName").InnerText = "dranotro_gone"
         Doc.Save(ConfigFile)
         RunConsole("restart")
+        ' A console that has saved the count may not have started the service yet: the chain has
+        ' ended once no console runs (a service started after the test would find its database back).
+        Dim Consoles = Function() FendeTix.DranoTro.Components.NamedPipeManagement.GetProcessesByName("Service Management Console").Length
         Dim Until As Date = Now.AddSeconds(60)
         Do
             Threading.Thread.Sleep(500)
-        Loop Until (ReadConfig("ServiceAutoRestartCount") = "2" AndAlso ServiceProcessId() = 0) OrElse Now > Until
+        Loop Until (ReadConfig("ServiceAutoRestartCount") = "2" AndAlso ServiceProcessId() = 0 AndAlso Consoles() = 0) OrElse Now > Until
         Assert.Equal("2", ReadConfig("ServiceAutoRestartCount"))
         Assert.Equal(0, ServiceProcessId())
     End Sub
@@ -93,11 +96,7 @@ Partial Public Class ConsoleLauncherTests
         Dim Until As Date = Now.AddSeconds(60)
         Do
             Threading.Thread.Sleep(250)
-            Try
-                Count = ReadConfig("ServiceAutoRestartCount")
-            Catch ex As System.Xml.XmlException
-                ' The server is writing the file.
-            End Try
+            Count = ReadConfig("ServiceAutoRestartCount")
         Loop Until Count = "0" OrElse Now > Until
         ' The server's start saves the file a second time right after (CheckForDatabase).
         Threading.Thread.Sleep(2000)
