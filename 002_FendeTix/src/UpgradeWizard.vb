@@ -349,7 +349,7 @@ Public Class UpgradeWizard
                         ' The server executable is looked for in the parent of this program's
                         ' startup folder.
                         Dim AppStartUpPath As String = Directory.GetParent(Application.StartupPath).FullName
-                        Dim AppPath As String = AppStartUpPath & "\DranoTro Server.exe"
+                        Dim AppPath As String = IO.Path.Combine(AppStartUpPath, "DranoTro Server.exe")
 
                         'Try to relaunch the DranoTro Server to process the upgrade files.
                         Try
@@ -364,6 +364,9 @@ Public Class UpgradeWizard
                                 Me.Invoke(New SaveBackupFile_Delegate(AddressOf SaveBackupXML), New Object() {BackupXML})
                                 Exit Sub
                             End If
+                            ' The worker ends here, so the form's Closing has no thread to abort:
+                            ' aborting this one would land in the Catch below.
+                            CurrentThread = Nothing
                             Application.Exit()
                         Catch ex As Exception
                             UpdateStatus_OutOfThread("An error occurred while attempting to find the database_template.xml file.  Please reinstall the application or contact your local administrator.", True)
@@ -697,6 +700,7 @@ Public Class UpgradeWizard
         Dim FolderProducts As Boolean = False
         Dim FolderBulletins As Boolean = False
         Dim FolderFollowUps As Boolean = False
+        Dim FolderUsers As Boolean = False
 
         'Validate which folders exist.
         For Each ThisRecord As Object() In Records
@@ -720,6 +724,8 @@ Public Class UpgradeWizard
                         FolderBulletins = True
                     Case "\Follow-ups"
                         FolderFollowUps = True
+                    Case "\Users"
+                        FolderUsers = True
                 End Select
             End If
         Next
@@ -755,6 +761,11 @@ Public Class UpgradeWizard
         If FolderFollowUps = False Then
             Dim NewFolder As New Folder("Follow-ups", TheFolderType.Custom)
             NewFolder.FolderPath.Add("Follow-ups")
+            Generate_Folder_Record(NewFolder, Records)
+        End If
+        If FolderUsers = False Then
+            Dim NewFolder As New Folder("Users", TheFolderType.Users)
+            NewFolder.FolderPath.Add("Users")
             Generate_Folder_Record(NewFolder, Records)
         End If
     End Sub

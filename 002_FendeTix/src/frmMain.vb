@@ -964,7 +964,7 @@ Public Class frmMain
 
             ' Starts the management console with the "start" argument, then shuts this
             ' instance down with a "server restart" message.
-            Process.Start(Application.StartupPath & "\Service Management Console.exe", "start")
+            Process.Start(IO.Path.Combine(Application.StartupPath, "Service Management Console.exe"), "start")
 
             [Exit]("server restart")
 

@@ -489,7 +489,7 @@ Partial Public Class frmDatabaseWizard
     Public Sub LaunchDranoTroUpgrade()
         ' The data path is wrapped in double quotes so a path with spaces reaches the tool as one
         ' argument, for example "C:\My Data\Collection.dt".
-        Process.Start(Application.StartupPath & "\Upgrade\DranoTro Server.exe", Chr(34) & txtUpgradePath.Text & Chr(34))
+        Process.Start(IO.Path.Combine(Application.StartupPath, "Upgrade", "DranoTro Server.exe"), Chr(34) & txtUpgradePath.Text & Chr(34))
     End Sub
 
     ''' <summary>
