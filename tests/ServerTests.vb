@@ -5,7 +5,12 @@ Imports FendeTix.DranoTro.Components.Data
 Imports FendeTix.DranoTro.Components.Fields
 Imports Xunit
 
+<Collection("CoreDatabase")>
 Public Class ServerTests
+
+    ' The upgrade's copy of the database takes its tables from the shared one.
+    Public Sub New(Database As CoreDatabase)
+    End Sub
 
     ' An old data file as the 2005 server wrote it: one folder holding one work order with a
     ' user-defined field, one user and one department.
@@ -20,26 +25,45 @@ Public Class ServerTests
         "<Users><anyType xsi:type=""User""><User_ID>1</User_ID><User_Name>pat</User_Name><User_Password>pw</User_Password></anyType></Users>" &
         "<Departments><anyType xsi:type=""xsd:string"">IT</anyType></Departments></Organization>"
 
-    ' The upgrade tool converts an old data file into database_upgraded.xml, the backup the server
-    ' restores with "migrate"; with no server one folder up it then offers to save the file.
+    ' The upgrade tool converts an old data file into database_upgraded.xml, the backup that the
+    ' server one folder up restores when the tool starts it with "migrate": here a copy of bin/ on
+    ' its own empty copy of the database's tables, whose users then hold the file's user.
     <Fact>
     Public Sub UpgradeToolConvertsAnOldDataFile()
+        Const Copy As String = "dranotro_upgrade"
+        Dim Bash = Function(Command As String) As String
+                       Using Shell As Process = Process.Start(New ProcessStartInfo("bash", "-c """ & Command & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                           Return Shell.StandardOutput.ReadToEnd()
+                       End Using
+                   End Function
+        Bash("mariadb -h 127.0.0.1 -u root -e 'DROP DATABASE IF EXISTS " & Copy & "; CREATE DATABASE " & Copy & "' && mariadb-dump --no-data -h 127.0.0.1 -u root dranotro | mariadb -h 127.0.0.1 -u root " & Copy)
         Dim Work As String = Path.Combine(Path.GetTempPath(), "dranotro-upgrade-" & Guid.NewGuid.ToString("N"))
         Dim Tool As String = Path.Combine(Work, "Upgrade")
         Directory.CreateDirectory(Tool)
         ' The tests run from bin/tests, beside bin/Upgrade.
-        For Each F As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "Upgrade"))
+        For Each F As String In Directory.GetFiles(RunningServer.Folder)
+            If Path.GetFileName(F) <> "Database Configuration Settings.xml" Then File.Copy(F, Path.Combine(Work, Path.GetFileName(F)))
+        Next
+        For Each F As String In Directory.GetFiles(Path.Combine(RunningServer.Folder, "Upgrade"))
             File.Copy(F, Path.Combine(Tool, Path.GetFileName(F)))
         Next
+        Using Writer As New StreamWriter(Path.Combine(Work, "Database Configuration Settings.xml"))
+            Call New Xml.Serialization.XmlSerializer(GetType(DatabaseConfigurationSettings)).Serialize(Writer, New DatabaseConfigurationSettings With {
+                .DatabaseType = DbType.MySql, .DatabaseProvider = DbProvider.MySql, .DatabaseServer = "127.0.0.1", .DatabaseUsername = "root", .DatabasePassword = "", .DatabaseName = Copy})
+        End Using
         Dim OldFile As String = Path.Combine(Work, "Collection.dt")
         File.WriteAllText(OldFile, OldDataFile)
 
+        Dim Servers = Function() NamedPipeManagement.GetProcessesByName("DranoTro Server")
+        Dim Running = Servers().Select(Function(Server) Server.Id).ToList()
         Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Tool, "DranoTro Server.exe") & """ """ & OldFile & """")
         Info.UseShellExecute = False
         Info.EnvironmentVariables("MONO_IOMAP") = "all"
         Dim Upgrade As Process = Process.Start(Info)
         Dim Result As New DataSet
         Dim Output As String = Path.Combine(Tool, "database_upgraded.xml")
+        Dim Users As String = ""
+        Dim ToolEnded As Boolean
         Try
             For Attempt As Integer = 1 To 120
                 Threading.Thread.Sleep(500)
@@ -52,9 +76,22 @@ Public Class ServerTests
                     End Try
                 End If
             Next
+            For Attempt As Integer = 1 To 120
+                Threading.Thread.Sleep(500)
+                Users = Bash("mariadb -h 127.0.0.1 -u root -N -e 'SELECT User_Name, Path FROM " & Copy & ".users'")
+                If Users <> "" Then Exit For
+            Next
+            ' Once it has started the server, the tool closes.
+            ToolEnded = Upgrade.WaitForExit(30000)
         Finally
-            If Not Upgrade.HasExited Then Upgrade.Kill()
+            ' The tool and the server that it started, which waits behind the restore's window.
+            For Each Server As Process In Servers().Where(Function(Started) Not Running.Contains(Started.Id))
+                Server.Kill()
+            Next
+            Bash("mariadb -h 127.0.0.1 -u root -e 'DROP DATABASE " & Copy & "'")
         End Try
+        Assert.Equal("pat" & vbTab & "\\Users" & vbLf, Users)
+        Assert.True(ToolEnded)
 
         Dim WorkOrder As DataRow = Result.Tables("work_orders").Rows(0)
         Assert.Equal("7", WorkOrder("Identifier"))
