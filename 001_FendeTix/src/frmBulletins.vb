@@ -3,7 +3,7 @@ Imports FendeTix.DranoTro.Components
 Public Class frmBulletins
     Inherits ClientDialog
 
-    Friend WithEvents lstBulletins As New MagnoListBox
+    Friend WithEvents lstBulletins As New MagnoListBox With {.Image = New Bitmap(16, 16)}
     Friend WithEvents btnNew As New Button
     Friend WithEvents btnEdit As New Button
     Friend WithEvents btnDelete As New Button

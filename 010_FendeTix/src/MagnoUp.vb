@@ -15,9 +15,9 @@ Public Class MagnoUp
 
     Public Event OnValueChanged(ByVal UpDown As UpDown)
     ''' <summary>
-    ''' The picker's date is ignored; each change is reported only as a direction.
+    ''' The picker's date is ignored; each press on its arrows is reported only as a direction.
     ''' </summary>
-    Private Sub DateTimePicker1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker1.ValueChanged
+    Private Sub DateTimePicker1_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker1.MouseDown
         Dim MousePosition As Point = Me.PointToClient(Cursor.Position)
         ' Lower half means Down; upper half and the exact middle mean Up.
         If MousePosition.Y > Me.Height / 2 Then
