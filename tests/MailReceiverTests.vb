@@ -257,6 +257,48 @@ Public Class MailReceiverTests
         End Try
     End Sub
 
+    ' The check rate's arrows (010's MagnoUp) clicked with the mouse: twice the upper arrow, once the
+    ' lower one, and OK keeps the rate.
+    <Fact>
+    Public Sub CheckRateArrowsRaiseAndLowerTheKeptRate()
+        Dim Plugin As New PluginReceiver
+        Plugin.Settings.PluginMonitorIntervalRate = 5
+        Using Settings As Form = PluginForm(GetType(PluginReceiver), "frmSettings")
+            CType(Settings, Object).Plugin = Plugin
+            Settings.Show()
+            Dim Arrows As Control = Find(Of Control)(Settings, "MagnoUpDown")
+            Dim Rate As TextBox = Find(Of TextBox)(Settings, "txtSyncRate")
+            For Each Press In {(Y:=4, Rate:="6"), (Y:=4, Rate:="7"), (Y:=12, Rate:="6")}
+                ClientServerTests.WaitFor(Function() False, 1)
+                Dim At As System.Drawing.Point = Arrows.PointToScreen(New System.Drawing.Point(Arrows.Width \ 2, Press.Y))
+                XdoTool("mousemove " & At.X & " " & At.Y & " click 1")
+                ClientServerTests.WaitFor(Function() Rate.Text = Press.Rate, 5)
+                Assert.Equal(Press.Rate, Rate.Text)
+            Next
+            Find(Of Button)(Settings, "btnOK").PerformClick()
+        End Using
+        Assert.Equal(6, Plugin.Settings.PluginMonitorIntervalRate)
+    End Sub
+
+    ' The account list (010's MagnoListBox) draws the account's name: its row on the screen holds
+    ' the dark pixels of the text.
+    <Fact>
+    Public Sub AccountListShowsTheAccountsName()
+        Dim Account As MailServer = DovecotFixture.Account(MailServer.AccountType.IMAP, "imapuser")
+        Account.MailAccountName = "Support"
+        Dim Receive As frmReceive = OpenReceive(Account)
+        Dim List As ListBox = Find(Of ListBox)(Receive, "lstEmailAccounts")
+        ClientServerTests.WaitFor(Function() False, 1)
+        Dim Row As System.Drawing.Rectangle = List.RectangleToScreen(List.GetItemRectangle(0))
+        Using Shot As New System.Drawing.Bitmap(100, 12)
+            Using Canvas As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(Shot)
+                Canvas.CopyFromScreen(Row.X + 23, Row.Y + 6, 0, 0, Shot.Size)
+            End Using
+            Receive.Close()
+            Assert.True(Enumerable.Range(0, 1200).Any(Function(I) Shot.GetPixel(I Mod 100, I \ 100).GetBrightness < 0.3))
+        End Using
+    End Sub
+
 End Class
 
 ''' <summary>Conversion into work orders, on the database of CoreDataTests' fixture.</summary>
