@@ -409,8 +409,8 @@ Public Class ClientItemTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
-    ' Undo and redo: Undo takes a pasted work order back to the folder it was cut from, and Redo
-    ' moves it again.
+    ' Undo and redo: Edit > Undo takes a pasted work order back to the folder it was cut from, and
+    ' Edit > Redo moves it again.
     <Fact>
     Public Sub MoveIsUndoneAndRedoneAgainstServer()
         Dim Target As String = "\Work Orders\Undo " & UserName
@@ -419,11 +419,38 @@ Public Class ClientItemTests
         Main.WorkOrder_Cut()
         Main.WorkOrder_Paste(Target, True)
         Assert.Equal(Target, DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Created).ReturnObject.Path)
-        Main.WorkOrder_Undo()
+        Main.mnuEdit.PerformDropDown()
+        Main.mnuUndo.PerformClick()
         Assert.Equal("\Work Orders", DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Created).ReturnObject.Path)
-        Main.WorkOrder_Redo()
+        Main.mnuEdit.PerformDropDown()
+        Main.mnuRedo.PerformClick()
         Assert.Equal(Target, DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Created).ReturnObject.Path)
         Assert.Empty(WindowErrors)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Requester "...": the user chosen in the browser and confirmed with Select becomes the open
+    ' work order's requester.
+    <Fact>
+    Public Sub RequesterIsChosenInBrowserAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(New DranoTro.Components.WorkOrder With {.WoSummary = "Requester " & UserName, .Path = "\Work Orders"})
+        Main.Item_Open(TheObjectType.WorkOrder, Created.ReturnID)
+        Dim Order As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
+        WaitFor(Function() Order.txtSummary.Text = "Requester " & UserName, 60)
+        Using Chooser As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Chooser.Tick, Sub()
+                                         For Each Browser As frmObjectBrowser In Application.OpenForms.OfType(Of frmObjectBrowser).ToArray
+                                             Dim Row = Browser.lstItems.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = UserName)
+                                             If Row IsNot Nothing Then Row.Selected = True : Browser.btnOK.PerformClick()
+                                         Next
+                                     End Sub
+            Chooser.Start()
+            Answering(DialogResult.OK, Sub() Click(Main.pnlFenraNor.btnGetRequester))
+        End Using
+        Assert.Empty(WindowErrors)
+        Assert.Equal(UserName, Order.CurrentWorkOrder.WoRequester)
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
@@ -557,6 +584,43 @@ Public Class ClientMailTests
             Assert.Contains("To: carol@example.test", Sink.Received)
             Dim Saved As DranoTro.Components.WorkOrder = DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject
             Assert.True(Assert.Single(Saved.Correspondence.Cast(Of DranoTro.Components.Correspondence)).Correspondence_Sent)
+            Answering(DialogResult.No, AddressOf Main.LogOff)
+        End Using
+    End Sub
+
+    ' Send E-mail's recipient browser: the technician checked in it and confirmed with Select
+    ' replaces the recipients, and the mail goes to that technician's address.
+    <Fact>
+    Public Sub RecipientIsChosenInBrowserAgainstServer()
+        Dim Technician As String = "tech" & UserName
+        DranoTro.Components.UserManagement.User_Create(New DranoTro.Components.User With {
+            .User_Name = Technician, .User_Password = "secret", .User_Type = TheUserType.Technician, .User_Email = "dave@example.test", .Path = "\Users"})
+        Using Sink As New SmtpSink(SmtpPort)
+            LogOn(UserName, "secret")
+            Dim Main As frmMain = modForms.frmMain
+            Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(UserName, "secret", New DranoTro.Components.WorkOrder With {
+                .WoSummary = "Keyboard " & UserName, .WoRequester = "carol@example.test", .Path = "\Work Orders"})
+            Main.Item_Open(TheObjectType.WorkOrder, Created.ReturnID)
+            Dim Order As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
+            WaitFor(Function() Order.txtSummary.Text = "Keyboard " & UserName, 60)
+            ClientItemTests.Click(Order.WorkOrderCorrespondence.btnNewEmail)
+            Dim Window As SendEmail = Application.OpenForms.OfType(Of SendEmail).Single
+            WaitFor(Function() Window.lstAccounts.Items.Count > 0 AndAlso Window.lstRecipients.Items.Count > 0, 60)
+            Using Chooser As New System.Windows.Forms.Timer With {.Interval = 500}
+                AddHandler Chooser.Tick, Sub()
+                                             For Each Browser As frmObjectBrowser In Application.OpenForms.OfType(Of frmObjectBrowser).ToArray
+                                                 Dim Row = Browser.lstItems.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = Technician)
+                                                 If Row IsNot Nothing Then Row.Checked = True : Browser.btnOK.PerformClick()
+                                             Next
+                                         End Sub
+                Chooser.Start()
+                Answering(DialogResult.OK, AddressOf Window.btnBrowseRecipients.PerformClick)
+            End Using
+            Window.txtSubject.Text = "New keyboard " & UserName
+            Window.btnSend.PerformClick()
+            WaitFor(Function() Window.IsDisposed, 60)
+            Assert.Empty(WindowErrors)
+            Assert.Contains("To: dave@example.test", Sink.Received)
             Answering(DialogResult.No, AddressOf Main.LogOff)
         End Using
     End Sub

@@ -154,7 +154,7 @@ Public Class ReportWizardDialog
             Dim ObjectBrowserDialog As New frmObjectBrowser()
             ObjectBrowserDialog.CurrentBrowseMode = TheObjectType.User
             ObjectBrowserDialog.CurrentSideBarMode = TheCurrentSideBarMode.None
-            ObjectBrowserDialog.CurrentSelectionMode = TheCurrentSelectionMode.Default
+            ObjectBrowserDialog.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
             ObjectBrowserDialog.CurrentUserTypeFilter = TheUserType.Administrator 'Show Administrators too
 
             Dim varResult As DialogResult = ObjectBrowserDialog.ShowDialog

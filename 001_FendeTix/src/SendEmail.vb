@@ -385,7 +385,7 @@ Public Class SendEmail
             Dim dlg As New frmObjectBrowser
             dlg.CurrentBrowseMode = TheObjectType.User
             dlg.CurrentSideBarMode = TheCurrentSideBarMode.None
-            dlg.CurrentSelectionMode = TheCurrentSelectionMode.MultipleObjects
+            dlg.CurrentSelectionMode = TheCurrentSelectionMode.CheckMulti
             dlg.CurrentUserTypeFilter = TheUserType.Technician
 
             Select Case dlg.ShowDialog()

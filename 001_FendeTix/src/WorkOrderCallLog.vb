@@ -184,7 +184,7 @@ Public Class WorkOrderCallLog
             frmLookUp.CurrentBrowseMode = TheObjectType.User
 
             frmLookUp.CurrentSideBarMode = TheCurrentSideBarMode.None
-            frmLookUp.CurrentSelectionMode = TheCurrentSelectionMode.SingleSelection
+            frmLookUp.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
             frmLookUp.CurrentUserTypeFilter = UserType
             Dim returnDialog As DialogResult = frmLookUp.ShowDialog()
             If returnDialog = Windows.Forms.DialogResult.OK Then

@@ -90,7 +90,7 @@ Public Class WorkOrderNoteControl
             Dim varObjBrowser As New frmObjectBrowser
             varObjBrowser.CurrentBrowseMode = TheObjectType.User
             varObjBrowser.CurrentSideBarMode = TheCurrentSideBarMode.None
-            varObjBrowser.CurrentSelectionMode = TheCurrentSelectionMode.Single
+            varObjBrowser.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
 
             Dim varResult As DialogResult = varObjBrowser.ShowDialog
 

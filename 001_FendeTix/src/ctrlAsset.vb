@@ -504,7 +504,7 @@ Public Class ctrlAsset
     ''' </summary>
     Sub LookupProduct()
         Dim LookupDialog As New frmObjectBrowser
-        LookupDialog.CurrentSelectionMode = TheCurrentSelectionMode.MultiSingle
+        LookupDialog.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
         LookupDialog.CurrentSideBarMode = TheCurrentSideBarMode.None
         LookupDialog.CurrentBrowseMode = TheObjectType.Product
 
@@ -526,7 +526,7 @@ Public Class ctrlAsset
 
     Sub LookupManufacturer()
         Dim LookupDialog As New frmObjectBrowser
-        LookupDialog.CurrentSelectionMode = TheCurrentSelectionMode.MultiSingle
+        LookupDialog.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
         LookupDialog.CurrentSideBarMode = TheCurrentSideBarMode.None
         LookupDialog.CurrentBrowseMode = TheObjectType.Company
 

@@ -488,7 +488,7 @@ Public Class ctrlUser
             Dim CurrentCompany As Company
             Dim BrowseDatabase As New frmObjectBrowser
             BrowseDatabase.CurrentBrowseMode = TheObjectType.Company
-            BrowseDatabase.CurrentSelectionMode = TheCurrentSelectionMode.Normal
+            BrowseDatabase.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
             BrowseDatabase.CurrentSideBarMode = TheCurrentSideBarMode.WorkOrderItemSelect
 
             Select Case BrowseDatabase.ShowDialog

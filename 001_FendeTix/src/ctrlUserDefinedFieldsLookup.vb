@@ -132,7 +132,7 @@ Public Class ctrlUserDefinedFieldsLookup
             Dim frmSelector As New frmObjectBrowser
             frmSelector.CurrentBrowseMode = Me.CurrentLookupType
             frmSelector.CurrentSideBarMode = TheCurrentSideBarMode.None
-            frmSelector.CurrentSelectionMode = TheCurrentSelectionMode.Single
+            frmSelector.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
             Dim frmselectorresult As DialogResult = frmSelector.ShowDialog
             If frmselectorresult = Windows.Forms.DialogResult.OK Then
                 If Not frmSelector.CurrentSelectedItems Is Nothing Then

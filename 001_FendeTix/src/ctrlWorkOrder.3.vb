@@ -357,7 +357,7 @@ Partial Public Class ctrlWorkOrder
 
                 Dim ObjectBrowser As New frmObjectBrowser
                 ObjectBrowser.CurrentBrowseMode = TheObjectType.Asset
-                ObjectBrowser.CurrentSelectionMode = TheCurrentSelectionMode.Param_Selection
+                ObjectBrowser.CurrentSelectionMode = TheCurrentSelectionMode.CheckMulti
                 ObjectBrowser.CurrentSideBarMode = TheCurrentSideBarMode.WorkOrderItemSelect
                 Dim Result = ObjectBrowser.ShowDialog()
                 If Result = DialogResult.OK Then

@@ -114,7 +114,7 @@ Public Class frmAddUserLimited
     Private Sub btnGetCompanies_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetCompanies.Click
         Cursor.Current = Cursors.WaitCursor
         Dim NewForm As New frmObjectBrowser
-        NewForm.CurrentSelectionMode = TheCurrentSelectionMode.SingleItemMode
+        NewForm.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
         NewForm.CurrentBrowseMode = TheObjectType.Company
         Dim rtn As DialogResult = NewForm.ShowDialog
         If rtn = Windows.Forms.DialogResult.OK Then

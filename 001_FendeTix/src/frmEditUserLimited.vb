@@ -163,7 +163,7 @@ Public Class frmEditUserLimited
         Cursor.Current = Cursors.WaitCursor
 
         Dim ObjectBrowser As New frmObjectBrowser
-        ObjectBrowser.CurrentSelectionMode = TheCurrentSelectionMode.SingleSelect
+        ObjectBrowser.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
         ObjectBrowser.CurrentBrowseMode = TheObjectType.Company
         Dim CurrentResult As Windows.Forms.DialogResult = ObjectBrowser.ShowDialog
         Dim CurrentCompany As DranoTro.Components.Company

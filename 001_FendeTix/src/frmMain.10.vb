@@ -90,7 +90,7 @@ Partial Public Class frmMain
             UndoRedoItem = CurrentUndoRedoItems.UndoItems(0)
 
             Select Case UndoRedoItem.UndoRedoOperationType
-                Case TheUndoRedoOperationType.OperationType_Move, TheUndoRedoOperationType.MoveSpecificObjects, TheUndoRedoOperationType.Undelete, TheUndoRedoOperationType.Delete_Or_Permanent_Delete
+                Case TheUndoRedoOperationType.Move, TheUndoRedoOperationType.Delete, TheUndoRedoOperationType.Copy
                     EmptyClipBoard()
                     ClipBoard = New ClipBoard(UndoRedoItem.UndoRedoSourceDirectory)
                     ClipBoard.ClipBoardType = TheClipBoardType.ClipBoard_Move
@@ -146,7 +146,7 @@ Partial Public Class frmMain
             UndoRedoItem = CurrentUndoRedoItems.RedoItems(0)
 
             Select Case UndoRedoItem.UndoRedoOperationType
-                Case TheUndoRedoOperationType.OperationType_Move, TheUndoRedoOperationType.MoveSpecificObjects, TheUndoRedoOperationType.Undelete, TheUndoRedoOperationType.Delete_Or_Permanent_Delete
+                Case TheUndoRedoOperationType.Move, TheUndoRedoOperationType.Delete, TheUndoRedoOperationType.Copy
                     EmptyClipBoard()
                     ClipBoard = New ClipBoard(UndoRedoItem.UndoRedoDestinationDirectory)
                     ClipBoard.ClipBoardType = TheClipBoardType.ClipBoard_Move

@@ -1012,7 +1012,7 @@ Partial Public Class frmMain
 
         Dim MagoForm As New frmObjectBrowser()
         MagoForm.CurrentBrowseMode = TheObjectType.Product
-        MagoForm.CurrentSelectionMode = TheCurrentSelectionMode.ExpectingResults
+        MagoForm.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
         MagoForm.CurrentSideBarMode = TheCurrentSideBarMode.None
         MagoForm.ShowDialog()
 

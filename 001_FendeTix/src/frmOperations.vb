@@ -311,22 +311,22 @@ Public Class frmOperations
                 ' destination back to source. CompleteOperation then pushes it onto the undo list
                 ' and clears the redo list. When False, the clipboard's own direction is kept and
                 ' the item goes onto the redo list.
-                UndoRedoItem.UndoRedoOperationType = TheUndoRedoOperationType.MoveSpecificObjects
+                UndoRedoItem.UndoRedoOperationType = TheUndoRedoOperationType.Move
                 UndoRedoItem.UndoRedoSourceDirectory = modForms.frmMain.ClipBoard.DestinationPath
                 UndoRedoItem.UndoRedoDestinationDirectory = modForms.frmMain.ClipBoard.SourcePath
                 Select Case modForms.frmMain.ClipBoard.DestinationPath
-                    ' Reversing a move that went into the Recycle Bin is recorded as Undelete
+                    ' Reversing a move that went into the Recycle Bin is recorded as a Delete
                     ' rather than as a plain move.
                     Case "\Recycle Bin"
-                        UndoRedoItem.UndoRedoOperationType = TheUndoRedoOperationType.Undelete
+                        UndoRedoItem.UndoRedoOperationType = TheUndoRedoOperationType.Delete
                 End Select
             Case False
-                UndoRedoItem.UndoRedoOperationType = TheUndoRedoOperationType.MoveSpecificObjects
+                UndoRedoItem.UndoRedoOperationType = TheUndoRedoOperationType.Move
                 UndoRedoItem.UndoRedoSourceDirectory = modForms.frmMain.ClipBoard.SourcePath
                 UndoRedoItem.UndoRedoDestinationDirectory = modForms.frmMain.ClipBoard.DestinationPath
                 Select Case modForms.frmMain.ClipBoard.SourcePath
                     Case "\Recycle Bin"
-                        UndoRedoItem.UndoRedoOperationType = TheUndoRedoOperationType.Undelete
+                        UndoRedoItem.UndoRedoOperationType = TheUndoRedoOperationType.Delete
                 End Select
         End Select
         For Each WorkOrderItem() As Object In modForms.frmMain.ClipBoard.WorkOrderItems
@@ -410,13 +410,13 @@ Public Class frmOperations
         System.Threading.Thread.Sleep(50)
         Select Case Me.UndoRedoItems
             Case True
-                ' A copy is reversed by sending the new copies to the Recycle Bin, so both
-                ' directions use the delete type.
-                UndoRedoItem.UndoRedoOperationType = TheUndoRedoOperationType.Delete_Or_Permanent_Delete
+                ' A copy is reversed by sending the new copies to the Recycle Bin; both
+                ' directions record it as a Copy.
+                UndoRedoItem.UndoRedoOperationType = TheUndoRedoOperationType.Copy
                 UndoRedoItem.UndoRedoSourceDirectory = modForms.frmMain.ClipBoard.DestinationPath
                 UndoRedoItem.UndoRedoDestinationDirectory = "\Recycle Bin"
             Case False
-                UndoRedoItem.UndoRedoOperationType = TheUndoRedoOperationType.Delete_Or_Permanent_Delete
+                UndoRedoItem.UndoRedoOperationType = TheUndoRedoOperationType.Copy
                 UndoRedoItem.UndoRedoSourceDirectory = "\Recycle Bin"
                 UndoRedoItem.UndoRedoDestinationDirectory = modForms.frmMain.ClipBoard.DestinationPath
         End Select

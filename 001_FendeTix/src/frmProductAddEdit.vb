@@ -343,7 +343,7 @@ Public Class frmProductAddEdit
     Public Function VendorBrowse(ByVal SubItem As ListViewItem) As DialogResult
         Dim VendorBrowserDialog As New frmObjectBrowser
         VendorBrowserDialog.CurrentBrowseMode = TheObjectType.Company
-        VendorBrowserDialog.CurrentSelectionMode = FendeTix.TheCurrentSelectionMode.Single_Item
+        VendorBrowserDialog.CurrentSelectionMode = FendeTix.TheCurrentSelectionMode.SelectMulti
         VendorBrowserDialog.CurrentSideBarMode = FendeTix.TheCurrentSideBarMode.None
         Dim VendorBrowserDialogResult As DialogResult = VendorBrowserDialog.ShowDialog
         If VendorBrowserDialogResult = Windows.Forms.DialogResult.OK Then
@@ -418,7 +418,7 @@ Public Class frmProductAddEdit
     Private Sub btnManufacturer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnManufacturer.Click
         Cursor.Current = Cursors.WaitCursor
         Dim ManufacturerBrowser As New frmObjectBrowser
-        ManufacturerBrowser.CurrentSelectionMode = FendeTix.TheCurrentSelectionMode.Single_Item
+        ManufacturerBrowser.CurrentSelectionMode = FendeTix.TheCurrentSelectionMode.SelectMulti
         ManufacturerBrowser.CurrentSideBarMode = FendeTix.TheCurrentSideBarMode.None
         ManufacturerBrowser.CurrentBrowseMode = TheObjectType.Company
         Dim Results As DialogResult = ManufacturerBrowser.ShowDialog

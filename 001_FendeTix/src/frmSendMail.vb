@@ -66,7 +66,7 @@ Public Class frmSendMail
             objBrowser = New frmObjectBrowser
             objBrowser.CurrentBrowseMode = TheCurrentBrowseMode.Users
             objBrowser.CurrentSideBarMode = TheCurrentSideBarMode.None
-            objBrowser.CurrentSelectionMode = TheCurrentSelectionMode.Single
+            objBrowser.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
             objBrowser.CurrentUserTypeFilter = TheUserType.Staff
 
             dlgResult = objBrowser.ShowDialog

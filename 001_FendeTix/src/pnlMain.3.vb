@@ -257,7 +257,7 @@ Partial Public Class pnlMain
 
             frmPopup = New frmObjectBrowser
             frmPopup.CurrentBrowseMode = TheObjectType.Company
-            frmPopup.CurrentSelectionMode = TheCurrentSelectionMode.SingleSelect
+            frmPopup.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
             frmPopup.CurrentSideBarMode = TheCurrentSideBarMode.WorkOrderItemSelect
             Dim result As System.Windows.Forms.DialogResult = frmPopup.ShowDialog()
 
@@ -302,7 +302,7 @@ Partial Public Class pnlMain
 
             frmPopup.CurrentBrowseMode = TheObjectType.User
             frmPopup.CurrentSideBarMode = TheCurrentSideBarMode.None
-            frmPopup.CurrentSelectionMode = TheCurrentSelectionMode.MultiSelect
+            frmPopup.CurrentSelectionMode = TheCurrentSelectionMode.CheckMulti
             frmPopup.CurrentUserTypeFilter = TheUserType.Technician
             Dim result As System.Windows.Forms.DialogResult = frmPopup.ShowDialog()
 
@@ -344,7 +344,7 @@ Partial Public Class pnlMain
 
             frmPopup.CurrentBrowseMode = TheObjectType.User
             frmPopup.CurrentSideBarMode = TheCurrentSideBarMode.None
-            frmPopup.CurrentSelectionMode = TheCurrentSelectionMode.SingleSelect
+            frmPopup.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
             frmPopup.CurrentUserTypeFilter = TheUserType.AllUsers
             Dim result As System.Windows.Forms.DialogResult = frmPopup.ShowDialog()
 
@@ -383,7 +383,7 @@ Partial Public Class pnlMain
 
             frmPopup.CurrentBrowseMode = TheObjectType.User
             frmPopup.CurrentSideBarMode = TheCurrentSideBarMode.None
-            frmPopup.CurrentSelectionMode = TheCurrentSelectionMode.SingleSelect
+            frmPopup.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
             frmPopup.CurrentUserTypeFilter = TheUserType.AllUsers
             Dim result As System.Windows.Forms.DialogResult = frmPopup.ShowDialog()
 

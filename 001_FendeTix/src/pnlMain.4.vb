@@ -118,7 +118,7 @@ Inherits System.Windows.Forms.UserControl
         ' The browser opens in single-select user mode with the asset sidebar.
         Dim newObjectBrowser As New frmObjectBrowser
         newObjectBrowser.CurrentBrowseMode = TheObjectType.User
-        newObjectBrowser.CurrentSelectionMode = TheCurrentSelectionMode.Single_Select
+        newObjectBrowser.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
         newObjectBrowser.CurrentSideBarMode = TheCurrentSideBarMode.AssetSelect
         Dim newDialogResult As DialogResult = newObjectBrowser.ShowDialog()
         If newDialogResult = DialogResult.OK Then
@@ -177,7 +177,7 @@ Inherits System.Windows.Forms.UserControl
                 Dim tmpCtrlArticle As ctrlArticle = TryCast(CType(modForms.frmMain.CenterDocumentContainer.ActiveDocument, TD.SandDock.DockControl).Controls.Item(0), ctrlArticle)
                 Dim newObjectBrowser As New frmObjectBrowser
                 newObjectBrowser.CurrentBrowseMode = TheObjectType.User
-                newObjectBrowser.CurrentSelectionMode = TheCurrentSelectionMode.Single_Select
+                newObjectBrowser.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
                 Dim newDialogResponse As DialogResult = newObjectBrowser.ShowDialog
                 If newDialogResponse = DialogResult.OK Then
                     ' Only the first selected item is read. If that read or the conversion to User
@@ -420,7 +420,7 @@ Inherits System.Windows.Forms.UserControl
 
         Dim newObjectBrowser As New frmObjectBrowser
         newObjectBrowser.CurrentBrowseMode = TheObjectType.Product
-        newObjectBrowser.CurrentSelectionMode = TheCurrentSelectionMode.Multi_Select
+        newObjectBrowser.CurrentSelectionMode = TheCurrentSelectionMode.CheckMulti
         newObjectBrowser.CurrentSideBarMode = TheCurrentSideBarMode.None
         ' The dialog result is not read, so nothing on this panel changes when the browser closes.
         newObjectBrowser.ShowDialog()

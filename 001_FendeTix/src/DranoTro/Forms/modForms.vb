@@ -334,7 +334,7 @@ Module modForms
                 xFrmBrowseForItem.CurrentSideBarMode = TheCurrentSideBarMode.None
                 ' Identifier-based selection means the field receives item identifiers. If the
                 ' dialog is cancelled or nothing is selected, the field is left unchanged.
-                xFrmBrowseForItem.CurrentSelectionMode = TheCurrentSelectionMode.IdentifierBased
+                xFrmBrowseForItem.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
                 Dim xResult As DialogResult = xFrmBrowseForItem.ShowDialog
                 If xResult = DialogResult.OK Then
                     If xFrmBrowseForItem.CurrentSelectedItems IsNot Nothing Then

@@ -385,24 +385,10 @@ Public Enum TheCurrentSelectionMode
     Manage
     SelectPolicy
     User
-    SingleItemMode
-    IdentifierBased
-    [Single]
-    Single_Item
-    SingleSelection
-    Param_Selection
-    SingleSelect
     Multiselect
-    Single_Select
-    Multi_Select
-    ExpectingResults
-    MultipleObjects
-    MultiSingle
-    [Default]
     None
     SelectMulti
     CheckMulti
-    Normal
 End Enum
 
 ''' <summary>How an item's window or dialog is open: a new item (Add) or an existing one (Edit).</summary>
@@ -431,10 +417,6 @@ Public Enum TheAutomationAction
 End Enum
 
 Public Enum TheUndoRedoOperationType
-    MoveSpecificObjects
-    Undelete
-    Delete_Or_Permanent_Delete
-    OperationType_Move
     OperationType_Rename
     OperationType_Modify
     Copy
