@@ -643,6 +643,23 @@ Public Class ServerSettingsTests
         Assert.NotEqual(TheRequestResponse.True, CompanyManagement.Company_Retrieve(Created.ReturnID).Response)
     End Sub
 
+    ' The Database Viewer's Log lists the server log's rows.
+    <Fact>
+    Public Sub DatabaseViewerListsTheLog()
+        Dim Summary As String = "Viewed " & Guid.NewGuid.ToString("N")
+        Assert.True(LogManagement.Log_CreateEntry(Summary, "Tester"))
+        UseSettings("lblConfigSettings", Sub(Options)
+                                             Dim Tree As TreeView = Find(Of TreeView)(Options, "lstSettings")
+                                             Tree.SelectedNode = Tree.Nodes.Cast(Of TreeNode).Single(Function(Node) Node.Text = "Database").Nodes.Cast(Of TreeNode).Single(Function(Node) Node.Text = "Database Viewer")
+                                             Dim Explorer As Object = Member(Member(Options, "pnlSettings"), "DataExplorer")
+                                             ' An error box would otherwise wait for an answer.
+                                             AnswerMessage(DialogResult.OK)
+                                             CType(Member(Explorer, "lstTypes"), ComboBox).SelectedItem = "Log"
+                                             Dim Grid As DataGridView = Member(Explorer, "viewDataGrid")
+                                             Assert.Contains(Grid.Rows.Cast(Of DataGridViewRow), Function(Row) Equals(Row.Cells("Log_Summary").Value, Summary))
+                                         End Sub)
+    End Sub
+
     ' Plugins: Configure opens the selected plug-in's own settings, whose change the page shows;
     ' Register opens the registration for it, which the Central stand-in refuses: it stays a trial.
     <Fact>

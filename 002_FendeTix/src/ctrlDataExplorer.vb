@@ -19,7 +19,7 @@ Public Class ctrlDataExplorer
             Case 5
                 theTable = "settings"
             Case 6
-                theTable = FendeTix.DranoTro.Components.Data.DataManagement.Objects_GetTableName(FendeTix.TheObjectType.AUD_TRANS)
+                theTable = FendeTix.DranoTro.Components.Data.DataManagement.Objects_GetTableName(FendeTix.TheObjectType.Log)
         End Select
         Return theTable
     End Function
