@@ -696,6 +696,27 @@ Public Class ServerWindowTests
         End Using
     End Sub
 
+    ' Stop Server, then Start Server (what the task panel's link runs) serves the remoting endpoint
+    ' again, on a free port here; a conflict would be offered for repair, which is declined.
+    <Fact>
+    Public Sub ServerIsStoppedAndStartedAgain()
+        Dim Session = DataManagement.Session
+        Dim Port As Integer = Session.Settings_DefaultTCPipPort, Web As Boolean = Session.Settings_WebServerEnabled
+        Dim Free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Free.Start() : Session.Settings_DefaultTCPipPort = CType(Free.LocalEndpoint, Net.IPEndPoint).Port : Free.Stop()
+        Session.Settings_WebServerEnabled = False
+        Dim Remoting As Object = Activator.CreateInstance(ServerType("DranoTro.Server.RemotingServer"))
+        Try
+            AnswerMessage(DialogResult.No)
+            Remoting.StartServer() : Remoting.StopServer() : Remoting.StartServer()
+            Assert.True(Remoting.ServerStarted)
+            Assert.True(New Services.Server.ServerComponentService With {.Url = "http://127.0.0.1:" & Session.Settings_DefaultTCPipPort & "/DranoTro.soap"}.IsConnected())
+        Finally
+            Remoting.StopServer()
+            Session.Settings_DefaultTCPipPort = Port : Session.Settings_WebServerEnabled = Web
+        End Try
+    End Sub
+
     ' A desktop client's connection to the TCP message port, tried until the server listens there.
     Private Shared Function ConnectToMessagePort() As Net.Sockets.TcpClient
         Dim Desk As New Net.Sockets.TcpClient

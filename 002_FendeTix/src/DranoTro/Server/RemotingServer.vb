@@ -31,7 +31,9 @@ Namespace DranoTro.Server
                 ChannelServices.RegisterChannel(httpChannel, False)
                 If RemotingConfiguration.ApplicationName <> "Fendetix" Then RemotingConfiguration.ApplicationName = "Fendetix"
 
-                RemotingConfiguration.RegisterWellKnownServiceType(GetType(Server.ServerComponent), "DranoTro.soap", Runtime.Remoting.WellKnownObjectMode.SingleCall)
+                ' The type stays registered after StopServer (only the channel goes), so a later start
+                ' serves it again without registering its URI twice.
+                If Not RemotingConfiguration.GetRegisteredWellKnownServiceTypes().Any(Function(Entry) Entry.ObjectUri = "DranoTro.soap") Then RemotingConfiguration.RegisterWellKnownServiceType(GetType(Server.ServerComponent), "DranoTro.soap", Runtime.Remoting.WellKnownObjectMode.SingleCall)
 
                 Try
                     If FendeTix.DranoTro.Session.CurrentSession.Settings_WebServerEnabled = True Then
