@@ -221,6 +221,28 @@ Public Class ServerWindowTests
         Assert.DoesNotContain(BulletinRows, Function(Text) Text.StartsWith(Summary))
     End Sub
 
+    ' The Users, Server Log and Bulletins pages keep their buttons inside the page, where they are
+    ' drawn: a mouse click at New User's place on the screen opens the user form.
+    <Fact>
+    Public Sub PageButtonsAreClickedWhereTheyAreDrawn()
+        For Each Name As String In {"btnUserNew", "btnUserEdit", "btnUserDelete", "btnUserConfigurePolicies", "btnLogRefresh", "btnLogClear", "btnBulletinNew", "btnBulletinEdit", "btnBulletinDelete"}
+            Dim Shown As Control = Find(Of Control)(Main, Name)
+            Assert.True(Shown.Parent.ClientRectangle.Contains(Shown.Bounds), Name & " lies at " & Shown.Bounds.ToString & " in " & Shown.Parent.ClientRectangle.ToString)
+        Next
+        CType(Main, Object).CurrentMode = 1
+        Application.DoEvents()
+        Dim Button As Button = Find(Of Button)(Main, "btnUserNew")
+        Dim Place As Drawing.Rectangle = Button.RectangleToScreen(Button.ClientRectangle)
+        Dim Opened As Boolean
+        WhenShown("frmUserAddEdit", Sub(Dialog) Opened = True)
+        XdoTool("mousemove " & Place.X + Place.Width \ 2 & " " & Place.Y + Place.Height \ 2 & " click 1")
+        Dim Until As Date = Now.AddSeconds(10)
+        While Not Opened AndAlso Now < Until
+            Application.DoEvents()
+        End While
+        Assert.True(Opened)
+    End Sub
+
     ' The log page's Refresh reads the log back, and Clear empties it after asking.
     <Fact>
     Public Sub ServerLogIsRefreshedAndCleared()

@@ -74,7 +74,11 @@ Public Class frmMain
 
 
         ' Fills the primary screen's working area. For example, a 1920x1080 screen with a 40px
-        ' taskbar gives 1920x1040.
+        ' taskbar gives 1920x1040. The designer's AutoScaleBaseSize would scale the window again
+        ' when it is first shown wherever its font measures wider than 5x13 (as under Mono): the
+        ' window would outgrow the screen, and the tab pages' right-anchored buttons, already
+        ' placed for their pages, would be pushed past them.
+        Me.AutoScale = False
         Me.Size = New Size(Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
         PaintForm()
         pnlMain.PaintForm()
