@@ -221,6 +221,28 @@ Public Class ServerWindowTests
         Assert.DoesNotContain(BulletinRows, Function(Text) Text.StartsWith(Summary))
     End Sub
 
+    ' The Users, Server Log and Bulletins pages keep their buttons inside the page, where they are
+    ' drawn: a mouse click at New User's place on the screen opens the user form.
+    <Fact>
+    Public Sub PageButtonsAreClickedWhereTheyAreDrawn()
+        For Each Name As String In {"btnUserNew", "btnUserEdit", "btnUserDelete", "btnUserConfigurePolicies", "btnLogRefresh", "btnLogClear", "btnBulletinNew", "btnBulletinEdit", "btnBulletinDelete"}
+            Dim Shown As Control = Find(Of Control)(Main, Name)
+            Assert.True(Shown.Parent.ClientRectangle.Contains(Shown.Bounds), Name & " lies at " & Shown.Bounds.ToString & " in " & Shown.Parent.ClientRectangle.ToString)
+        Next
+        CType(Main, Object).CurrentMode = 1
+        Application.DoEvents()
+        Dim Button As Button = Find(Of Button)(Main, "btnUserNew")
+        Dim Place As Drawing.Rectangle = Button.RectangleToScreen(Button.ClientRectangle)
+        Dim Opened As Boolean
+        WhenShown("frmUserAddEdit", Sub(Dialog) Opened = True)
+        XdoTool("mousemove " & Place.X + Place.Width \ 2 & " " & Place.Y + Place.Height \ 2 & " click 1")
+        Dim Until As Date = Now.AddSeconds(10)
+        While Not Opened AndAlso Now < Until
+            Application.DoEvents()
+        End While
+        Assert.True(Opened)
+    End Sub
+
     ' The log page's Refresh reads the log back, and Clear empties it after asking.
     <Fact>
     Public Sub ServerLogIsRefreshedAndCleared()
@@ -694,6 +716,27 @@ Public Class ServerWindowTests
                 Assert.Equal(Saved, SessionManagement.Session_Retrieve.Settings_Email_Email)
             End Using
         End Using
+    End Sub
+
+    ' Stop Server, then Start Server (what the task panel's link runs) serves the remoting endpoint
+    ' again, on a free port here; a conflict would be offered for repair, which is declined.
+    <Fact>
+    Public Sub ServerIsStoppedAndStartedAgain()
+        Dim Session = DataManagement.Session
+        Dim Port As Integer = Session.Settings_DefaultTCPipPort, Web As Boolean = Session.Settings_WebServerEnabled
+        Dim Free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Free.Start() : Session.Settings_DefaultTCPipPort = CType(Free.LocalEndpoint, Net.IPEndPoint).Port : Free.Stop()
+        Session.Settings_WebServerEnabled = False
+        Dim Remoting As Object = Activator.CreateInstance(ServerType("DranoTro.Server.RemotingServer"))
+        Try
+            AnswerMessage(DialogResult.No)
+            Remoting.StartServer() : Remoting.StopServer() : Remoting.StartServer()
+            Assert.True(Remoting.ServerStarted)
+            Assert.True(New Services.Server.ServerComponentService With {.Url = "http://127.0.0.1:" & Session.Settings_DefaultTCPipPort & "/DranoTro.soap"}.IsConnected())
+        Finally
+            Remoting.StopServer()
+            Session.Settings_DefaultTCPipPort = Port : Session.Settings_WebServerEnabled = Web
+        End Try
     End Sub
 
     ' A desktop client's connection to the TCP message port, tried until the server listens there.
