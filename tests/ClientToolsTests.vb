@@ -486,7 +486,7 @@ Public Class ClientToolsTests
         Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 
-    ' View > Session Information opens the settings window on its last tab, the organization's
+    ' Tools > View Session Information opens the settings window on its last tab, the organization's
     ' contact information.
     <Fact>
     Public Sub SessionInformationOpensSettingsOnContactTabAgainstServer()
@@ -500,7 +500,7 @@ Public Class ClientToolsTests
                                         Next
                                     End Sub
             Answer.Start()
-            modForms.frmMain.mnuSessionInformation.PerformClick()
+            modForms.frmMain.mnuTools.Items.Cast(Of Components.Toolbar.MagnoBarItem).Single(Function(i) i Is modForms.frmMain.mnuSessionInformation).PerformClick()
         End Using
         Assert.Equal("Reporting and Contact Information", Shown)
         Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)

@@ -316,6 +316,7 @@ Partial Public Class frmMain : Inherits Form
                 .Items.Add(Me.mnuSep)
 
                 .Items.Add(Me.mnuCurrentConnections)
+                .Items.Add(Me.mnuSessionInformation)
                 .Items.Add(Me.mnuSep)
 
                 .Items.Add(Me.mnuIdentification)
