@@ -98,7 +98,7 @@ Public Class ClientToolsTests
     End Sub
 
     ' Export: the wizard writes the selected work order to a CSV file, a header line of the list's
-    ' columns and one quoted line for the order.
+    ' columns and one quoted line for the order, a value under each column.
     <Fact>
     Public Sub ExportWritesSelectionToCsvAgainstServer()
         LogOn(UserName, "secret")
@@ -116,6 +116,7 @@ Public Class ClientToolsTests
         Assert.Equal(2, Lines.Length)
         Assert.Contains("""Summary""", Lines(0))
         Assert.Contains("""Export " & UserName & """", Lines(1))
+        Assert.Equal(Lines(0).Split(","c).Length, Lines(1).Split(","c).Length)
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 

@@ -97,8 +97,8 @@ Partial Public Class frmMain
         End Select
     End Sub
     Public Function GenerateListViewFieldNames() As String()
-        ' The array is one slot longer than the column count. The last slot stays Nothing.
-        Dim FieldNames(CenterListViewPanel.lstMain.Columns.Count) As String
+        ' One name per column, so that each row gets as many values as the list has columns.
+        Dim FieldNames(CenterListViewPanel.lstMain.Columns.Count - 1) As String
 
         For x As Integer = 0 To CenterListViewPanel.lstMain.Columns.Count - 1
             FieldNames(x) = CenterListViewPanel.lstMain.Columns(x).Text
@@ -122,9 +122,8 @@ Partial Public Class frmMain
             Case TheFolderType.WorkOrders
                 ColumnData = ModSettings.ColumnWidths_WorkOrders
         End Select
-        ' FieldNames has one more slot than there are column entries, and that last slot stays
-        ' Nothing. Entries that fail to split leave their slot Nothing too.
-        ReDim FieldNames(ColumnData.Length)
+        ' One slot per column entry; entries that fail to split leave their slot Nothing.
+        ReDim FieldNames(ColumnData.Length - 1)
         For x As Integer = 0 To ColumnData.Length - 1
             Try
                 Dim Splitter() As String = ColumnData(x).Split("|")
@@ -154,9 +153,8 @@ Partial Public Class frmMain
             Case TheObjectType.WorkOrder
                 ColumnData = ModSettings.ColumnWidths_WorkOrders
         End Select
-        ' The array is one slot longer than the column entries. The last slot and any entry that
-        ' fails to split stay Nothing.
-        ReDim FieldNames(ColumnData.Length)
+        ' One slot per column entry; entries that fail to split leave their slot Nothing.
+        ReDim FieldNames(ColumnData.Length - 1)
         For x As Integer = 0 To ColumnData.Length - 1
             Try
                 Dim Splitter() As String = ColumnData(x).Split("|")
