@@ -538,7 +538,8 @@ Public Class ClientToolsTests
     End Sub
 
     ' Favorites: the search shown in the list is added from the Favorites menu, and the favorite,
-    ' opened from it, runs that search again.
+    ' listed in that menu, runs that search again; a folder made in Organize Favorites is kept in
+    ' the settings file.
     <Fact>
     Public Sub SearchFavoriteIsAddedAndOpenedAgainstServer()
         KeepingSettings(
@@ -556,9 +557,23 @@ Public Class ClientToolsTests
                 Main.mnuAddFavorite.PerformClick()
                 Dim Added As DranoTro.Management.Favorites.Favorite = DranoTro.Settings.ModSettings.FavoritesFolder.FolderItems.Cast(Of DranoTro.Management.Favorites.Favorite).Single
                 Main.CenterListViewPanel.lstMain.Items.Clear()
-                DranoTro.Management.Favorites.mnu_OpenFavorite(New Components.Toolbar.MagnoBarItem With {.Tag = Added}, EventArgs.Empty)
+                Main.mnuFavorites.PerformDropDown()
+                Main.mnuFavorites.Items.Cast(Of Components.Toolbar.MagnoBarItem).Single(Function(i) i.Tag Is Added).PerformClick()
                 Dim Column As Integer = Main.GenerateListViewFieldIndex("Identifier")
                 Assert.Equal({CStr(Created.ReturnID)}, Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(Column).Text))
+                Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+                    AddHandler Answer.Tick, Sub()
+                                                For Each Box As frmFavoritesOrganize In Application.OpenForms.OfType(Of frmFavoritesOrganize).ToArray
+                                                    Answer.Stop()
+                                                    Box.btnNewFolder.PerformClick()
+                                                    Box.btnCancel.PerformClick()
+                                                Next
+                                            End Sub
+                    Answer.Start()
+                    Main.mnuOrganizeFavorites.PerformClick()
+                End Using
+                DranoTro.Settings.ModSettings.LoadSettings()
+                Assert.Equal({"New Folder"}, DranoTro.Settings.ModSettings.FavoritesFolder.Folders.Cast(Of Folder_OLDVERSION).Select(Function(f) f.FolderName))
                 Answering(DialogResult.No, AddressOf Main.LogOff)
             End Sub)
     End Sub

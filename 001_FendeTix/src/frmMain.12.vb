@@ -152,6 +152,9 @@ Partial Public Class frmMain
             End If
         End If
 
+        ' The saved favorites follow Add, Organize and the separator, as the settings hold them now.
+        mnuFavorites.Items.RemoveRange(3, mnuFavorites.Items.Count - 3)
+        DranoTro.Management.Favorites.PopulateMenuItem(mnuFavorites, DranoTro.Settings.ModSettings.FavoritesFolder)
     End Sub
 
     ''' <summary>
@@ -184,6 +187,7 @@ Partial Public Class frmMain
     Private Sub mnuOrganizeFavorites_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOrganizeFavorites.Click
         Dim OrganizeFavorites As New frmFavoritesOrganize
         OrganizeFavorites.ShowDialog(Me)
+        DranoTro.Settings.ModSettings.SaveSettings()
     End Sub
 
 #End Region

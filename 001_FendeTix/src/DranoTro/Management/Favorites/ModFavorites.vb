@@ -35,7 +35,7 @@ Module ModFavorites
     ''' Subfolders are added before favorites, so folders always appear above items at each level.
     ''' Each folder entry keeps its Folder in Tag and gets no Click handler.
     ''' </summary>
-    Private Sub PopulateMenuItem(ByVal Menu As FendeTix.Components.Toolbar.MagnoBarItem, ByVal Folder As Components.Folder_OLDVERSION, Optional ByVal OnlySearchFavorites As Boolean = False)
+    Public Sub PopulateMenuItem(ByVal Menu As FendeTix.Components.Toolbar.MagnoBarItem, ByVal Folder As Components.Folder_OLDVERSION, Optional ByVal OnlySearchFavorites As Boolean = False)
         For Each TF As Components.Folder_OLDVERSION In Folder.Folders
             Dim TreeMenuItem As New FendeTix.Components.Toolbar.MagnoBarItem(TF.FolderName)
             TreeMenuItem.Image = modForms.frmMain.ImagingComponent.img16Folder.ItemImage
