@@ -597,7 +597,8 @@ Public Class ClientToolsTests
             End Sub)
     End Sub
 
-    ' Quick Find (F12): the work order found by its summary opens in a tab.
+    ' Quick Find (F12): the work order found by its summary, through the server and with no
+    ' database of the client's own, opens in a tab.
     <Fact>
     Public Sub QuickFindOpensFoundWorkOrderAgainstServer()
         LogOn(UserName, "secret")
@@ -607,8 +608,19 @@ Public Class ClientToolsTests
         Dim Search As QuickSearchDialog = Application.OpenForms.OfType(Of QuickSearchDialog).Single
         Search.lstFindType.SelectedIndex = 0
         Search.txtFindCriteria.Text = "Quick " & UserName
-        Search.btnFind.PerformClick()
-        WaitFor(Function() Search.AcceptButton Is Search.btnOpen, 60)
+        Dim DatabaseErrors As New List(Of String)
+        Dim Recorder As Data.DataManagement.OnDatabaseErrorEventHandler = AddressOf DatabaseErrors.Add
+        Dim Connection As String = Data.DataManagement.DataConnectionString
+        Data.DataManagement.DataConnectionString = "Server=127.0.0.1;Port=1"
+        AddHandler Data.DataManagement.OnDatabaseError, Recorder
+        Try
+            Search.btnFind.PerformClick()
+            WaitFor(Function() Search.AcceptButton Is Search.btnOpen, 60)
+        Finally
+            RemoveHandler Data.DataManagement.OnDatabaseError, Recorder
+            Data.DataManagement.DataConnectionString = Connection
+        End Try
+        Assert.Empty(DatabaseErrors)
         Search.btnOpen.PerformClick()
         WaitFor(Function() TypeOf Main.CenterDocumentContainer.ActiveDocument.Controls(0) Is ctrlWorkOrder, 60)
         Assert.Equal(Created.ReturnID, CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder).CurrentWorkOrderID)

@@ -21,6 +21,9 @@ Namespace DranoTro.Components
         ''' failure from an absent folder.
         ''' </summary>
         Public Shared Function Folder_Retrieve(ByVal Path As String) As Folder
+            ' A client in the server's data mode has no database of its own: its searches send the
+            ' folder's path, and the server looks the folder up.
+            If CurrentDataMode = TheDataMode.WebService Then Return Nothing
             Try
                 Dim FolderCollection As ObjectBaseCollection = Objects_Retrieve("folders", "")
                 If Not IsNothing(FolderCollection) Then
