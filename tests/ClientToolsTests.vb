@@ -307,23 +307,39 @@ Public Class ClientToolsTests
         Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 
-    ' Batch change: the field ticked in the batch change window gets the value given on each work
-    ' order selected in the list.
+    ' Batch change: Edit > Batch-Edit Selected Item(s) opens the batch change window drawn, and the
+    ' priority ticked there is set on each work order selected in the list.
     <Fact>
     Public Sub BatchChangeSetsFieldOnSelectedWorkOrdersAgainstServer()
         LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
-        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Batch " & UserName, .Path = "\Work Orders"})
-        SelectWorkOrder(Main, Created.ReturnID)
-        Using Batch As New BatchEditForm
-            Batch.Show()
-            Dim Row As BatchEditFieldControlTemplate = Batch.pnlFields.Controls.OfType(Of BatchEditFieldControlTemplate).Single(Function(r) r.CurrentFieldDefinition.Field_ReferenceName = "Work_Order_Summary")
-            Row.Checked = True
-            Row.FieldControl.CurrentControlValue = "Batched " & UserName
-            Batch.btnBatch.PerformClick()
-            WaitFor(Function() Batch.DialogResult = DialogResult.OK, 60)
+        Dim Created As Integer() = {"One", "Two"}.Select(Function(Name) WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Batch " & Name & " " & UserName, .Path = "\Work Orders"}).ReturnID).ToArray
+        SelectWorkOrder(Main, Created(0))
+        SelectRow(Main, Created(1))
+        Dim Painted As Boolean = False, Started As Boolean = False
+        Dim Until As Date = Now.AddSeconds(60)
+        Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Answer.Tick, Sub()
+                                        For Each Batch As BatchEditForm In Application.OpenForms.OfType(Of BatchEditForm).ToArray
+                                            If Now > Until Then
+                                                Batch.Close()
+                                            ElseIf Painted AndAlso Not Started Then
+                                                Dim Row As BatchEditFieldControlTemplate = Batch.pnlFields.Controls.OfType(Of BatchEditFieldControlTemplate).Single(Function(r) r.CurrentFieldDefinition.Field_ReferenceName = "Work_Order_Priority")
+                                                Row.Checked = True
+                                                Row.FieldControl.CurrentControlValue = "Low"
+                                                Batch.btnBatch.PerformClick()
+                                                Started = True
+                                            ElseIf Not Painted Then
+                                                AddHandler Batch.Paint, Sub() Painted = True
+                                                Batch.Invalidate()
+                                            End If
+                                        Next
+                                    End Sub
+            Answer.Start()
+            Main.mnuBatchChange.PerformClick()
         End Using
-        Assert.Equal("Batched " & UserName, CType(WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject, WorkOrder).WoSummary)
+        Assert.True(Painted)
+        Assert.Equal({"Low", "Low"}, Created.Select(Function(Identifier) CType(WorkOrderManagement.WorkOrder_Retrieve(Identifier).ReturnObject, WorkOrder).WoPriority.ToString))
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 

@@ -109,8 +109,8 @@ Public Class BatchEditForm
       End Try
     Next
     ' The dialog ends with OK once every selected item has been tried, even if some failed; the
-    ' failures are only in varCurrentErrorList.
-    Me.DialogResult = Windows.Forms.DialogResult.OK
+    ' failures are only in varCurrentErrorList. The dialog is closed on its own thread.
+    Me.BeginInvoke(New MethodInvoker(Sub() Me.DialogResult = Windows.Forms.DialogResult.OK))
   End Sub
 
   ''' <summary>

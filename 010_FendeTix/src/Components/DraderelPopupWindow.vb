@@ -6,14 +6,20 @@ Namespace Components
     ''' with DialogResult OK, DraderelPopupCancel otherwise or when the owner moves or closes.
     ''' </summary>
     Public Class DraderelPopupWindow
-        Inherits NativeWindow
-
         Public Event DraderelPopupClosed(ByVal sender As Object, ByVal e As DraderelPopupClosedEventArgs)
         Public Event DraderelPopupCancel(ByVal sender As Object, ByVal e As DraderelPopupCancelEventArgs)
 
-        Private Const WM_MOVE As Integer = &H3
-        Private Const WM_CLOSE As Integer = &H10
         Private WithEvents varPopup As Form
+        Private WithEvents varOwner As Form
+
+        ''' <summary>
+        ''' Watches the form whose window handle this is, through its own Move and FormClosing
+        ''' events: a second window procedure on the form's handle would take the form's messages
+        ''' from it under Mono, and the form would neither lay out nor paint.
+        ''' </summary>
+        Public Sub AssignHandle(ByVal Handle As IntPtr)
+            varOwner = TryCast(Control.FromHandle(Handle), Form)
+        End Sub
 
         ''' <summary>Shows Popup at Location (screen coordinates), owned by Owner.</summary>
         Public Sub ShowDraderelPopup(ByVal Owner As Form, ByVal Popup As Form, ByVal Location As Point)
@@ -22,7 +28,7 @@ Namespace Components
             Popup.ShowInTaskbar = False
             Popup.Location = Location
             If Owner IsNot Nothing AndAlso Popup.Owner IsNot Owner Then Popup.Owner = Owner
-            If Owner IsNot Nothing AndAlso Me.Handle = IntPtr.Zero Then Me.AssignHandle(Owner.Handle)
+            If Owner IsNot Nothing AndAlso varOwner Is Nothing Then Me.AssignHandle(Owner.Handle)
             Popup.Show()
             Popup.Activate()
         End Sub
@@ -37,15 +43,14 @@ Namespace Components
             End If
         End Sub
 
-        Protected Overrides Sub WndProc(ByRef m As Message)
-            ' The popup is placed relative to the owner, so moving or closing the owner ends it.
-            If (m.Msg = WM_MOVE OrElse m.Msg = WM_CLOSE) AndAlso varPopup IsNot Nothing Then
+        ' The popup is placed relative to the owner, so moving or closing the owner ends it.
+        Private Sub varOwner_Move(ByVal sender As Object, ByVal e As EventArgs) Handles varOwner.Move, varOwner.FormClosing
+            If varPopup IsNot Nothing Then
                 Dim Popup As Form = varPopup
                 varPopup = Nothing
                 Popup.Hide()
                 RaiseEvent DraderelPopupCancel(Me, New DraderelPopupCancelEventArgs(Popup))
             End If
-            MyBase.WndProc(m)
         End Sub
 
     End Class
