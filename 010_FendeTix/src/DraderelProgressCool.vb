@@ -59,10 +59,7 @@ Public Class DraderelProgressCool
 #Region " Methods "
 
     Private Sub imgTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgTimer.Tick
-        ' DoLoop runs just after the tick, not in it: a dialog opened from a click that its DoEvents
-        ' hands on would otherwise run inside the tick, and under Mono a timer that is due while its
-        ' tick still runs keeps that dialog's message loop from ever waiting.
-        If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf DoLoop))
+        DoLoop()
     End Sub
 
     ''' <summary>
