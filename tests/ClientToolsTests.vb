@@ -98,7 +98,7 @@ Public Class ClientToolsTests
     End Sub
 
     ' Export: the wizard writes the selected work order to a CSV file, a header line of the list's
-    ' columns and one quoted line for the order.
+    ' columns and one quoted line for the order, a value under each column.
     <Fact>
     Public Sub ExportWritesSelectionToCsvAgainstServer()
         LogOn(UserName, "secret")
@@ -116,6 +116,7 @@ Public Class ClientToolsTests
         Assert.Equal(2, Lines.Length)
         Assert.Contains("""Summary""", Lines(0))
         Assert.Contains("""Export " & UserName & """", Lines(1))
+        Assert.Equal(Lines(0).Split(","c).Length, Lines(1).Split(","c).Length)
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
@@ -306,23 +307,39 @@ Public Class ClientToolsTests
         Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 
-    ' Batch change: the field ticked in the batch change window gets the value given on each work
-    ' order selected in the list.
+    ' Batch change: Edit > Batch-Edit Selected Item(s) opens the batch change window drawn, and the
+    ' priority ticked there is set on each work order selected in the list.
     <Fact>
     Public Sub BatchChangeSetsFieldOnSelectedWorkOrdersAgainstServer()
         LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
-        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Batch " & UserName, .Path = "\Work Orders"})
-        SelectWorkOrder(Main, Created.ReturnID)
-        Using Batch As New BatchEditForm
-            Batch.Show()
-            Dim Row As BatchEditFieldControlTemplate = Batch.pnlFields.Controls.OfType(Of BatchEditFieldControlTemplate).Single(Function(r) r.CurrentFieldDefinition.Field_ReferenceName = "Work_Order_Summary")
-            Row.Checked = True
-            Row.FieldControl.CurrentControlValue = "Batched " & UserName
-            Batch.btnBatch.PerformClick()
-            WaitFor(Function() Batch.DialogResult = DialogResult.OK, 60)
+        Dim Created As Integer() = {"One", "Two"}.Select(Function(Name) WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Batch " & Name & " " & UserName, .Path = "\Work Orders"}).ReturnID).ToArray
+        SelectWorkOrder(Main, Created(0))
+        SelectRow(Main, Created(1))
+        Dim Painted As Boolean = False, Started As Boolean = False
+        Dim Until As Date = Now.AddSeconds(60)
+        Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Answer.Tick, Sub()
+                                        For Each Batch As BatchEditForm In Application.OpenForms.OfType(Of BatchEditForm).ToArray
+                                            If Now > Until Then
+                                                Batch.Close()
+                                            ElseIf Painted AndAlso Not Started Then
+                                                Dim Row As BatchEditFieldControlTemplate = Batch.pnlFields.Controls.OfType(Of BatchEditFieldControlTemplate).Single(Function(r) r.CurrentFieldDefinition.Field_ReferenceName = "Work_Order_Priority")
+                                                Row.Checked = True
+                                                Row.FieldControl.CurrentControlValue = "Low"
+                                                Batch.btnBatch.PerformClick()
+                                                Started = True
+                                            ElseIf Not Painted Then
+                                                AddHandler Batch.Paint, Sub() Painted = True
+                                                Batch.Invalidate()
+                                            End If
+                                        Next
+                                    End Sub
+            Answer.Start()
+            Main.mnuBatchChange.PerformClick()
         End Using
-        Assert.Equal("Batched " & UserName, CType(WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject, WorkOrder).WoSummary)
+        Assert.True(Painted)
+        Assert.Equal({"Low", "Low"}, Created.Select(Function(Identifier) CType(WorkOrderManagement.WorkOrder_Retrieve(Identifier).ReturnObject, WorkOrder).WoPriority.ToString))
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
@@ -486,7 +503,7 @@ Public Class ClientToolsTests
         Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 
-    ' View > Session Information opens the settings window on its last tab, the organization's
+    ' Tools > View Session Information opens the settings window on its last tab, the organization's
     ' contact information.
     <Fact>
     Public Sub SessionInformationOpensSettingsOnContactTabAgainstServer()
@@ -500,7 +517,7 @@ Public Class ClientToolsTests
                                         Next
                                     End Sub
             Answer.Start()
-            modForms.frmMain.mnuSessionInformation.PerformClick()
+            modForms.frmMain.mnuTools.Items.Cast(Of Components.Toolbar.MagnoBarItem).Single(Function(i) i Is modForms.frmMain.mnuSessionInformation).PerformClick()
         End Using
         Assert.Equal("Reporting and Contact Information", Shown)
         Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
@@ -537,7 +554,8 @@ Public Class ClientToolsTests
     End Sub
 
     ' Favorites: the search shown in the list is added from the Favorites menu, and the favorite,
-    ' opened from it, runs that search again.
+    ' listed in that menu, runs that search again; a folder made in Organize Favorites is kept in
+    ' the settings file.
     <Fact>
     Public Sub SearchFavoriteIsAddedAndOpenedAgainstServer()
         KeepingSettings(
@@ -555,9 +573,23 @@ Public Class ClientToolsTests
                 Main.mnuAddFavorite.PerformClick()
                 Dim Added As DranoTro.Management.Favorites.Favorite = DranoTro.Settings.ModSettings.FavoritesFolder.FolderItems.Cast(Of DranoTro.Management.Favorites.Favorite).Single
                 Main.CenterListViewPanel.lstMain.Items.Clear()
-                DranoTro.Management.Favorites.mnu_OpenFavorite(New Components.Toolbar.MagnoBarItem With {.Tag = Added}, EventArgs.Empty)
+                Main.mnuFavorites.PerformDropDown()
+                Main.mnuFavorites.Items.Cast(Of Components.Toolbar.MagnoBarItem).Single(Function(i) i.Tag Is Added).PerformClick()
                 Dim Column As Integer = Main.GenerateListViewFieldIndex("Identifier")
                 Assert.Equal({CStr(Created.ReturnID)}, Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(Column).Text))
+                Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+                    AddHandler Answer.Tick, Sub()
+                                                For Each Box As frmFavoritesOrganize In Application.OpenForms.OfType(Of frmFavoritesOrganize).ToArray
+                                                    Answer.Stop()
+                                                    Box.btnNewFolder.PerformClick()
+                                                    Box.btnCancel.PerformClick()
+                                                Next
+                                            End Sub
+                    Answer.Start()
+                    Main.mnuOrganizeFavorites.PerformClick()
+                End Using
+                DranoTro.Settings.ModSettings.LoadSettings()
+                Assert.Equal({"New Folder"}, DranoTro.Settings.ModSettings.FavoritesFolder.Folders.Cast(Of Folder_OLDVERSION).Select(Function(f) f.FolderName))
                 Answering(DialogResult.No, AddressOf Main.LogOff)
             End Sub)
     End Sub
@@ -581,7 +613,8 @@ Public Class ClientToolsTests
             End Sub)
     End Sub
 
-    ' Quick Find (F12): the work order found by its summary opens in a tab.
+    ' Quick Find (F12): the work order found by its summary, through the server and with no
+    ' database of the client's own, opens in a tab.
     <Fact>
     Public Sub QuickFindOpensFoundWorkOrderAgainstServer()
         LogOn(UserName, "secret")
@@ -591,8 +624,19 @@ Public Class ClientToolsTests
         Dim Search As QuickSearchDialog = Application.OpenForms.OfType(Of QuickSearchDialog).Single
         Search.lstFindType.SelectedIndex = 0
         Search.txtFindCriteria.Text = "Quick " & UserName
-        Search.btnFind.PerformClick()
-        WaitFor(Function() Search.AcceptButton Is Search.btnOpen, 60)
+        Dim DatabaseErrors As New List(Of String)
+        Dim Recorder As Data.DataManagement.OnDatabaseErrorEventHandler = AddressOf DatabaseErrors.Add
+        Dim Connection As String = Data.DataManagement.DataConnectionString
+        Data.DataManagement.DataConnectionString = "Server=127.0.0.1;Port=1"
+        AddHandler Data.DataManagement.OnDatabaseError, Recorder
+        Try
+            Search.btnFind.PerformClick()
+            WaitFor(Function() Search.AcceptButton Is Search.btnOpen, 60)
+        Finally
+            RemoveHandler Data.DataManagement.OnDatabaseError, Recorder
+            Data.DataManagement.DataConnectionString = Connection
+        End Try
+        Assert.Empty(DatabaseErrors)
         Search.btnOpen.PerformClick()
         WaitFor(Function() TypeOf Main.CenterDocumentContainer.ActiveDocument.Controls(0) Is ctrlWorkOrder, 60)
         Assert.Equal(Created.ReturnID, CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder).CurrentWorkOrderID)
