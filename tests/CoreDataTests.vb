@@ -20,9 +20,10 @@ Public Class CoreDatabase
                     Status = State : StatusMessage = Message : Finished.Set()
                 End If
             End Sub
+        ' The server sets its data mode before its wizard creates the database.
+        DataManagement.CurrentDataMode = TheDataMode.Database
         Database.CreateDatabase()
         Finished.WaitOne(120000)
-        DataManagement.CurrentDataMode = TheDataMode.Database
         ' The server's wizard then restores its database_template.xml, whose field definitions are
         ' what an object's fields are read and set by (the rest would empty the folders made here).
         Dim Template As New DataSet
