@@ -454,34 +454,44 @@ Public Class ClientItemTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
-    ' Tools > Manage Products: Add in the product browser saves the product named in the product
-    ' window on the server and lists it.
-    <Fact>
-    Public Sub ProductIsAddedAgainstServer()
-        LogOn(UserName, "secret")
-        Dim Main As frmMain = modForms.frmMain
+    ''' <summary>
+    ''' Opens an object browser with Open; its Add brings up a T dialog, which, once Ready, is filled
+    ''' in and confirmed by Fill. True when the browser then lists Name.
+    ''' </summary>
+    Private Function AddedInBrowser(Of T As Form)(Name As String, Ready As Func(Of T, Boolean), Fill As Action(Of T), Open As Action) As Boolean
         Dim Listed As Boolean = False
         Using Adder As New System.Windows.Forms.Timer With {.Interval = 500}, Filler As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler Adder.Tick, Sub()
                                        For Each Browser As frmObjectBrowser In Application.OpenForms.OfType(Of frmObjectBrowser).Where(Function(b) Not b.txtFilter.ReadOnly).ToArray
                                            Adder.Stop()
                                            Browser.AddItem()
-                                           Listed = Browser.lstItems.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "Scanner X" & UserName)
+                                           Listed = Browser.lstItems.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = Name)
                                            Browser.Close()
                                        Next
                                    End Sub
             AddHandler Filler.Tick, Sub()
-                                        For Each Box As frmProductAddEdit In Application.OpenForms.OfType(Of frmProductAddEdit).ToArray
-                                            If Box.btnOK.Enabled AndAlso Box.lstProductType.Items.Count > 0 Then
-                                                Box.txtProductName.Text = "Scanner X" & UserName
-                                                Box.btnOK.PerformClick()
-                                            End If
+                                        For Each Box As T In Application.OpenForms.OfType(Of T).Where(Ready).ToArray
+                                            Fill(Box)
                                         Next
                                     End Sub
             Adder.Start()
             Filler.Start()
-            Answering(DialogResult.OK, AddressOf Main.mnuManageProducts.PerformClick)
+            Answering(DialogResult.OK, Open)
         End Using
+        Return Listed
+    End Function
+
+    ' Tools > Manage Products: Add in the product browser saves the product named in the product
+    ' window on the server and lists it.
+    <Fact>
+    Public Sub ProductIsAddedAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Listed As Boolean = AddedInBrowser(Of frmProductAddEdit)("Scanner X" & UserName, Function(Box) Box.btnOK.Enabled AndAlso Box.lstProductType.Items.Count > 0,
+            Sub(Box)
+                Box.txtProductName.Text = "Scanner X" & UserName
+                Box.btnOK.PerformClick()
+            End Sub, AddressOf Main.mnuManageProducts.PerformClick)
         Assert.Empty(WindowErrors)
         Assert.True(Listed)
         Assert.NotNull(DranoTro.Components.ProductManagement.Product_Retrieve("Scanner X" & UserName).ReturnObject)
@@ -494,26 +504,11 @@ Public Class ClientItemTests
     Public Sub CustomerIsQuickAddedAgainstServer()
         LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
-        Dim Listed As Boolean = False
-        Using Adder As New System.Windows.Forms.Timer With {.Interval = 500}, Filler As New System.Windows.Forms.Timer With {.Interval = 200}
-            AddHandler Adder.Tick, Sub()
-                                       For Each Browser As frmObjectBrowser In Application.OpenForms.OfType(Of frmObjectBrowser).Where(Function(b) Not b.txtFilter.ReadOnly).ToArray
-                                           Adder.Stop()
-                                           Browser.AddItem()
-                                           Listed = Browser.lstItems.Items.Cast(Of ListViewItem).Any(Function(i) i.Text = "cust" & UserName)
-                                           Browser.Close()
-                                       Next
-                                   End Sub
-            AddHandler Filler.Tick, Sub()
-                                        For Each Box As frmAddUserLimited In Application.OpenForms.OfType(Of frmAddUserLimited).Where(Function(b) b.btnOK.Enabled).ToArray
-                                            Box.txtUsername.Text = "cust" & UserName
-                                            Box.btnOK.PerformClick()
-                                        Next
-                                    End Sub
-            Adder.Start()
-            Filler.Start()
-            Answering(DialogResult.OK, Sub() Click(Main.pnlFenraNor.btnGetRequester))
-        End Using
+        Dim Listed As Boolean = AddedInBrowser(Of frmAddUserLimited)("cust" & UserName, Function(Box) Box.btnOK.Enabled,
+            Sub(Box)
+                Box.txtUsername.Text = "cust" & UserName
+                Box.btnOK.PerformClick()
+            End Sub, Sub() Click(Main.pnlFenraNor.btnGetRequester))
         Assert.Empty(WindowErrors)
         Assert.True(Listed)
         Dim Saved As DranoTro.Components.User = DranoTro.Components.UserManagement.User_Retrieve("cust" & UserName).ReturnObject
