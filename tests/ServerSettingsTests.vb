@@ -246,12 +246,13 @@ Public Class ServerSettingsTests
             Dim Options As Form = Settings()
             Assert.NotNull(Options)
             ' The window may still be adding its controls when first asked (the lookup then sees
-            ' their collection change): it is asked again.
+            ' their collection change; Mono's Invoke hands that on inside a
+            ' TargetInvocationException): it is asked again.
             Dim Selected As String = Nothing
             While Selected Is Nothing AndAlso Now < Until
                 Try
                     Selected = CStr(Options.Invoke(Function() Find(Of TreeView)(Options, "lstSettings").SelectedNode.Text))
-                Catch ex As InvalidOperationException
+                Catch ex As Exception When TypeOf ex Is InvalidOperationException OrElse TypeOf ex.InnerException Is InvalidOperationException
                     Threading.Thread.Sleep(200)
                 End Try
             End While

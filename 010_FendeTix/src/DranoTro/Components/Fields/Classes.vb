@@ -13,18 +13,21 @@ Namespace DranoTro.Components.Fields
         Inherits System.Collections.ArrayList
 
         Public Function [Field_GetByReference](ByVal FieldReferenceName As String) As Field
+            ' The server's threads read the session's settings at the same time, and a read adds
+            ' the field it does not find: one read at a time.
+            SyncLock Me.SyncRoot
+                For Each Field As Field In Me
+                    If Field.Field_ReferenceName = FieldReferenceName Then
+                        Return Field
+                    End If
+                Next
 
-            For Each Field As Field In Me
-                If Field.Field_ReferenceName = FieldReferenceName Then
-                    Return Field
-                End If
-            Next
+                'No field exists, so we'll just make one:
+                Dim NewField As New Field(FieldReferenceName, Nothing)
+                Me.Add(NewField)
 
-            'No field exists, so we'll just make one:
-            Dim NewField As New Field(FieldReferenceName, Nothing)
-            Me.Add(NewField)
-
-            Return NewField
+                Return NewField
+            End SyncLock
         End Function
 
         Default Public Shadows ReadOnly Property [Item](ByVal FieldReferenceName As String) As Field
