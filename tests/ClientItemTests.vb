@@ -593,16 +593,8 @@ Public Class ClientMailTests
     <Fact>
     Public Sub EmailIsSentFromWorkOrderAgainstServer()
         Using Sink As New SmtpSink(SmtpPort)
-            LogOn(UserName, "secret")
-            Dim Main As frmMain = modForms.frmMain
-            Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(UserName, "secret", New DranoTro.Components.WorkOrder With {
-                .WoSummary = "Monitor " & UserName, .WoRequester = "carol@example.test", .Path = "\Work Orders"})
-            Main.Item_Open(TheObjectType.WorkOrder, Created.ReturnID)
-            Dim Order As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
-            WaitFor(Function() Order.txtSummary.Text = "Monitor " & UserName, 60)
-            ClientItemTests.Click(Order.WorkOrderCorrespondence.btnNewEmail)
-            Dim Window As SendEmail = Application.OpenForms.OfType(Of SendEmail).Single
-            WaitFor(Function() Window.lstAccounts.Items.Count > 0 AndAlso Window.lstRecipients.Items.Count > 0, 60)
+            Dim OrderID As Integer
+            Dim Window As SendEmail = NewEmailOnWorkOrder("Monitor", OrderID)
             Window.txtSubject.Text = "Replacement monitor " & UserName
             Window.txtBody.Text = "It ships today."
             Window.btnSend.PerformClick()
@@ -610,9 +602,9 @@ Public Class ClientMailTests
             Assert.Empty(WindowErrors)
             Assert.Contains("Subject: Replacement monitor " & UserName, Sink.Received)
             Assert.Contains("To: carol@example.test", Sink.Received)
-            Dim Saved As DranoTro.Components.WorkOrder = DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject
+            Dim Saved As DranoTro.Components.WorkOrder = DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(OrderID).ReturnObject
             Assert.True(Assert.Single(Saved.Correspondence.Cast(Of DranoTro.Components.Correspondence)).Correspondence_Sent)
-            Answering(DialogResult.No, AddressOf Main.LogOff)
+            Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
         End Using
     End Sub
 
@@ -624,16 +616,7 @@ Public Class ClientMailTests
         DranoTro.Components.UserManagement.User_Create(New DranoTro.Components.User With {
             .User_Name = Technician, .User_Password = "secret", .User_Type = TheUserType.Technician, .User_Email = "dave@example.test", .Path = "\Users"})
         Using Sink As New SmtpSink(SmtpPort)
-            LogOn(UserName, "secret")
-            Dim Main As frmMain = modForms.frmMain
-            Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(UserName, "secret", New DranoTro.Components.WorkOrder With {
-                .WoSummary = "Keyboard " & UserName, .WoRequester = "carol@example.test", .Path = "\Work Orders"})
-            Main.Item_Open(TheObjectType.WorkOrder, Created.ReturnID)
-            Dim Order As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
-            WaitFor(Function() Order.txtSummary.Text = "Keyboard " & UserName, 60)
-            ClientItemTests.Click(Order.WorkOrderCorrespondence.btnNewEmail)
-            Dim Window As SendEmail = Application.OpenForms.OfType(Of SendEmail).Single
-            WaitFor(Function() Window.lstAccounts.Items.Count > 0 AndAlso Window.lstRecipients.Items.Count > 0, 60)
+            Dim Window As SendEmail = NewEmailOnWorkOrder("Keyboard", Nothing)
             Using Chooser As New System.Windows.Forms.Timer With {.Interval = 500}
                 AddHandler Chooser.Tick, Sub()
                                              For Each Browser As frmObjectBrowser In Application.OpenForms.OfType(Of frmObjectBrowser).ToArray
@@ -649,9 +632,29 @@ Public Class ClientMailTests
             WaitFor(Function() Window.IsDisposed, 60)
             Assert.Empty(WindowErrors)
             Assert.Contains("To: dave@example.test", Sink.Received)
-            Answering(DialogResult.No, AddressOf Main.LogOff)
+            Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Logs on, opens a new work order for carol@example.test with that summary (and the user's
+    ''' name) and clicks its New E-mail: the Send E-mail window once its accounts and recipients
+    ''' are listed. OrderID is the work order's.
+    ''' </summary>
+    Private Function NewEmailOnWorkOrder(ByVal Summary As String, ByRef OrderID As Integer) As SendEmail
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(UserName, "secret", New DranoTro.Components.WorkOrder With {
+            .WoSummary = Summary & " " & UserName, .WoRequester = "carol@example.test", .Path = "\Work Orders"})
+        OrderID = Created.ReturnID
+        Main.Item_Open(TheObjectType.WorkOrder, OrderID)
+        Dim Order As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
+        WaitFor(Function() Order.txtSummary.Text = Summary & " " & UserName, 60)
+        ClientItemTests.Click(Order.WorkOrderCorrespondence.btnNewEmail)
+        Dim Window As SendEmail = Application.OpenForms.OfType(Of SendEmail).Single
+        WaitFor(Function() Window.lstAccounts.Items.Count > 0 AndAlso Window.lstRecipients.Items.Count > 0, 60)
+        Return Window
+    End Function
 End Class
 
 ' The server that RunningServer starts with the workstation-audit plug-in enabled in the settings
