@@ -55,7 +55,7 @@ Public Class WebClientServer
         Dim OnForms As String() = {"VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm", "VisibleOnWebClientEditForm", "EditableOnWebClientEditForm", "VisibleInSearchResults"}
         ' The editor's one page for users' forms is "Create New Account".
         ShowOnWebClient(TheObjectType.User, {"VisibleOnWebClientSubmitForm", "EditableOnWebClientSubmitForm"}, "User_Name", "User_Password", "User_Email")
-        ShowOnWebClient(TheObjectType.WorkOrder, OnForms, "Work_Order_Summary", "work_orders_attachments", "Work_Order_Priority")
+        ShowOnWebClient(TheObjectType.WorkOrder, OnForms, "Work_Order_Summary", "work_orders_attachments", "Work_Order_Priority", "Work_Order_Description")
         ShowOnWebClient(TheObjectType.WorkOrder, {"VisibleInSearchResults", "VisibleInHistory"}, "Identifier", "Work_Order_Summary")
         ' Through the session the tests' own saves write, so that none of them brings the old port back.
         DataManagement.Session.Settings_WebClientTCPipPort = Port
@@ -374,6 +374,30 @@ Public Class WebClientTests
         Assert.Equal(TheWorkOrderPriority.Low, CType(WorkOrderManagement.WorkOrder_Retrieve(Stored.Identifier).ReturnObject, WorkOrder).WoPriority)
         Assert.Contains("<option selected=""selected"" value=""Low"">", Fetch(Url))
     End Sub
+
+    ' A customer's request saved from its form as a browser posts it, twice unchanged, keeps its
+    ' description in the database and on the page; a typed change is saved as typed.
+    <Fact>
+    Public Sub DescriptionIsSavedAsTheBrowserPostsIt()
+        Dim Item As New WorkOrder With {.WoSummary = "VPN " & Guid.NewGuid.ToString("N"), .WoProblemDescription = "VPN client disconnects.", .WoRequester = NewCustomer("description"), .Path = "\Work Orders\Incoming Work Orders"}
+        Assert.Equal(TheRequestResponse.True, WorkOrderManagement.WorkOrder_Create(Item).Response)
+        LogIn(Item.WoRequester, "secret")
+        Dim Url As String = "Home.aspx?CurrentPage=0&WOID=" & Item.Identifier
+        For Each Typed As String In {Nothing, Nothing, "Drops after <5 min & reconnects."}
+            Dim Page As String = Fetch(Url)
+            Dim Description As String = If(Typed, TextArea(Page, "Work_Order_Description"))
+            Page = PostBack(Url, Page, "Work_Order_Description\$ctl00", Description, "btnSave", "Save Changes")
+            Assert.Contains("Submission performed successfully.", Page)
+            Assert.Equal(If(Typed, "VPN client disconnects."), CType(WorkOrderManagement.WorkOrder_Retrieve(Item.Identifier).ReturnObject, WorkOrder).WoProblemDescription)
+            Assert.Equal(Description, TextArea(Fetch(Url), "Work_Order_Description"))
+        Next
+    End Sub
+
+    ' The text a browser posts for the page's text area of the field: its content, less the one
+    ' line break a browser drops after the tag.
+    Private Shared Function TextArea(ByVal Page As String, ByVal Field As String) As String
+        Return WebUtility.HtmlDecode(Regex.Match(Page, "<textarea [^>]*name=""[^""]*" & Field & "[^>]*>\r?\n?([^<]*)</textarea>").Groups(1).Value)
+    End Function
 
     ' Request History lists the requests of the user who logged in, each linking to its form, and
     ' not another user's.

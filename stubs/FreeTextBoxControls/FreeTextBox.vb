@@ -1,6 +1,8 @@
 ' Stand-in for the FreeTextBox rich-text editor control (FreeTextBoxControls.FreeTextBox): only the
 ' members the web client calls. It is a multi-line text box; its text is posted as typed (HTML
 ' included), and the toolbar settings have no toolbar to act on.
+Imports System.Web
+Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
 Namespace FreeTextBoxControls
@@ -22,5 +24,17 @@ Namespace FreeTextBoxControls
         Public Property EnableHtmlMode As Boolean
         Public Property AutoGenerateToolbarsFromString As Boolean
         Public ReadOnly Property Toolbars As New System.Collections.ArrayList
+
+        ' The text area holds a line break, which browsers drop, then the encoded text without the
+        ' writer's indentation, so that a browser posts the text back as it was given.
+        Protected Overrides Sub Render(ByVal writer As HtmlTextWriter)
+            RenderBeginTag(writer)
+            writer.WriteLine()
+            Dim Indent As Integer = writer.Indent
+            writer.Indent = 0
+            writer.Write(HttpUtility.HtmlEncode(Text))
+            writer.Indent = Indent
+            RenderEndTag(writer)
+        End Sub
     End Class
 End Namespace
