@@ -524,17 +524,22 @@ Public Class ClientToolsTests
     End Sub
 
     ' Properties: of the selected work order, its folder as the server keeps it; with nothing
-    ' selected, of the shown folder.
+    ' selected, of the shown folder, with the count of the orders it holds.
     <Fact>
     Public Sub ItemAndFolderPropertiesAgainstServer()
+        Dim Target As String = "\Work Orders\Properties " & UserName
+        Assert.Equal(TheRequestResponse.True, FolderManagement.Folder_Create(New Folder(TheFolderType.Folder, Target)))
+        Dim Created = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Properties " & UserName, .Path = Target})
+        WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Properties " & UserName, .Path = Target})
         LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
-        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Properties " & UserName, .Path = "\Work Orders"})
-        SelectWorkOrder(Main, Created.ReturnID)
+        Main.SetCurrentDirectory(Target)
+        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        SelectRow(Main, Created.ReturnID)
         Main.ViewProperties()
         Using Item As frmProperties = Application.OpenForms.OfType(Of frmProperties).Single
             WaitFor(Function() Item.txtLocation.Text <> "", 60)
-            Assert.Equal("\Work Orders", Item.txtLocation.Text)
+            Assert.Equal(Target, Item.txtLocation.Text)
         End Using
         Main.CenterListViewPanel.lstMain.SelectedItems.Clear()
         Dim Shown As String = Nothing
@@ -542,14 +547,14 @@ Public Class ClientToolsTests
         Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler Answer.Tick, Sub()
                                         For Each Box As frmFolderProperties In Application.OpenForms.OfType(Of frmFolderProperties).ToArray
-                                            Shown = Box.txtFolderName.Text & "|" & Box.txtFolderPath.Text
+                                            Shown = Box.txtFolderName.Text & "|" & Box.txtFolderPath.Text & "|" & Box.txtFolderContains.Text
                                             If Box.txtFolderPath.Text <> "" OrElse Now > Until Then Box.Close()
                                         Next
                                     End Sub
             Answer.Start()
             Main.ViewProperties()
         End Using
-        Assert.Equal("Work Orders|\Work Orders", Shown)
+        Assert.Equal("Properties " & UserName & "|" & Target & "|2 Item(s)", Shown)
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 

@@ -333,7 +333,7 @@ Namespace DranoTro.Components
     End Function
 
     Public Function GetFolderSubRecordCount() As Integer
-        Return FolderManagement.Folder_GetSubRecordCount()
+        Return FolderManagement.Folder_GetSubRecordCount(Me)
     End Function
 
     ''' <summary>

@@ -465,8 +465,8 @@ Namespace DranoTro.Components
             Next
         End Sub
 
-        Public Shared Function Folder_GetSubRecordCount() As Integer
-
+        Public Shared Function Folder_GetSubRecordCount(Folder As Folder) As Integer
+            Return Folder.FolderItems.Count
         End Function
 
         ''' <summary>
