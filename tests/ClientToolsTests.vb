@@ -236,8 +236,9 @@ Public Class ClientToolsTests
     End Sub
 
     ' Export to a work order archive with a password, deleting the order afterwards, then File >
-    ' Import of that archive: it is read with the key it was written with, asks for the password
-    ' and puts the order back.
+    ' Import of that archive into Incoming Work Orders, twice: it is read with the key it was
+    ' written with, asks for the password and puts the order there, the second time beside the
+    ' order the first put back.
     <Fact>
     Public Sub ArchiveExportIsImportedAgainstServer()
         LogOn(UserName, "secret")
@@ -257,26 +258,34 @@ Public Class ClientToolsTests
             Assert.Empty(Export.CurrentErrors)
         End Using
         Assert.Null(WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject)
-        Using Import As frmImport = NewImport(), Answer As New System.Windows.Forms.Timer With {.Interval = 200}
-            AddHandler Answer.Tick, Sub()
-                                        For Each Box As frmArchivePassword In Application.OpenForms.OfType(Of frmArchivePassword).ToArray
-                                            Box.CurrentPassword = "archive"
-                                            Box.DialogResult = DialogResult.OK
-                                        Next
-                                    End Sub
-            Import.lstImportOptions.SelectedIndex = 0
-            Import.btnNext.PerformClick()
-            Import.chkWorkOrderArchive.Checked = True
-            Import.btnNext.PerformClick()
-            Import.txtPath.Text = File
-            Import.btnNext.PerformClick()
-            WaitFor(Function() Import.lstFolders.SelectedNode IsNot Nothing, 60)
-            Answer.Start()
-            Import.btnNext.PerformClick()
-            WaitFor(Function() Import.CurrentStep = TheCurrentStep.Finish, 60)
-            Assert.Empty(Import.CurrentErrors)
-            Assert.Equal("Imported 1 items of 1", Import.lblImportSummary.Text)
-        End Using
+        Dim Incoming As String = "\Work Orders\Incoming Work Orders"
+        For Pass As Integer = 1 To 2
+            Using Import As frmImport = NewImport(), Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler Answer.Tick, Sub()
+                                            For Each Box As frmArchivePassword In Application.OpenForms.OfType(Of frmArchivePassword).ToArray
+                                                Box.CurrentPassword = "archive"
+                                                Box.DialogResult = DialogResult.OK
+                                            Next
+                                        End Sub
+                Import.lstImportOptions.SelectedIndex = 0
+                Import.btnNext.PerformClick()
+                Import.chkWorkOrderArchive.Checked = True
+                Import.btnNext.PerformClick()
+                Import.txtPath.Text = File
+                Import.btnNext.PerformClick()
+                WaitFor(Function() Import.lstFolders.SelectedNode IsNot Nothing, 60)
+                Import.lstFolders.SelectedNode = dtFunctions.GetTreeNodeByPath(Incoming, Import.lstFolders.Nodes)
+                Answer.Start()
+                Import.btnNext.PerformClick()
+                WaitFor(Function() Import.CurrentStep = TheCurrentStep.Finish, 60)
+                Assert.Empty(Import.CurrentErrors)
+                Assert.Equal("Imported 1 items of 1", Import.lblImportSummary.Text)
+            End Using
+        Next
+        Main.SetCurrentDirectory(Incoming)
+        Dim Imported As Func(Of Integer) = Function() Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Count(Function(i) i.Text = "Archive " & UserName)
+        WaitFor(Function() Imported() = 2, 60)
+        Assert.Equal(2, Imported())
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 

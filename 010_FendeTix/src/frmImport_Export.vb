@@ -128,6 +128,9 @@ Partial Public Class frmImport
             ' Needs a selected folder node, which is why Next stays disabled without one. A node
             ' "Support" under "Root" gives "\Root\Support" with the default path separator.
             ObjectParent.Path = "\" & lstFolders.SelectedNode.FullPath
+            ' An archived order still holds the GUID it had on the server, which may hold it
+            ' still: it is created anew, as a copy is.
+            ObjectParent.GUID = Nothing
 
             Return WorkOrderManagement.WorkOrder_Create(CurrentUsername, CurrentPassword, ObjectParent)
 
