@@ -236,8 +236,9 @@ Public Class ClientToolsTests
     End Sub
 
     ' Export to a work order archive with a password, deleting the order afterwards, then File >
-    ' Import of that archive: it is read with the key it was written with, asks for the password
-    ' and puts the order back.
+    ' Import of that archive into Incoming Work Orders, twice: it is read with the key it was
+    ' written with, asks for the password and puts the order there, the second time beside the
+    ' order the first put back.
     <Fact>
     Public Sub ArchiveExportIsImportedAgainstServer()
         LogOn(UserName, "secret")
@@ -257,26 +258,34 @@ Public Class ClientToolsTests
             Assert.Empty(Export.CurrentErrors)
         End Using
         Assert.Null(WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject)
-        Using Import As frmImport = NewImport(), Answer As New System.Windows.Forms.Timer With {.Interval = 200}
-            AddHandler Answer.Tick, Sub()
-                                        For Each Box As frmArchivePassword In Application.OpenForms.OfType(Of frmArchivePassword).ToArray
-                                            Box.CurrentPassword = "archive"
-                                            Box.DialogResult = DialogResult.OK
-                                        Next
-                                    End Sub
-            Import.lstImportOptions.SelectedIndex = 0
-            Import.btnNext.PerformClick()
-            Import.chkWorkOrderArchive.Checked = True
-            Import.btnNext.PerformClick()
-            Import.txtPath.Text = File
-            Import.btnNext.PerformClick()
-            WaitFor(Function() Import.lstFolders.SelectedNode IsNot Nothing, 60)
-            Answer.Start()
-            Import.btnNext.PerformClick()
-            WaitFor(Function() Import.CurrentStep = TheCurrentStep.Finish, 60)
-            Assert.Empty(Import.CurrentErrors)
-            Assert.Equal("Imported 1 items of 1", Import.lblImportSummary.Text)
-        End Using
+        Dim Incoming As String = "\Work Orders\Incoming Work Orders"
+        For Pass As Integer = 1 To 2
+            Using Import As frmImport = NewImport(), Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler Answer.Tick, Sub()
+                                            For Each Box As frmArchivePassword In Application.OpenForms.OfType(Of frmArchivePassword).ToArray
+                                                Box.CurrentPassword = "archive"
+                                                Box.DialogResult = DialogResult.OK
+                                            Next
+                                        End Sub
+                Import.lstImportOptions.SelectedIndex = 0
+                Import.btnNext.PerformClick()
+                Import.chkWorkOrderArchive.Checked = True
+                Import.btnNext.PerformClick()
+                Import.txtPath.Text = File
+                Import.btnNext.PerformClick()
+                WaitFor(Function() Import.lstFolders.SelectedNode IsNot Nothing, 60)
+                Import.lstFolders.SelectedNode = dtFunctions.GetTreeNodeByPath(Incoming, Import.lstFolders.Nodes)
+                Answer.Start()
+                Import.btnNext.PerformClick()
+                WaitFor(Function() Import.CurrentStep = TheCurrentStep.Finish, 60)
+                Assert.Empty(Import.CurrentErrors)
+                Assert.Equal("Imported 1 items of 1", Import.lblImportSummary.Text)
+            End Using
+        Next
+        Main.SetCurrentDirectory(Incoming)
+        Dim Imported As Func(Of Integer) = Function() Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Count(Function(i) i.Text = "Archive " & UserName)
+        WaitFor(Function() Imported() = 2, 60)
+        Assert.Equal(2, Imported())
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
@@ -524,17 +533,22 @@ Public Class ClientToolsTests
     End Sub
 
     ' Properties: of the selected work order, its folder as the server keeps it; with nothing
-    ' selected, of the shown folder.
+    ' selected, of the shown folder, with the count of the orders it holds.
     <Fact>
     Public Sub ItemAndFolderPropertiesAgainstServer()
+        Dim Target As String = "\Work Orders\Properties " & UserName
+        Assert.Equal(TheRequestResponse.True, FolderManagement.Folder_Create(New Folder(TheFolderType.Folder, Target)))
+        Dim Created = WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Properties " & UserName, .Path = Target})
+        WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = "Properties " & UserName, .Path = Target})
         LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
-        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Properties " & UserName, .Path = "\Work Orders"})
-        SelectWorkOrder(Main, Created.ReturnID)
+        Main.SetCurrentDirectory(Target)
+        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        SelectRow(Main, Created.ReturnID)
         Main.ViewProperties()
         Using Item As frmProperties = Application.OpenForms.OfType(Of frmProperties).Single
             WaitFor(Function() Item.txtLocation.Text <> "", 60)
-            Assert.Equal("\Work Orders", Item.txtLocation.Text)
+            Assert.Equal(Target, Item.txtLocation.Text)
         End Using
         Main.CenterListViewPanel.lstMain.SelectedItems.Clear()
         Dim Shown As String = Nothing
@@ -542,14 +556,14 @@ Public Class ClientToolsTests
         Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler Answer.Tick, Sub()
                                         For Each Box As frmFolderProperties In Application.OpenForms.OfType(Of frmFolderProperties).ToArray
-                                            Shown = Box.txtFolderName.Text & "|" & Box.txtFolderPath.Text
+                                            Shown = Box.txtFolderName.Text & "|" & Box.txtFolderPath.Text & "|" & Box.txtFolderContains.Text
                                             If Box.txtFolderPath.Text <> "" OrElse Now > Until Then Box.Close()
                                         Next
                                     End Sub
             Answer.Start()
             Main.ViewProperties()
         End Using
-        Assert.Equal("Work Orders|\Work Orders", Shown)
+        Assert.Equal("Properties " & UserName & "|" & Target & "|2 Item(s)", Shown)
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
