@@ -182,11 +182,11 @@ Public Class ClientItemTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
-    ' Logs on with a new work order selected in \Work Orders, after making the folder Target
-    ' when one is named; returns the order's identifier.
-    Private Function SelectNewOrder(ByVal Summary As String, Optional ByVal Target As String = Nothing) As Integer
+    ' Logs on with a new work order (of that summary and stored description) selected in \Work
+    ' Orders, after making the folder Target when one is named; returns the order's identifier.
+    Private Function SelectNewOrder(ByVal Summary As String, Optional ByVal Target As String = Nothing, Optional ByVal Description As String = Nothing) As Integer
         If Target IsNot Nothing Then Assert.Equal(TheRequestResponse.True, DranoTro.Components.FolderManagement.Folder_Create(New DranoTro.Components.Folder(TheFolderType.Folder, Target)))
-        Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(New DranoTro.Components.WorkOrder With {.WoSummary = Summary, .Path = "\Work Orders"})
+        Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(New DranoTro.Components.WorkOrder With {.WoSummary = Summary, .WoProblemDescription = Description, .Path = "\Work Orders"})
         LogOn(UserName, "secret")
         modForms.frmMain.SetCurrentDirectory("\Work Orders")
         WaitFor(Function() Not modForms.frmMain.CurrentIsProcessing, 60)
@@ -409,6 +409,44 @@ Public Class ClientItemTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
+    ' Send To at start: File > Send To, opened with the mouse, lists its entries, and Send to Email
+    ' Recipient hands the selected work order's summary and description to the desktop's mail
+    ' program, xdg-email, here a script first in the path that writes down what it was given.
+    <Fact>
+    Public Sub WorkOrderIsSentToEmailRecipientAgainstServer()
+        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath, "mail" & UserName)
+        IO.Directory.CreateDirectory(Folder)
+        IO.File.WriteAllText(IO.Path.Combine(Folder, "xdg-email"), "#!/bin/sh" & vbLf & "printf '%s\n' ""$@"" > """ & Folder & "/given""" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & IO.Path.Combine(Folder, "xdg-email") & """").WaitForExit()
+        Dim SavedPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Folder & ":" & SavedPath)
+        Try
+            SelectNewOrder("Mailed " & UserName, Description:="Paper tray{NewLine}is empty")
+            Dim Main As frmMain = modForms.frmMain
+            Dim File As ToolStripMenuItem = CType(Main.mnubar, MenuStrip).Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Tag Is Main.mnuFile)
+            ClickOn(Main.mnubar, File.Bounds)
+            Dim SendTo As ToolStripMenuItem = File.DropDownItems.OfType(Of ToolStripMenuItem).Single(Function(i) i.Tag Is Main.mnuSendTo)
+            ClickOn(File.DropDown, SendTo.Bounds)
+            Dim Entries As ToolStripMenuItem() = SendTo.DropDownItems.OfType(Of ToolStripMenuItem).ToArray
+            Assert.Equal({Main.mnuSendEmailRecipient, Main.mnuSendToCustomize}, Entries.Select(Function(i) i.Tag))
+            ClickOn(SendTo.DropDown, Entries(0).Bounds)
+            WaitFor(Function() IO.File.Exists(IO.Path.Combine(Folder, "given")), 30)
+            Assert.Equal({"--utf8", "--subject", "Mailed " & UserName, "--body", "Paper tray", "is empty"}, IO.File.ReadAllLines(IO.Path.Combine(Folder, "given")))
+            Assert.Empty(WindowErrors)
+            Answering(DialogResult.No, AddressOf Main.LogOff)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", SavedPath)
+            IO.Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    ' Clicks the middle of Place on Target with the mouse, and lets the window answer.
+    Private Shared Sub ClickOn(ByVal Target As Control, ByVal Place As Drawing.Rectangle)
+        Dim Centre As Drawing.Point = Target.PointToScreen(New Drawing.Point(Place.X + Place.Width \ 2, Place.Y + Place.Height \ 2))
+        XdoTool("mousemove --sync " & Centre.X & " " & Centre.Y & " click 1")
+        WaitFor(Function() False, 1)
+    End Sub
+
     ' Undo and redo: Edit > Undo takes a pasted work order back to the folder it was cut from, and
     ' Edit > Redo moves it again.
     <Fact>
@@ -524,11 +562,6 @@ Public Class ClientItemTests
         LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
         WaitFor(Function() Not Main.CurrentIsProcessing, 60)
-        Dim ClickOn = Sub(Target As Control, Place As Drawing.Rectangle)
-                          Dim Centre As Drawing.Point = Target.PointToScreen(New Drawing.Point(Place.X + Place.Width \ 2, Place.Y + Place.Height \ 2))
-                          XdoTool("mousemove --sync " & Centre.X & " " & Centre.Y & " click 1")
-                          WaitFor(Function() False, 1)
-                      End Sub
         Dim Help As ToolStripMenuItem = CType(Main.mnubar, MenuStrip).Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Tag Is Main.mnuHelp)
         ClickOn(Main.mnubar, Help.Bounds)
         Assert.True(Help.DropDown.Visible)

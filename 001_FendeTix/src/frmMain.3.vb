@@ -203,6 +203,7 @@ Partial Public Class frmMain : Inherits Form
             With mnuFile
                 RenderMenu(0)
             End With
+            RenderSendToMenu()
 
             .Items.Add(mnuEdit)
             ' Unlike the File menu, the Edit, View, Go, Tools, Window and Help menus are filled

@@ -8,13 +8,16 @@ Public Class SendDefaultMailClient
         Try
             If Environment.OSVersion.Platform = PlatformID.Unix Then
                 Dim Arguments As New System.Text.StringBuilder
-                Arguments.Append("--utf8 --subject " & Quote(Subject) & " --body " & Quote(Body))
+                ' xdg-email writes each line break of the body as CR LF itself.
+                Arguments.Append("--utf8 --subject " & Quote(Subject) & " --body " & Quote(If(Body, "").Replace(vbCrLf, vbLf)))
                 If Attachments IsNot Nothing Then
                     For Each Attachment As String In Attachments
                         If Not String.IsNullOrEmpty(Attachment) Then Arguments.Append(" --attach " & Quote(Attachment))
                     Next
                 End If
-                Process.Start("xdg-email", Arguments.ToString & " " & Quote(If([To], "")))
+                ' xdg-email refuses an empty recipient: with none, the user fills it in within the mail client.
+                If Not String.IsNullOrEmpty([To]) Then Arguments.Append(" " & Quote([To]))
+                Process.Start("xdg-email", Arguments.ToString)
             Else
                 Process.Start("mailto:" & Uri.EscapeDataString(If([To], "")) & "?subject=" & Uri.EscapeDataString(If(Subject, "")) & "&body=" & Uri.EscapeDataString(If(Body, "")))
             End If
