@@ -322,10 +322,10 @@ Partial Public Class frmMain
             CurrentArticle.txtTitle.Text = WorkOrder.WoSummary
 
             'Description
-            CurrentArticle.txtResolution.Text = WorkOrder.WoProblemResolution
+            CurrentArticle.txtResolution.Text = dtFunctions.DecodeString(WorkOrder.WoProblemResolution)
 
             'Problem Description
-            CurrentArticle.txtDescription.Text = WorkOrder.WoProblemDescription
+            CurrentArticle.txtDescription.Text = dtFunctions.DecodeString(WorkOrder.WoProblemDescription)
 
             Dim CurrentControl As DockControl
 StartOver:
