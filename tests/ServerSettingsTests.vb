@@ -364,6 +364,45 @@ Public Class ServerSettingsTests
                   End Sub)
     End Sub
 
+    ' The rule form's Add Condition link gives the rule a condition row: a rule made by the page's
+    ' Add with Summary contains "printer" and a Modify Value action raises the priority of a new
+    ' work order about a printer and leaves another one's.
+    <Fact>
+    Public Sub AutomationRuleFromTheRuleFormActsWhereItsConditionHolds()
+        Dim Tag As String = Guid.NewGuid.ToString("N")
+        Dim Name As String = "Rule " & Tag
+        Try
+            UseSettings("lblAutomationSettings", Sub(Options)
+                                                     WhenShown("frmAutomationAddEdit", Sub(Dialog)
+                                                                                           Member(Dialog, "txtName").Text = Name
+                                                                                           Raise(Member(Dialog, "lblAddCondition"), "OnClick", EventArgs.Empty)
+                                                                                           Dim Row As Object = Assert.Single(CType(Member(Member(Dialog, "ctrlConditions"), "pnlControls"), Control).Controls.Cast(Of Control))
+                                                                                           Member(Row, "lstFields").SelectedItem = "Summary"
+                                                                                           Member(Row, "lstOperator").SelectedItem = "Contains..."
+                                                                                           Member(Row, "FieldControl").CurrentControlValue = "printer"
+                                                                                           WhenShown("frmAutomationActionCreate", Sub(Action)
+                                                                                                                                      Member(Action, "lstActionTypes").SelectedIndex = 3
+                                                                                                                                      Member(Action, "txtValue").Text = "[Priority]=High"
+                                                                                                                                      Raise(Member(Action, "btnActionCreate"), "OnClick", EventArgs.Empty)
+                                                                                                                                  End Sub)
+                                                                                           Raise(Member(Dialog, "btnAddAction"), "OnClick", EventArgs.Empty)
+                                                                                           Raise(Member(Dialog, "btnOK"), "OnClick", EventArgs.Empty)
+                                                                                       End Sub)
+                                                     Raise(Member(Member(Options, "pnlSettings"), "btnAutomationAdd"), "OnClick", EventArgs.Empty)
+                                                 End Sub)
+            Dim Made As Rule = DataManagement.Session.AutomationRules.Item(Name)
+            DataManagement.Session.AutomationRules.Remove(Name)
+            WithRules({Made}, Sub()
+                                  Dim Priority = Function(Summary As String) CType(WorkOrderManagement.WorkOrder_Retrieve(WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = Summary, .WoPriority = TheWorkOrderPriority.Low, .Path = "\Work Orders"}).ReturnID).ReturnObject, WorkOrder).WoPriority
+                                  Assert.Equal(TheWorkOrderPriority.High, Priority("Printer jams " & Tag))
+                                  Assert.Equal(TheWorkOrderPriority.Low, Priority("Monitor flickers " & Tag))
+                              End Sub)
+        Finally
+            If RuleNames.Contains(Name) Then DataManagement.Session.AutomationRules.Remove(Name)
+            SettingsManagement.Settings_SaveNow()
+        End Try
+    End Sub
+
     ' The rule form's actions Delete and Modify Value: a work order that meets the first rule is
     ' deleted; one that meets the second gets the rule's date, a week from today.
     <Fact>

@@ -14,6 +14,8 @@ Public Class frmAutomationAddEdit
     Friend lblMatch As New Label
     Friend lstMatch As New ComboBox
     Friend ctrlConditions As New ConditionControlCollection
+    Friend WithEvents btnAddCondition As New PictureBox
+    Friend WithEvents lblAddCondition As New FendeTix.MagnoWebLabel
     Friend lblActions As New Label
     Friend lstActions As New ListBox
     Friend WithEvents btnAddAction As New Button
@@ -29,7 +31,7 @@ Public Class frmAutomationAddEdit
         MyBase.New()
         lblName.Text = "Rule name:"
         lblName.SetBounds(12, 15, 110, 18)
-        txtName.SetBounds(130, 12, 390, 21)
+        txtName.SetBounds(130, 12, 516, 21)
         lblMatch.Text = "Apply when:"
         lblMatch.SetBounds(12, 44, 110, 18)
         lstMatch.DropDownStyle = ComboBoxStyle.DropDownList
@@ -37,24 +39,30 @@ Public Class frmAutomationAddEdit
         lstMatch.Items.AddRange(New Object() {"Any condition matches", "All conditions match"})
         lstMatch.SetBounds(130, 41, 200, 21)
         ctrlConditions.ConditionObjectType = TheObjectType.WorkOrder
-        ctrlConditions.SetBounds(12, 70, 508, 170)
+        ' As wide as a condition row, whose last field and buttons are anchored to its right.
+        ctrlConditions.SetBounds(12, 70, 634, 170)
+        ' The conditions' "Add Condition..." link and icon, below them on the right.
+        btnAddCondition.Cursor = Cursors.Hand
+        btnAddCondition.SetBounds(537, 248, 16, 16)
+        lblAddCondition.LinkText = "Add Condition..."
+        lblAddCondition.SetBounds(556, 242, 90, 25)
         lblActions.Text = "Actions:"
-        lblActions.SetBounds(12, 248, 110, 18)
-        lstActions.SetBounds(12, 268, 420, 90)
+        lblActions.SetBounds(12, 272, 110, 18)
+        lstActions.SetBounds(12, 292, 546, 90)
         btnAddAction.Text = "&Add..."
-        btnAddAction.SetBounds(440, 268, 80, 23)
+        btnAddAction.SetBounds(566, 292, 80, 23)
         btnRemoveAction.Text = "&Remove"
-        btnRemoveAction.SetBounds(440, 297, 80, 23)
+        btnRemoveAction.SetBounds(566, 321, 80, 23)
         chkStopProcess.Text = "Stop processing further rules when this rule applies"
-        chkStopProcess.SetBounds(12, 366, 400, 20)
+        chkStopProcess.SetBounds(12, 390, 400, 20)
         btnOK.Text = "&OK"
-        btnOK.Location = New System.Drawing.Point(364, 396)
+        btnOK.Location = New System.Drawing.Point(490, 420)
         btnCancel.Text = "&Cancel"
         btnCancel.DialogResult = DialogResult.Cancel
-        btnCancel.Location = New System.Drawing.Point(445, 396)
+        btnCancel.Location = New System.Drawing.Point(571, 420)
         Me.CancelButton = btnCancel
-        Me.ClientSize = New System.Drawing.Size(532, 431)
-        Me.Controls.AddRange(New Control() {lblName, txtName, lblMatch, lstMatch, ctrlConditions, lblActions, lstActions, btnAddAction, btnRemoveAction, chkStopProcess, btnOK, btnCancel})
+        Me.ClientSize = New System.Drawing.Size(658, 455)
+        Me.Controls.AddRange(New Control() {lblName, txtName, lblMatch, lstMatch, ctrlConditions, btnAddCondition, lblAddCondition, lblActions, lstActions, btnAddAction, btnRemoveAction, chkStopProcess, btnOK, btnCancel})
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
@@ -104,6 +112,14 @@ Public Class frmAutomationAddEdit
     Private Sub btnAddAction_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddAction.Click
         Dim ActionDialog As New frmAutomationActionCreate
         If ActionDialog.ShowDialog() = DialogResult.OK Then AddActionItem(ActionDialog.CurrentAction)
+    End Sub
+
+    Private Sub btnAddCondition_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddCondition.Click
+        ctrlConditions.ConditionControl_OnConditionAdd()
+    End Sub
+
+    Private Sub lblAddCondition_LinkClicked(ByVal Sender As Object) Handles lblAddCondition.LinkClicked
+        ctrlConditions.ConditionControl_OnConditionAdd()
     End Sub
 
     Private Sub btnRemoveAction_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRemoveAction.Click

@@ -61,7 +61,7 @@ Partial Class ConditionControlCollection
         Me.Label2.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.Label2.Location = New System.Drawing.Point(133, 119)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(231, 19)
+        Me.Label2.Size = New System.Drawing.Size(300, 19)
         Me.Label2.TabIndex = 3
         Me.Label2.Text = "To add a new condition, click Add Condition."
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
