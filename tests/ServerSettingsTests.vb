@@ -738,15 +738,22 @@ Public Class ServerSettingsTests
         Dim Definition As New Fields.FieldDefinition With {.Field_ReferenceName = Name.Replace(" ", "_"), .Field_Name = Name, .Field_IsUserDefined = True, .Field_ObjectType = TheObjectType.WorkOrder}
         Definition.Field_DefinitionQueryPolicy.IsPolicy(Fields.FieldQueryPolicy.VisibleInWebClient) = True
         Assert.True(FieldManagement.Field_Add(Definition))
-        ' The settings page, with the field editor showing the "Submit Work Order" page's fields.
+        ' The settings page, its Forms and Fields tab shown as its click shows it, with the field
+        ' editor showing the "Submit Work Order" page's fields.
         Dim Open = Function(Options As Form) As Object
                        Dim Page As Object = Member(Member(Options, "pnlSettings"), "SettingsWebClientControl")
+                       Dim Tab As Object = Member(Page, "tbFormsFields")
+                       Tab.LayoutSystem.SelectedControl = Tab
                        Member(Member(Page, "WebClientFieldEditor"), "lstOptions").SelectedIndex = 1
                        Return Page
                    End Function
+        ' The field, added last, is the list's bottom row: the list scrolls down to it.
         Dim Shown = Function(Page As Object) As CheckBox
-                        Dim Rows As Control.ControlCollection = Member(Member(Page, "WebClientFieldEditor"), "pnlControls").Controls
-                        Return Member(Rows.Cast(Of Control).Single(Function(Item) Member(Item, "lblFieldName").Text = Name), "chk1")
+                        Dim Rows As Panel = Member(Member(Page, "WebClientFieldEditor"), "pnlControls")
+                        Dim Row As Control = Rows.Controls.Cast(Of Control).Single(Function(Item) Member(Item, "lblFieldName").Text = Name)
+                        Rows.ScrollControlIntoView(Row)
+                        Assert.True(Rows.ClientRectangle.Contains(Row.Bounds))
+                        Return Member(Row, "chk1")
                     End Function
         Try
             UseSettings("lblWebClientSettings", Sub(Options)

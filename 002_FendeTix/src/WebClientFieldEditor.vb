@@ -58,6 +58,9 @@ Public Class WebClientFieldEditor
 
 
             Me.pnlControls.ResumeLayout()
+            ' Mono sizes the scroll area before it docks the new rows, all still at the top: a
+            ' second layout sizes it from the docked rows, so the scroll bar reaches the last one.
+            Me.pnlControls.PerformLayout()
             Me.pnlControls.AutoScroll = True
 
             Application.DoEvents()
