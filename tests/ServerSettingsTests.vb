@@ -654,7 +654,7 @@ Public Class ServerSettingsTests
     End Function
 
     ' The Database Viewer shows a table's rows; a cell edited in its grid is written to the table,
-    ' and Delete (after asking) removes the selected row.
+    ' every row is still listed after it, and Delete (after asking) removes the selected row.
     <Fact>
     Public Sub DatabaseViewerEditsAndDeletesARow()
         Dim Name As String = "Viewed " & Guid.NewGuid.ToString("N")
@@ -672,6 +672,17 @@ Public Class ServerSettingsTests
                                              Raise(Grid, "OnCellEndEdit", New DataGridViewCellEventArgs(Column, Row.Index))
                                              Assert.Equal({"Update performed successfully."}, Shown)
                                              Assert.Equal(Name & " edited", Company.FromRecordBase(CompanyManagement.Company_Retrieve(Created.ReturnID).ReturnObject).Company_Name)
+
+                                             ' A click on the new-row line ends an edit too: Refresh, and another
+                                             ' table after it, still list every stored row.
+                                             Grid.CurrentCell = Grid.Rows(Grid.NewRowIndex).Cells(0)
+                                             Dim Stored = Function() DataManagement.Objects_ExecuteDataSet("SELECT * FROM " & CStr(Explorer.GetTableName())).Tables(0).Rows.Count
+                                             Dim Listed = Function() Grid.Rows.Cast(Of DataGridViewRow).Count(Function(Line) Not Line.IsNewRow)
+                                             Raise(Member(Explorer, "btnRetrieve"), "OnClick", EventArgs.Empty)
+                                             Assert.Equal(Stored(), Listed())
+                                             Member(Explorer, "lstTypes").SelectedIndex = 1
+                                             Assert.Equal(Stored(), Listed())
+                                             Member(Explorer, "lstTypes").SelectedIndex = 2
 
                                              Grid.ClearSelection()
                                              Grid.Rows.Cast(Of DataGridViewRow).Single(Function(Line) CInt(Line.Cells(0).Value) = Created.ReturnID).Selected = True
