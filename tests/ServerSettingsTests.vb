@@ -364,6 +364,45 @@ Public Class ServerSettingsTests
                   End Sub)
     End Sub
 
+    ' The rule form's Add Condition link gives the rule a condition row: a rule made by the page's
+    ' Add with Summary contains "printer" and a Modify Value action raises the priority of a new
+    ' work order about a printer and leaves another one's.
+    <Fact>
+    Public Sub AutomationRuleFromTheRuleFormActsWhereItsConditionHolds()
+        Dim Tag As String = Guid.NewGuid.ToString("N")
+        Dim Name As String = "Rule " & Tag
+        Try
+            UseSettings("lblAutomationSettings", Sub(Options)
+                                                     WhenShown("frmAutomationAddEdit", Sub(Dialog)
+                                                                                           Member(Dialog, "txtName").Text = Name
+                                                                                           Raise(Member(Dialog, "lblAddCondition"), "OnClick", EventArgs.Empty)
+                                                                                           Dim Row As Object = Assert.Single(CType(Member(Member(Dialog, "ctrlConditions"), "pnlControls"), Control).Controls.Cast(Of Control))
+                                                                                           Member(Row, "lstFields").SelectedItem = "Summary"
+                                                                                           Member(Row, "lstOperator").SelectedItem = "Contains..."
+                                                                                           Member(Row, "FieldControl").CurrentControlValue = "printer"
+                                                                                           WhenShown("frmAutomationActionCreate", Sub(Action)
+                                                                                                                                      Member(Action, "lstActionTypes").SelectedIndex = 3
+                                                                                                                                      Member(Action, "txtValue").Text = "[Priority]=High"
+                                                                                                                                      Raise(Member(Action, "btnActionCreate"), "OnClick", EventArgs.Empty)
+                                                                                                                                  End Sub)
+                                                                                           Raise(Member(Dialog, "btnAddAction"), "OnClick", EventArgs.Empty)
+                                                                                           Raise(Member(Dialog, "btnOK"), "OnClick", EventArgs.Empty)
+                                                                                       End Sub)
+                                                     Raise(Member(Member(Options, "pnlSettings"), "btnAutomationAdd"), "OnClick", EventArgs.Empty)
+                                                 End Sub)
+            Dim Made As Rule = DataManagement.Session.AutomationRules.Item(Name)
+            DataManagement.Session.AutomationRules.Remove(Name)
+            WithRules({Made}, Sub()
+                                  Dim Priority = Function(Summary As String) CType(WorkOrderManagement.WorkOrder_Retrieve(WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = Summary, .WoPriority = TheWorkOrderPriority.Low, .Path = "\Work Orders"}).ReturnID).ReturnObject, WorkOrder).WoPriority
+                                  Assert.Equal(TheWorkOrderPriority.High, Priority("Printer jams " & Tag))
+                                  Assert.Equal(TheWorkOrderPriority.Low, Priority("Monitor flickers " & Tag))
+                              End Sub)
+        Finally
+            If RuleNames.Contains(Name) Then DataManagement.Session.AutomationRules.Remove(Name)
+            SettingsManagement.Settings_SaveNow()
+        End Try
+    End Sub
+
     ' The rule form's actions Delete and Modify Value: a work order that meets the first rule is
     ' deleted; one that meets the second gets the rule's date, a week from today.
     <Fact>
@@ -615,7 +654,7 @@ Public Class ServerSettingsTests
     End Function
 
     ' The Database Viewer shows a table's rows; a cell edited in its grid is written to the table,
-    ' and Delete (after asking) removes the selected row.
+    ' every row is still listed after it, and Delete (after asking) removes the selected row.
     <Fact>
     Public Sub DatabaseViewerEditsAndDeletesARow()
         Dim Name As String = "Viewed " & Guid.NewGuid.ToString("N")
@@ -633,6 +672,17 @@ Public Class ServerSettingsTests
                                              Raise(Grid, "OnCellEndEdit", New DataGridViewCellEventArgs(Column, Row.Index))
                                              Assert.Equal({"Update performed successfully."}, Shown)
                                              Assert.Equal(Name & " edited", Company.FromRecordBase(CompanyManagement.Company_Retrieve(Created.ReturnID).ReturnObject).Company_Name)
+
+                                             ' A click on the new-row line ends an edit too: Refresh, and another
+                                             ' table after it, still list every stored row.
+                                             Grid.CurrentCell = Grid.Rows(Grid.NewRowIndex).Cells(0)
+                                             Dim Stored = Function() DataManagement.Objects_ExecuteDataSet("SELECT * FROM " & CStr(Explorer.GetTableName())).Tables(0).Rows.Count
+                                             Dim Listed = Function() Grid.Rows.Cast(Of DataGridViewRow).Count(Function(Line) Not Line.IsNewRow)
+                                             Raise(Member(Explorer, "btnRetrieve"), "OnClick", EventArgs.Empty)
+                                             Assert.Equal(Stored(), Listed())
+                                             Member(Explorer, "lstTypes").SelectedIndex = 1
+                                             Assert.Equal(Stored(), Listed())
+                                             Member(Explorer, "lstTypes").SelectedIndex = 2
 
                                              Grid.ClearSelection()
                                              Grid.Rows.Cast(Of DataGridViewRow).Single(Function(Line) CInt(Line.Cells(0).Value) = Created.ReturnID).Selected = True
@@ -699,15 +749,22 @@ Public Class ServerSettingsTests
         Dim Definition As New Fields.FieldDefinition With {.Field_ReferenceName = Name.Replace(" ", "_"), .Field_Name = Name, .Field_IsUserDefined = True, .Field_ObjectType = TheObjectType.WorkOrder}
         Definition.Field_DefinitionQueryPolicy.IsPolicy(Fields.FieldQueryPolicy.VisibleInWebClient) = True
         Assert.True(FieldManagement.Field_Add(Definition))
-        ' The settings page, with the field editor showing the "Submit Work Order" page's fields.
+        ' The settings page, its Forms and Fields tab shown as its click shows it, with the field
+        ' editor showing the "Submit Work Order" page's fields.
         Dim Open = Function(Options As Form) As Object
                        Dim Page As Object = Member(Member(Options, "pnlSettings"), "SettingsWebClientControl")
+                       Dim Tab As Object = Member(Page, "tbFormsFields")
+                       Tab.LayoutSystem.SelectedControl = Tab
                        Member(Member(Page, "WebClientFieldEditor"), "lstOptions").SelectedIndex = 1
                        Return Page
                    End Function
+        ' The field, added last, is the list's bottom row: the list scrolls down to it.
         Dim Shown = Function(Page As Object) As CheckBox
-                        Dim Rows As Control.ControlCollection = Member(Member(Page, "WebClientFieldEditor"), "pnlControls").Controls
-                        Return Member(Rows.Cast(Of Control).Single(Function(Item) Member(Item, "lblFieldName").Text = Name), "chk1")
+                        Dim Rows As Panel = Member(Member(Page, "WebClientFieldEditor"), "pnlControls")
+                        Dim Row As Control = Rows.Controls.Cast(Of Control).Single(Function(Item) Member(Item, "lblFieldName").Text = Name)
+                        Rows.ScrollControlIntoView(Row)
+                        Assert.True(Rows.ClientRectangle.Contains(Row.Bounds))
+                        Return Member(Row, "chk1")
                     End Function
         Try
             UseSettings("lblWebClientSettings", Sub(Options)
