@@ -265,6 +265,8 @@ Public Class ServerWindowTests
 
     ' A desktop client on the TCP message port, logged on through the remoting component, shows in
     ' the Clients page; Send Message reaches it, and Disconnect tells it to go and takes its row.
+    ' Logged on again on a new connection, the old one still open as the client keeps it, it is
+    ' listed once.
     <Fact>
     Public Sub ConnectedClientGetsAMessageAndIsDisconnected()
         Dim Management As Object = ServerType("DranoTro.Session.Server").GetProperty("CurrentManagement").GetValue(Nothing)
@@ -302,6 +304,13 @@ Public Class ServerWindowTests
             Find(Of Button)(Main, "btnClientDisconnect").PerformClick()
             Assert.Contains("Disconnect|System Disconnected", ReadUntil("Disconnect|"))
             Assert.Empty(Clients.Items)
+
+            Dim Disconnected As Net.Sockets.TcpClient = Desk
+            Desk = ConnectToMessagePort() : Received.Clear()
+            Dim Again As String = ReadUntil("ClientGUID|").Split("|"c)(1).Substring(0, 36)
+            Assert.Equal(1, Component.Server_CreateClient("Tester", dtFunctions.GetSerializedClass(New ClientProperties With {.Client_GUID = Again, .Client_Name = "Desk"}, GetType(ClientProperties))))
+            Assert.Equal({Again}, Clients.Items.Cast(Of ListViewItem).Select(Function(Item) Item.Text).ToArray)
+            Disconnected.Close()
             Desk.Close()
         Finally
             Management.TCPServer.Server_Stop()

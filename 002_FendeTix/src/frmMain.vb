@@ -513,9 +513,12 @@ Public Class frmMain
                     Dim CurrentClient As DranoTro.Server.Client = CType(Server.CurrentManagement.TCPServer.Clients(item.Text), DranoTro.Server.Client)
 
                     ' A row is removed only if its client was found. Rows with no matching
-                    ' client stay in the list.
+                    ' client stay in the list. The session leaves the server's lists too, as
+                    ' Server_DisconnectClient takes it out, so that a rebuild does not list it again.
                     If CurrentClient IsNot Nothing Then
                         CurrentClient.Send("Disconnect|System Disconnected")
+                        Server.CurrentConnectedClients.Remove(item)
+                        Server.CurrentManagement.TCPServer.Clients.Remove(item.Text)
                         item.Remove()
                     End If
 
