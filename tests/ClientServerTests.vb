@@ -276,6 +276,26 @@ Public Class ClientServerTests
         End Using
     End Sub
 
+    ' A message another client sends through the server opens in a window of its own, which Close
+    ' closes.
+    <Fact>
+    Public Sub ReceivedMessageWindowClosesAgainstServer()
+        DranoTro.Settings.ModSettings.ClientProperties.Client_GUID = Nothing
+        LogOn(UserName, "secret")
+        WaitFor(Function() DranoTro.Settings.ModSettings.ClientProperties.Client_GUID IsNot Nothing, 60)
+        Using Peer As New TcpClient("127.0.0.1", DataManagement.Session.Settings_AuxiliarTCPipPort)
+            Dim Note As Byte() = Text.Encoding.ASCII.GetBytes("Message|peer|" & DranoTro.Settings.ModSettings.ClientProperties.Client_GUID & "|Back at noon|Peer|" & UserName)
+            Peer.GetStream.Write(Note, 0, Note.Length)
+            Dim Shown As Func(Of frmMessage) = Function() Application.OpenForms.OfType(Of frmMessage).FirstOrDefault(Function(Box) Box.Text.StartsWith("Message from Peer at "))
+            WaitFor(Function() Shown() IsNot Nothing, 60)
+            Dim Received As frmMessage = Shown()
+            Assert.Equal("Back at noon", Received.txtMessage.Text)
+            Received.btnCancel.PerformClick()
+            Assert.False(Received.Visible)
+        End Using
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
     ' Log in: the server answers, refuses a wrong password, and no session starts.
     <Fact>
     Public Sub WrongPasswordIsRefusedAgainstServer()

@@ -56,6 +56,12 @@ Public Class frmMessage
         Me.CancelButton = btnCancel
     End Sub
 
+    ' Close ends a received message as well, which is shown without ShowDialog, so its
+    ' DialogResult alone does not close it.
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
+        Me.Close()
+    End Sub
+
     Private Sub btnSend_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSend.Click
         If txtMessage.ReadOnly Then
             ' A reply goes back the other way.
