@@ -296,6 +296,49 @@ Public Class ClientServerTests
         Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 
+    ' The server's notification pass mails the follow-up of a work order completed more than the
+    ' follow-up days ago, and keeps it: Tools > Configure Follow-ups lists it, and Details opens it.
+    <Fact>
+    Public Sub FollowUpSentIsListedInConfigureFollowUpsAgainstServer()
+        Dim Requester As String = "pat" & UserName
+        Assert.Equal(TheRequestResponse.True, DranoTro.Components.UserManagement.User_Create(New DranoTro.Components.User With {.User_Name = Requester, .User_Email = Requester & "@example.test", .User_Type = TheUserType.Customer, .Path = "\Users"}).Response)
+        Dim Session As DranoTro.Components.Session = DataManagement.Session
+        Dim Identifier As Integer = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(New DranoTro.Components.WorkOrder With {.WoSummary = "Printer jams " & UserName, .WoRequester = Requester,
+            .WoStatus = Session.Settings_ClosureStatus, .WoDateCompleted = Now.AddDays(-Session.Settings_FollowUp_Days - 1).ToString, .Path = "\Work Orders"}).ReturnID
+        Dim Subject As String = "Follow-up on work order #" & Identifier
+        Dim Pending As ArrayList = ServerType("DranoTro.Session.Server").GetProperty("CurrentPendingNotifications").GetValue(Nothing)
+        Session.Notifications.Add(New DranoTro.Components.Notification With {.NotificationType = TheNotificationType.WorkOrderFollowUp, .NotificationEnabled = True,
+            .NotificationSubject = DranoTro.Components.Notification.GetDefaultSubjectLine(TheNotificationType.WorkOrderFollowUp), .NotificationBody = DranoTro.Components.Notification.GetDefaultBodyLine(TheNotificationType.WorkOrderFollowUp)})
+        Try
+            ' The work order's turn in the server's notification pass.
+            ServerType("DranoTro.Components.NotificationManagement").GetMethod("NotificationAndAutomationWorkSubroutine").Invoke(Nothing,
+                {DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Identifier).ReturnObject, New DranoTro.Components.ObjectBaseCollection, New DranoTro.Components.ObjectBaseCollection, New DranoTro.Components.ObjectBaseCollection})
+            Dim Mail As Net.Mail.MailMessage = Pending.OfType(Of Net.Mail.MailMessage).Single(Function(Message) Message.Subject = Subject)
+            Pending.Remove(Mail)
+            Assert.Equal(Requester & "@example.test", Mail.To.Single.Address)
+        Finally
+            Session.Notifications.Remove(TheNotificationType.WorkOrderFollowUp)
+        End Try
+
+        LogOn(UserName, "secret")
+        Dim Rows As String() = Nothing, Opened As String = Nothing
+        WhenShown("frmFollowUps", Sub(Dialog)
+                                      Dim List As ListView = CType(Dialog, frmFollowUps).lstFollowUps
+                                      WaitFor(Function() List.Items.Cast(Of ListViewItem).Any(Function(Row) Row.SubItems(2).Text = CStr(Identifier)), 60)
+                                      Dim Sent As ListViewItem() = List.Items.Cast(Of ListViewItem).Where(Function(Row) Row.SubItems(2).Text = CStr(Identifier)).ToArray
+                                      Rows = Sent.Select(Function(Row) Row.SubItems(1).Text).ToArray
+                                      If Sent.Length = 0 Then Exit Sub
+                                      Sent(0).Selected = True
+                                      WhenShown("frmFollowUp", Sub(Details) Opened = CType(Details, frmFollowUp).txtFollowUpSubject.Text)
+                                      CType(Dialog, frmFollowUps).btnDetails.PerformClick()
+                                  End Sub)
+        modForms.frmMain.mnuManageFollowUps.PerformClick()
+        EndPendingAnswers()
+        Assert.Equal({Subject}, Rows)
+        Assert.Equal(Subject, Opened)
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
     ' Log in: the server answers, refuses a wrong password, and no session starts.
     <Fact>
     Public Sub WrongPasswordIsRefusedAgainstServer()

@@ -508,6 +508,14 @@ Public Class NotificationManagement
                 Else
                     Send_Message(WorkOrder.WoRequester, Notification_FollowUp)
                 End If
+
+                ' Each follow-up mailed is kept, with its subject and message, for Configure Follow-ups.
+                If Notification_FollowUp.To.Count > 0 Then
+                    Dim FollowUp As FollowUp = WorkOrder.GenerateFollowUp
+                    FollowUp.FollowUp_Summary = Notification_FollowUp.Subject
+                    FollowUp.FollowUp_Message = dtFunctions.EncodeString(Notification_FollowUp.Body)
+                    FollowUpManagement.FollowUp_Create(FollowUp)
+                End If
             End If
         Catch ex As Exception
         End Try

@@ -822,7 +822,7 @@ Namespace DranoTro.Components.Data
         FieldDefinitionGrid.AddNewDefinition("Identifier", "Identifier", FieldDataType.Number, TheObjectType.FollowUp, "followups", 65, True, FQP, True)
         FieldDefinitionGrid.AddNewDefinition("GUID", "Identifier_GUID", FieldDataType.Text, TheObjectType.FollowUp, "followups", 36, False, FQP, True)
         FieldDefinitionGrid.AddNewDefinition("Follow-up Summary", "FollowUp_Summary", FieldDataType.Text, TheObjectType.FollowUp, "followups", 255, False, FQP, True)
-        FieldDefinitionGrid.AddNewDefinition("Follow-up Message", "FollowUp_Message", FieldDataType.Text, TheObjectType.FollowUp, "followups", 255, False, FQP, True)
+        FieldDefinitionGrid.AddNewDefinition("Follow-up Message", "FollowUp_Message", FieldDataType.Memo, TheObjectType.FollowUp, "followups", 0, False, FQP, True)
         FieldDefinitionGrid.AddNewDefinition("Follow-up Date Dispatched", "FollowUp_DateDispatched", FieldDataType.DateTime, TheObjectType.FollowUp, "followups", 255, False, FQP, True)
         FieldDefinitionGrid.AddNewDefinition("Object Identifier", "FollowUp_ObjectParent_Identifier", FieldDataType.Number, TheObjectType.FollowUp, "followups", 255, False, FQP, True)
         FieldDefinitionGrid.AddNewDefinition("Object Type", "FollowUp_ObjectParent_Type", FieldDataType.Number, TheObjectType.FollowUp, "followups", 255, False, FQP, True)
