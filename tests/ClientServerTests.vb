@@ -276,6 +276,26 @@ Public Class ClientServerTests
         End Using
     End Sub
 
+    ' When the server disconnects the client (as it does when its program ends), the log-on window
+    ' the client shows logs on again into its main window, which lists its folders afresh.
+    <Fact>
+    Public Sub LogOnAgainAfterServerDisconnectsListsFoldersAgainstServer()
+        Dim Window As frmLogin = LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Listed As Func(Of Boolean) = Function() Main.Visible AndAlso Not Main.CurrentIsProcessing AndAlso Main.pnlFenraNor.lstFolders.Nodes.Count > 0
+        WaitFor(Listed, 60)
+        Main.Disconnect()
+        Assert.False(Main.Visible)
+        Window.txtPassword.Text = "secret"
+        Window.btnLogin.PerformClick()
+        WaitFor(Listed, 60)
+        Assert.Same(Main, modForms.frmMain)
+        Assert.Equal("\Work Orders", Main.CurrentDirectory)
+        Assert.Contains(Main.pnlFenraNor.lstFolders.Nodes.Cast(Of TreeNode), Function(Node) Node.Text = "Work Orders")
+        Assert.Null(modForms.frmLoading)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
     ' A message another client sends through the server opens in a window of its own, which Close
     ' closes.
     <Fact>

@@ -212,6 +212,9 @@ Public Class frmLogin
         modForms.frmMain.Show()
         ' Sized to the screen once shown: showing first scales the form to its font.
         UpdateMainForm()
+        ' A main window kept from the last session is not loaded again, so its Load does not close
+        ' the loading window of this log-on.
+        If frmLoading IsNot Nothing Then frmLoading.Close() : frmLoading = Nothing
         System.Windows.Forms.Application.DoEvents()
     End Sub
 

@@ -640,6 +640,11 @@ Partial Public Class frmMain
     End Sub
 
     Public Sub ClearFolderNodes()
+        ' With a folder selected, Mono's Clear selects each folder left in turn, and each selection
+        ' would start loading that folder and abort the load before it in mid-call (a log-on again
+        ' clears the last session's tree): the aborted calls keep the client's connections to the
+        ' server, and its next calls wait for one.
+        pnlFenraNor.lstFolders.SelectedNode = Nothing
         pnlFenraNor.lstFolders.Nodes.Clear()
     End Sub
 
