@@ -276,6 +276,89 @@ Public Class ClientServerTests
         End Using
     End Sub
 
+    ' When the server disconnects the client (as it does when its program ends), the log-on window
+    ' the client shows logs on again into its main window, which lists its folders afresh.
+    <Fact>
+    Public Sub LogOnAgainAfterServerDisconnectsListsFoldersAgainstServer()
+        Dim Window As frmLogin = LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Listed As Func(Of Boolean) = Function() Main.Visible AndAlso Not Main.CurrentIsProcessing AndAlso Main.pnlFenraNor.lstFolders.Nodes.Count > 0
+        WaitFor(Listed, 60)
+        Main.Disconnect()
+        Assert.False(Main.Visible)
+        Window.txtPassword.Text = "secret"
+        Window.btnLogin.PerformClick()
+        WaitFor(Listed, 60)
+        Assert.Same(Main, modForms.frmMain)
+        Assert.Equal("\Work Orders", Main.CurrentDirectory)
+        Assert.Contains(Main.pnlFenraNor.lstFolders.Nodes.Cast(Of TreeNode), Function(Node) Node.Text = "Work Orders")
+        Assert.Null(modForms.frmLoading)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' A message another client sends through the server opens in a window of its own, which Close
+    ' closes.
+    <Fact>
+    Public Sub ReceivedMessageWindowClosesAgainstServer()
+        DranoTro.Settings.ModSettings.ClientProperties.Client_GUID = Nothing
+        LogOn(UserName, "secret")
+        WaitFor(Function() DranoTro.Settings.ModSettings.ClientProperties.Client_GUID IsNot Nothing, 60)
+        Using Peer As New TcpClient("127.0.0.1", DataManagement.Session.Settings_AuxiliarTCPipPort)
+            Dim Note As Byte() = Text.Encoding.ASCII.GetBytes("Message|peer|" & DranoTro.Settings.ModSettings.ClientProperties.Client_GUID & "|Back at noon|Peer|" & UserName)
+            Peer.GetStream.Write(Note, 0, Note.Length)
+            Dim Shown As Func(Of frmMessage) = Function() Application.OpenForms.OfType(Of frmMessage).FirstOrDefault(Function(Box) Box.Text.StartsWith("Message from Peer at "))
+            WaitFor(Function() Shown() IsNot Nothing, 60)
+            Dim Received As frmMessage = Shown()
+            Assert.Equal("Back at noon", Received.txtMessage.Text)
+            Received.btnCancel.PerformClick()
+            Assert.False(Received.Visible)
+        End Using
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
+    ' The server's notification pass mails the follow-up of a work order completed more than the
+    ' follow-up days ago, and keeps it: Tools > Configure Follow-ups lists it, and Details opens it.
+    <Fact>
+    Public Sub FollowUpSentIsListedInConfigureFollowUpsAgainstServer()
+        Dim Requester As String = "pat" & UserName
+        Assert.Equal(TheRequestResponse.True, DranoTro.Components.UserManagement.User_Create(New DranoTro.Components.User With {.User_Name = Requester, .User_Email = Requester & "@example.test", .User_Type = TheUserType.Customer, .Path = "\Users"}).Response)
+        Dim Session As DranoTro.Components.Session = DataManagement.Session
+        Dim Identifier As Integer = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(New DranoTro.Components.WorkOrder With {.WoSummary = "Printer jams " & UserName, .WoRequester = Requester,
+            .WoStatus = Session.Settings_ClosureStatus, .WoDateCompleted = Now.AddDays(-Session.Settings_FollowUp_Days - 1).ToString, .Path = "\Work Orders"}).ReturnID
+        Dim Subject As String = "Follow-up on work order #" & Identifier
+        Dim Pending As ArrayList = ServerType("DranoTro.Session.Server").GetProperty("CurrentPendingNotifications").GetValue(Nothing)
+        Session.Notifications.Add(New DranoTro.Components.Notification With {.NotificationType = TheNotificationType.WorkOrderFollowUp, .NotificationEnabled = True,
+            .NotificationSubject = DranoTro.Components.Notification.GetDefaultSubjectLine(TheNotificationType.WorkOrderFollowUp), .NotificationBody = DranoTro.Components.Notification.GetDefaultBodyLine(TheNotificationType.WorkOrderFollowUp)})
+        Try
+            ' The work order's turn in the server's notification pass.
+            ServerType("DranoTro.Components.NotificationManagement").GetMethod("NotificationAndAutomationWorkSubroutine").Invoke(Nothing,
+                {DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Identifier).ReturnObject, New DranoTro.Components.ObjectBaseCollection, New DranoTro.Components.ObjectBaseCollection, New DranoTro.Components.ObjectBaseCollection})
+            Dim Mail As Net.Mail.MailMessage = Pending.OfType(Of Net.Mail.MailMessage).Single(Function(Message) Message.Subject = Subject)
+            Pending.Remove(Mail)
+            Assert.Equal(Requester & "@example.test", Mail.To.Single.Address)
+        Finally
+            Session.Notifications.Remove(TheNotificationType.WorkOrderFollowUp)
+        End Try
+
+        LogOn(UserName, "secret")
+        Dim Rows As String() = Nothing, Opened As String = Nothing
+        WhenShown("frmFollowUps", Sub(Dialog)
+                                      Dim List As ListView = CType(Dialog, frmFollowUps).lstFollowUps
+                                      WaitFor(Function() List.Items.Cast(Of ListViewItem).Any(Function(Row) Row.SubItems(2).Text = CStr(Identifier)), 60)
+                                      Dim Sent As ListViewItem() = List.Items.Cast(Of ListViewItem).Where(Function(Row) Row.SubItems(2).Text = CStr(Identifier)).ToArray
+                                      Rows = Sent.Select(Function(Row) Row.SubItems(1).Text).ToArray
+                                      If Sent.Length = 0 Then Exit Sub
+                                      Sent(0).Selected = True
+                                      WhenShown("frmFollowUp", Sub(Details) Opened = CType(Details, frmFollowUp).txtFollowUpSubject.Text)
+                                      CType(Dialog, frmFollowUps).btnDetails.PerformClick()
+                                  End Sub)
+        modForms.frmMain.mnuManageFollowUps.PerformClick()
+        EndPendingAnswers()
+        Assert.Equal({Subject}, Rows)
+        Assert.Equal(Subject, Opened)
+        Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
+    End Sub
+
     ' Log in: the server answers, refuses a wrong password, and no session starts.
     <Fact>
     Public Sub WrongPasswordIsRefusedAgainstServer()
