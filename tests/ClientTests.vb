@@ -200,3 +200,89 @@ Partial Public Class ClientServerTests
     End Sub
 
 End Class
+
+' The main window's tabs and task pane with the mouse, against the server that ClientServerTests'
+' fixture starts.
+Partial Public Class ClientServerTests
+
+    ' Clicks the middle of Place, in Target's client area, with the mouse (twice for a double-click),
+    ' then lets the window act on it.
+    Friend Shared Sub ClickOn(ByVal Target As Control, ByVal Place As Drawing.Rectangle, Optional ByVal Clicks As Integer = 1)
+        Dim Centre As Drawing.Point = Target.PointToScreen(New Drawing.Point(Place.X + Place.Width \ 2, Place.Y + Place.Height \ 2))
+        XdoTool("mousemove --sync " & Centre.X & " " & Centre.Y & " click --repeat " & Clicks & " --delay 80 1")
+        WaitFor(Function() False, 1)
+    End Sub
+
+    ' Opens Menu in the main window's menu bar and clicks its Entry, with the mouse.
+    Private Shared Sub ClickMenu(ByVal Main As frmMain, ByVal Menu As MagnoBarItem, ByVal Entry As MagnoBarItem)
+        Dim Top As ToolStripMenuItem = CType(Main.mnubar, MenuStrip).Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Tag Is Menu)
+        ClickOn(Main.mnubar, Top.Bounds)
+        Dim Item As ToolStripItem = Top.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Tag Is Entry)
+        ClickOn(Top.DropDown, Item.Bounds)
+    End Sub
+
+    ' Close Tab on a new work order shows the listing again with its own task pane: the work order's
+    ' Personnel and Requester panels go, and New Work Order is there again.
+    <Fact>
+    Public Sub ClosedTabLeavesThePaneOfTheTabShownAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        ClickOn(Main.pnlFenraNor.lblNewWorkOrder, Main.pnlFenraNor.lblNewWorkOrder.ClientRectangle)
+        WaitFor(Function() TypeOf Main.CenterDocumentContainer.ActiveDocument.Controls(0) Is ctrlWorkOrder, 30)
+        Dim Window As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
+        Assert.True(Main.pnlFenraNor.pnlManagement_WorkOrderInformation.Visible)
+        ClickOn(Window.btnClose, Window.btnClose.ClientRectangle)
+        WaitFor(Function() Main.CenterDocumentContainer.ActiveDocument Is Main.CenterDocument, 30)
+        Assert.Same(Main.CenterDocument, Main.CenterDocumentContainer.ActiveDocument)
+        Assert.False(Main.pnlFenraNor.pnlManagement_WorkOrderInformation.Visible)
+        Assert.True(Main.pnlFenraNor.lblNewWorkOrder.Visible)
+        Assert.Empty(WindowErrors)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' A work order double-clicked in the listing fills its tab as soon as it shows: its Summary box
+    ' keeps the designer's right margin (8) in the widened form.
+    <Fact>
+    Public Sub DoubleClickedWorkOrderFillsItsTabAgainstServer()
+        Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(UserName, "secret", New DranoTro.Components.WorkOrder With {.WoSummary = "Plotter " & UserName, .Path = "\Work Orders"})
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        Dim Column As Integer = Main.GenerateListViewFieldIndex("Identifier")
+        WaitFor(Function() Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Any(Function(i) i.SubItems(Column).Text = CStr(Created.ReturnID)), 60)
+        Dim Row As ListViewItem = Main.CenterListViewPanel.lstMain.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(Column).Text = CStr(Created.ReturnID))
+        Row.EnsureVisible()
+        ClickOn(Main.CenterListViewPanel.lstMain, Row.Bounds, 2)
+        Dim Window As Func(Of ctrlWorkOrder) = Function() TryCast(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
+        WaitFor(Function() Window() IsNot Nothing AndAlso Window().txtSummary.Text = "Plotter " & UserName, 60)
+        Assert.Equal(Main.CenterDocumentContainer.ActiveDocument.ClientSize, Window().Size)
+        Assert.Equal(Window().pnlJobInformation.ClientSize.Width - 8, Window().txtSummary.Right)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' Go > Go to Folder: the listing's tab is painted with the chosen folder's name.
+    <Fact>
+    Public Sub TabCaptionFollowsGoToFolderAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        Dim Painted As String = Nothing
+        AddHandler Main.CenterDocumentContainer.Paint, Sub() Painted = Main.CenterDocument.TabText
+        Using Chooser As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Chooser.Tick, Sub()
+                                         For Each Box As frmBrowseForFolder In Application.OpenForms.OfType(Of frmBrowseForFolder).ToArray
+                                             Box.lstFolders.SelectedNode = Box.lstFolders.Nodes.Cast(Of TreeNode).First(Function(n) n.FullPath = "Knowledge Base")
+                                             Box.btnOK.PerformClick()
+                                         Next
+                                     End Sub
+            Chooser.Start()
+            ClickMenu(Main, Main.mnuGo, Main.mnuGoToFolder)
+        End Using
+        WaitFor(Function() Not Main.CurrentIsProcessing AndAlso Painted = "Knowledge Base", 60)
+        Assert.Equal("\Knowledge Base", Main.CurrentDirectory)
+        Assert.Equal("Knowledge Base", Painted)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+End Class

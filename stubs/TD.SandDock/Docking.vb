@@ -123,6 +123,22 @@ Namespace TD.SandDock
             End Set
         End Property
 
+        ''' <summary>A tab that shows the control's Text shows its new Text at once.</summary>
+        Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+            MyBase.OnTextChanged(e)
+            If Parent IsNot Nothing Then Parent.Invalidate()
+        End Sub
+
+        ''' <summary>A page out of sight hands the focus that reaches it (by the Tab key) to the page shown.</summary>
+        Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+            MyBase.OnEnter(e)
+            Dim container As DockContainer = TryCast(Parent, DockContainer)
+            If container Is Nothing Then Exit Sub
+            Dim shown As DockControl = container.SelectedPage()
+            ' Once the focus has arrived: moved while it moves, it would be moved back.
+            If shown IsNot Nothing AndAlso shown IsNot Me Then BeginInvoke(New MethodInvoker(Sub() If ContainsFocus Then shown.SelectNextControl(Nothing, True, True, True, True)))
+        End Sub
+
         ''' <summary>Raises Closing; returns True when nothing cancelled it.</summary>
         Friend Function RaiseClosing() As Boolean
             Dim e As New CancelEventArgs
@@ -221,6 +237,11 @@ Namespace TD.SandDock
 
         Friend Overridable Sub SelectPage(ByVal page As DockControl)
             ControlLayouts()(0).SelectedControl = page
+            ' A page added as a document joins when it is first shown, in its place: a control put
+            ' into it before then, which docks itself as it loads (which joining starts), fills the
+            ' tab at once; under Mono one loaded in a page already joined keeps its inner layout
+            ' at the designer's size.
+            If page IsNot Nothing AndAlso Not Controls.Contains(page) Then page.Bounds = PageArea() : Controls.Add(page)
         End Sub
 
         Protected Overridable ReadOnly Property StripOnTop As Boolean
@@ -238,14 +259,16 @@ Namespace TD.SandDock
             MyBase.OnLayout(e)
             Dim selected As DockControl = SelectedPage()
             Dim area As Rectangle = PageArea()
+            ' The pages not chosen keep their size beside the container, out of sight, instead of
+            ' being hidden: Mono stacks a list's column headers under its rows when the list
+            ' changes in a hidden page. The focus goes with the page shown.
+            Dim moveFocus As Boolean = False
             For Each page As DockControl In Pages()
-                If page Is selected Then
-                    page.Bounds = area
-                    page.Visible = True
-                Else
-                    page.Visible = False
-                End If
+                page.Bounds = If(page Is selected, area, New Rectangle(-area.Width - 1, area.Y, area.Width, area.Height))
+                page.Visible = True
+                If page IsNot selected AndAlso page.ContainsFocus Then moveFocus = True
             Next
+            If moveFocus AndAlso selected IsNot Nothing Then selected.SelectNextControl(Nothing, True, True, True, True)
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
@@ -288,12 +311,14 @@ Namespace TD.SandDock
         End Sub
 
         Friend Sub RemovePage(ByVal page As DockControl)
+            Controls.Remove(page)
             For Each item As ControlLayoutSystem In ControlLayouts()
                 If item.Controls.Remove(page) AndAlso item.SelectedControl Is page Then
-                    item.SelectedControl = If(item.Controls.Count > 0, item.Controls(0), Nothing)
+                    ' The first tab is shown in its place, and a document container tells its
+                    ' handlers that it is the active document now.
+                    If item.Controls.Count > 0 AndAlso item Is ControlLayouts()(0) Then SelectPage(item.Controls(0)) Else item.SelectedControl = Nothing
                 End If
             Next
-            Controls.Remove(page)
             PerformLayout()
             Invalidate()
         End Sub
@@ -366,10 +391,6 @@ Namespace TD.SandDock
 
         Public Sub AddDocument(ByVal document As DockControl)
             ControlLayouts()(0).Add(document)
-            ' The page takes its place before it joins: a control in it that docks itself as it
-            ' loads (which joining starts) then fills the tab at once.
-            document.Bounds = PageArea()
-            If Not Controls.Contains(document) Then Controls.Add(document)
             PerformLayout()
             Invalidate()
         End Sub
