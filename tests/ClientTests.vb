@@ -221,6 +221,17 @@ Partial Public Class ClientServerTests
         ClickOn(Top.DropDown, Item.Bounds)
     End Sub
 
+    ' Whether the listing's column headers show on the screen: the header's grey, not the white of
+    ' the rows, beside the first column's caption.
+    Private Shared Function HeadersShown(ByVal Main As frmMain) As Boolean
+        WaitFor(Function() False, 1)
+        Dim Place As Drawing.Point = Main.CenterListViewPanel.lstMain.PointToScreen(New Drawing.Point(Main.CenterListViewPanel.lstMain.Columns(0).Width - 6, 8))
+        Using Screen As New Drawing.Bitmap(1, 1), Canvas As Drawing.Graphics = Drawing.Graphics.FromImage(Screen)
+            Canvas.CopyFromScreen(Place, Drawing.Point.Empty, Screen.Size)
+            Return Screen.GetPixel(0, 0).ToArgb <> Drawing.Color.White.ToArgb
+        End Using
+    End Function
+
     ' Close Tab on a new work order shows the listing again with its own task pane: the work order's
     ' Personnel and Requester panels go, and New Work Order is there again.
     <Fact>
@@ -282,6 +293,30 @@ Partial Public Class ClientServerTests
         WaitFor(Function() Not Main.CurrentIsProcessing AndAlso Painted = "Knowledge Base", 60)
         Assert.Equal("\Knowledge Base", Main.CurrentDirectory)
         Assert.Equal("Knowledge Base", Painted)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
+    ' The listing keeps its column headers on the screen: after a work order made in another tab
+    ' joined it, and after View > Refresh, which lists the same folder again.
+    <Fact>
+    Public Sub ListingKeepsColumnHeadersAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        Assert.True(HeadersShown(Main))
+        Main.WorkOrder_Add()
+        Dim Window As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
+        Window.txtSummary.Text = "Headers " & UserName
+        ClickOn(Window.btnOK, Window.btnOK.ClientRectangle)
+        WaitFor(Function() Window.CurrentWorkOrderID <> 0, 30)
+        ClickOn(Window.btnClose, Window.btnClose.ClientRectangle)
+        WaitFor(Function() Main.CenterDocumentContainer.ActiveDocument Is Main.CenterDocument, 30)
+        Assert.True(HeadersShown(Main))
+        ClickMenu(Main, Main.mnuView, Main.mnuRefresh)
+        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        Assert.Equal("\Work Orders", Main.CurrentDirectory)
+        Assert.True(HeadersShown(Main))
+        Assert.Empty(WindowErrors)
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 

@@ -640,6 +640,9 @@ Partial Public Class frmMain
     End Sub
 
     Public Sub ClearFolderNodes()
+        ' No node stays selected while the tree empties: Mono selects the next folder as each
+        ' selected one goes, and the tree's AfterSelect would open every folder in turn.
+        pnlFenraNor.lstFolders.SelectedNode = Nothing
         pnlFenraNor.lstFolders.Nodes.Clear()
     End Sub
 
