@@ -1,4 +1,4 @@
-Imports System.Threading
+﻿Imports System.Threading
 Imports System.Web
 
 Imports FendeTix.DranoTro.Management.CurrentSession.modCurrentSession
@@ -642,8 +642,8 @@ Partial Public Class frmMain
     Public Sub ClearFolderNodes()
         ' With a folder selected, Mono's Clear selects each folder left in turn, and each selection
         ' would start loading that folder and abort the load before it in mid-call (a log-on again
-        ' clears the last session's tree): the aborted calls keep the client's connections to the
-        ' server, and its next calls wait for one.
+        ' and View > Refresh clear the tree): the aborted calls keep the client's connections to
+        ' the server, and its next calls wait for one.
         pnlFenraNor.lstFolders.SelectedNode = Nothing
         pnlFenraNor.lstFolders.Nodes.Clear()
     End Sub
