@@ -58,6 +58,8 @@ Public Class DraderelProgressCool
 
 #Region " Methods "
 
+    ' The step is drawn when the window paints next: a tick that handed on pending messages itself
+    ' kept the program busy while a window waited for input, and took the keys of its dialogs.
     Private Sub imgTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgTimer.Tick
         DoLoop()
     End Sub
@@ -102,8 +104,6 @@ Public Class DraderelProgressCool
                 Me.DraderelProgressCoolItem5.CurrentStep = 1
                 CurrentStep = 1
         End Select
-        ' Processes pending messages, such as repaints, before returning.
-        Application.DoEvents()
     End Sub
 
     Public Sub DeSelectAll()
@@ -112,7 +112,6 @@ Public Class DraderelProgressCool
         Me.DraderelProgressCoolItem3.CurrentStep = 0
         Me.DraderelProgressCoolItem4.CurrentStep = 0
         Me.DraderelProgressCoolItem5.CurrentStep = 0
-        Application.DoEvents()
     End Sub
 #End Region
 
