@@ -22,6 +22,9 @@ Public Class MagnoSearchPanel
 
     Public Sub New()
         MyBase.New()
+        ' The pane's own light body, as the task pane's other panels have: the panel that holds it
+        ' is black, the colour of its border, and the labels here take the body's colour.
+        Me.BackColor = Color.FromArgb(252, 252, 252)
         Dim xLabelCriteria As New Label
         xLabelCriteria.Text = "Search for:"
         xLabelCriteria.SetBounds(4, 4, 180, 16)

@@ -517,7 +517,7 @@ Partial Public Class ctrlSettings
         Me.Label24.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.Label24.Location = New System.Drawing.Point(31, 40)
         Me.Label24.Name = "Label24"
-        Me.Label24.Size = New System.Drawing.Size(93, 13)
+        Me.Label24.Size = New System.Drawing.Size(93, 15)
         Me.Label24.TabIndex = 17
         Me.Label24.Text = "Backup Folder:"
         '
@@ -535,7 +535,7 @@ Partial Public Class ctrlSettings
         Me.Label22.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.Label22.Location = New System.Drawing.Point(31, 9)
         Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(93, 13)
+        Me.Label22.Size = New System.Drawing.Size(93, 15)
         Me.Label22.TabIndex = 14
         Me.Label22.Text = "Keep the last:"
         '

@@ -116,8 +116,9 @@ Public Class DraderelPanel
     End Property
 
     ''' <summary>
-    ''' Resolves a colour mode name: the scheme's colours by their name, a known colour by its own
-    ''' name, and None (or an unknown name) as the control's BackColor.
+    ''' Resolves a colour mode name: the scheme's colours by their name, and any other name (None,
+    ''' or one such as Gray that the designer gave a BackColor of its own) as the control's
+    ''' BackColor, which the controls on the panel take too.
     ''' </summary>
     Public Shared Function ColorFromMode(ByVal modeName As String, ByVal fallback As Color) As Color
         Select Case modeName.ToLower
@@ -130,8 +131,6 @@ Public Class DraderelPanel
             Case "labeltext" : Return ColorScheme.Color_LabelText
             Case "darkborder", "darkborder2", "border", "dark" : Return ColorScheme.Color_LabelText
         End Select
-        Dim known As Color = Color.FromName(modeName.Trim("_"c))
-        If known.IsKnownColor Then Return known
         Return fallback
     End Function
 
