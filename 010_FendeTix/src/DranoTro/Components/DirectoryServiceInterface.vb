@@ -50,7 +50,9 @@ Public Class DirectoryServiceInterface
 
         Dim ReturnCollection As DatabaseRecordCollection = Nothing
 
-        If OpenConnection() = DatabaseOperation.Successful Then
+        ' The connection OpenConnection made is used, not closed and made again: Mono's LDAP client
+        ' can end the program when a connection is closed while its last answer is still read.
+        If varDirectoryEntry IsNot Nothing OrElse OpenConnection() = DatabaseOperation.Successful Then
 
             'get directory searcher
             Dim Searcher As DirectorySearcher = New DirectorySearcher(varDirectoryEntry)
@@ -67,8 +69,10 @@ Public Class DirectoryServiceInterface
 
                 For Each User As SearchResult In UserCollection
 
-                    'get user directory info
-                    Dim UserInfo As DirectoryEntry = User.GetDirectoryEntry
+                    'get user directory info: the properties the search returned, as a directory
+                    'entry of each user reads them again through the searcher's connection and leaves
+                    'that read open, so closing the searcher would cut off an answer still coming in
+                    Dim UserInfo As ResultPropertyCollection = User.Properties
 
                     If UserInfo IsNot Nothing Then
 
@@ -76,10 +80,11 @@ Public Class DirectoryServiceInterface
                         Dim UserRecord As DatabaseRecord = New DatabaseRecord
 
                         'get all properies of user
-                        For Each sProperty As String In UserInfo.Properties.PropertyNames
+                        For Each sProperty As String In UserInfo.PropertyNames
 
-                            'copy the property value into the record
-                            UserRecord(sProperty).Value = UserInfo.Properties(sProperty).Value
+                            'copy the property value into the record: one value as it is, several as an array
+                            Dim Values As ResultPropertyValueCollection = UserInfo(sProperty)
+                            UserRecord(sProperty).Value = If(Values.Count = 1, Values(0), New ArrayList(Values).ToArray)
 
                         Next
 
@@ -91,9 +96,12 @@ Public Class DirectoryServiceInterface
 
             End If
 
-            'deflate the collector
-            Searcher.Dispose()
-            UserCollection.Dispose()
+            'deflate the collector; closing can fail under Mono's LDAP client, as CloseConnection lets go
+            Try
+                Searcher.Dispose()
+                UserCollection.Dispose()
+            Catch ex As Exception
+            End Try
 
         End If
 
