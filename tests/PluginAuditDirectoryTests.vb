@@ -160,6 +160,28 @@ Public Class PluginDirectoryTests
         Assert.Equal({"IMPORTED USER: " & Directory.Logon("jdoe") & " imported from Active Directory."}, Logged)
     End Sub
 
+    ' Import passes, one after another as the server's sync loop runs them, read the users in their
+    ' one search and close their connections with nothing left to read: a read of one user still
+    ' open when its connection closed (abandoned) could end the program in the LDAP client's reader
+    ' thread. (A close can still end Mono's LDAP client by itself, rarely, so the passes are few.)
+    <Fact>
+    Public Sub ImportPassesLeaveNothingOpen()
+        Dim Settings = PluginActiveDirectoryIntegration.Settings
+        Settings.AdServer = Directory.Server
+        Settings.AdUsername = PrivateDirectory.AdminName
+        Settings.AdPassword = PrivateDirectory.AdminPassword
+        ' Named by cn, so that the users the next tests name by sAMAccountName are still new there.
+        Settings.Settings_ImportUsernameType = 0
+        Dim Plugin As New PluginActiveDirectoryIntegration
+        For Pass As Integer = 1 To 3
+            Plugin.Sync_BeginImport()
+        Next
+        Assert.True(UserManagement.User_Exists("Jane Doe"))
+        Dim Operations As String = File.ReadAllText(Directory.LogFile)
+        Assert.DoesNotContain("SRCH base=""cn=", Operations)
+        Assert.DoesNotContain(" ABANDON ", Operations)
+    End Sub
+
     ' Directory log-on through the server's own log-on code and the plug-in it loaded: an account
     ' that authenticates against the directory is let in with the directory's password only, and
     ' not while the plug-in is disabled; once deleted on the server it is no longer let in. (slapd
@@ -211,6 +233,8 @@ Public Class PrivateDirectory
     Public ReadOnly Server As String
     Private ReadOnly Suffix As String = Guid.NewGuid.ToString("N").Substring(0, 8)
     Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath, "dranotro-ldap-" & Guid.NewGuid.ToString("N"))
+    ' The operations slapd was asked for, one a line.
+    Public ReadOnly LogFile As String = Path.Combine(Folder, "slapd.log")
 
     Public Sub New()
         Dim Listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
@@ -233,7 +257,20 @@ Public Class PrivateDirectory
             "dn: ou=People,dc=dranotro,dc=test", "objectClass: organizationalUnit", "ou: People", "",
             DirectoryUser("Jane", "Doe", "jdoe"), "", DirectoryUser("Rick", "Roe", "rroe"), "", DirectoryUser("Gail", "Guest", "gguest"), ""))
         Run("/usr/sbin/slapadd", "-f " & Folder & "/slapd.conf -l " & Folder & "/tree.ldif")
-        Run("/usr/sbin/slapd", "-f " & Folder & "/slapd.conf -h ldap://127.0.0.1:" & Port & "/")
+        ' In the foreground, writing the operations it is asked for (-d stats) to LogFile.
+        Process.Start(New ProcessStartInfo("/bin/sh", "-c ""/usr/sbin/slapd -d stats -f " & Folder & "/slapd.conf -h ldap://127.0.0.1:" & Port & "/ 2>" & LogFile & " &""") With {.UseShellExecute = False}).WaitForExit()
+        Dim Until As Date = Now.AddSeconds(30)
+        Do
+            Using Probe As New Net.Sockets.TcpClient
+                Try
+                    Probe.Connect("127.0.0.1", Port)
+                    Exit Do
+                Catch ex As Net.Sockets.SocketException
+                    If Now > Until Then Throw
+                    Threading.Thread.Sleep(100)
+                End Try
+            End Using
+        Loop
     End Sub
 
     ' A user's logon name in this run's tree, so that the users a run creates are its own.
