@@ -43,7 +43,7 @@ Public Class CoreUiTests
 End Class
 
 ' The shared controls in the windows of the client and the server as they open them: the item
-' print, the progress animation, and the panels and labels of the search pane and the settings.
+' print, the progress animation, and the panels and labels of the search pane.
 <Collection("CoreDatabase")>
 Public Class CoreUiClientTests
     Implements IClassFixture(Of RunningServer), IDisposable
@@ -61,7 +61,7 @@ Public Class CoreUiClientTests
 
     ' True when the label shows text darker than its panel's own colour on that colour: a blank
     ' bar, or a label on a background of its own, does not.
-    Private Shared Function LabelReads(ByVal Panel As Control, ByVal Label As Control) As Boolean
+    Friend Shared Function LabelReads(ByVal Panel As Control, ByVal Label As Control) As Boolean
         Using Behind As New Drawing.Bitmap(Panel.Width, Panel.Height), Drawn As New Drawing.Bitmap(Label.Width, Label.Height)
             Panel.DrawToBitmap(Behind, New Drawing.Rectangle(0, 0, Panel.Width, Panel.Height))
             Label.DrawToBitmap(Drawn, New Drawing.Rectangle(0, 0, Label.Width, Label.Height))
@@ -123,14 +123,18 @@ Public Class CoreUiClientTests
         Main.Item_Open(TheObjectType.WorkOrder, Created.ReturnID)
         Dim Order As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
         WaitFor(Function() Order.txtSummary.Text = "Idle " & UserName, 60)
+        ' Enter is sent again, 3 s apart, while the browser stays open: a key that came before the
+        ' browser took keys is lost.
+        Dim Sent As Date = Date.MinValue
         Using Chooser As New System.Windows.Forms.Timer With {.Interval = 500}
             AddHandler Chooser.Tick, Sub()
                                          For Each Browser As frmObjectBrowser In Application.OpenForms.OfType(Of frmObjectBrowser).ToArray
                                              Dim Row = Browser.lstItems.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = UserName)
-                                             If Row IsNot Nothing AndAlso Not Row.Selected Then
+                                             If Row IsNot Nothing AndAlso Now > Sent.AddSeconds(3) Then
                                                  Row.Selected = True
                                                  Browser.lstItems.Focus()
                                                  SendKey(CStr(Browser.Handle), "Return")
+                                                 Sent = Now
                                              End If
                                          Next
                                      End Sub
@@ -154,40 +158,6 @@ Public Class CoreUiClientTests
         Dim Pane As MagnoSearchPanel = Main.pnlFenraNor.MagnoSearchPanel
         Assert.True(LabelReads(Pane, Pane.Controls.OfType(Of Label).Single(Function(l) l.Text = "Search for:")))
         Answering(DialogResult.No, AddressOf Main.LogOff)
-    End Sub
-
-    ' The server's Backup & Restore page draws the Automatic Backups panel in its own light colour,
-    ' and its labels "Keep the last:" and "Backup Folder:" on it.
-    <Fact>
-    Public Sub BackupPanelLabelsRead()
-        Dim Main As Form = OpenServerWindow()
-        Dim Failure As Exception = Nothing
-        Try
-            Using Ticker As New Timer With {.Interval = 200}
-                AddHandler Ticker.Tick, Sub()
-                                            Dim Options As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.GetType.Name = "frmSettings" AndAlso F.Visible)
-                                            If Options Is Nothing Then Exit Sub
-                                            Ticker.Stop()
-                                            Try
-                                                Dim Tree As TreeView = Find(Of TreeView)(Options, "lstSettings")
-                                                Tree.SelectedNode = Tree.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).First(Function(n) n.Text = "Backup & Restore")
-                                                Application.DoEvents()
-                                                Dim Panel As Control = Find(Of Control)(Options, "pnlAutoBackup")
-                                                Assert.True(LabelReads(Panel, Find(Of Label)(Options, "Label22")))
-                                                Assert.True(LabelReads(Panel, Find(Of Label)(Options, "Label24")))
-                                            Catch ex As Exception
-                                                Failure = ex
-                                            Finally
-                                                Options.Close()
-                                            End Try
-                                        End Sub
-                Ticker.Start()
-                Raise(Member(Member(Main, "pnlMain"), "lblConfigSettings"), "OnClick", EventArgs.Empty)
-            End Using
-        Finally
-            Main.Dispose()
-        End Try
-        If Failure IsNot Nothing Then Throw Failure
     End Sub
 
 End Class

@@ -811,4 +811,18 @@ Public Class ServerSettingsTests
                                          End Sub)
     End Sub
 
+    ' The Backup & Restore page draws the Automatic Backups panel in its own light colour, and its
+    ' labels "Keep the last:" and "Backup Folder:" on it.
+    <Fact>
+    Public Sub BackupPanelLabelsRead()
+        UseSettings("lblConfigSettings", Sub(Options)
+                                             Dim Tree As TreeView = Find(Of TreeView)(Options, "lstSettings")
+                                             Tree.SelectedNode = Tree.Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()).First(Function(n) n.Text = "Backup & Restore")
+                                             Application.DoEvents()
+                                             Dim Panel As Control = Find(Of Control)(Options, "pnlAutoBackup")
+                                             Assert.True(CoreUiClientTests.LabelReads(Panel, Find(Of Label)(Options, "Label22")))
+                                             Assert.True(CoreUiClientTests.LabelReads(Panel, Find(Of Label)(Options, "Label24")))
+                                         End Sub)
+    End Sub
+
 End Class
