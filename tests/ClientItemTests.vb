@@ -183,9 +183,9 @@ Public Class ClientItemTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
-    ' Logs on with a new work order (of that summary and stored description) selected in \Work
-    ' Orders, after making the folder Target when one is named; returns the order's identifier.
-    Private Function SelectNewOrder(ByVal Summary As String, Optional ByVal Target As String = Nothing, Optional ByVal Description As String = Nothing) As Integer
+    ' Logs UserName on with a new work order (of that summary and stored description) selected in
+    ' \Work Orders, after making the folder Target when one is named; returns the order's identifier.
+    Friend Shared Function SelectNewOrder(ByVal UserName As String, ByVal Summary As String, Optional ByVal Target As String = Nothing, Optional ByVal Description As String = Nothing) As Integer
         If Target IsNot Nothing Then Assert.Equal(TheRequestResponse.True, DranoTro.Components.FolderManagement.Folder_Create(New DranoTro.Components.Folder(TheFolderType.Folder, Target)))
         Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(New DranoTro.Components.WorkOrder With {.WoSummary = Summary, .WoProblemDescription = Description, .Path = "\Work Orders"})
         LogOn(UserName, "secret")
@@ -200,7 +200,7 @@ Public Class ClientItemTests
     <Fact>
     Public Sub WorkOrderIsMovedAndCopiedToFolderAgainstServer()
         Dim Target As String = "\Work Orders\Moved " & UserName
-        Dim Created As Integer = SelectNewOrder("Moving " & UserName, Target)
+        Dim Created As Integer = SelectNewOrder(UserName, "Moving " & UserName, Target)
         Dim Main As frmMain = modForms.frmMain
         Using Chooser As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler Chooser.Tick, Sub()
@@ -363,7 +363,7 @@ Public Class ClientItemTests
     Public Sub WorkOrderOpensAsOtherUserAgainstServer()
         Assert.Equal(TheRequestResponse.True, DranoTro.Components.UserManagement.User_Create(New DranoTro.Components.User With {
             .User_Name = "other" & UserName, .User_Password = "pw2", .User_Type = TheUserType.Technician, .Path = "\Users"}).Response)
-        SelectNewOrder("Keyboard " & UserName)
+        SelectNewOrder(UserName, "Keyboard " & UserName)
         Dim Main As frmMain = modForms.frmMain
         Using Filler As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler Filler.Tick, Sub()
@@ -389,7 +389,7 @@ Public Class ClientItemTests
     <Fact>
     Public Sub WorkOrderIsSentToFolderAgainstServer()
         Dim Target As String = "\Work Orders\Sent " & UserName
-        Dim Created As Integer = SelectNewOrder("Sending " & UserName, Target)
+        Dim Created As Integer = SelectNewOrder(UserName, "Sending " & UserName, Target)
         Dim Main As frmMain = modForms.frmMain
         Dim SavedItems As New ArrayList(DranoTro.Settings.ModSettings.SendToItems)
         DranoTro.Settings.ModSettings.SendToItems.Add(Target)
@@ -422,7 +422,7 @@ Public Class ClientItemTests
         Dim SavedPath As String = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", Folder & ":" & SavedPath)
         Try
-            SelectNewOrder("Mailed " & UserName, Description:="Paper tray{NewLine}is empty")
+            SelectNewOrder(UserName, "Mailed " & UserName, Description:="Paper tray{NewLine}is empty")
             Dim Main As frmMain = modForms.frmMain
             Dim File As ToolStripMenuItem = CType(Main.mnubar, MenuStrip).Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Tag Is Main.mnuFile)
             ClickOn(Main.mnubar, File.Bounds)
@@ -453,7 +453,7 @@ Public Class ClientItemTests
     <Fact>
     Public Sub MoveIsUndoneAndRedoneAgainstServer()
         Dim Target As String = "\Work Orders\Undo " & UserName
-        Dim Created As Integer = SelectNewOrder("Undoing " & UserName, Target)
+        Dim Created As Integer = SelectNewOrder(UserName, "Undoing " & UserName, Target)
         Dim Main As frmMain = modForms.frmMain
         Main.WorkOrder_Cut()
         Main.WorkOrder_Paste(Target, True)

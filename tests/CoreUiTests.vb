@@ -78,12 +78,8 @@ Public Class CoreUiClientTests
         IO.File.Copy(IO.Path.Combine(RunningServer.Folder, "report.css"), IO.Path.Combine(Application.StartupPath, "report.css"), True)
         Dim Report As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "report_temp.htm")
         IO.File.Delete(Report)
-        LogOn(UserName, "secret")
+        Dim Created As Integer = ClientItemTests.SelectNewOrder(UserName, "Fields " & UserName)
         Dim Main As frmMain = modForms.frmMain
-        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Fields " & UserName, .Path = "\Work Orders"})
-        Main.SetCurrentDirectory("\Work Orders")
-        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
-        SelectRow(Main, Created.ReturnID)
         Answering(DialogResult.OK, AddressOf Main.Item_Print)
         Dim Html As String = IO.File.ReadAllText(Report)
         Assert.DoesNotContain("[FIELDS]", Html)
@@ -96,12 +92,8 @@ Public Class CoreUiClientTests
     ' in the object browser a work order's Requester "..." opens, Enter chooses the selected row.
     <Fact>
     Public Sub BatchEditIdlesAndBrowserTakesEnterAgainstServer()
-        LogOn(UserName, "secret")
+        Dim Created As Integer = ClientItemTests.SelectNewOrder(UserName, "Idle " & UserName)
         Dim Main As frmMain = modForms.frmMain
-        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Idle " & UserName, .Path = "\Work Orders"})
-        Main.SetCurrentDirectory("\Work Orders")
-        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
-        SelectRow(Main, Created.ReturnID)
         Dim Used As TimeSpan = TimeSpan.MaxValue
         Dim Start As TimeSpan = TimeSpan.Zero
         Using Measure As New System.Windows.Forms.Timer With {.Interval = 3000}
@@ -120,7 +112,7 @@ Public Class CoreUiClientTests
         End Using
         ' Under a third: the windows earlier tests left in this process take some too.
         Assert.True(Used.TotalSeconds < 1, "Processor time in 3 s: " & Used.ToString)
-        Main.Item_Open(TheObjectType.WorkOrder, Created.ReturnID)
+        Main.Item_Open(TheObjectType.WorkOrder, Created)
         Dim Order As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
         WaitFor(Function() Order.txtSummary.Text = "Idle " & UserName, 60)
         ' Enter is sent again, 3 s apart, while the browser stays open: a key that came before the
