@@ -168,8 +168,13 @@ Public Class ServerDatabaseTests
                     If Offer <> "" OrElse Second.HasExited Then Exit For
                 Next
                 Assert.NotEqual("", Offer)
-                SendKey(Offer, "Escape")
-                Assert.True(Second.WaitForExit(30000))
+                ' Escape is sent again, 3 s apart, while the offer stays: a key that came before the
+                ' window took keys is lost.
+                For Attempt As Integer = 1 To 10
+                    SendKey(Offer, "Escape")
+                    If Second.WaitForExit(3000) Then Exit For
+                Next
+                Assert.True(Second.HasExited)
             Finally
                 If Not Second.HasExited Then Second.Kill()
             End Try
