@@ -1,4 +1,4 @@
-﻿Imports System.Threading
+Imports System.Threading
 Imports System.Web
 
 Imports FendeTix.DranoTro.Management.CurrentSession.modCurrentSession

@@ -859,12 +859,7 @@ Public Class PrintManagement
 
             For Each fdef As FendeTix.DranoTro.Components.Fields.FieldDefinition In FieldManagement.CachedObjects(ObjectParent.ObjectType)
                 If fdef.Field_DefinitionQueryPolicy.IsPolicy(FendeTix.DranoTro.Components.Fields.FieldQueryPolicy.ContentListing) AndAlso Not fdef.Field_ReferenceName = "Activity_Log" Then
-                    Dim strHTML As String
-                    If fdef.Field_DataType = TheDataType.FileAttachment Then
-                        strHTML = "<tr valign=Top><td class=CssFieldName Width=140px>" & FormatToHTML(fdef.Field_Name) & "</td><td>" & FormatToHTML(ObjectParent.GetValue(fdef)) & "</td></tr>"
-                    Else
-                        strHTML = "<tr valign=Top><td class=CssFieldName Width=140px>" & FormatToHTML(fdef.Field_Name) & "</td><td>" & FormatToHTML(ObjectParent.GetValue(fdef)) & "</td></tr>"
-                    End If
+                    Dim strHTML As String = "<tr valign=Top><td class=CssFieldName Width=140px>" & FormatToHTML(fdef.Field_Name) & "</td><td>" & FormatToHTML(ObjectParent.GetValue(fdef)) & "</td></tr>"
                     ContentInnerHTML.Append(strHTML)
                 End If
             Next
