@@ -441,13 +441,6 @@ Public Class ClientItemTests
         End Try
     End Sub
 
-    ' Clicks the middle of Place on Target with the mouse, and lets the window answer.
-    Private Shared Sub ClickOn(ByVal Target As Control, ByVal Place As Drawing.Rectangle)
-        Dim Centre As Drawing.Point = Target.PointToScreen(New Drawing.Point(Place.X + Place.Width \ 2, Place.Y + Place.Height \ 2))
-        XdoTool("mousemove --sync " & Centre.X & " " & Centre.Y & " click 1")
-        WaitFor(Function() False, 1)
-    End Sub
-
     ' Undo and redo: Edit > Undo takes a pasted work order back to the folder it was cut from, and
     ' Edit > Redo moves it again.
     <Fact>

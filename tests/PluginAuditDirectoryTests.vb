@@ -260,16 +260,9 @@ Public Class PrivateDirectory
         ' In the foreground, writing the operations it is asked for (-d stats) to LogFile.
         Process.Start(New ProcessStartInfo("/bin/sh", "-c ""/usr/sbin/slapd -d stats -f " & Folder & "/slapd.conf -h ldap://127.0.0.1:" & Port & "/ 2>" & LogFile & " &""") With {.UseShellExecute = False}).WaitForExit()
         Dim Until As Date = Now.AddSeconds(30)
-        Do
-            Using Probe As New Net.Sockets.TcpClient
-                Try
-                    Probe.Connect("127.0.0.1", Port)
-                    Exit Do
-                Catch ex As Net.Sockets.SocketException
-                    If Now > Until Then Throw
-                    Threading.Thread.Sleep(100)
-                End Try
-            End Using
+        Do Until WebClientServer.Listening(Port)
+            If Now > Until Then Throw New TimeoutException("slapd does not answer on port " & Port)
+            Threading.Thread.Sleep(100)
         Loop
     End Sub
 

@@ -29,7 +29,7 @@ Public Class WebClientServer
     ' A user who logs in on the web client.
     Public ReadOnly UserName As String = "web" & Guid.NewGuid.ToString("N").Substring(0, 12)
 
-    Private Shared Function Listening(ByVal Port As Integer) As Boolean
+    Friend Shared Function Listening(ByVal Port As Integer) As Boolean
         Using Probe As New Sockets.TcpClient
             Try
                 Probe.Connect("127.0.0.1", Port)
