@@ -229,7 +229,9 @@ Public Class MailReceiverTests
             Assert.False(Server.Server_SendMail("Re: printer", "Fixed.", {"alice@example.test"}, "Incoming", Nothing))
             Assert.True(Server.Server_SendMail("Re: printer", "Fixed.", {"alice@example.test"}, "Support", Nothing))
             Threading.Thread.Sleep(1000)
+            ' Waited for, so that the Finally below does not kill it again while it goes.
             Sink.Kill()
+            Sink.WaitForExit()
             Dim Received As String = Sink.StandardOutput.ReadToEnd()
             Assert.Contains("'Subject: Re: printer'", Received)
             Assert.Contains("'To: alice@example.test'", Received)
