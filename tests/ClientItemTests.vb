@@ -734,6 +734,9 @@ Public Class ClientAuditTests
         Main.Item_Open(TheObjectType.Asset, Created.ReturnID)
         Dim Window As ctrlAsset = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlAsset)
         WaitFor(Function() Not Window.CurrentIsLoading, 60)
+        ' Nothing is changed here: under load a field that fills late can mark the asset changed,
+        ' and the save question Audit Now then asks would keep the wizard from opening.
+        Window.CurrentChangesSaved = True
         Dim Wizards As Integer = 0
         Using Driver As New System.Windows.Forms.Timer With {.Interval = 200}
             AddHandler Driver.Tick, Sub()

@@ -683,9 +683,14 @@ Public Class ServerWindowTests
             Dim Answered As New List(Of String)
             Dim Visible = Function(Title As String) XdoTool("search --onlyvisible --name ""^" & Title & "$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
             Dim Shown = Function(Title As String) If(Visible(Title).Except(Answered).FirstOrDefault, "")
+            ' A window is taken once two looks a second apart find it: a window that Mono makes
+            ' again as it shows, under load, is found and then gone.
             Dim WindowOf = Function(Title As String) As String
+                               Dim Before As String = ""
                                For Attempt As Integer = 1 To 30
-                                   If Shown(Title) <> "" Then Return Shown(Title)
+                                   Dim Found As String = Shown(Title)
+                                   If Found <> "" AndAlso Found = Before Then Return Found
+                                   Before = Found
                                    Threading.Thread.Sleep(1000)
                                Next
                                Return ""
