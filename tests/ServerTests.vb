@@ -105,6 +105,28 @@ Public Class ServerTests
         Directory.Delete(Work, True)
     End Sub
 
+    ' A file that is no old data file: after the warning that it could not be read, the tool ends
+    ' on its own message, not on one that sends the user to reinstall (the template is there).
+    <Fact>
+    Public Sub UpgradeToolRefusesAFileThatIsNoDataFile()
+        Dim Notes As String = Path.Combine(Path.GetTempPath(), "notes-" & Guid.NewGuid.ToString("N") & ".dt")
+        File.WriteAllText(Notes, "Call the printer vendor on Monday.")
+        Dim Tool As Reflection.Assembly = Reflection.Assembly.LoadFile(Path.Combine(RunningServer.Folder, "Upgrade", "DranoTro Server.exe"))
+        Dim Wizard As Windows.Forms.Form = CType(Tool.CreateInstance("FendeTix.UpgradeWizard"), Windows.Forms.Form)
+        Wizard.GetType.GetProperty("CurrentUpgradePath").SetValue(Wizard, Notes)
+        AnswerMessage(Windows.Forms.DialogResult.OK)
+        Wizard.Show()
+        Dim Status As Windows.Forms.Label = Member(Wizard, "lblStatus")
+        Try
+            ClientServerTests.WaitFor(Function() Member(Wizard, "btnCancel").Text = "&Close", 30)
+            Assert.Equal("Unable to upgrade the selected data file.  Please try again or use an alternative data file.", Status.Text)
+        Finally
+            EndPendingAnswers()
+            Wizard.Close()
+            File.Delete(Notes)
+        End Try
+    End Sub
+
 End Class
 
 ' The server's own start pieces on the database that the shared CoreDatabase fixture creates

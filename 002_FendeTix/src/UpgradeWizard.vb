@@ -378,10 +378,10 @@ Public Class UpgradeWizard
                     UpdateStatus_OutOfThread("An error occurred while attempting to find the database_template.xml file.  Please reinstall the application or contact your local administrator.", True)
                 End If
             Else
-                UpdateStatus_OutOfThread("Unable to upgrade the selected data file.  Please try again or use an alternative data file.", True)
+                UpdateStatus_OutOfThread("An error occurred while attempting to find the database_template.xml file.  Please reinstall the application or contact your local administrator.", True)
             End If
         Else
-            UpdateStatus_OutOfThread("An error occurred while attempting to find the database_template.xml file.  Please reinstall the application or contact your local administrator.", True)
+            UpdateStatus_OutOfThread("Unable to upgrade the selected data file.  Please try again or use an alternative data file.", True)
         End If
     End Sub
 
