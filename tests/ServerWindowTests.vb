@@ -318,6 +318,25 @@ Public Class ServerWindowTests
         End Try
     End Sub
 
+    ' Properties on a folder opens on its General tab, whose labels Type:, Path: and Created: read
+    ' beside their values.
+    <Fact>
+    Public Sub FolderPropertiesLabelsRead()
+        Dim Folders As Object = Member(Main, "pnlFolders")
+        Dim Tree As TreeView = Member(Folders, "lstFolders")
+        Tree.SelectedNode = Tree.Nodes.Cast(Of TreeNode).First(Function(Node) Node.Text = "Work Orders")
+        Find(Of Button)(Main, "btnProperties").PerformClick()
+        Dim Window As Form = CType(Member(Folders, "WindowsList_Properties"), ArrayList).Cast(Of Form).Last
+        Try
+            Application.DoEvents()
+            For Each Name As String In {"Label5", "Label4", "Label2"}
+                Assert.True(CoreUiClientTests.LabelReads(Member(Window, "tbGeneral"), Find(Of Label)(Window, Name)), Name)
+            Next
+        Finally
+            Window.Close()
+        End Try
+    End Sub
+
     ' Properties on a folder with a subfolder: its Permissions tab restricts the folder and adds a
     ' permission, which OK writes to the subfolder too when the apply dialog says so; an edited
     ' permission applied to this folder only leaves the subfolder's as it was.

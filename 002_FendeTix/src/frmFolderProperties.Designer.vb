@@ -233,7 +233,7 @@ Partial Class frmFolderProperties
         Me.Label2.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.Label2.Location = New System.Drawing.Point(16, 166)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(50, 13)
+        Me.Label2.Size = New System.Drawing.Size(50, 15)
         Me.Label2.TabIndex = 10
         Me.Label2.Text = "Created:"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -254,7 +254,7 @@ Partial Class frmFolderProperties
         Me.Label5.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.Label5.Location = New System.Drawing.Point(16, 60)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(46, 13)
+        Me.Label5.Size = New System.Drawing.Size(46, 15)
         Me.Label5.TabIndex = 8
         Me.Label5.Text = "Type:"
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -286,7 +286,7 @@ Partial Class frmFolderProperties
         Me.Label4.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.Label4.Location = New System.Drawing.Point(16, 90)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(46, 13)
+        Me.Label4.Size = New System.Drawing.Size(46, 15)
         Me.Label4.TabIndex = 6
         Me.Label4.Text = "Path:"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
