@@ -825,4 +825,19 @@ Public Class ServerSettingsTests
                                          End Sub)
     End Sub
 
+    ' Each settings page, chosen in the tree, shows its top whole: it begins below the frame's top bar.
+    <Fact>
+    Public Sub SettingsPagesShowTheirTopsWhole()
+        UseSettings("lblConfigSettings", Sub(Options)
+                                             Dim Tree As TreeView = Find(Of TreeView)(Options, "lstSettings")
+                                             Dim Bar As Control = Find(Of Control)(Options, "DraderelPanel6")
+                                             For Each Node As TreeNode In Tree.Nodes.Cast(Of TreeNode).SelectMany(Function(n) {n}.Concat(n.Nodes.Cast(Of TreeNode)))
+                                                 Tree.SelectedNode = Node
+                                                 Application.DoEvents()
+                                                 Dim Page As Control = CType(Member(Options, "pnlSettings"), Control).Controls(0)
+                                                 Assert.True(Page.RectangleToScreen(Page.ClientRectangle).Top >= Bar.RectangleToScreen(Bar.ClientRectangle).Bottom, Node.Text)
+                                             Next
+                                         End Sub)
+    End Sub
+
 End Class

@@ -304,10 +304,10 @@ Partial Class frmSettings
         Me.pnlSettings.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.pnlSettings.Location = New System.Drawing.Point(6, -16)
+        Me.pnlSettings.Location = New System.Drawing.Point(6, 8)
         Me.pnlSettings.Name = "pnlSettings"
         Me.pnlSettings.Padding = New System.Windows.Forms.Padding(5)
-        Me.pnlSettings.Size = New System.Drawing.Size(660, 633)
+        Me.pnlSettings.Size = New System.Drawing.Size(660, 609)
         Me.pnlSettings.TabIndex = 8
         '
         'DraderelPanel2
