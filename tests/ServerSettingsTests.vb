@@ -673,11 +673,15 @@ Public Class ServerSettingsTests
                                              Assert.Equal({"Update performed successfully."}, Shown)
                                              Assert.Equal(Name & " edited", Company.FromRecordBase(CompanyManagement.Company_Retrieve(Created.ReturnID).ReturnObject).Company_Name)
 
-                                             ' A click on the new-row line ends an edit too: Refresh, and another
-                                             ' table after it, still list every stored row.
-                                             Grid.CurrentCell = Grid.Rows(Grid.NewRowIndex).Cells(0)
+                                             ' With the mouse, a click on the line under the last row (a new-row line
+                                             ' where there is one), then on that row: Refresh, and another table after
+                                             ' it, still list every stored row.
                                              Dim Stored = Function() DataManagement.Objects_ExecuteDataSet("SELECT * FROM " & CStr(Explorer.GetTableName())).Tables(0).Rows.Count
                                              Dim Listed = Function() Grid.Rows.Cast(Of DataGridViewRow).Count(Function(Line) Not Line.IsNewRow)
+                                             Grid.FirstDisplayedScrollingRowIndex = Stored() - 1
+                                             Dim Last As Drawing.Rectangle = Grid.GetCellDisplayRectangle(1, Stored() - 1, False)
+                                             ClientServerTests.ClickOn(Grid, New Drawing.Rectangle(Last.X, Last.Bottom, Last.Width, Last.Height))
+                                             ClientServerTests.ClickOn(Grid, Last)
                                              Raise(Member(Explorer, "btnRetrieve"), "OnClick", EventArgs.Empty)
                                              Assert.Equal(Stored(), Listed())
                                              Member(Explorer, "lstTypes").SelectedIndex = 1

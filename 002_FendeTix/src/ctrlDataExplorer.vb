@@ -31,9 +31,10 @@ Public Class ctrlDataExplorer
     Public Sub LoadContent()
         Try
             Dim theDataSet As DataSet = FendeTix.DranoTro.Components.Data.DataManagement.Objects_ExecuteDataSet("SELECT * FROM " & GetTableName() & "")
-            ' A row begun by entering the grid's new-row line is dropped first: left pending, it
-            ' made Mono's grid show every table bound afterwards one row short.
-            If viewDataGrid.DataSource IsNot Nothing Then CType(viewDataGrid.BindingContext(viewDataGrid.DataSource), CurrencyManager).CancelCurrentEdit()
+            ' No row is added here, so the grid has no new-row line: in Mono's grid a row begun on
+            ' that line and left for another row stays open, and each table bound after it is shown
+            ' one row short.
+            viewDataGrid.AllowUserToAddRows = False
             viewDataGrid.DataSource = theDataSet.Tables(0)
         Catch ex As Exception
             MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
