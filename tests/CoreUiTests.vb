@@ -40,6 +40,22 @@ Public Class CoreUiTests
         End Using
     End Sub
 
+    ' "MySQL database" chosen in Connect to Existing Database connects through the MySQL provider,
+    ' with database authentication only.
+    <Fact>
+    Public Sub ExistingDatabaseChosenAsMySqlUsesTheMySqlProvider()
+        Using Dialog As New frmDatabaseUseExistingDatabase
+            Dialog.Show()
+            Dim Types As ComboBox = CType(Dialog.Controls.Find("lstDatabaseType", True)(0), ComboBox)
+            Types.SelectedItem = "MySQL database"
+            Dialog.Controls.Find("txtDatabaseName", True)(0).Text = "127.0.0.1"
+            Assert.False(Dialog.Controls.Find("chkUseWindowsAuthentication", True)(0).Enabled)
+            Dim Manager As Data.DatabaseManagement = Dialog.GenerateDatabaseManager()
+            Assert.Equal(Data.DbProvider.MySql, Manager.DatabaseProvider)
+            Assert.Equal("127.0.0.1", Manager.DatabaseServer)
+        End Using
+    End Sub
+
 End Class
 
 ' The shared controls in the windows of the client and the server as they open them: the item

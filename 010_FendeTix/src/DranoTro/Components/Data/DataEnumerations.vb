@@ -19,8 +19,8 @@ Namespace DranoTro.Components.Data
     ''' </summary>
     Public Enum DbType
         Access
-        MySql
         SqlServer
+        MySql
         Other
     End Enum
 
