@@ -550,7 +550,8 @@ Public Class ClientItemTests
 
     ' The main window with the mouse: the document area leaves the menu bar free, so a click on
     ' Help's place opens it, and a new work order from the task pane fills its tab in its first
-    ' showing, where its Summary takes typed text and its Create button saves it.
+    ' showing, where its Summary and its Description, which opens empty, take typed text, and its
+    ' Create button saves them as typed.
     <Fact>
     Public Sub MenuAndNewWorkOrderAreReachedWithTheMouseAgainstServer()
         LogOn(UserName, "secret")
@@ -567,12 +568,19 @@ Public Class ClientItemTests
         ClickOn(Window.txtSummary, Window.txtSummary.ClientRectangle)
         XdoTool("type --delay 50 ""Toner low " & UserName & """")
         WaitFor(Function() Window.txtSummary.Text = "Toner low " & UserName, 10)
+        Assert.Equal("", Window.txtProblemDescription.Text)
+        ClickOn(Window.txtProblemDescription, Window.txtProblemDescription.ClientRectangle)
+        XdoTool("type --delay 50 ""First line here""")
+        XdoTool("key Return")
+        XdoTool("type --delay 50 ""Second line here""")
+        WaitFor(Function() Window.txtProblemDescription.Text.EndsWith("Second line here"), 10)
         ClickOn(Window.btnOK, Window.btnOK.ClientRectangle)
         WaitFor(Function() Window.CurrentWorkOrderID <> 0, 30)
         Assert.NotEqual(0, Window.CurrentWorkOrderID)
         Assert.Empty(WindowErrors)
         Dim Saved As DranoTro.Components.WorkOrder = DranoTro.Components.WorkOrderManagement.WorkOrder_Retrieve(Window.CurrentWorkOrderID).ReturnObject
         Assert.Equal("Toner low " & UserName, Saved.WoSummary)
+        Assert.Equal("First line here{NewLine}Second line here", Saved.WoProblemDescription)
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 End Class

@@ -39,12 +39,14 @@ Public Class RichTextBoxControl
         End Set
     End Property
 
+    ''' <summary>An RTF's last \par closes its last paragraph and adds no line, as in the control
+    ''' stood in for; Mono's box would make it a line break.</summary>
     Public Property TextRTF() As String
         Get
             Return Me.Rtf
         End Get
         Set(ByVal Value As String)
-            Me.Rtf = Value
+            Me.Rtf = System.Text.RegularExpressions.Regex.Replace(Value, "\\par\s*}\s*$", "}")
         End Set
     End Property
 
