@@ -296,6 +296,47 @@ Public Class ClientServerTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
+    ' A note from the server window opens and closes with OK, and a Disconnect after it shows the
+    ' log-on window, whose Log In lists the folders again at once: the thread that received the note
+    ' receives the server's next notices as it was, with no window's synchronization context (Mono's
+    ' calls to the server that finish on such a thread wait for the main window's thread).
+    <Fact>
+    Public Sub LogOnAgainAfterServerNoteAndDisconnectListsFoldersAgainstServer()
+        Dim Window As frmLogin = LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Dim Listed As Func(Of Boolean) = Function() Main.Visible AndAlso Not Main.CurrentIsProcessing AndAlso Main.pnlFenraNor.lstFolders.Nodes.Count > 0
+        WaitFor(Listed, 60)
+        ' The message port, on which the server window's Message and Disconnect reach the client.
+        Dim Port As New TcpListener(IPAddress.Loopback, 0)
+        Port.Start()
+        Dim Session As New DranoTro.Components.TCPConnection
+        Session.Connect("127.0.0.1", CType(Port.LocalEndpoint, IPEndPoint).Port)
+        DranoTro.Management.CurrentSession.modCurrentSession.CurrentClient = Session
+        Dim Contexts As New List(Of SynchronizationContext), Note As String = Nothing
+        AddHandler Session.DataReceived, Sub(s, Data, n) Contexts.Add(SynchronizationContext.Current)
+        WhenShown("frmNote", Sub(Box)
+                                 Note = CType(Box, frmNote).txtNote.Text
+                                 ClickOn(CType(Box, frmNote).btnOK, CType(Box, frmNote).btnOK.ClientRectangle)
+                             End Sub)
+        Dim Server As TcpClient = Port.AcceptTcpClient()
+        For Each Notice As String In {"ServerMessage|" & dtFunctions.EncodeString("Back at noon"), "Disconnect|System Disconnected"}
+            Dim Received As Integer = Contexts.Count
+            Server.GetStream.Write(Text.Encoding.ASCII.GetBytes(Notice), 0, Notice.Length)
+            WaitFor(Function() Contexts.Count > Received, 60)
+        Next
+        EndPendingAnswers()
+        Assert.Equal("Back at noon", Note)
+        Assert.Equal(New SynchronizationContext() {Nothing, Nothing}, Contexts)
+        Assert.False(Main.Visible)
+        Window.txtPassword.Text = "secret"
+        Window.btnLogin.PerformClick()
+        WaitFor(Listed, 60)
+        Assert.True(Listed())
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+        Server.Close()
+        Port.Stop()
+    End Sub
+
     ' A message another client sends through the server opens in a window of its own, which Close
     ' closes.
     <Fact>

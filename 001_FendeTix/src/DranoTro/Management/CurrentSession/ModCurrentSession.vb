@@ -266,10 +266,16 @@ Module modCurrentSession
 
 
             Case Is = "ServerMessage"
-                Dim frmNote As New frmNote
-                frmNote.txtNote.Text = dtFunctions.DecodeString(DataArguments(1))
-                frmNote.Text = "Server Notification"
-                frmNote.ShowDialog()
+                ' Made and shown on frmMain's UI thread, as a message is: a form made on this pool
+                ' thread leaves it a Windows Forms synchronization context, and Mono's calls to the
+                ' server that later finish on the thread then wait for the UI thread, so that one
+                ' the UI thread waits on (a Disconnect's) hangs and holds a connection to the server.
+                modForms.frmMain.Invoke(New MethodInvoker(Sub()
+                                                              Dim frmNote As New frmNote
+                                                              frmNote.txtNote.Text = dtFunctions.DecodeString(DataArguments(1))
+                                                              frmNote.Text = "Server Notification"
+                                                              frmNote.ShowDialog()
+                                                          End Sub))
             Case Is = "SubmissionNotification"
                 If Settings.ModSettings.ClientProperties.Client_EnableClientNotification Then
                     xCurrentNotification = DataArguments
