@@ -37,6 +37,9 @@ Partial Class ctrlDataExplorer
         '
         'viewDataGrid
         '
+        ' No row is added here, so the grid has no new-row line: in Mono's grid a row begun on that
+        ' line and left for another row stays open, and each table bound after it is one row short.
+        Me.viewDataGrid.AllowUserToAddRows = False
         Me.viewDataGrid.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)

@@ -31,10 +31,6 @@ Public Class ctrlDataExplorer
     Public Sub LoadContent()
         Try
             Dim theDataSet As DataSet = FendeTix.DranoTro.Components.Data.DataManagement.Objects_ExecuteDataSet("SELECT * FROM " & GetTableName() & "")
-            ' No row is added here, so the grid has no new-row line: in Mono's grid a row begun on
-            ' that line and left for another row stays open, and each table bound after it is shown
-            ' one row short.
-            viewDataGrid.AllowUserToAddRows = False
             viewDataGrid.DataSource = theDataSet.Tables(0)
         Catch ex As Exception
             MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
