@@ -293,6 +293,19 @@ Public Class WebClientTests
         Assert.Contains("Incorrect username or password.", Page)
     End Sub
 
+    ' OK after a wrong password goes back in the browser's history, to the login form as the
+    ' browser left it; Login and Register, which grey themselves on their click against a second
+    ' submit, are usable again when the form is shown once more.
+    <Fact>
+    Public Sub LoginFormTakesANewTryAfterOk()
+        Assert.Contains("onclick=""window.history.back();""", LogIn(UserName, "wrong"))
+        Dim Page As String = Fetch("Home.aspx")
+        For Each Button As String In {"btnLogin", "btnRegister"}
+            Dim Click As String = Regex.Match(Page, "name=""[^""]*" & Button & """[^>]* onclick=""([^""]*)""").Groups(1).Value
+            Assert.StartsWith("this.disabled = true; window.onpageshow = () => this.disabled = false;", Click)
+        Next
+    End Sub
+
     ' A request submitted on the form is stored for the user who logged in, and opens with its values.
     <Fact>
     Public Sub SubmittedWorkOrderOpensWithItsValues()

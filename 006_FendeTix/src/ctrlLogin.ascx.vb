@@ -54,11 +54,12 @@ Public Class ctrlLogin
         'Set Focus
         dtMain.SetTextBoxFocus(Me.Page, txtUsername)
         'Attach 'onclick' scripts
-        btnLogin.Attributes.Add("onclick", "this.disabled = true;" & _
+        btnLogin.Attributes.Add("onclick", "this.disabled = true; window.onpageshow = () => this.disabled = false;" & _
          Me.Page.GetPostBackEventReference(btnLogin))
         ' A disabled button is not posted by the browser. The explicit postback script keeps the
-        ' click reaching the server while blocking a second submit.
-        btnRegister.Attributes.Add("onclick", "this.disabled = true;" & _
+        ' click reaching the server while blocking a second submit; the button is usable again when
+        ' the browser shows the page once more from its history, as OK after a wrong password does.
+        btnRegister.Attributes.Add("onclick", "this.disabled = true; window.onpageshow = () => this.disabled = false;" & _
          Me.Page.GetPostBackEventReference(btnRegister))
         'Adjust controls for login only
         If dtMain.CurrentServerProperties.Settings_WebClientAllowUsersToRegisterAccounts = False Then
