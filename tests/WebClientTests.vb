@@ -406,6 +406,19 @@ Public Class WebClientTests
         Next
     End Sub
 
+    ' A new request's Description opens empty, as the editor shows it with its HTML mode off, and
+    ' is stored as the user typed it there.
+    <Fact>
+    Public Sub NewRequestsDescriptionOpensEmptyAndIsStoredAsTyped()
+        Dim Summary As String = "Paper jam " & Guid.NewGuid.ToString("N")
+        LogIn(NewCustomer("newdescription"), "secret")
+        Dim Page As String = Fetch("Home.aspx?CurrentPage=0")
+        Assert.Equal("", TextArea(Page, "Work_Order_Description"))
+        Page = PostBack("Home.aspx?CurrentPage=0", Page, "Work_Order_Summary\$ctl00", Summary, "Work_Order_Description\$ctl00", "Tray 2 jams.", "btnSave", "Submit")
+        Assert.Contains("Submission performed successfully.", Page)
+        Assert.Equal("Tray 2 jams.", CType(ObjectManagement.Objects_RetrieveObject(New Fields.Field("Work_Order_Summary", Summary), TheObjectType.WorkOrder).ReturnObject, WorkOrder).WoProblemDescription)
+    End Sub
+
     ' The text a browser posts for the page's text area of the field: its content, less the one
     ' line break a browser drops after the tag.
     Private Shared Function TextArea(ByVal Page As String, ByVal Field As String) As String

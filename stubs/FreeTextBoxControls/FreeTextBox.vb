@@ -1,6 +1,8 @@
 ' Stand-in for the FreeTextBox rich-text editor control (FreeTextBoxControls.FreeTextBox): only the
-' members the web client calls. It is a multi-line text box; its text is posted as typed (HTML
-' included), and the toolbar settings have no toolbar to act on.
+' members the web client calls. It is a multi-line text box that shows its text as the editor does
+' with its HTML mode off, without the markup, and posts it as typed; the toolbar settings have no
+' toolbar to act on.
+Imports System.Text.RegularExpressions
 Imports System.Web
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
@@ -25,14 +27,15 @@ Namespace FreeTextBoxControls
         Public Property AutoGenerateToolbarsFromString As Boolean
         Public ReadOnly Property Toolbars As New System.Collections.ArrayList
 
-        ' The text area holds a line break, which browsers drop, then the encoded text without the
-        ' writer's indentation, so that a browser posts the text back as it was given.
+        ' The text area holds a line break, which browsers drop, then the text as the editor shows it
+        ' (its tags left out, its character references read), encoded, without the writer's
+        ' indentation, so that a browser posts a text without markup back as it was given.
         Protected Overrides Sub Render(ByVal writer As HtmlTextWriter)
             RenderBeginTag(writer)
             writer.WriteLine()
             Dim Indent As Integer = writer.Indent
             writer.Indent = 0
-            writer.Write(HttpUtility.HtmlEncode(Text))
+            writer.Write(HttpUtility.HtmlEncode(HttpUtility.HtmlDecode(Regex.Replace(Text, "</?[A-Za-z][^>]*>", ""))))
             writer.Indent = Indent
             RenderEndTag(writer)
         End Sub
