@@ -293,6 +293,19 @@ Public Class WebClientTests
         Assert.Contains("Incorrect username or password.", Page)
     End Sub
 
+    ' OK after a wrong password goes back in the browser's history, to the login form as the
+    ' browser left it; Login and Register, which grey themselves on their click against a second
+    ' submit, are usable again when the form is shown once more.
+    <Fact>
+    Public Sub LoginFormTakesANewTryAfterOk()
+        Assert.Contains("onclick=""window.history.back();""", LogIn(UserName, "wrong"))
+        Dim Page As String = Fetch("Home.aspx")
+        For Each Button As String In {"btnLogin", "btnRegister"}
+            Dim Click As String = Regex.Match(Page, "name=""[^""]*" & Button & """[^>]* onclick=""([^""]*)""").Groups(1).Value
+            Assert.StartsWith("this.disabled = true; window.onpageshow = () => this.disabled = false;", Click)
+        Next
+    End Sub
+
     ' A request submitted on the form is stored for the user who logged in, and opens with its values.
     <Fact>
     Public Sub SubmittedWorkOrderOpensWithItsValues()
@@ -391,6 +404,19 @@ Public Class WebClientTests
             Assert.Equal(If(Typed, "VPN client disconnects."), CType(WorkOrderManagement.WorkOrder_Retrieve(Item.Identifier).ReturnObject, WorkOrder).WoProblemDescription)
             Assert.Equal(Description, TextArea(Fetch(Url), "Work_Order_Description"))
         Next
+    End Sub
+
+    ' A new request's Description opens empty, as the editor shows it with its HTML mode off, and
+    ' is stored as the user typed it there.
+    <Fact>
+    Public Sub NewRequestsDescriptionOpensEmptyAndIsStoredAsTyped()
+        Dim Summary As String = "Paper jam " & Guid.NewGuid.ToString("N")
+        LogIn(NewCustomer("newdescription"), "secret")
+        Dim Page As String = Fetch("Home.aspx?CurrentPage=0")
+        Assert.Equal("", TextArea(Page, "Work_Order_Description"))
+        Page = PostBack("Home.aspx?CurrentPage=0", Page, "Work_Order_Summary\$ctl00", Summary, "Work_Order_Description\$ctl00", "Tray 2 jams.", "btnSave", "Submit")
+        Assert.Contains("Submission performed successfully.", Page)
+        Assert.Equal("Tray 2 jams.", CType(ObjectManagement.Objects_RetrieveObject(New Fields.Field("Work_Order_Summary", Summary), TheObjectType.WorkOrder).ReturnObject, WorkOrder).WoProblemDescription)
     End Sub
 
     ' The text a browser posts for the page's text area of the field: its content, less the one
