@@ -8,9 +8,8 @@ Imports Xunit
 Imports VelvoTia.DranoTro.Components
 
 ''' <summary>
-''' 003's spell-check box on a form under Xvfb (DISPLAY=:99). The box reads en_US.aff/.dic from
-''' Application.StartupPath, which in a test is the runner's folder, so they are copied there from
-''' Debian's hunspell-en-us; the personal word list goes to a private application-data folder.
+''' 003's spell-check box on a form under Xvfb (DISPLAY=:99), with the dictionary that the tests'
+''' build copies beside the runner; the personal word list goes to a private application-data folder.
 ''' </summary>
 Public Class SpellCheckTests
     Implements IDisposable
@@ -47,9 +46,6 @@ Public Class SpellCheckTests
     End Class
 
     Public Sub New()
-        For Each name As String In {"en_US.aff", "en_US.dic"}
-            File.Copy("/usr/share/hunspell/" & name, Path.Combine(Application.StartupPath, name), True)
-        Next
         Directory.CreateDirectory(m_AppData)
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", m_AppData)
         m_Form.Show()
