@@ -120,19 +120,21 @@ Public Class ClientItemTests
     End Sub
 
     ' Knowledge base: Convert to Knowledge Article on an open work order opens an article tab
-    ' filled from the order, its line breaks shown as such, which saves as an article.
+    ' filled from the order, its line breaks shown as such and its lines wrapped at the box's
+    ' width, which saves as an article.
     <Fact>
     Public Sub WorkOrderIsConvertedToArticleAgainstServer()
         LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
         Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(UserName, "secret", New DranoTro.Components.WorkOrder With {
-            .WoSummary = "Fax offline " & UserName, .WoProblemDescription = "No dial tone{NewLine}on line 2", .WoProblemResolution = "Replugged the line", .Path = "\Work Orders"})
+            .WoSummary = "Fax offline " & UserName, .WoProblemDescription = "No dial tone on the fax in the second floor office{NewLine}on line 2", .WoProblemResolution = "Replugged the line", .Path = "\Work Orders"})
         Main.Item_Open(TheObjectType.WorkOrder, Created.ReturnID)
         Dim Order As ctrlWorkOrder = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlWorkOrder)
         WaitFor(Function() Order.txtSummary.Text = "Fax offline " & UserName, 60)
         Click(Main.pnlFenraNor.lblConvertToArticle)
         Dim Window As ctrlArticle = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlArticle)
-        Assert.Equal({"No dial tone", "on line 2"}, Window.txtDescription.Text.Replace(vbCr, "").Split(CChar(vbLf)))
+        Assert.Equal({"No dial tone on the fax in the second floor office", "on line 2"}, Window.txtDescription.Text.Replace(vbCr, "").Split(CChar(vbLf)))
+        Assert.Equal(1, Window.txtDescription.GetLineFromCharIndex(Window.txtDescription.TextLength - 1))
         Window.btnOK.PerformClick()
         Assert.Empty(WindowErrors)
         Dim Saved As DranoTro.Components.KnowledgeBaseArticle = DranoTro.Components.KnowledgeBaseManagement.Article_Retrieve(Window.CurrentKBID).ReturnObject

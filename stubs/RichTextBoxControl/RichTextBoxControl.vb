@@ -50,6 +50,14 @@ Public Class RichTextBoxControl
         End Set
     End Property
 
+    ''' <summary>Mono's box wraps the text it holds, when its window is made, at the width it was
+    ''' constructed with, and takes its own width only from a later resize: text set before a tab
+    ''' was laid out wrapped at about 90 pixels. It takes its width as its window is made.</summary>
+    Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+        MyBase.OnHandleCreated(e)
+        OnSizeChanged(e)
+    End Sub
+
     ''' <summary>Kept as set; the client's forms set it to False.</summary>
     Public Property TextIncreaseOutput() As Boolean
         Get
