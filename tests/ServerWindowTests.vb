@@ -772,6 +772,81 @@ Public Class ServerWindowTests
         End Try
     End Sub
 
+    ' The task panel's Start Server / Stop Server link, clicked with the mouse, serves as out of safe
+    ' mode: the remoting endpoint on a free port here (the web server off) and the message port. The
+    ' message-port connections Body returns close once the server has stopped, while the window's
+    ' thread waits: the server takes a client's going off the list on the thread that received it.
+    Private Sub WhileServing(ByVal Body As Func(Of Action, Net.Sockets.TcpClient()))
+        Dim Session = DataManagement.Session, Safe As PropertyInfo = ServerType("DranoTro.Session.Server").GetProperty("IsSafeMode")
+        Dim Port As Integer = Session.Settings_DefaultTCPipPort, Web As Boolean = Session.Settings_WebServerEnabled
+        Dim Free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Free.Start() : Session.Settings_DefaultTCPipPort = CType(Free.LocalEndpoint, Net.IPEndPoint).Port : Free.Stop()
+        Session.Settings_WebServerEnabled = False
+        Safe.SetValue(Nothing, False)
+        Dim Link As Control = Member(Member(Main, "pnlMain"), "lblStartServer"), Desks As Net.Sockets.TcpClient() = {}
+        Try
+            ' The pointer leaves the link first: xdotool's synced move to where it already is waits.
+            Desks = Body(Sub()
+                             XdoTool("mousemove 0 0")
+                             ClientServerTests.ClickOn(Link, Link.ClientRectangle)
+                         End Sub)
+        Finally
+            Session.Settings_DefaultTCPipPort = Port : Session.Settings_WebServerEnabled = Web
+            Safe.SetValue(Nothing, True)
+            ServerType("DranoTro.Session.Server").GetProperty("CurrentManagement").GetValue(Nothing).Server_Stop()
+            Array.ForEach(Desks, Sub(Desk) Desk.Close())
+            ' The session also saves itself half a second after a change.
+            Threading.Thread.Sleep(1000)
+        End Try
+    End Sub
+
+    ' What the server has sent a message-port connection once Expected came, or ten seconds passed.
+    Private Shared Function Told(ByVal Desk As Net.Sockets.TcpClient, ByVal Expected As String) As String
+        Dim Received As String = "", Buffer(4095) As Byte, Until As Date = Now.AddSeconds(10)
+        While Not Received.Contains(Expected) AndAlso Now < Until
+            Application.DoEvents()
+            If Desk.Available > 0 Then Received &= Text.Encoding.ASCII.GetString(Buffer, 0, Desk.GetStream.Read(Buffer, 0, Buffer.Length))
+        End While
+        Return Received
+    End Function
+
+    ' Started, then stopped and started again twice, the server takes one client after another on
+    ' its message port, and tells each its ID.
+    <Fact>
+    Public Sub MessagePortTakesClientsAfterStopAndStart()
+        WhileServing(Function(Click)
+                         For Turn As Integer = 1 To 5 : Click() : Next
+                         Dim Desks As Net.Sockets.TcpClient() = {ConnectToMessagePort(), ConnectToMessagePort(), ConnectToMessagePort()}
+                         For Each Desk As Net.Sockets.TcpClient In Desks
+                             Assert.StartsWith("ClientGUID|", Told(Desk, "ClientGUID|"))
+                         Next
+                         Return Desks
+                     End Function)
+    End Sub
+
+    ' Stop Server ends the sessions of the clients logged on: after Start Server the Clients page
+    ' lists only the client that logged on since.
+    <Fact>
+    Public Sub StopServerEndsTheSessionsOfLoggedOnClients()
+        Dim Component As Object = Activator.CreateInstance(ServerType("DranoTro.Server.ServerComponent"))
+        Dim LogOn = Function(Desk As Net.Sockets.TcpClient) As String
+                        Dim Identifier As String = Told(Desk, "ClientGUID|").Split("|"c)(1).Substring(0, 36)
+                        Component.Server_CreateClient("Tester", dtFunctions.GetSerializedClass(New ClientProperties With {.Client_GUID = Identifier, .Client_Name = "Desk"}, GetType(ClientProperties)))
+                        Return Identifier
+                    End Function
+        WhileServing(Function(Click)
+                         Click()
+                         Dim Before As Net.Sockets.TcpClient = ConnectToMessagePort()
+                         LogOn(Before)
+                         Click() : Click()
+                         Dim After As Net.Sockets.TcpClient = ConnectToMessagePort()
+                         Dim Again As String = LogOn(After)
+                         CType(Main, Object).CurrentMode = 2
+                         Assert.Equal({Again}, CType(Member(Main, "lstClients"), ListView).Items.Cast(Of ListViewItem).Select(Function(Item) Item.Text).ToArray)
+                         Return {Before, After}
+                     End Function)
+    End Sub
+
     ' A desktop client's connection to the TCP message port, tried until the server listens there.
     Private Shared Function ConnectToMessagePort() As Net.Sockets.TcpClient
         Dim Desk As New Net.Sockets.TcpClient

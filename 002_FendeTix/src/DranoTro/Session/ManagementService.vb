@@ -55,8 +55,8 @@ Namespace DranoTro.Session
                     If Server.IsSecondInstance() Then
                         MessageBox.Show("An existing DranoTro Server instance is currently serving.  To start or stop the server, access the existing DranoTro Server instance.", Application.ProductName, System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Else
-                        ' The TCP server is started only when the remoting server is first
-                        ' created. The restart branch below starts only the remoting server.
+                        ' The TCP server starts with the remoting server, in either branch, as
+                        ' Server_Stop stops both.
                         If Me.Server_Main Is Nothing Then
                             Me.Server_Main = New RemotingServer()
                             Me.Server_Main.StartServer()
@@ -69,6 +69,7 @@ Namespace DranoTro.Session
                         ElseIf Not Me.Server_Main.ServerStarted Then
                             Me.Server_Main.StartServer()
                             If Me.Server_Main.ServerStarted Then
+                                TCPServer.Server_Start()
                                 RaiseEvent OnServerStarted()
                             Else
                                 RaiseEvent OnServerStopped()
@@ -96,6 +97,10 @@ Namespace DranoTro.Session
                 End Select
                 'Disconnect Clients
                 EnableDisconnect()
+                ' The message port closes with the server, as Server_Start opens it again, and the
+                ' sessions end: only clients that log on after a start are listed.
+                TCPServer.Server_Stop()
+                TCPServer.Clients.Clear() : Server.CurrentConnectedClients.Clear() : UpdateClients()
                 Me.Server_Main = Nothing
                 RaiseEvent OnServerStopped()
             End If
