@@ -273,17 +273,7 @@ Public Class ServerWindowTests
         Management.TCPServer.Server_Start()
         Try
             Dim Desk As Net.Sockets.TcpClient = ConnectToMessagePort()
-            Dim Received As New Text.StringBuilder
-            Dim ReadUntil = Function(Expected As String)
-                                Dim Buffer(4095) As Byte
-                                Dim Until As Date = Now.AddSeconds(10)
-                                While Not Received.ToString.Contains(Expected) AndAlso Now < Until
-                                    Application.DoEvents()
-                                    If Desk.Available > 0 Then Received.Append(Text.Encoding.ASCII.GetString(Buffer, 0, Desk.GetStream.Read(Buffer, 0, Buffer.Length)))
-                                End While
-                                Return Received.ToString
-                            End Function
-            Dim Identifier As String = ReadUntil("ClientGUID|").Split("|"c)(1).Substring(0, 36)
+            Dim Identifier As String = Told(Desk, "ClientGUID|").Split("|"c)(1).Substring(0, 36)
             Dim Properties As New ClientProperties With {.Client_GUID = Identifier, .Client_Name = "Desk"}
             Dim Component As Object = Activator.CreateInstance(ServerType("DranoTro.Server.ServerComponent"))
             Assert.Equal(1, Component.Server_CreateClient("Tester", dtFunctions.GetSerializedClass(Properties, GetType(ClientProperties))))
@@ -297,17 +287,17 @@ Public Class ServerWindowTests
                                               Member(Dialog, "btnSend").PerformClick()
                                           End Sub)
             Find(Of Button)(Main, "btnClientMessage").PerformClick()
-            Assert.Contains("ServerMessage|" & dtFunctions.EncodeString("Back up at noon"), ReadUntil("ServerMessage|"))
+            Assert.Contains("ServerMessage|" & dtFunctions.EncodeString("Back up at noon"), Told(Desk, "ServerMessage|"))
 
             Clients.Items(0).Selected = True
             AnswerMessage(DialogResult.Yes)
             Find(Of Button)(Main, "btnClientDisconnect").PerformClick()
-            Assert.Contains("Disconnect|System Disconnected", ReadUntil("Disconnect|"))
+            Assert.Contains("Disconnect|System Disconnected", Told(Desk, "Disconnect|"))
             Assert.Empty(Clients.Items)
 
             Dim Disconnected As Net.Sockets.TcpClient = Desk
-            Desk = ConnectToMessagePort() : Received.Clear()
-            Dim Again As String = ReadUntil("ClientGUID|").Split("|"c)(1).Substring(0, 36)
+            Desk = ConnectToMessagePort()
+            Dim Again As String = Told(Desk, "ClientGUID|").Split("|"c)(1).Substring(0, 36)
             Assert.Equal(1, Component.Server_CreateClient("Tester", dtFunctions.GetSerializedClass(New ClientProperties With {.Client_GUID = Again, .Client_Name = "Desk"}, GetType(ClientProperties))))
             Assert.Equal({Again}, Clients.Items.Cast(Of ListViewItem).Select(Function(Item) Item.Text).ToArray)
             Disconnected.Close()
