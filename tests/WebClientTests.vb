@@ -389,10 +389,11 @@ Public Class WebClientTests
     End Sub
 
     ' A customer's request saved from its form as a browser posts it, twice unchanged, keeps its
-    ' description in the database and on the page; a typed change is saved as typed.
+    ' description, words in angle brackets and character references included, in the database and
+    ' on the page; a typed change is saved as typed.
     <Fact>
     Public Sub DescriptionIsSavedAsTheBrowserPostsIt()
-        Dim Item As New WorkOrder With {.WoSummary = "VPN " & Guid.NewGuid.ToString("N"), .WoProblemDescription = "VPN client disconnects.", .WoRequester = NewCustomer("description"), .Path = "\Work Orders\Incoming Work Orders"}
+        Dim Item As New WorkOrder With {.WoSummary = "VPN " & Guid.NewGuid.ToString("N"), .WoProblemDescription = "Shows <No signal> at boot{NewLine}R&D: try port <HDMI2> &amp; &lt;", .WoRequester = NewCustomer("description"), .Path = "\Work Orders\Incoming Work Orders"}
         Assert.Equal(TheRequestResponse.True, WorkOrderManagement.WorkOrder_Create(Item).Response)
         LogIn(Item.WoRequester, "secret")
         Dim Url As String = "Home.aspx?CurrentPage=0&WOID=" & Item.Identifier
@@ -401,7 +402,7 @@ Public Class WebClientTests
             Dim Description As String = If(Typed, TextArea(Page, "Work_Order_Description"))
             Page = PostBack(Url, Page, "Work_Order_Description\$ctl00", Description, "btnSave", "Save Changes")
             Assert.Contains("Submission performed successfully.", Page)
-            Assert.Equal(If(Typed, "VPN client disconnects."), CType(WorkOrderManagement.WorkOrder_Retrieve(Item.Identifier).ReturnObject, WorkOrder).WoProblemDescription)
+            Assert.Equal(If(Typed, Item.WoProblemDescription), CType(WorkOrderManagement.WorkOrder_Retrieve(Item.Identifier).ReturnObject, WorkOrder).WoProblemDescription)
             Assert.Equal(Description, TextArea(Fetch(Url), "Work_Order_Description"))
         Next
     End Sub
