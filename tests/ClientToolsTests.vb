@@ -90,21 +90,21 @@ Public Class ClientToolsTests
         Export.btnNext.PerformClick()
     End Sub
 
-    ' Shows the work orders and selects the one with Identifier in the list.
-    Private Shared Sub SelectWorkOrder(ByVal Main As frmMain, ByVal Identifier As Integer)
-        Main.SetCurrentDirectory("\Work Orders")
+    ' Shows the work orders of Folder and selects the one with Identifier in the list.
+    Private Shared Sub SelectWorkOrder(ByVal Main As frmMain, ByVal Identifier As Integer, Optional ByVal Folder As String = "\Work Orders")
+        Main.SetCurrentDirectory(Folder)
         WaitFor(Function() Not Main.CurrentIsProcessing, 60)
         SelectRow(Main, Identifier)
     End Sub
 
-    ' Export: the wizard writes the selected work order to a CSV file, a header line of the list's
-    ' columns and one quoted line for the order, a value under each column.
+    ' Export: the wizard writes the selected work order of a subfolder of Work Orders to a CSV file,
+    ' a header line of the list's columns and one quoted line for the order, a value under each column.
     <Fact>
     Public Sub ExportWritesSelectionToCsvAgainstServer()
         LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
-        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Export " & UserName, .Path = "\Work Orders"})
-        SelectWorkOrder(Main, Created.ReturnID)
+        Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Export " & UserName, .Path = "\Work Orders\Completed Work Orders"})
+        SelectWorkOrder(Main, Created.ReturnID, "\Work Orders\Completed Work Orders")
         Dim File As String = IO.Path.Combine(IO.Path.GetTempPath, UserName & ".csv")
         Using Export As New frmExport
             ExportSelectionToFile(Export, 0, File)
@@ -316,8 +316,9 @@ Public Class ClientToolsTests
         Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 
-    ' Batch change: Edit > Batch-Edit Selected Item(s) opens the batch change window drawn, and the
-    ' priority ticked there is set on each work order selected in the list.
+    ' Batch change: Edit > Batch-Edit Selected Item(s) opens the batch change window drawn; the
+    ' priority and requester ticked there are set on each work order selected in the list, and their
+    ' rows show the new requester, changed on the list's own thread.
     <Fact>
     Public Sub BatchChangeSetsFieldOnSelectedWorkOrdersAgainstServer()
         LogOn(UserName, "secret")
@@ -333,9 +334,11 @@ Public Class ClientToolsTests
                                             If Now > Until Then
                                                 Batch.Close()
                                             ElseIf Painted AndAlso Not Started Then
-                                                Dim Row As BatchEditFieldControlTemplate = Batch.pnlFields.Controls.OfType(Of BatchEditFieldControlTemplate).Single(Function(r) r.CurrentFieldDefinition.Field_ReferenceName = "Work_Order_Priority")
-                                                Row.Checked = True
-                                                Row.FieldControl.CurrentControlValue = "Low"
+                                                For Each Setting As String() In {New String() {"Work_Order_Priority", "Low"}, New String() {"Work_Order_Requester", UserName}}
+                                                    Dim Row As BatchEditFieldControlTemplate = Batch.pnlFields.Controls.OfType(Of BatchEditFieldControlTemplate).Single(Function(r) r.CurrentFieldDefinition.Field_ReferenceName = Setting(0))
+                                                    Row.Checked = True
+                                                    Row.FieldControl.CurrentControlValue = Setting(1)
+                                                Next
                                                 Batch.btnBatch.PerformClick()
                                                 Started = True
                                             ElseIf Not Painted Then
@@ -345,10 +348,15 @@ Public Class ClientToolsTests
                                         Next
                                     End Sub
             Answer.Start()
+            ' A control touched from another thread throws.
+            Control.CheckForIllegalCrossThreadCalls = True
             Main.mnuBatchChange.PerformClick()
+            Control.CheckForIllegalCrossThreadCalls = False
         End Using
         Assert.True(Painted)
         Assert.Equal({"Low", "Low"}, Created.Select(Function(Identifier) CType(WorkOrderManagement.WorkOrder_Retrieve(Identifier).ReturnObject, WorkOrder).WoPriority.ToString))
+        Dim Column As Integer = Main.GenerateListViewFieldIndex("Requester")
+        Assert.Equal({UserName, UserName}, Main.CenterListViewPanel.lstMain.SelectedItems.Cast(Of ListViewItem).Select(Function(i) i.SubItems(Column).Text))
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 

@@ -7,6 +7,7 @@ Imports System.Threading
 Public Class BatchEditForm
 #Region " Delegates "
   Delegate Sub UpdateStatus_Delegate(ByVal StatusText As String)
+  Delegate Sub EditListView_Delegate(ByVal Item As ObjectParent)
 #End Region
 
 #Region " Declarations "
@@ -84,7 +85,7 @@ Public Class BatchEditForm
     Threading.Thread.Sleep(100)
     ' One step per selected item: both branches below call UpdateStatus exactly once per item, so
     ' Value ends at Maximum.
-    Me.ProgressBar.Maximum = DranoTro.Forms.modForms.frmMain.CenterListViewPanel.lstMain.SelectedItems.Count
+    Me.Invoke(New MethodInvoker(Sub() Me.ProgressBar.Maximum = DranoTro.Forms.modForms.frmMain.CenterListViewPanel.lstMain.SelectedItems.Count))
 
     For Each varItem As ListViewItem In DranoTro.Forms.modForms.frmMain.CenterListViewPanel.lstMain.SelectedItems
       Try
@@ -149,20 +150,8 @@ Public Class BatchEditForm
 
     Dim varResponse As Response = ObjectManagement.Objects_Save(Item, Item.GetFieldByReference("Identifier"), Item.ObjectType)
     If varResponse.Response = TheRequestResponse.[True] Then
-      Dim varContent() As Object = Item.GenerateContentListItem(DranoTro.Forms.modForms.frmMain.GenerateListViewFieldNames)
-      Select Case Me.CurrentObjectType
-        Case TheObjectType.Asset
-          DranoTro.Forms.modForms.frmMain.EditAssetToListView(varContent)
-        Case TheObjectType.Company
-          DranoTro.Forms.modForms.frmMain.EditCompanyToListView(varContent)
-        Case TheObjectType.KnowledgeBase
-          DranoTro.Forms.modForms.frmMain.EditKbArticleToListView(varContent)
-        Case TheObjectType.User
-          ' User rows are matched by user name, not by identifier.
-          DranoTro.Forms.modForms.frmMain.EditUserToListView(DirectCast(Item, DranoTro.Components.User).User_Name, varContent)
-        Case TheObjectType.WorkOrder
-          DranoTro.Forms.modForms.frmMain.EditWorkOrderToListView(varContent)
-      End Select
+      ' The listing is the main window's: it is changed on that window's thread through Invoke.
+      Me.Invoke(New EditListView_Delegate(AddressOf EditListView), New Object() {Item})
     Else
       Dim varMessage As String
       Select Case Me.CurrentObjectType
@@ -179,6 +168,24 @@ Public Class BatchEditForm
       End Select
       varCurrentErrorList.Add(varMessage & "|" & ErrorGenerator(varResponse.Response))
     End If
+  End Sub
+
+  ''' <summary>Shows the saved Item in its row of the main window's listing.</summary>
+  Public Sub EditListView(ByVal Item As ObjectParent)
+    Dim varContent() As Object = Item.GenerateContentListItem(DranoTro.Forms.modForms.frmMain.GenerateListViewFieldNames)
+    Select Case Me.CurrentObjectType
+      Case TheObjectType.Asset
+        DranoTro.Forms.modForms.frmMain.EditAssetToListView(varContent)
+      Case TheObjectType.Company
+        DranoTro.Forms.modForms.frmMain.EditCompanyToListView(varContent)
+      Case TheObjectType.KnowledgeBase
+        DranoTro.Forms.modForms.frmMain.EditKbArticleToListView(varContent)
+      Case TheObjectType.User
+        ' User rows are matched by user name, not by identifier.
+        DranoTro.Forms.modForms.frmMain.EditUserToListView(DirectCast(Item, DranoTro.Components.User).User_Name, varContent)
+      Case TheObjectType.WorkOrder
+        DranoTro.Forms.modForms.frmMain.EditWorkOrderToListView(varContent)
+    End Select
   End Sub
 #End Region
 

@@ -201,7 +201,7 @@ Partial Public Class frmExport
 
     ''' <summary>One line of column names, then one line per item, each value in quotes.</summary>
     Public Function ExportToCSV(ByVal CurrentExportCollection() As Object) As Object
-        Dim xOffset As Integer = If(CurrentFolderType = TheFolderType.WorkOrders Or CurrentFolderType = TheFolderType.None, 3, 1)
+        Dim xOffset As Integer = If(GetExportObjectType(CurrentFolderType) = TheObjectType.WorkOrder, 3, 1)
         Try
             Dim xWriter As New StreamWriter(txtPath.Text, False)
             xWriter.WriteLine(CsvLine(Array.FindAll(modForms.frmMain.GenerateListViewFieldNames(GetExportObjectType(CurrentFolderType)), Function(xName) xName IsNot Nothing), 0))
