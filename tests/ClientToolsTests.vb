@@ -98,7 +98,8 @@ Public Class ClientToolsTests
     End Sub
 
     ' Export: the wizard writes the selected work order of a subfolder of Work Orders to a CSV file,
-    ' a header line of the list's columns and one quoted line for the order, a value under each column.
+    ' a header line of the list's columns and one quoted line for the order, a value under each column,
+    ' and moves the order to the folder chosen.
     <Fact>
     Public Sub ExportWritesSelectionToCsvAgainstServer()
         LogOn(UserName, "secret")
@@ -108,10 +109,12 @@ Public Class ClientToolsTests
         Dim File As String = IO.Path.Combine(IO.Path.GetTempPath, UserName & ".csv")
         Using Export As New frmExport
             ExportSelectionToFile(Export, 0, File)
-            Export.chkDoNothing.Checked = True
+            Export.chkMoveToFolder.Checked = True
+            Export.txtExportMoveToFolder.Text = "\Work Orders"
             Export.btnNext.PerformClick()
             WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish, 60)
         End Using
+        Assert.Equal("\Work Orders", WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject.Path)
         Dim Lines As String() = IO.File.ReadAllLines(File)
         Assert.Equal(2, Lines.Length)
         Assert.Contains("""Summary""", Lines(0))

@@ -322,7 +322,7 @@ Partial Public Class frmExport
         Dim varListItemID As Int32
         Try
             Dim varListIndex As Int32 = modForms.frmMain.GenerateListViewFieldIndex("Identifier")
-            If CurrentFolderType = TheFolderType.WorkOrders Or CurrentFolderType = TheFolderType.None Then
+            If GetExportObjectType(CurrentFolderType) = TheObjectType.WorkOrder Then
                 varListItemID = CType(Item(varListIndex + 3), Int32)
             Else
                 varListItemID = CType(Item(varListIndex + 1), Int32)
