@@ -327,6 +327,35 @@ Public Class ServerWindowTests
         End Try
     End Sub
 
+    ' Properties on a folder made by New Folder under Work Orders, and on one made inside it, names
+    ' the plain folder type and shows the count of the work orders each holds, as for Work Orders.
+    <Fact>
+    Public Sub FolderPropertiesOfANewFolderShowTypeAndCount()
+        Dim Name As String = "Queue " & Guid.NewGuid.ToString("N")
+        FolderManagement.Folder_Retrieve("\Work Orders").CreateSubFolder(Name).CreateSubFolder("Inner")
+        For Each Summary As String In {"One", "Two"}
+            WorkOrderManagement.WorkOrder_Create(New WorkOrder With {.WoSummary = Summary & " " & Name, .Path = "\Work Orders\" & Name})
+        Next
+        Dim Folders As Object = Member(Main, "pnlFolders")
+        MessagesShownBy(Sub() Find(Of Button)(Main, "btnRefresh").PerformClick())
+        Dim Tree As TreeView = Member(Folders, "lstFolders")
+        Dim Queue As TreeNode = Tree.Nodes.Cast(Of TreeNode).First(Function(Node) Node.Text = "Work Orders").Nodes.Cast(Of TreeNode).First(Function(Node) Node.Text = Name)
+        For Each Expected In {(Queue, "File Folder", "2 Item(s)"), (Queue.Nodes(0), "File Folder", "0 Item(s)"), (Queue.Parent, "Work Orders", Nothing)}
+            Tree.SelectedNode = Expected.Item1
+            Find(Of Button)(Main, "btnProperties").PerformClick()
+            Dim Window As Form = CType(Member(Folders, "WindowsList_Properties"), ArrayList).Cast(Of Form).Last
+            Try
+                Assert.Equal(Expected.Item2, Member(Window, "txtFolderType").Text)
+                Application.DoEvents()
+                Dim Contains As Label = Find(Of Label)(Window, "Label6")
+                Assert.True(Contains.Visible AndAlso Member(Window, "txtFolderContains").Visible AndAlso CoreUiClientTests.LabelReads(Member(Window, "tbGeneral"), Contains))
+                If Expected.Item3 IsNot Nothing Then Assert.Equal(Expected.Item3, Member(Window, "txtFolderContains").Text)
+            Finally
+                Window.Close()
+            End Try
+        Next
+    End Sub
+
     ' Properties on a folder with a subfolder: its Permissions tab restricts the folder and adds a
     ' permission, which OK writes to the subfolder too when the apply dialog says so; an edited
     ' permission applied to this folder only leaves the subfolder's as it was.

@@ -211,7 +211,7 @@ Partial Class frmFolderProperties
         Me.Label6.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.Label6.Location = New System.Drawing.Point(16, 122)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(52, 13)
+        Me.Label6.Size = New System.Drawing.Size(52, 15)
         Me.Label6.TabIndex = 13
         Me.Label6.Text = "Contains:"
         Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft

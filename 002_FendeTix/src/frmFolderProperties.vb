@@ -37,7 +37,7 @@ Public Class frmFolderProperties
 			' Reads the folder back through CurrentFolder, so this must stay after the field is
 			' assigned above.
 			Select Case CurrentFolder.FolderType
-                Case TheFolderType.FileFolder
+                Case TheFolderType.Folder
                     txtFolderType.Text = "File Folder"
                     txtFolderContains.Text = CStr(Value.GetFolderSubRecordCount) & " Item(s)"
                 Case TheFolderType.WorkOrders
@@ -54,6 +54,9 @@ Public Class frmFolderProperties
                 Case TheFolderType.KnowledgeBase
                     txtFolderType.Text = "Knowledge Base Folder"
 			End Select
+			' The Contains: line, hidden by the designer, shows for the folder types counted above.
+			Label6.Visible = txtFolderContains.Text <> ""
+			txtFolderContains.Visible = txtFolderContains.Text <> ""
 
             ' Setting Checked to True fires chkEnableFolderPermission_CheckedChanged, which is
             ' what enables grpPermissions; when restrictions are disabled the value stays False,
