@@ -1055,6 +1055,7 @@ Public Class PrintExport
                 Return False
             End If
         Catch ex As Exception
+            If Not WorkOrderFile Is Nothing Then WorkOrderFile.Close()
             Return False
         End Try
     End Function
@@ -1102,6 +1103,7 @@ Public Class PrintExport
                 Return False
             End If
         Catch ex As Exception
+            If Not WorkOrderFile Is Nothing Then WorkOrderFile.Close()
             Return False
         End Try
     End Function
