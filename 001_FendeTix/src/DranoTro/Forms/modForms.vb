@@ -256,7 +256,11 @@ Module modForms
             If frmMain IsNot Nothing AndAlso frmMain.Visible = True Then
                 ' Controls may only be touched on the thread that created them. Invoke runs the
                 ' update on the UI thread and blocks this loop until it finishes.
-                frmMain.Invoke(New del_StandardDelegate(AddressOf BackgroundUpdateMainForm))
+                ' The window may close between the check and this call.
+                Try
+                    frmMain.Invoke(New del_StandardDelegate(AddressOf BackgroundUpdateMainForm))
+                Catch ex As InvalidOperationException
+                End Try
             End If
             BackGroundThreadCount = BackGroundThreadCount + 1
             ' 3500 passes at 500 ms each is about 1750 seconds, roughly 29 minutes between
@@ -322,14 +326,15 @@ Module modForms
             ' A Group lookup opens the folder browser and passes the chosen directory as a
             ' one-element array. Every other object type opens the object browser.
             If ObjectType = TheObjectType.Group Then
-                Dim xFrmBrowseForFolder As New frmBrowseForFolder(TheFolderRetrievalMode.Client)
+                Using xFrmBrowseForFolder As New frmBrowseForFolder(TheFolderRetrievalMode.Client)
                 Dim xResult As DialogResult = xFrmBrowseForFolder.ShowDialog
                 If xResult = DialogResult.OK Then
                     FieldControl.SetValueFromLookupForm(New Object() {xFrmBrowseForFolder.ReturnDirectory}, ObjectType)
                     Exit Sub
                 End If
+                End Using
             Else
-                Dim xFrmBrowseForItem As New frmObjectBrowser
+                Using xFrmBrowseForItem As New frmObjectBrowser
                 xFrmBrowseForItem.CurrentBrowseMode = ObjectType
                 xFrmBrowseForItem.CurrentSideBarMode = TheCurrentSideBarMode.None
                 ' Identifier-based selection means the field receives item identifiers. If the
@@ -341,6 +346,7 @@ Module modForms
                         FieldControl.SetValueFromLookupForm(xFrmBrowseForItem.CurrentSelectedItems, ObjectType)
                     End If
                 End If
+                End Using
             End If
         Catch ex As Exception
             'Uh oh
@@ -421,7 +427,7 @@ Module modForms
         ' control; otherwise nothing happens. The send form is shown modeless, so this returns
         ' immediately.
         Dim xDocument As TD.SandDock.DockControl = frmMain.CenterDocumentContainer.ActiveDocument
-        If TypeOf xDocument.Controls(0) Is ctrlWorkOrder Then
+        If xDocument IsNot Nothing AndAlso xDocument.Controls.Count > 0 AndAlso TypeOf xDocument.Controls(0) Is ctrlWorkOrder Then
             Dim xFrmSendEmail As New SendEmail
             xFrmSendEmail.CurrentWorkOrder = DirectCast(xDocument.Controls(0), ctrlWorkOrder).CurrentWorkOrder
             xFrmSendEmail.CurrentWorkOrderControl = DirectCast(xDocument.Controls(0), ctrlWorkOrder)
