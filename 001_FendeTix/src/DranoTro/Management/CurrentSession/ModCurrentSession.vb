@@ -196,7 +196,11 @@ Module modCurrentSession
                 modForms.frmMain.Disconnect()
             Else
                 CurrentClient = New Components.TCPConnection
-                CurrentClient.Connect(Settings.ModSettings.Host, Settings.ModSettings.AuxPort)
+                Try
+                    CurrentClient.Connect(Settings.ModSettings.Host, Settings.ModSettings.AuxPort)
+                Catch ex As Exception
+                    modForms.frmMain.Disconnect()
+                End Try
             End If
         Catch ex As Exception
         End Try
