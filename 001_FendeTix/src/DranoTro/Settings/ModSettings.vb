@@ -752,8 +752,11 @@ Module ModSettings
             ' will never be read back.
             Dim myWriter As New XmlTextWriter(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\Configuration Settings.xml", Encoding.UTF8)
 
-            myXmlSerializer.Serialize(myWriter, xSettings)
-            myWriter.Close()
+            Try
+                myXmlSerializer.Serialize(myWriter, xSettings)
+            Finally
+                myWriter.Close()
+            End Try
         Catch ex As Exception
             ' DO NOTHING, simply fail
         End Try
@@ -778,8 +781,11 @@ Module ModSettings
                 ' XmlSerializer creates the object with its default constructor and then sets only
                 ' the elements present in the file. Members missing from an older file keep their
                 ' constructor defaults.
-                xSettings = CType(myXmlSerializer.Deserialize(myReader), Components.Settings)
-                myReader.Close()
+                Try
+                    xSettings = CType(myXmlSerializer.Deserialize(myReader), Components.Settings)
+                Finally
+                    myReader.Close()
+                End Try
             Else
                 xSettings = New Components.Settings
             End If
