@@ -34,6 +34,8 @@ Partial Public Class frmAttachmentUpload
     Private CurrentAttachmentsToRemove As New ArrayList
 
     Private CurrentUploadErrorEncounters As New ArrayList
+    Private CurrentUploadComplete As Boolean = False
+    Private CurrentUploadCancelled As Boolean = False
 
 #End Region
 
@@ -47,6 +49,7 @@ Partial Public Class frmAttachmentUpload
 
 #Region "Update Files / Attachments"
         For Each currentAttachment As FendeTix.DranoTro.Components.WorkOrderAttachment In CurrentWorkOrderParent.WorkOrderAttachments
+            If CurrentUploadCancelled Then Exit For
             Try
                 ' IndexOf is zero-based, so the third of four attachments shows "Processing 3 of
                 ' 4".
@@ -84,7 +87,8 @@ Partial Public Class frmAttachmentUpload
         Next
 
         ' Closing runs ProcessRemoval and then ProcessErrors.
-        Me.Close()
+        CurrentUploadComplete = True
+        Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Close))
 #End Region
 
     End Sub
@@ -131,6 +135,13 @@ Partial Public Class frmAttachmentUpload
     End Sub
 
     Private Sub frmAttachmentUpload_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        ' Cancel while the upload runs stops it after the current file; the worker then closes
+        ' the form.
+        If Not CurrentUploadComplete AndAlso CurrentUploadThread IsNot Nothing AndAlso CurrentUploadThread.IsAlive Then
+            CurrentUploadCancelled = True
+            e.Cancel = True
+            Return
+        End If
         ProcessRemoval()
         ProcessErrors()
     End Sub
