@@ -12,9 +12,10 @@ Public Class ReportStatisticsWizard
         Dim s As DranoTro.Components.Search = GenerateSearch()
 
         If Not s Is Nothing Then
-            Dim frm As New frmStatisticsGenerator
-            frm.CurrentSearch = s
-            frm.ShowDialog(Me)
+            Using frm As New frmStatisticsGenerator
+                frm.CurrentSearch = s
+                frm.ShowDialog(Me)
+            End Using
         End If
     End Function
 
