@@ -104,9 +104,12 @@ Public Class ReportWizardDialog
                 'This is a valid item.
                 'Retrieve the corresponding query
                 Dim varReportQuery As ReportQuery = varItem.Tag2
+                If ConditionControlCollection.ConditionObjectType <> CurrentReportType Then
+                    ConditionControlCollection.ConditionObjectType = CurrentReportType
+                    GenerateDateFields()
+                End If
                 chkIncludeTaskNoteInformation.Checked = varReportQuery.ReportQuery_IncludeAdditionalNoteInfo
                 If varReportQuery.ReportQuery_CallLogReport = True Then
-                    GenerateReportTypes(lstReportTypes.SelectedItem)
                     lstUserType.SelectedItem = varReportQuery.ReportQuery_CallLogType
                     lstTechnician.Text = varReportQuery.ReportQuery_CallLogUsername
                 End If
@@ -151,7 +154,7 @@ Public Class ReportWizardDialog
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
         Try
-            Dim ObjectBrowserDialog As New frmObjectBrowser()
+            Using ObjectBrowserDialog As New frmObjectBrowser()
             ObjectBrowserDialog.CurrentBrowseMode = TheObjectType.User
             ObjectBrowserDialog.CurrentSideBarMode = TheCurrentSideBarMode.None
             ObjectBrowserDialog.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
@@ -168,6 +171,7 @@ Public Class ReportWizardDialog
                     MagnoBoxList.Reset()
                 End If
             End If
+            End Using
         Catch ex As Exception
 
         End Try
@@ -609,6 +613,7 @@ Public Class ReportWizardDialog
                     For Each REP As ReportQuery In varQueries
                         If REP.ReportQuery_Name = varQuery.ReportQuery_Name Then
                             varQueries.Remove(REP)
+                            Settings("SavedReportQueries") = varQueries
                             Me.lstReports.Items.Remove(varItem)
                             CurrentStep = TheCurrentStep.Step1
                             Me.Cursor = Cursors.Default
