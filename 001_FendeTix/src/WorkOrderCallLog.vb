@@ -175,6 +175,7 @@ Public Class WorkOrderCallLog
         Else
             Dim denied As New frmSecurityDialog
             denied.ShowDialog()
+            SubItem.SubItems(SubItemIndex).Text = PreviousSelection
         End If
     End Sub
     Public Sub LookUpUser(ByVal SubItem As ListViewItem, ByVal UserType As TheUserType, ByVal SubItemIndex As Integer, ByVal PreviousSelection As String)
@@ -191,7 +192,7 @@ Public Class WorkOrderCallLog
 
                 ' An exception from an empty selection is swallowed by the Catch below, and the
                 ' cursor is still reset after End Try.
-                If frmLookUp.CurrentSelectedItems Is Nothing Then Exit Try
+                If frmLookUp.CurrentSelectedItems Is Nothing Then SubItem.SubItems(SubItemIndex).Text = PreviousSelection : Exit Try
                 Dim selectedUser As User = frmLookUp.CurrentSelectedItems(0)
                 SubItem.SubItems(SubItemIndex).Text = selectedUser.User_Name
                 SubItem.SubItems(SubItemIndex).ForeColor = Nothing
@@ -200,7 +201,7 @@ Public Class WorkOrderCallLog
                 SubItem.SubItems(SubItemIndex).Text = PreviousSelection
             End If
         Catch ex As Exception
-
+            SubItem.SubItems(SubItemIndex).Text = PreviousSelection
         End Try
         Cursor.Current = Cursors.Default
     End Sub
