@@ -551,7 +551,7 @@ Partial Class ctrlArticle
         'AttachmentsControl
         '
         Me.AttachmentsControl.AttachmentCollection = CType(resources.GetObject("AttachmentsControl.AttachmentCollection"), FendeTix.DranoTro.Components.AttachmentCollection)
-        Me.AttachmentsControl.AttachmentObjectType = TheObjectType.WorkOrder
+        Me.AttachmentsControl.AttachmentObjectType = TheObjectType.KnowledgeBase
         Me.AttachmentsControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.CurrentPolicyRenderer.SetFieldName(Me.AttachmentsControl, "knowledge_base_attachments")
         Me.AttachmentsControl.Location = New System.Drawing.Point(1, 1)
