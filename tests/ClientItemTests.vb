@@ -61,6 +61,34 @@ Public Class ClientItemTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
+    ' Knowledge base: Close on a new article not yet saved asks to save it, and Yes creates the
+    ' article on the server and closes the tab without asking again.
+    <Fact>
+    Public Sub NewArticleIsSavedOnCloseAgainstServer()
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Main.Article_Add()
+        Dim Window As ctrlArticle = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlArticle)
+        Window.txtTitle.Text = "Closing " & UserName
+        Dim Asked As Integer = 0
+        Using Answer As New System.Windows.Forms.Timer With {.Interval = 200}
+            ' The first message is the save question, answered Yes; any later one is cancelled.
+            AddHandler Answer.Tick, Sub()
+                                        For Each Box As Form In Application.OpenForms.Cast(Of Form).Where(Function(F) F.Modal AndAlso F.GetType.Name = "MessageBoxForm").ToArray
+                                            Asked += 1
+                                            Box.DialogResult = If(Asked = 1, DialogResult.Yes, DialogResult.Cancel)
+                                        Next
+                                    End Sub
+            Answer.Start()
+            Window.btnClose.PerformClick()
+        End Using
+        Assert.Empty(WindowErrors)
+        Assert.Equal(1, Asked)
+        Dim Saved As DranoTro.Components.KnowledgeBaseArticle = DranoTro.Components.KnowledgeBaseManagement.Article_Retrieve(Window.CurrentKBID).ReturnObject
+        Assert.Equal("Closing " & UserName, Saved.Article_Title)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
     ' Assets: New Asset, answered with a blank asset, opens a tab whose Create saves the asset on
     ' the server.
     <Fact>

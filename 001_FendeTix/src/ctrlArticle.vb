@@ -183,8 +183,8 @@ Public Class ctrlArticle
         If Not MainFormClosed Then
 
             ' This runs on a worker thread, so the UI stays responsive during retrieval.
-            ' MainFormClosed is checked again after the pause and before each Invoke, so nothing
-            ' is marshalled to controls that are being torn down.
+            ' MainFormClosed is checked again after the pause and before each Invoke, and an
+            ' Invoke that fails because this control was disposed is ignored.
             System.Threading.Thread.Sleep(500)
 
             If Not MainFormClosed Then
@@ -201,13 +201,19 @@ Public Class ctrlArticle
                     If Not MainFormClosed Then
                         ' Controls must be touched on the thread that created them, so rendering
                         ' goes through Invoke.
-                        Invoke(New RenderArticle_Delegate(AddressOf RenderArticle))
+                        Try
+                            Invoke(New RenderArticle_Delegate(AddressOf RenderArticle))
+                        Catch ex As InvalidOperationException When IsDisposed OrElse Disposing
+                        End Try
                     End If
 
                 Else
 
                     If Not MainFormClosed Then
-                        Invoke(New del_RenderError(AddressOf RenderError), KbManagementResponse)
+                        Try
+                            Invoke(New del_RenderError(AddressOf RenderError), KbManagementResponse)
+                        Catch ex As InvalidOperationException When IsDisposed OrElse Disposing
+                        End Try
                     End If
 
                 End If
@@ -476,10 +482,14 @@ Public Class ctrlArticle
 
                     'Generate yes action.
                     Case DialogResult.Yes
-                        ' Edit saves, then Close runs again. If the save was accepted,
+                        ' Add or Edit saves, then Close runs again. If the save was accepted,
                         ' CurrentChangesSaved is True and the tab is removed. Otherwise the save
                         ' prompt appears again.
-                        Edit()
+                        If CurrentMode = TheCurrentMode.Add Then
+                            Add()
+                        Else
+                            Edit()
+                        End If
                         Close()
 
                         'Generate no action.
