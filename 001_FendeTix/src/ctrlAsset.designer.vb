@@ -515,7 +515,7 @@ Partial Class ctrlAsset
         Me.txtComments.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.CurrentPolicyRenderer.SetFieldName(Me.txtComments, "Asset_BarCode")
+        Me.CurrentPolicyRenderer.SetFieldName(Me.txtComments, "Asset_Comments")
         Me.txtComments.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtComments.Location = New System.Drawing.Point(96, 8)
         Me.txtComments.Name = "txtComments"
