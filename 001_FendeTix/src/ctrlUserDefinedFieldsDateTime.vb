@@ -100,6 +100,7 @@ Public Class ctrlUserDefinedFieldsDateTime
             ' regional settings.
             Me.txtDateTime.Text = CStr(frmDatePicker.ReturnDate)
         End If
+        frmDatePicker.Dispose()
         Cursor.Current = Cursors.Default
     End Sub
 
