@@ -129,7 +129,7 @@ Public Class ctrlUserDefinedFieldsLookup
     ''' </summary>
     Public Sub Lookup()
         Try
-            Dim frmSelector As New frmObjectBrowser
+            Using frmSelector As New frmObjectBrowser
             frmSelector.CurrentBrowseMode = Me.CurrentLookupType
             frmSelector.CurrentSideBarMode = TheCurrentSideBarMode.None
             frmSelector.CurrentSelectionMode = TheCurrentSelectionMode.SelectMulti
@@ -157,6 +157,7 @@ Public Class ctrlUserDefinedFieldsLookup
                     Me.CurrentWorkOrderParent.CurrentChangesSaved = False
                 End If
             End If
+            End Using
         Catch ex As Exception
             'do nothing
         End Try
