@@ -42,7 +42,7 @@ Partial Public Class ctrlWorkOrder
 
             ' This must run before WoDateDue is overwritten from txtDateDue below, or the old and
             ' new due dates would always match.
-            If CurrentWorkOrder.WoDateDue <> txtDateDue.Text Then CurrentWorkOrder.RelatedItems("WorkOrder_Overdue_Notification_Sent") = "False"
+            Dim DueDateChanged As Boolean = (CurrentWorkOrder.WoDateDue <> txtDateDue.Text)
 
         CurrentWorkOrder.WoSummary = txtSummary.Text
         ' The priority is stored as the list index, so reordering lstPriority changes what stored
@@ -77,6 +77,7 @@ Partial Public Class ctrlWorkOrder
             CurrentWorkOrder.Attachments = AttachmentsControl.AttachmentCollection
 
             CurrentWorkOrder.RelatedItems = LinkedItemsControl.LinkCollection
+            If DueDateChanged Then CurrentWorkOrder.RelatedItems("WorkOrder_Overdue_Notification_Sent") = "False"
 
             ' This is written after RelatedItems is replaced from LinkCollection above; setting it
             ' earlier would lose it.
@@ -240,7 +241,7 @@ Partial Public Class ctrlWorkOrder
                         If Result = DialogResult.Yes Then
 
                             CurrentWorkOrder.DateModified = Now
-                            Edit()
+                            Return Edit()
 
                         End If
 
