@@ -72,6 +72,7 @@ Partial Public Class ctrlWorkOrder
             If DialogResponse = Windows.Forms.DialogResult.OK Then
                 EditItemToListView(MyItem, WorkOrderItemDialog.WorkOrderNoteControl.WorkOrderNote)
             End If
+            WorkOrderItemDialog.Dispose()
 
         End If
         lstItems.Refresh()
@@ -100,6 +101,7 @@ Partial Public Class ctrlWorkOrder
             If DialogResponse = Windows.Forms.DialogResult.OK Then
                 EditItemToListView(MyItem, WorkOrderItemDialog.WorkOrderNoteControl.WorkOrderNote)
             End If
+            WorkOrderItemDialog.Dispose()
 
         End If
         lstItems.Refresh()
@@ -227,6 +229,7 @@ Partial Public Class ctrlWorkOrder
         Else
             Me.CurrentDateTextBox.Text = frmDate.ReturnDate
         End If
+        frmDate.Dispose()
 
         Cursor.Current = Cursors.Default
 
