@@ -15,14 +15,14 @@ Public Class frmAbout
         lblAppName.Text = System.Windows.Forms.Application.ProductName
         Me.lblInfo.Text = "Using Microsoft .NET Framework version " & _
         System.Runtime.InteropServices.RuntimeEnvironment.GetSystemVersion.ToString
-        ' If the release date cannot be converted, the version label gets a fixed fallback text
+        ' If the release date cannot be converted, the version label keeps the product version
         ' and the date label keeps its designer placeholder.
         Try
             lblVersion.Text = System.Windows.Forms.Application.ProductName & " (" & System.Windows.Forms.Application.ProductVersion & ")"
             lblReleasedDate.Text = "Released " & FormatDateTime(CDate(modForms.AssemblyDateReleased), DateFormat.LongDate)
 
         Catch ex As Exception
-            lblVersion.Text = System.Windows.Forms.Application.ProductName & " 3.0"
+            lblVersion.Text = System.Windows.Forms.Application.ProductName & " (" & System.Windows.Forms.Application.ProductVersion & ")"
         End Try
 
     End Sub
