@@ -784,7 +784,14 @@ Public Class ClientAuditTests
                                         Next
                                     End Sub
             Driver.Start()
-            Answering(DialogResult.OK, Sub() ClientItemTests.Click(Window.ctrlAssetInformation.CtrlAssetAuditOptions.btnAuditNow))
+            ' The audit's worker shows its progress on the wizard; a control touched from another
+            ' thread throws.
+            Control.CheckForIllegalCrossThreadCalls = True
+            Try
+                Answering(DialogResult.OK, Sub() ClientItemTests.Click(Window.ctrlAssetInformation.CtrlAssetAuditOptions.btnAuditNow))
+            Finally
+                Control.CheckForIllegalCrossThreadCalls = False
+            End Try
         End Using
         Assert.Empty(WindowErrors)
         Assert.Equal(1, Wizards)

@@ -45,6 +45,12 @@ Public Class frmAssetAudit
 
     Private varCurrentAuditThread As Thread
     Private varStatusList As New ArrayList
+    Private varAuditUsername As String
+    Private varAuditPassword As String
+
+    Delegate Sub SetControlText_Delegate(ByVal Target As Control, ByVal Value As String)
+    Delegate Sub AddAssetToListView_Delegate(ByVal Item() As Object, ByVal InsertIndex As Integer)
+    Delegate Function EditAssetToListView_Delegate(ByVal Item() As Object) As Boolean
     Private varCurrentSpecifiedIP As String
     Public Property CurrentSpecifiedIP() As String
         Get
@@ -213,6 +219,9 @@ Public Class frmAssetAudit
 
         MagnoProgress1.Animated = True
 
+        varAuditUsername = txtNetworkUsername.Text
+        varAuditPassword = txtNetworkPassword.Text
+
         varCurrentAuditThread = New Thread(New ThreadStart(AddressOf Audit_Begin_Thread))
         varCurrentAuditThread.Start()
     End Sub
@@ -226,8 +235,8 @@ Public Class frmAssetAudit
             Dim Password As String
             Dim thisAsset As New Asset
             Dim thisAudit As New AssetAudit(thisAsset)
-            Username = txtNetworkUsername.Text
-            Password = txtNetworkPassword.Text
+            Username = varAuditUsername
+            Password = varAuditPassword
 
             ' When the address equals this machine's address as a string, empty credentials are
             ' used instead of the typed ones. The address must match exactly as entered.
@@ -239,8 +248,8 @@ Public Class frmAssetAudit
             Dim currentIP As String = ip
 
             Try
-                lblStatComputer.Text = currentIP
-                lblStatStat.Text = "Contacting computer..."
+                Me.Invoke(New SetControlText_Delegate(AddressOf SetControlText), lblStatComputer, currentIP)
+                Me.Invoke(New SetControlText_Delegate(AddressOf SetControlText), lblStatStat, "Contacting computer...")
 
                 Dim oHostInfo As IPHostEntry
 
@@ -253,11 +262,11 @@ Public Class frmAssetAudit
                     GoTo Audit_Begin_Thread_Finish
                 End Try
 
-                lblStatStat.Text = "Attempting to audit..."
+                Me.Invoke(New SetControlText_Delegate(AddressOf SetControlText), lblStatStat, "Attempting to audit...")
 
                 Select Case thisAudit.Retrieve(currentIP, Username, Password)
                     Case TheRequestResponse.[True]
-                        lblStatStat.Text = "Audit successful.  Processing information..."
+                        Me.Invoke(New SetControlText_Delegate(AddressOf SetControlText), lblStatStat, "Audit successful.  Processing information...")
 
                         thisAsset.Asset_KeepUpToDate = False
                         thisAsset.Asset_Host = ip
@@ -288,7 +297,7 @@ Create:
                                     If modForms.frmMain.CurrentFolderType = TheFolderType.Asset Then
                                         thisAsset.Identifier = CStr(thisResponse.ReturnID)
 
-                                        modForms.frmMain.AddAssetToListView(thisAsset.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames), -1)
+                                        modForms.frmMain.Invoke(New AddAssetToListView_Delegate(AddressOf modForms.frmMain.AddAssetToListView), New Object() {thisAsset.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames), -1})
                                     End If
                                 Catch ex As Exception
                                 End Try
@@ -315,7 +324,7 @@ Create:
 
                             If thisResponse.Response = TheRequestResponse.[True] Then
                                 If modForms.frmMain.CurrentFolderType = TheFolderType.Asset Then
-                                    modForms.frmMain.EditAssetToListView(thisExistingAsset.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames))
+                                    modForms.frmMain.Invoke(New EditAssetToListView_Delegate(AddressOf modForms.frmMain.EditAssetToListView), New Object() {thisExistingAsset.GenerateContentListItem(modForms.frmMain.GenerateListViewFieldNames)})
                                 End If
                             Else
                                 Error_Msg = thisResponse.ToErrorMessage
@@ -361,6 +370,10 @@ Audit_Begin_Thread_Finish:
             varCurrentAuditThread.Abort()
             varCurrentAuditThread = Nothing
         End If
+    End Sub
+
+    Private Sub SetControlText(ByVal Target As Control, ByVal Value As String)
+        Target.Text = Value
     End Sub
 
     Sub PopulateList()
