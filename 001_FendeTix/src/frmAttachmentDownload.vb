@@ -50,6 +50,8 @@ Partial Public Class frmAttachmentDownload
             Else
                 MessageBox.Show("The specified attachment could not be found on the DranoTro Server." & ControlChars.CrLf & ControlChars.CrLf & GenerateErrorString(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
+        Catch ex As ThreadAbortException
+            ' The dialog is closing, so no message is shown.
         Catch ex As Exception
             MessageBox.Show("The specified attachment could not be found on the DranoTro Server." & ControlChars.CrLf & ControlChars.CrLf & GenerateErrorString(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
