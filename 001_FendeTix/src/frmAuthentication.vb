@@ -153,6 +153,9 @@ Public Class frmAuthentication
     Private Sub chkRemember_CheckedChanged(ByVal sender As System.Object, _
                                             ByVal e As System.EventArgs) Handles chkRemember.CheckedChanged
         DranoTro.Settings.ModSettings.AuthenticationRemember = chkRemember.Checked
+        If Not chkRemember.Checked Then
+            DranoTro.Settings.ModSettings.AuthenticationPassword = String.Empty
+        End If
 
     End Sub
 
