@@ -32,6 +32,7 @@ Public Class frmBatchChange
     'Objects for this form:
     'RenderRetrievedItemOnControls_Delegate - Delegate to allow us to pass back to the main thread.
     Public Delegate Sub RenderRetrievedItemOnControls_Delegate(ByVal CurrentItem As Object)
+    Private Delegate Function CopySelectedRows_Delegate() As ListViewItem()
 
 #End Region
 
@@ -599,12 +600,12 @@ Public Class frmBatchChange
         System.Threading.Thread.Sleep(100)
 
         ' generates our updated field list
-        GenerateUpdatedFields()
+        Me.Invoke(New MethodInvoker(AddressOf GenerateUpdatedFields))
         ' With no field ticked nothing is edited, but the form is still closed with OK below.
         If Me.CurrentFieldUpdateList.Count > 0 Then
             ' creates the field list
             Dim CurrentListItem As ListViewItem
-            For Each CurrentListItem In frmMain.CenterListViewPanel.lstMain.SelectedItems
+            For Each CurrentListItem In CType(Me.Invoke(New CopySelectedRows_Delegate(AddressOf CopySelectedRows)), ListViewItem())
                 ' Rows without a String tag are skipped silently and add nothing to the error
                 ' list.
                 If TypeOf CurrentListItem.Tag Is String Then
@@ -617,7 +618,7 @@ Public Class frmBatchChange
                     ' RetrieveSelectedItem.
                     If Not CurrentItem Is Nothing Then
                         ' now enumerates through all items and generates values to insert
-                        EditSelectedItem(CurrentItem)
+                        Me.Invoke(New RenderRetrievedItemOnControls_Delegate(AddressOf EditSelectedItem), New Object() {CurrentItem})
                     Else
                         ' gets the error information
                         Me.CurrentErrorList.Add(ItemIdentifier & "|" & dtFunctions.ErrorGenerator(RequestResponse))
@@ -628,6 +629,15 @@ Public Class frmBatchChange
         ' ok, we are done at this point, so we will just show our item
         Me.DialogResult = DialogResult.OK
     End Sub
+
+    ''' <summary>
+    ''' Runs on the UI thread and copies the selected rows of the main list.
+    ''' </summary>
+    Private Function CopySelectedRows() As ListViewItem()
+        Dim Rows(frmMain.CenterListViewPanel.lstMain.SelectedItems.Count - 1) As ListViewItem
+        frmMain.CenterListViewPanel.lstMain.SelectedItems.CopyTo(Rows, 0)
+        Return Rows
+    End Function
 
     ''' <summary>
     ''' Fetches a fresh copy of the row's record from the remote service. It returns Nothing on
@@ -692,9 +702,10 @@ Public Class frmBatchChange
     ''' then either refreshes the list row or records an error.
     ''' </summary>
     Public Sub EditSelectedItem(ByVal Item As Object)
-        ' A field whose SetValue raises is skipped and the remaining fields are still applied
-        ' before the item is sent.
+        ' A field whose SetValue fails keeps the item from being sent, and its error is added
+        ' to the error list.
         On Error Resume Next
+        Dim FieldError As String = ""
 
         ' modifies our current field values
         Dim CurrentChangeValue As ArrayList
@@ -725,12 +736,13 @@ Public Class frmBatchChange
                     End If
                 Case Else
                     ' just sets the current field to the given value
-                    Item.SetValue(CurrentChangeValue(0), CurrentChangeValue(1))
+                    If Not Item.SetValue(CurrentChangeValue(0), CurrentChangeValue(1)) AndAlso FieldError = "" Then FieldError = CurrentChangeValue(0) & ": " & dtFunctions.ErrorGenerator(TheRequestResponse.False)
             End Select
         Next
 
         ' Pass it to the remote service
         Dim RequestResponse As TheRequestResponse = TheRequestResponse.Failed_NotFound
+        If FieldError = "" Then
         Select Case Me.CurrentObjectType
             Case TheObjectType.Asset
                 'asset
@@ -748,6 +760,7 @@ Public Class frmBatchChange
                 'work order
                 RequestResponse = FendeTix.DranoTro.RemoteAccess.Service.modService.WorkOrder_Edit(Item, CurrentSession.CurrentUser)
         End Select
+        End If
 
         ' Handles success and failure cases
         Select Case RequestResponse
@@ -792,7 +805,8 @@ Public Class frmBatchChange
                         'work order
                         ItemString = "Work Order ID: " & CType(Item, WorkOrder).WoId
                 End Select
-                Me.CurrentErrorList.Add(ItemString & "|" & dtFunctions.ErrorGenerator(RequestResponse))
+                If FieldError = "" Then FieldError = dtFunctions.ErrorGenerator(RequestResponse)
+                Me.CurrentErrorList.Add(ItemString & "|" & FieldError)
         End Select
 
 
