@@ -47,7 +47,10 @@ Public Class frmBrowseUsers
                 Invoke(New del_SetStatus(AddressOf SetStatus), 2)
             End If
         Catch ex As Exception
-            Invoke(New del_SetStatus(AddressOf SetStatus), 2)
+            Try
+                Invoke(New del_SetStatus(AddressOf SetStatus), 2)
+            Catch
+            End Try
         End Try
     End Sub
     Private Sub SetStatus(ByVal Mode As Integer)
