@@ -120,7 +120,10 @@ Public Class frmBulletinAddEdit
         Catch ex As Exception
             ' Any exception on the worker thread is shown as the error state. An unhandled
             ' exception on a background thread would end the process.
-            Me.Invoke(New del_SetStatus(AddressOf Me.SetStatus), 1)
+            Try
+                Me.Invoke(New del_SetStatus(AddressOf Me.SetStatus), 1)
+            Catch
+            End Try
         End Try
     End Sub
 
@@ -188,6 +191,7 @@ Public Class frmBulletinAddEdit
             Me.CurrentBulletin.Bulletin_Usernames.FromArrayList(NewDialog.CurrentSelectedUsers)
             Me.txtUsers.Text = Me.CurrentBulletin.GenerateUserString(True)
         End If
+        NewDialog.Dispose()
 
         Cursor.Current = Cursors.Default
     End Sub
