@@ -72,13 +72,24 @@ Public Class frmClientManager
             Threading.Thread.Sleep(1000)
             ' Invoke runs RenderClients on the UI thread, which owns lstClients. The worker thread
             ' waits until rendering finishes.
-            Me.Invoke(var_RenderClients)
+            Try
+                Me.Invoke(var_RenderClients)
+            Catch ex As ObjectDisposedException
+            Catch ex As InvalidOperationException
+            End Try
             Exit Sub
         Else
-            pnlError.BringToFront()
-            pnlError.Visible = True
+            Try
+                Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf ShowError))
+            Catch ex As ObjectDisposedException
+            Catch ex As InvalidOperationException
+            End Try
             Exit Sub
         End If
+    End Sub
+    Private Sub ShowError()
+        pnlError.BringToFront()
+        pnlError.Visible = True
     End Sub
     Private Sub RenderClients()
         Try
@@ -136,6 +147,7 @@ Public Class frmClientManager
             frmMessageWindow.Message_SenderGUID = ClientProperties.Client_GUID
             frmMessageWindow.MinimizeBox = False
             frmMessageWindow.ShowDialog()
+            frmMessageWindow.Dispose()
         End If
         Windows.Forms.Cursor.Current = Cursors.Default
     End Sub
