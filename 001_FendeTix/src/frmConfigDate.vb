@@ -37,6 +37,8 @@ Public Class frmConfigDate
         End Set
     End Property
 
+    Private xSelectedFont As New Font("Tahoma", 8.25!, FontStyle.Bold, GraphicsUnit.Point)
+
     Public Sub CalculateChecks(ByVal SelectedCheckMark As System.Windows.Forms.RadioButton)
         lstDate.Enabled = False
         lstDateFrom.Enabled = False
@@ -50,7 +52,7 @@ Public Class frmConfigDate
             End If
         Next
 
-        SelectedCheckMark.Font = New Font("Tahoma", 8.25!, FontStyle.Bold, GraphicsUnit.Point)
+        SelectedCheckMark.Font = xSelectedFont
 
         ' The overlay panels are 4 pixels shorter than the picker. For example, a picker 20 high
         ' gives 16.
@@ -182,5 +184,9 @@ Public Class frmConfigDate
 
     Private Sub frmConfigDate_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
 
+    End Sub
+
+    Private Sub frmConfigDate_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        xSelectedFont.Dispose()
     End Sub
 End Class
