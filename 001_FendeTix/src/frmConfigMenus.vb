@@ -29,14 +29,15 @@ Public Class frmConfigMenus
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Cursor.Current = Cursors.WaitCursor
         Try
-            Dim newItem As frmBrowseForFolder = New frmBrowseForFolder(TheFolderRetrievalMode.IncludeFiles)
-            newItem.ReturnDirectory = "\Work Orders"
-            newItem.lblMain.Text = "Select a Send To folder..."
-            Dim _diagresult As DialogResult = newItem.ShowDialog()
-            If _diagresult = Windows.Forms.DialogResult.OK Then
-                ' No duplicate check is made, so choosing the same folder twice adds it twice.
-                lstItems.Items.Add(newItem.ReturnDirectory)
-            End If
+            Using newItem As frmBrowseForFolder = New frmBrowseForFolder(TheFolderRetrievalMode.IncludeFiles)
+                newItem.ReturnDirectory = "\Work Orders"
+                newItem.lblMain.Text = "Select a Send To folder..."
+                Dim _diagresult As DialogResult = newItem.ShowDialog()
+                If _diagresult = Windows.Forms.DialogResult.OK Then
+                    ' No duplicate check is made, so choosing the same folder twice adds it twice.
+                    lstItems.Items.Add(newItem.ReturnDirectory)
+                End If
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Hand, MessageBoxDefaultButton.Button1)
         End Try
