@@ -52,6 +52,7 @@ Public Class frmFavoritesOrganize
                     nwFolder = sFolder.CreateNew(tFolder2.Text, TheFolderType.Folder)
                     If nwFolder Is Nothing = True Then
                         tFolder2.Remove()
+                        Exit Sub
                     Else
                         tFolder2.Tag = nwFolder
                     End If
@@ -86,7 +87,7 @@ Public Class frmFavoritesOrganize
                     If Node Is DestinationNode = True Then
                         Return True
                     Else
-                        If IsSubNode(SourceNode, Node) = True Then
+                        If TypeOf (Node.Tag) Is Folder_OLDVERSION AndAlso IsSubNode(Node, DestinationNode) = True Then
                             Return True
                         End If
                     End If
