@@ -45,6 +45,20 @@ Public Class frmFeedback
         End Try
     End Sub
 
+    Private mSummary As String
+    Private mDescription As String
+    Private mOperatingSystem As Object
+    Private mType As Object
+    Private mEmail As String
+
+    Private Sub xRender(ByVal Good As Boolean, ByVal Message As String, ByVal Title As String)
+        Try
+            If Not Me.IsDisposed Then Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), Good, Message, Title)
+        Catch ex As ObjectDisposedException
+        Catch ex As InvalidOperationException
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Disabling the panel and button stops a second submission while the thread runs.
     ''' </summary>
@@ -52,6 +66,11 @@ Public Class frmFeedback
         progWait.Visible = True
         pnlSubmit.Enabled = False
         btnSubmit.Enabled = False
+        mSummary = txtSummary.Text
+        mDescription = txtDescription.Text
+        mOperatingSystem = lstOperatingSystem.SelectedItem
+        mType = lstType.SelectedItem
+        mEmail = txtEmail.Text
         Dim myThread As New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf xSubmit))
         myThread.Start()
     End Sub
@@ -65,15 +84,15 @@ Public Class frmFeedback
         Try
             ' The OS field is the list text plus the real version, e.g. "Microsoft Windows XP
             ' Version: 5.1.2600.0".
-            Result = DranoTro.Components.WebServicesLayer.Services.DraderelService.Products_SubmitRequestOrDefect(txtSummary.Text, txtDescription.Text, lstOperatingSystem.SelectedItem & " Version: " & System.Environment.OSVersion.Version.ToString(), Application.ProductName & " Version: " & Application.ProductVersion, lstType.SelectedItem, txtEmail.Text, DranoTro.Forms.modForms.AssemblyKey)
+            Result = DranoTro.Components.WebServicesLayer.Services.DraderelService.Products_SubmitRequestOrDefect(mSummary, mDescription, mOperatingSystem & " Version: " & System.Environment.OSVersion.Version.ToString(), Application.ProductName & " Version: " & Application.ProductVersion, mType, mEmail, DranoTro.Forms.modForms.AssemblyKey)
 
             If Result Then
-                Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), Result, "Thank you for taking the time to submit.  Your submission has been successfully received.", Application.ProductName)
+                xRender(Result, "Thank you for taking the time to submit.  Your submission has been successfully received.", Application.ProductName)
             Else
-                Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), Result, "An error occurred while processing the request.  Please try again.", "Error Submitting")
+                xRender(Result, "An error occurred while processing the request.  Please try again.", "Error Submitting")
             End If
         Catch ex As Exception
-            Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), False, "An error occurred while processing the request.  Please try again.", "Error Submitting")
+            xRender(False, "An error occurred while processing the request.  Please try again.", "Error Submitting")
         End Try
 
     End Sub
