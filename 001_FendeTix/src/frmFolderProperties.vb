@@ -80,7 +80,7 @@ Public Class frmFolderProperties
             ' present.
             Me.CurrentFolderProperties = Folders_Properties(Me.CurrentFolderPath)
             If Me.CurrentFolderSecurityProperties Is Nothing Then
-                Me.tbPermissions.Enabled = False
+                Me.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.DisablePermissionsTab))
             Else
                 ' Invoke marshals RenderProperties onto the UI thread and blocks this worker until
                 ' it returns.
@@ -90,6 +90,9 @@ Public Class frmFolderProperties
 
         End Try
 
+    End Sub
+    Private Sub DisablePermissionsTab()
+        Me.tbPermissions.Enabled = False
     End Sub
     Public Delegate Sub del_RenderProperties()
     ''' <summary>
