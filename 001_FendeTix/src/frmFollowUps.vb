@@ -41,7 +41,7 @@ Public Class frmFollowUps
             ' error status as a failed retrieval.
             If CurrentFollowUpCollection IsNot Nothing Then
                 ' Update the current status.
-                RenderCollection()
+                Me.Invoke(New MethodInvoker(AddressOf RenderCollection))
             Else
                 Me.Invoke(New del_FollowUpsSetStatus(AddressOf FollowUpsSetStatus), 2)
             End If
