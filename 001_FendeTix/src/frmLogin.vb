@@ -67,14 +67,14 @@ Public Class frmLogin
             Else : Me.Invoke(New del_UpdateStatus(AddressOf UpdateStatus), "Authenticating " & txtUserName.Text & "...")
             End If
         Catch ex As Exception
-            If threadConnection IsNot Nothing Then
+            If threadConnection Is Threading.Thread.CurrentThread Then
                 Me.Invoke(New del_RenderFrmLogin(AddressOf RenderFrmLogin), "The DranoTro was unable to connect to the remote server.  " _
                        & "To rectify this, try changing your connection settings.", TheConnectionError.FatalTryConnectionSettings)
             End If
             Exit Sub
         End Try
         Try
-            If threadConnection IsNot Nothing Then
+            If threadConnection Is Threading.Thread.CurrentThread Then
                 Dim versionResponse = modService.Server_CheckVersion()
                 Select Case versionResponse
                     Case TheRequestResponse.[True]
@@ -96,13 +96,13 @@ Public Class frmLogin
                                         Exit Sub
                                     End Try
 
-                                    If threadConnection IsNot Nothing Then
+                                    If threadConnection Is Threading.Thread.CurrentThread Then
                                         CurrentSession.CurrentHost = ModSettings.Host
                                         GetServerProperties()
                                         Me.Invoke(New del_RenderPostLogin(AddressOf RenderPostLogin))
                                     End If
                                 Else
-                                    If threadConnection IsNot Nothing Then
+                                    If threadConnection Is Threading.Thread.CurrentThread Then
                                         Me.Invoke(New del_RenderFrmLogin(AddressOf RenderFrmLogin), "You do not have permission to access the client interface.  " _
                                                 & "Please use a different username and password.", TheConnectionError.Failure)
                                     End If
@@ -114,7 +114,7 @@ Public Class frmLogin
                             RenderIncorrectPassword()
                         End If
                     Case Else
-                        If threadConnection IsNot Nothing Then
+                        If threadConnection Is Threading.Thread.CurrentThread Then
                             If versionResponse <> TheRequestResponse.CancelledErrorServerMismatch Then
                                 Me.Invoke(New del_RenderFrmLogin(AddressOf RenderFrmLogin), dtFunctions.ErrorGenerator(versionResponse), TheConnectionError.Failure)
                             Else 'Denotes that the server is running a newer (incompatible) version of DT. To incure backwards competability, allow access to Upgrade Center
@@ -124,6 +124,10 @@ Public Class frmLogin
                 End Select
             End If
         Catch ex As Exception
+            If threadConnection Is Threading.Thread.CurrentThread Then
+                Me.Invoke(New del_RenderFrmLogin(AddressOf RenderFrmLogin), "The DranoTro was unable to connect to the remote server.  " _
+                       & "To rectify this, try changing your connection settings.", TheConnectionError.FatalTryConnectionSettings)
+            End If
         End Try
 
         FirstStart = False
@@ -154,7 +158,7 @@ Public Class frmLogin
             CurrentSession.CurrentLocations = modService.Collection_GetAll(TheObjectType.Location)
             CurrentSession.CurrentKbCategories = modService.Collection_GetAll(TheObjectType.CMCategory)
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -235,7 +239,7 @@ Public Class frmLogin
     End Sub
 
     Public Sub RenderIncorrectPassword()
-        If threadConnection IsNot Nothing Then 'Check to see if the connection has been cancelled by the user.
+        If threadConnection Is Threading.Thread.CurrentThread Then 'Check to see if the connection has been cancelled by the user.
             Me.Invoke(New del_RenderFrmLogin(AddressOf RenderFrmLogin), "Incorrect username or password.  Please try again.", TheConnectionError.Failure)
         End If
     End Sub
@@ -407,6 +411,7 @@ Public Class frmLogin
 
     Public Sub frmLogin_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         Me.SetInitialLabel()
+        RemoveHandler Closing, AddressOf frmLogin_Closing
         AddHandler Closing, AddressOf frmLogin_Closing
     End Sub
 
