@@ -618,7 +618,7 @@ Partial Public Class frmMain
 
     Private Sub notificationIcon_BalloonClick(ByVal sender As System.Object) Handles notificationIcon.BalloonClick
         Try
-            If modCurrentSession.CurrentNotification(0) IsNot Nothing Then
+            If modCurrentSession.CurrentNotification IsNot Nothing AndAlso modCurrentSession.CurrentNotification(0) IsNot Nothing Then
                 Select Case modCurrentSession.CurrentNotification(0)
                     Case "Notification"
                         Cursor.Current = Cursors.WaitCursor
@@ -647,7 +647,8 @@ Partial Public Class frmMain
                 End Select
             End If
         Catch ex As Exception
-
+            Cursor.Current = Cursors.Default
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
