@@ -349,7 +349,7 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' This method clears and rebuilds the menu. It is also called from the tabs popup, whose items
-    ''' then mirror MainContextMenu.
+    ''' then mirror mnuCtxtMenu.
     ''' </summary>
     Public Sub EnableDeSelectedItemContextMenu()
 
@@ -714,7 +714,7 @@ Partial Public Class frmMain
             Select Case Array.IndexOf(CenterDocumentContainer.Documents, CenterDocumentContainer.ActiveDocument)
                 Case 0 'Center Listview
                     EnableDeSelectedItemContextMenu()
-                    MainContextMenuTabs.Items = MainContextMenu.Items
+                    MainContextMenuTabs.Items = mnuCtxtMenu.Items
                 Case Else 'All other documents
                     If TypeOf CenterDocumentContainer.ActiveDocument.Controls.Item(0) Is ctrlWorkOrder Then
                         MainContextMenuTabs.Items.Add(mnuSave)
