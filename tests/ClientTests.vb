@@ -320,4 +320,32 @@ Partial Public Class ClientServerTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
+    ' A work order tab closed with the middle button and kept by Cancel in the save question stays
+    ' open with its changes.
+    <Fact>
+    Public Sub TabKeptByCancelStaysOpenAgainstServer()
+        Dim Created = DranoTro.Components.WorkOrderManagement.WorkOrder_Create(UserName, "secret", New DranoTro.Components.WorkOrder With {.WoSummary = "Scanner " & UserName, .Path = "\Work Orders"})
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        WaitFor(Function() Not Main.CurrentIsProcessing, 60)
+        Main.Open_WorkOrderItem(Created.ReturnID, True)
+        Dim Tab As TD.SandDock.DockControl = Main.CenterDocumentContainer.ActiveDocument
+        Dim Window As ctrlWorkOrder = CType(Tab.Controls(0), ctrlWorkOrder)
+        WaitFor(Function() Window.txtSummary.Text = "Scanner " & UserName, 60)
+        Window.lstPriority.SelectedIndex = 0
+        Window.txtSummary.Text = "Scanner jams " & UserName
+        Window.CurrentChangesSaved = False
+        Dim Place As Drawing.Rectangle = CType(GetType(TD.SandDock.DockContainer).GetField("tabBounds", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Main.CenterDocumentContainer), List(Of Drawing.Rectangle))(Array.IndexOf(Main.CenterDocumentContainer.Documents, Tab))
+        Dim Centre As Drawing.Point = Main.CenterDocumentContainer.PointToScreen(New Drawing.Point(Place.X + Place.Width \ 2, Place.Y + Place.Height \ 2))
+        Answering(DialogResult.Cancel, Sub()
+                                           XdoTool("mousemove --sync " & Centre.X & " " & Centre.Y & " click 2")
+                                           WaitFor(Function() False, 2)
+                                       End Sub)
+        Assert.False(Window.IsDisposed)
+        Assert.Contains(Tab, Main.CenterDocumentContainer.Documents)
+        Assert.Equal("Scanner jams " & UserName, Window.txtSummary.Text)
+        Window.CurrentChangesSaved = True
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
 End Class

@@ -132,7 +132,7 @@ Partial Public Class frmMain
                 ' exist on the hosted control and return a Boolean. If it throws first, the Catch
                 ' drops the error, e.Cancel keeps its default and the tab closes without asking.
                 e.Cancel = Not CurrentControl.Close()
-                If e.Cancel = True Then
+                If e.Cancel = False Then
                     If Not e.DockControl Is Nothing Then
                         If e.DockControl.Controls.Count > 0 Then
                             If Not e.DockControl.Controls.Item(0) Is Nothing Then
