@@ -280,11 +280,11 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub SelectNode(ByVal Path As String, ByVal TreeView As TreeView)
         For iNode As Integer = 0 To TreeView.GetNodeCount(False) - 1
-            If CurrentDirectory = ("\" + (TreeView.Nodes(iNode).FullPath)) Then
+            If Path = ("\" + (TreeView.Nodes(iNode).FullPath)) Then
                 TreeView.Nodes(iNode).Expand()
                 TreeView.SelectedNode = TreeView.Nodes(iNode)
             Else
-                SelectNode(CurrentDirectory, TreeView.Nodes(iNode))
+                SelectNode(Path, TreeView.Nodes(iNode))
             End If
         Next
     End Sub
@@ -453,7 +453,7 @@ Partial Public Class frmMain
                 Try
                     If TypeOf itm.Tag Is String AndAlso itm.Tag = "Work Order" Then
                         Dim idIndex As Integer = GenerateListViewFieldIndex("Identifier")
-                        If itm.SubItems(idIndex).Text = Wo(idIndex + 2) Then
+                        If itm.SubItems(idIndex).Text = Wo(idIndex + 3) Then
                             itm.Remove()
                             Return True
                         End If
