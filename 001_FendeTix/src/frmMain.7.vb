@@ -236,8 +236,8 @@ Partial Public Class frmMain
                                 If TypeOf ListView.Tag Is String Then
                                     If ListView.Tag = "Work Order" Then
                                         If xCharge <> -1 Or xHours <> -1 Then
-                                            Dim xCostCharge = ListView.SubItems(xCharge).Text
-                                            Dim xHoursCharge = ListView.SubItems(xHours).Text
+                                            Dim xCostCharge = If(xCharge <> -1, ListView.SubItems(xCharge).Text, "")
+                                            Dim xHoursCharge = If(xHours <> -1, ListView.SubItems(xHours).Text, "")
 
                                             If IsNumeric(xCostCharge) Then xTotal_Work_Order_Charge += xCostCharge
                                             If IsNumeric(xHoursCharge) Then xTotal_Work_Order_Hours += xHoursCharge
@@ -522,7 +522,7 @@ Partial Public Class frmMain
         CurrentBackOrForward = True
 
         Try
-            If Directories_Back.Count > 0 Then
+            If Directories_Forward.Count > 0 Then
 
                 FendeTix.DranoTro.Forms.modForms.frmMain.SetCurrentDirectory(Directories_Forward(Directories_Forward.Count - 1))
                 Directories_Forward.RemoveAt(Directories_Forward.Count - 1)
@@ -651,10 +651,14 @@ Partial Public Class frmMain
     Private Sub xGetFolders()
         Dim xResults As Object() = Folders_GetFolderTreeView(True)
 
-        pnlFenraNor.lstFolders.Nodes.Clear()
-        pnlFenraNor.lstFolders.ImageList = lstImages24
+        Me.Invoke(New MethodInvoker(AddressOf PrepareFolderNodes))
         Me.Invoke(New del_RenderFolders(AddressOf RenderFolders), xResults, pnlFenraNor.lstFolders.Nodes)
         Windows.Forms.Cursor.Current = Cursors.Default
+    End Sub
+
+    Private Sub PrepareFolderNodes()
+        pnlFenraNor.lstFolders.Nodes.Clear()
+        pnlFenraNor.lstFolders.ImageList = lstImages24
     End Sub
 
 End Class
