@@ -78,7 +78,9 @@ Partial Public Class frmMain
                 ' Date.Parse uses the current culture and throws on text it cannot read, and it
                 ' only runs when IsDate accepts the text.
                 Dim DateValue As Date = Date.Parse(ReturnValue)
-                If DateValue.Year = Now.Year Then
+                If DateValue.Date = Now.Date.AddDays(-1) Then
+                    ReturnValue = "Yesterday"
+                ElseIf DateValue.Year = Now.Year Then
                     If DateValue.DayOfYear = Now.DayOfYear Then
                         ReturnValue = "Today"
                     ElseIf DateValue.DayOfYear = Now.DayOfYear - 1 Then
@@ -599,7 +601,7 @@ StartOver:
                             ' Only the last selected item brings an already open tab to the front.
                             ' Earlier items that are already open are skipped, so the final active
                             ' tab belongs to the last selection.
-                            If CenterListViewPanel.lstMain.SelectedItems.IndexOf(CurrentItem) = CenterListViewPanel.lstMain.SelectedItems.Count - 1 Then
+                            If ListView.SelectedItems.IndexOf(CurrentItem) = ListView.SelectedItems.Count - 1 Then
                                 ' The work order ID is read from sub-item 1, not from the
                                 ' "Identifier" column index.
                                 Open_WorkOrderItem(CInt(CurrentItem.SubItems(1).Text), True)
