@@ -350,7 +350,7 @@ Skip:
                         Application.DoEvents()
 
                         For Each ListViewItem As ListViewItem In Me.CenterListViewPanel.lstMain.SelectedItems
-                            If Not TypeOf ListViewItem.Tag Is String Then
+                            If TypeOf ListViewItem.Tag Is String Then
 
                                 'Bring forward if already open
                                 For Each tempdoc As DockControl In Me.CenterDocumentContainer.Documents
