@@ -123,8 +123,12 @@ Public Class frmNoteNew
 
     Private Sub lstItems_OnItemRemoved(ByVal Item As DraderelBoxSubItem) Handles lstItems.OnItemRemoved
 
-        ' This only shows the instructions again. The stored type and identifier are kept.
+        ' Show the instructions again and return the stored type, identifier and OK state to their
+        ' initial values.
         pnlStat.BringToFront()
+        CurrentObjectType = Nothing
+        CurrentIdentifier = 0
+        btnOK.Enabled = False
 
     End Sub
 
