@@ -152,7 +152,10 @@ Public Class frmOperations
     Private Sub frmOperations_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         varWindowClosed = True
         btnCancel.Enabled = False
-        Me.CompleteOperation()
+        ' With a worker running, CompleteOperation runs once that worker has stopped.
+        If tempThread Is Nothing Then
+            Me.CompleteOperation()
+        End If
     End Sub
 
     Private Sub frmOperations_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -392,15 +395,15 @@ Public Class frmOperations
                         End If
                     End If
                 Catch ex As Exception
+                    Try
+                        CType(WorkOrderItem(0), ListViewItem).ImageIndex = CType(WorkOrderItem(1), Integer)
+                    Catch ex2 As Exception
+                    End Try
+                    ErrorEncounters.Add("Item|" & ex.Message)
                 End Try
             End If
         Next
-        If varWindowClosed = False Then
-            ' del_RenderMainForm is reused only because its parameterless signature matches Close.
-            ' Closing raises FormClosing on the UI thread, so CompleteOperation runs there after
-            ' the last item.
-            Me.Invoke(New frmOperations.del_RenderMainForm(AddressOf Me.Close))
-        End If
+        Me.EndWorker()
 
     End Sub
 
@@ -456,9 +459,10 @@ Public Class frmOperations
                                         Catch ex As Exception
                                         End Try
                                     End If
-                                    ' The stored row is the clone. Once the destination is the
-                                    ' current directory, it carries the copy's ReturnID, so
-                                    ' reversing this entry targets the copy and not its source.
+                                    ' The stored row is the clone. It carries the copy's
+                                    ' ReturnID, so reversing this entry targets the copy and
+                                    ' not its source.
+                                    ListViewItem.SubItems(xIdentifierIndex).Text = CType(Response.ReturnID, String)
                                     UndoRedoItem.UndoRedoObjects.Add(New Object() {ListViewItem, ListViewItem.ImageIndex})
                                 Else
                                     ErrorEncounters.Add("Item #" & ListViewItem.SubItems(xIdentifierIndex).Text & "|" & ErrorGenerator(Response.Response))
@@ -468,12 +472,11 @@ Public Class frmOperations
                         End If
                     End If
                 Catch ex As Exception
+                    ErrorEncounters.Add("Item|" & ex.Message)
                 End Try
             End If
         Next
-        If varWindowClosed = False Then
-            Me.Invoke(New frmOperations.del_RenderMainForm(AddressOf Me.Close))
-        End If
+        Me.EndWorker()
 
     End Sub
 
@@ -506,9 +509,7 @@ Public Class frmOperations
                 End Try
             End If
         Next
-        If varWindowClosed = False Then
-            Me.Invoke(New frmOperations.del_RenderMainForm(AddressOf Me.Close))
-        End If
+        Me.EndWorker()
     End Sub
 
     Private Sub Item_Delete()
@@ -526,8 +527,8 @@ Public Class frmOperations
                             modForms.frmMain.BeginInvoke(New frmOperations.del_UpdateStatus(AddressOf Me.UpdateStatus), "Deleting Item(s): " & CInt((progMain.Value / progMain.Maximum) * 100) & "% Complete", "", True)
                         End If
                         Dim IdentifierIndex As Integer = modForms.frmMain.GenerateListViewFieldIndex("Identifier")
-                        ' A non-numeric identifier throws here. The per-item Try swallows it, so
-                        ' that item is skipped without an error entry.
+                        ' A non-numeric identifier throws here. The per-item Try records it as an
+                        ' error entry and skips that item.
                         Dim xItemIdentifier As Integer = CType(ListViewItem.SubItems(IdentifierIndex).Text, Integer)
                         Dim xItemType As TheObjectType
                         ' A tag outside these five leaves xItemType at its default value.
@@ -558,13 +559,27 @@ Public Class frmOperations
                         End If
                     End If
                 Catch ex As Exception
-
+                    ErrorEncounters.Add("Item: " & ListViewItem.Text & "|" & ex.Message)
                 End Try
             End If
         Next
-        If varWindowClosed = False Then
-            Me.Invoke(New frmOperations.del_RenderMainForm(AddressOf Me.Close))
-        End If
+        Me.EndWorker()
+    End Sub
+
+    ''' <summary>
+    ''' Ends a worker: runs CompleteOperation on the main form's thread after the last item has
+    ''' finished, then closes the form if it is still open, so the caller of ShowDialog finds the
+    ''' operation completed.
+    ''' </summary>
+    Private Sub EndWorker()
+        modForms.frmMain.Invoke(New frmOperations.del_CompleteOperation(AddressOf Me.CompleteOperation))
+        Try
+            If varWindowClosed = False Then
+                ' del_RenderMainForm is reused only because its parameterless signature matches Close.
+                Me.Invoke(New frmOperations.del_RenderMainForm(AddressOf Me.Close))
+            End If
+        Catch ex As Exception
+        End Try
     End Sub
 
     Public Sub RemoveWorkOrderFromListView(ByVal ListViewItem As ListViewItem)
