@@ -17,8 +17,9 @@ Public Class frmProperties
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
-        Me.ObjectIdentifier = ObjectIdentifier
+        Me.CreateHandle()
         Me.ObjectType = ObjectType
+        Me.ObjectIdentifier = ObjectIdentifier
     End Sub
 
 #End Region
@@ -108,12 +109,11 @@ Public Class frmProperties
         ' only the security dialog.
         If CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.WorkOrders_Modify) Then
             If MessageBox.Show("Are you sure you would like to clear the related information from this work order?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
-                If Not varObjectParent Is Nothing Then
+                If TypeOf varObjectParent Is WorkOrder Then
                     ' The entries are emptied in memory before saving; the list view is cleared
                     ' only after the save succeeds.
                     varObjectParent.RelatedItems.Clear()
                     If varWindowClosed = False Then
-                        ' DirectCast throws if the loaded object is not a WorkOrder.
                         Dim Response As Response = WorkOrderManagement.WorkOrder_Edit(CurrentUser.User_Name, CurrentUser.User_Password, DirectCast(varObjectParent, WorkOrder))
                         If Response.Response = TheRequestResponse.[True] Then
                             Me.lstRelatedItems.Items.Clear()
