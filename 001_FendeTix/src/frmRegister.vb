@@ -31,6 +31,7 @@ Partial Public Class frmRegister
 		Cursor.Current = Cursors.WaitCursor
 		Dim fPrivacyPolicy As New frmPrivacyPolicy
 		fPrivacyPolicy.ShowDialog()
+		fPrivacyPolicy.Dispose()
 		Cursor.Current = Cursors.Default
 
 	End Sub
