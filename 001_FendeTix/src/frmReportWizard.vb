@@ -65,7 +65,11 @@ Public Class frmReportWizard
                 ' further Next generates the report again.
                 Case TheCurrentStep.DefineReport
                     btnBack.Enabled = True
-                    GenerateReport()
+                    If lstReports.SelectedItems.Count = 1 Then
+                        GenerateReport()
+                    Else
+                        MessageBox.Show("Please select a report to generate, then click Next.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    End If
             End Select
         End Set
     End Property
@@ -168,6 +172,7 @@ Public Class frmReportWizard
         Dim r As DialogResult = ofrm.ShowDialog()
         If r = DialogResult.OK Then
         End If
+        ofrm.Dispose()
 
     End Sub
     Public Sub GenerateDateTypes()
