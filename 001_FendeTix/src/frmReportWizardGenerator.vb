@@ -99,11 +99,12 @@ Public Class frmReportWizardGenerator
                                 PrintManagement.PrintCollectionArray(modSettings.ClientProperties.Client_CompanyName, GenerateReportTitle(False), GenerateReportTitle(True), CurrentReportFields, CurrentReportObjectCollection, CurrentGroupByFieldName, CurrentReportCollectionSubnotes, CurrentReportCollectionCallLogs)
                             End If
                         End If
-                    Else
+                    ElseIf CurrentThreadIsAlive Then
                         ' Invoke runs RenderError on the form's thread, which owns the message box
                         ' and DialogResult. The worker waits here until the user dismisses the
                         ' message.
                         Me.Invoke(New RenderError_Delegate(AddressOf RenderError))
+                        Exit Sub
                     End If
                     '============================================================================================================
 
@@ -115,8 +116,9 @@ Public Class frmReportWizardGenerator
                     ' CurrentReportObjectParentIdentifier.
                     If Not CurrentReportObjectParent Is Nothing Then
                         If CurrentThreadIsAlive Then PrintManagement.PrintObjectParent(modSettings.ClientProperties.Client_CompanyName, CurrentReportObjectParent)
-                    Else
+                    ElseIf CurrentThreadIsAlive Then
                         Me.Invoke(New RenderError_Delegate(AddressOf RenderError))
+                        Exit Sub
                     End If
                     '============================================================================================================
 
@@ -127,7 +129,7 @@ Public Class frmReportWizardGenerator
         Catch ex As Exception
             ' Any exception from searching, fetching or printing ends up here, so the user only
             ' ever sees the one generic message.
-            Me.Invoke(New RenderError_Delegate(AddressOf RenderError))
+            If CurrentThreadIsAlive Then Me.Invoke(New RenderError_Delegate(AddressOf RenderError))
 
         End Try
     End Sub
