@@ -239,6 +239,7 @@ Public Class frmSaveChanges
                 .SelectedIndex = 0
                 frmError.ShowDialog()
             End With
+            frmError.Dispose()
         End If
     End Sub
 End Class
