@@ -47,7 +47,7 @@ Public Class frmSendMail
 
                 End If
             Catch ex As Exception
-
+                MessageBox.Show("The work order could not be loaded: " & ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
 
@@ -86,7 +86,9 @@ Public Class frmSendMail
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show("The user lookup could not be completed: " & ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            If Not objBrowser Is Nothing Then objBrowser.Dispose()
         End Try
         Cursor.Current = Cursors.Default
     End Sub
