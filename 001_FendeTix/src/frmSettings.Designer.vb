@@ -286,7 +286,6 @@ Partial Class frmSettings
         '
         'btnCompanyInformation
         '
-        Me.btnCompanyInformation.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnCompanyInformation.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnCompanyInformation.Location = New System.Drawing.Point(268, 88)
         Me.btnCompanyInformation.Name = "btnCompanyInformation"
