@@ -45,10 +45,12 @@ Public Class frmStatisticsViewer
         lstStatistics.Items.Clear()
 
         Dim arrStats As ArrayList = ReportQuery.ReportQuery_Data
+        Dim strFilter As String = CStr(lstFilter.SelectedItem)
 
         Dim lvItem As ListViewItem
 
         For Each arrStatGroup As ArrayList In arrStats
+            If strFilter IsNot Nothing AndAlso strFilter <> "All Statistics" AndAlso CStr(arrStatGroup(0)) <> strFilter Then Continue For
             ' A blank row goes before every group heading, the first one included.
             lstStatistics.Items.Add(New ListViewItem(New String() {"", ""}))
 
