@@ -18,7 +18,7 @@ Inherits System.Windows.Forms.UserControl
         Dim currentDock As DockControl = modForms.frmMain.CenterDocumentContainer.ActiveDocument
         ' Acts only when the active document's first control is a ctrlUser. The type is changed on
         ' the in-memory user and marked unsaved; saving is left to that editor.
-        If (TypeOf currentDock.Controls.Item(0) Is ctrlUser) Then
+        If currentDock IsNot Nothing AndAlso currentDock.Controls.Count > 0 AndAlso (TypeOf currentDock.Controls.Item(0) Is ctrlUser) Then
             Dim ctrlForm As ctrlUser = CType(currentDock.Controls.Item(0), ctrlUser)
             ctrlForm.CurrentUser.User_Type = TheUserType.Customer
             ctrlForm.CurrentChangesSaved = False
