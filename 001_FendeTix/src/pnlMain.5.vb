@@ -54,7 +54,7 @@ Partial Public Class pnlMain
         Dim TheDock As TD.SandDock.DockControl = modForms.frmMain.CenterDocumentContainer.ActiveDocument
         ' Only the first child of the active document is tested, so for any other document type
         ' the click does nothing.
-        If TypeOf TheDock.Controls(0) Is ctrlWorkOrder Then
+        If TheDock IsNot Nothing AndAlso TypeOf TheDock.Controls(0) Is ctrlWorkOrder Then
             Dim WO As ctrlWorkOrder
             WO = TheDock.Controls(0)
             modForms.frmMain.Article_ConvertFromWorkOrder(WO.CurrentWorkOrder)
