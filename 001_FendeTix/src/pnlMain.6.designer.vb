@@ -367,7 +367,7 @@ Partial Class pnlMain
         Me.btnGetSupportRepresentative.ButtonImage = CType(resources.GetObject("btnGetSupportRepresentative.ButtonImage"), System.Drawing.Image)
         Me.btnGetSupportRepresentative.DropDown = False
         Me.btnGetSupportRepresentative.DropDownContextMenu = Nothing
-        Me.CurrentPolicyRenderer.SetFieldName(Me.btnGetSupportRepresentative, "work_orders_technicians")
+        Me.CurrentPolicyRenderer.SetFieldName(Me.btnGetSupportRepresentative, "Work_Order_Support_Representative")
         Me.btnGetSupportRepresentative.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.btnGetSupportRepresentative.Location = New System.Drawing.Point(164, 84)
         Me.btnGetSupportRepresentative.Name = "btnGetSupportRepresentative"
