@@ -330,7 +330,7 @@ Partial Public Class pnlMain
         Me.DranoTroPanel21.Controls.Add(Me.pnlMidPlacesKB)
         Me.DranoTroPanel21.Controls.Add(Me.CtrlPanelHeader19)
         CurrentPolicyRenderer.SetFieldName(Me.DranoTroPanel21, "")
-        DranoTroPanel21.Location = New System.Drawing.Point(8, 269)
+        DranoTroPanel21.Location = New System.Drawing.Point(8, 373)
         DranoTroPanel21.MinimizationMode = CType(1, TheMinimizationMode)
         Me.DranoTroPanel21.Name = "DranoTroPanel21"
         DranoTroPanel21.Padding = New System.Windows.Forms.Padding(1)
