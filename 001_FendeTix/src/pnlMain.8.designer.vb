@@ -230,7 +230,7 @@ Partial Public Class pnlMain
         Me.DranoTroPanel19.Controls.Add(Me.MagnoPanel2)
         Me.DranoTroPanel19.Controls.Add(Me.CtrlPanelHeader17)
         Me.CurrentPolicyRenderer.SetFieldName(Me.DranoTroPanel19, "")
-        Me.DranoTroPanel19.Location = New System.Drawing.Point(8, 269)
+        Me.DranoTroPanel19.Location = New System.Drawing.Point(8, 373)
         Me.DranoTroPanel19.MinimizationMode = TheMinimizationMode.PanelResize
         Me.DranoTroPanel19.Name = "DranoTroPanel19"
         Me.DranoTroPanel19.Padding = New System.Windows.Forms.Padding(1)
