@@ -24,7 +24,7 @@ Public Class pnlStatus
             'Invoke the change if we have a parent. Otherwise there is no panel mode.
             If Me.ParentForm IsNot Nothing Then
                 'Check handle to see if owning form is created.
-                If Me.Handle.ToInt32 <> 0 Then
+                If Me.IsHandleCreated Then
                     'Invoke the change.
                     Me.Invoke(New delChangeMode(AddressOf ChangeMode))
                 End If
