@@ -12,7 +12,12 @@ Partial Public Class ConfigureNotificationControl
     Public Sub RenderCommandTextItems()
 
         ' Clearing first lets repeated calls rebuild the list instead of appending duplicates.
+        Dim oldControls(Me.pnlCommandText.Controls.Count - 1) As Control
+        Me.pnlCommandText.Controls.CopyTo(oldControls, 0)
         Me.pnlCommandText.Controls.Clear()
+        For Each oldControl As Control In oldControls
+            oldControl.Dispose()
+        Next
         Me.pnlCommandText.SuspendLayout()
         Dim d As DranoTro.Components.Fields.FieldDefinition
         For Each d In FendeTix.DranoTro.Components.FieldManagement.CachedObjects
