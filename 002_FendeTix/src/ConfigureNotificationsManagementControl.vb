@@ -84,6 +84,7 @@ Public Class ConfigureNotificationsManagementControl
         If rDialog = Windows.Forms.DialogResult.OK Then
             RenderRunningNotifications(f.CurrentNotification.NotificationType)
         End If
+        f.Dispose()
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -124,6 +125,7 @@ Public Class ConfigureNotificationsManagementControl
             If rDialog = Windows.Forms.DialogResult.OK Then
                 RenderRunningNotifications(f.CurrentNotification.NotificationType)
             End If
+            f.Dispose()
         End If
 
         Cursor.Current = Cursors.Default
@@ -159,6 +161,7 @@ Public Class ConfigureNotificationsManagementControl
         If rDialog = Windows.Forms.DialogResult.OK Then
             RenderRunningNotifications(f.CurrentNotification.NotificationType)
         End If
+        f.Dispose()
         Cursor.Current = Cursors.Default
     End Sub
 
