@@ -30,16 +30,12 @@ Public Class DraderelImage
             Return xImage
         End Get
         Set(ByVal Value As System.Drawing.Image)
-            ' Raises Paint over the whole control, then draws the new picture directly; Nothing
+            ' Raises Paint over the whole control, which draws the new picture; Nothing
             ' leaves only the Paint pass.
             xImage = Value
-            MyBase.InvokePaint(Me, New System.Windows.Forms.PaintEventArgs(Me.CreateGraphics(), New Rectangle(0, 0, Me.Width, Me.Height)))
-            If Not Image Is Nothing Then
-                Select Case ImageEnabled
-                    Case True : Me.CreateGraphics().DrawImage(Image, 0, 0)
-                    Case False : System.Windows.Forms.ControlPaint.DrawImageDisabled(Me.CreateGraphics(), Image, 0, 0, Me.BackColor)
-                End Select
-            End If
+            Using g As System.Drawing.Graphics = Me.CreateGraphics()
+                MyBase.InvokePaint(Me, New System.Windows.Forms.PaintEventArgs(g, New Rectangle(0, 0, Me.Width, Me.Height)))
+            End Using
         End Set
     End Property
 
@@ -48,10 +44,12 @@ Public Class DraderelImage
     ''' </summary>
     Private Sub DraderelImage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not Image Is Nothing Then
-            Select Case ImageEnabled
-                Case True : Me.CreateGraphics().DrawImage(Image, 0, 0)
-                Case False : System.Windows.Forms.ControlPaint.DrawImageDisabled(CreateGraphics(), Image, 0, 0, Me.BackColor)
-            End Select
+            Using g As System.Drawing.Graphics = Me.CreateGraphics()
+                Select Case ImageEnabled
+                    Case True : g.DrawImage(Image, 0, 0)
+                    Case False : System.Windows.Forms.ControlPaint.DrawImageDisabled(g, Image, 0, 0, Me.BackColor)
+                End Select
+            End Using
         End If
     End Sub
 
@@ -59,7 +57,7 @@ Public Class DraderelImage
         If Not Image Is Nothing Then
             Select Case ImageEnabled
                 Case True : e.Graphics.DrawImage(Image, 0, 0)
-                Case False : System.Windows.Forms.ControlPaint.DrawImageDisabled(Me.CreateGraphics(), Image, 0, 0, Me.BackColor)
+                Case False : System.Windows.Forms.ControlPaint.DrawImageDisabled(e.Graphics, Image, 0, 0, Me.BackColor)
             End Select
         End If
     End Sub
