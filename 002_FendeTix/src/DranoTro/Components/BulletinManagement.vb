@@ -58,7 +58,7 @@ Public Class BulletinManagement
                 ref.Bulletin_DatePosted = Bulletin.Bulletin_DatePosted
                 ' The stored flag is read before the next line overwrites it, so mail is sent only
                 ' when Notify changes from off to on.
-                If Not (ref.Bulletin_Notify = True) And (Bulletin.Bulletin_Notify = True) Then Bulletin.SendNotifications(Collection.Settings_OEN_SMTP, Collection.Settings_OEN_Email, Collection.Settings_NBN_Summary, Collection.Settings_NBN_Body, FendeTix.DranoTro.Components.UserManagement.User_GenerateUsersList)
+                If (Collection.Settings_NBN_Enable = True) And Not (ref.Bulletin_Notify = True) And (Bulletin.Bulletin_Notify = True) Then Bulletin.SendNotifications(Collection.Settings_OEN_SMTP, Collection.Settings_OEN_Email, Collection.Settings_NBN_Summary, Collection.Settings_NBN_Body, FendeTix.DranoTro.Components.UserManagement.User_GenerateUsersList)
                 ref.Bulletin_Notify = Bulletin.Bulletin_Notify
                 Call ChangeNotSaved()
                 Return True
