@@ -200,6 +200,8 @@ Public Class CollectionManagement
             If Collection_ItemExists(CollectionMode, ItemName) = False Then
 
                 Dim theArrayList As ArrayList = Collection_GetCollectionArrayList(CollectionMode)
+                ' Generated lists are rebuilt on each call, so an item added to one would not be kept.
+                If theArrayList IsNot Collection_GetCollectionArrayList(CollectionMode) Then Return False
                 theArrayList.Add(ItemName)
 
                 ChangeNotSaved()
