@@ -3,12 +3,12 @@ Imports FendeTix.DranoTro.Organization.modOrganization
 Namespace DranoTro.Components
 Public Class EquipmentManagement
     ''' <summary>
-    ''' The match ignores case. A Nothing name throws inside the Try and also returns Nothing.
+    ''' The match ignores case. A Nothing name matches only an item that has no name.
     ''' </summary>
     Public Shared Function Equipment_Get(ByVal Name As String) As Equipment
         Try
             For Each TheEquipment As Equipment In Collection.Equipment
-                If TheEquipment.Equipment_Name.ToLower = Name.ToLower Then Return TheEquipment
+                If String.Compare(TheEquipment.Equipment_Name, Name, True) = 0 Then Return TheEquipment
             Next
             Return Nothing
         Catch ex As Exception
@@ -19,6 +19,7 @@ Public Class EquipmentManagement
     Public Shared Function Equipment_Add(ByVal Equipment As Equipment) As TheRequestResponse
         Try
             ' Names are unique regardless of case, so "Drill" is rejected when "drill" exists.
+            If Equipment.Equipment_Name Is Nothing Then Return TheRequestResponse.Error_Processing_Data
             If Equipment_Get(Equipment.Equipment_Name) Is Nothing Then
                 Collection.Equipment.Add(Equipment)
                 ChangeNotSaved()
