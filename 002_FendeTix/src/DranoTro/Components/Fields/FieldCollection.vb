@@ -47,7 +47,7 @@ Inherits ArrayList
 
     '''Returns the fields holding simple values as an array.
     Public Function ConvertToArray(Optional ByVal ConvertIdentifierField As Boolean = False) As Field()
-        Dim ReturnArray() As Field
+        Dim ReturnArray() As Field = New Field() {}
         Dim Counter As Integer
         Dim CurrentField As Field
         Dim Index As Integer
