@@ -161,7 +161,7 @@ End Class
 
     Public Function GetFormattedSqlCriteria() As String
         If Field_ReferenceName = "Identifier" Then
-            Return "Identifier=" & Field_Value
+            Return "Identifier=" & CLng(Field_Value)
         Else
             Return Field_ReferenceName & "=" & Chr(34) & Replace(CStr(Field_Value), Chr(34), Chr(34) & Chr(34)) & Chr(34)
         End If
