@@ -231,7 +231,10 @@ Namespace DranoTro.Components
                     If Not tmpParentFolder Is Nothing Then
                         For Each SubFolder As Folder In tmpParentFolder.Folders
                             If SubFolder.FolderName.ToLower = tmpFolder.FolderName.ToLower Then
-                                EventLog.WriteEntry(SubFolder.FolderName, tmpParentFolder.GetFolderPath)
+                                Try
+                                    EventLog.WriteEntry(SubFolder.FolderName, tmpParentFolder.GetFolderPath)
+                                Catch ex As Exception
+                                End Try
                                 ' Returning straight after Remove keeps the For Each from moving
                                 ' on over a list that has just changed, which would throw.
                                 tmpParentFolder.Folders.Remove(SubFolder)
@@ -250,17 +253,22 @@ Namespace DranoTro.Components
         End Function
 
         Public Shared Function Move(ByVal SourceFolder As Folder, ByVal DestinationFolder As Folder) As Boolean
+            If DestinationFolder Is SourceFolder OrElse Not Locate(DestinationFolder, SourceFolder.Folders) Is Nothing Then Return False
             For i = 0 To DestinationFolder.Folders.Count - 1
-                ' This name comparison is case-sensitive. When the destination already has a
+                ' This name comparison ignores case. When the destination already has a
                 ' folder of that name, nothing is changed and False is returned.
-                If CType(DestinationFolder.Folders(i), Folder).FolderName = SourceFolder.FolderName Then
+                If CType(DestinationFolder.Folders(i), Folder).FolderName.ToLower = SourceFolder.FolderName.ToLower Then
                     Return False
                 End If
             Next
 
             ' The source leaves its old parent first. FolderPath is then rebuilt so that xMove
             ' below can copy this folder's new path into every descendant.
-            SourceFolder.ParentFolder.Folders.Remove(SourceFolder)
+            If SourceFolder.ParentFolder Is Nothing Then
+                modOrganization.Collection.Folders.Folders.Remove(SourceFolder)
+            Else
+                SourceFolder.ParentFolder.Folders.Remove(SourceFolder)
+            End If
 
             SourceFolder.FolderPath.Clear()
 
@@ -306,7 +314,13 @@ Namespace DranoTro.Components
         End Sub
 
         Public Shared Function Rename(ByVal SourceFolder As Folder, ByVal Name As String, ByVal ShowErrorMessage As Boolean) As Boolean
-            For Each Folder As Folder In SourceFolder.ParentFolder.Folders
+            Dim tmpParentFolder As Folder
+            If SourceFolder.ParentFolder Is Nothing Then
+                tmpParentFolder = modOrganization.Collection.Folders
+            Else
+                tmpParentFolder = SourceFolder.ParentFolder
+            End If
+            For Each Folder As Folder In tmpParentFolder.Folders
                 ' The check ignores case and skips the folder itself, so a rename that changes
                 ' only letter case is allowed.
                 If Folder.FolderName.ToLower = Name.ToLower And Not Folder Is SourceFolder Then
@@ -880,7 +894,7 @@ ReturnFalse:
                     ' A comma list matches when the date falls on any listed day. Pieces that do
                     ' not parse as dates are skipped. Matching uses DayOfYear and Year, so the
                     ' time of day is ignored.
-                    If DateTimeInformation.IndexOf(",") > -1 Then
+                    If DateTimeInformation.IndexOf(",") > -1 AndAlso Not IsDate(DateTimeInformation) Then
                         Dim tmpCollection() As String = DateTimeInformation.Split(",")
                         If Not tmpCollection Is Nothing Then
                             For Each tmpString As String In tmpCollection
@@ -894,7 +908,7 @@ ReturnFalse:
                         Else
                             Return False
                         End If
-                    ElseIf DateTimeInformation.IndexOf("to") > -1 Then
+                    ElseIf DateTimeInformation.IndexOf("to") > -1 AndAlso Not IsDate(DateTimeInformation) Then
                         Dim tmpCollectionString As String = DateTimeInformation.Replace("to", ";").Trim()
                         Dim tmpCollection() As String = tmpCollectionString.Split(";")
                         If Not tmpCollection Is Nothing Then
@@ -908,7 +922,7 @@ ReturnFalse:
                         Else
                             Return False
                         End If
-                    ElseIf DateTimeInformation.IndexOf("TO") > -1 Then
+                    ElseIf DateTimeInformation.IndexOf("TO") > -1 AndAlso Not IsDate(DateTimeInformation) Then
                         Dim tmpCollectionString As String = DateTimeInformation.Replace("TO", ";").Trim()
                         Dim tmpCollection() As String = tmpCollectionString.Split(";")
                         If Not tmpCollection Is Nothing Then
@@ -922,7 +936,7 @@ ReturnFalse:
                         Else
                             Return False
                         End If
-                    ElseIf DateTimeInformation.IndexOf("To") > -1 Then
+                    ElseIf DateTimeInformation.IndexOf("To") > -1 AndAlso Not IsDate(DateTimeInformation) Then
                         Dim tmpCollectionString As String = DateTimeInformation.Replace("To", ";").Trim()
                         Dim tmpCollection() As String = tmpCollectionString.Split(";")
                         If Not tmpCollection Is Nothing Then
@@ -998,6 +1012,7 @@ ReturnFalse:
                     If Path(x) <> "\" Then
                         tmpString &= Path(x)
                     End If
+                    If Path.Length = 1 Then tmpArrayList.Add(tmpString)
                 ElseIf x = Path.Length - 1 Then
                     If Path(x) <> "\" Then
                         tmpString &= Path(x)
