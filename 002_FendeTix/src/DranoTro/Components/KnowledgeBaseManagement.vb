@@ -86,6 +86,10 @@ Public Class KnowledgeBaseManagement
                     'Yes it changed?
                     Dim DestFolder As FendeTix.DranoTro.Folder = FolderManagement.Folder_GetFolder(Article.Article_Path)
                     If Not DestFolder Is Nothing Then
+                        Dim destPerm As FolderPermissionEntry
+                        If UserManagement.UserAuthenticated(Username, Password, DestFolder, destPerm) = TheRequestResponse.SUCCESS AndAlso Not destPerm.Modify Then
+                            Return TheRequestResponse.Permissions_ModifyRestriction
+                        End If
                         'The new folder exists, so move here
                         Dim Reply As TheRequestResponse = Article_Move(Username, Password, Temp.Article_ID, Article.Article_Path)
                         If Reply = TheRequestResponse.SUCCESS Then
@@ -109,6 +113,7 @@ Public Class KnowledgeBaseManagement
                             Dim tempVar As Integer = folder.FolderItems.IndexOf(Temp)
                             folder.FolderItems.RemoveAt(tempVar)
                             folder.FolderItems.Insert(0, Article)
+                            Organization.modOrganization.ChangeNotSaved()
                             Return TheRequestResponse.SUCCESS
                         Else
                             Return TheRequestResponse.Permissions_ModifyRestriction
@@ -152,6 +157,7 @@ Public Class KnowledgeBaseManagement
                             SourceFolder.FolderItems.Remove(kbArticle)
                             kbArticle.Article_Path = DestinationPath
                             DestFolder.FolderItems.Add(kbArticle)
+                            Organization.modOrganization.ChangeNotSaved()
                             Return TheRequestResponse.SUCCESS
                         Else
                             If Not perm.Modify Then
@@ -185,6 +191,7 @@ Public Class KnowledgeBaseManagement
                         ' here.
                         If perm.Delete Then
                             SourceFolder.FolderItems.Remove(kbArticle)
+                            Organization.modOrganization.ChangeNotSaved()
                             Return TheRequestResponse.SUCCESS
                         Else
                             Return TheRequestResponse.Permissions_DeleteRestriction
