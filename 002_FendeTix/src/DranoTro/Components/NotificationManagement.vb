@@ -166,10 +166,9 @@ Public Class NotificationManagement
             Try
                 For Each NotificationMessage As Net.Mail.MailMessage In DranoTro.Session.Server.CurrentPendingNotifications.Clone
                     Try
-                        Send_Message(NotificationMessage)
-
-
-                        DeleteCache.Add(NotificationMessage)
+                        If CStr(Send_Message(NotificationMessage)) = "True" Then
+                            DeleteCache.Add(NotificationMessage)
+                        End If
                     Catch ex As Exception
                     End Try
                 Next
@@ -382,7 +381,7 @@ Public Class NotificationManagement
                         Assignee.Dispose()
                         Assignee = Nothing
                     End If
-                Else
+                ElseIf PreviousWorkOrder Is Nothing OrElse Array.IndexOf(PreviousWorkOrder.WoTechnician.Technicians, Technician) <= -1 Then
                     Send_Message(Technician, Notification_Assignment)
                 End If
             Next
@@ -836,6 +835,7 @@ Public Class NotificationManagement
         Catch ex As Exception
             Return ex.Message
         Finally
+            Client.Dispose()
             Client = Nothing
         End Try
     End Function
