@@ -80,7 +80,7 @@ Public Class ProductManagement
     Public Shared Function Product_GetAll(ByVal FieldNames() As String) As Object()
         Dim RetVal(), RetSTRs() As Object
         Try
-            ReDim RetSTRs(Collection.Products.Count)
+            ReDim RetSTRs(Collection.Products.Count - 1)
 
             For a As Integer = 0 To Collection.Products.Count - 1
                 RetSTRs(a) = DirectCast(Collection.Products.Item(a), Product).GenerateContentListItem(FieldNames)
