@@ -577,6 +577,8 @@ FindField:
                 ElseIf Name = "Average Charge per Work Order" Then
                     CurrentProperty(1) = Format(CurrentProperty(1), "Currency")
 
+                ElseIf Name = "Total Hours" Then
+
                 Else
                     Try
                         If IsNumeric(CurrentProperty(1)) Then
@@ -622,7 +624,7 @@ FindField:
                 CurrentModifier = UserName
             End Try
 
-            If WorkOrder.WoProperties.Wo_DateModified >= WorkOrderInCollection.WoProperties.Wo_DateModified Or CurrentModifier.ToLower = UserName.ToLower Then
+            If CDate(WorkOrder.WoProperties.Wo_DateModified) >= CDate(WorkOrderInCollection.WoProperties.Wo_DateModified) Or CurrentModifier.ToLower = UserName.ToLower Then
                 If WorkOrderInCollection.WoPath <> WorkOrder.WoPath Then IsAuthenticated = WorkOrder_Move(UserName, Password, WorkOrderInCollection.WoId, WorkOrder.WoPath)
 
                 If IsAuthenticated = TheRequestResponse.[True] Then
@@ -974,9 +976,10 @@ FindField:
         Try
             If Not Collection Is Nothing Then
                 For Each F As Folder In Collection
-                    For Each WorkOrder As WorkOrder In F.FolderItems
+                    For Each Item As Object In F.FolderItems
+                        Dim WorkOrder As WorkOrder = TryCast(Item, WorkOrder)
 
-                        If WorkOrder.WoId = WoID Then
+                        If Not WorkOrder Is Nothing AndAlso WorkOrder.WoId = WoID Then
 
                             WorkOrder.WoParentFolder = F
                             UserManagement.UserAuthenticated(UserName, Password, F, ParentFolderPermissionEntry)
