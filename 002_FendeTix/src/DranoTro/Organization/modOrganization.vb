@@ -118,9 +118,11 @@ Module modOrganization
 
             mFileStream = New FileStream(Path, FileMode.Create, FileAccess.Write)
 
-            BinaryFormatter.Serialize(mFileStream, Collection)
-
-            mFileStream.Close()
+            Try
+                BinaryFormatter.Serialize(mFileStream, Collection)
+            Finally
+                mFileStream.Close()
+            End Try
         Catch ex As Exception
             GenerateSystemLogEntry(ex)
 
@@ -143,6 +145,10 @@ Module modOrganization
                 Dim binaryFormatter As New BinaryFormatter()
                 binaryFormatter.AssemblyFormat = Formatters.FormatterAssemblyStyle.Simple
 
+                If Not CurrentFileStream Is Nothing AndAlso CurrentFileStream.Name <> System.IO.Path.GetFullPath(path2) Then
+                    CurrentFileStream.Close()
+                    CurrentFileStream = Nothing
+                End If
                 If CurrentFileStream Is Nothing Then
 
                     CurrentFileStream = New FileStream(path2, FileMode.Create, FileAccess.Write)
@@ -153,16 +159,18 @@ Module modOrganization
                 binaryFormatter.Serialize(CurrentFileStream, Collection)
                 CurrentFileStream.SetLength(CurrentFileStream.Position)
                 CurrentFileStream.Flush()
+                CurrentFileStream.Close()
+                CurrentFileStream = Nothing
 
                 If File.Exists(path2) Then
                     File.Copy(path2, Path, True)
                 End If
+                CollectionSaved = True
 
             Catch ex As Exception
                 GenerateSystemLogEntry(ex)
                 MessageBox.Show("The " & Application.ProductName & " could not write to the specified directory " & Chr(34) & path2 & "," & Chr(34) & ".  The following exception was produced:" & vbNewLine & vbNewLine & ex.Message & vbNewLine & vbNewLine & "An automatic backup copy was created in your automated backups folder.")
             End Try
-            CollectionSaved = True
             IsSaving = False
         End If
     End Sub
@@ -212,6 +220,7 @@ Module modOrganization
                     returnValue = GetDeserializedClass(stringContainer, GetType(FendeTix.DranoTro.Components.Organization))
                 End Try
             Catch ex As Exception
+                GenerateSystemLogEntry(ex)
             End Try
             If Not StreamIn Is Nothing Then
                 StreamIn.Close()
