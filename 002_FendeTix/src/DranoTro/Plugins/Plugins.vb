@@ -30,6 +30,7 @@ Namespace DranoTro.Plugins
         Public Sub Plugin_LoadPlugins(ByVal LoadOnlyEDC As Boolean)
             Try
                 Session.Server.CurrentLoadedPlugins.Clear()
+                ExpiredPlugins.Clear()
                 If CType(Session.Server.CurrentSession.GetSettings("chkEnablePlugins", True), Boolean) Then
                     Plugin_GeneratePluginUserAccount()
                     If IO.Directory.Exists(Application.StartupPath & "\Plugins") Then
@@ -52,6 +53,7 @@ Namespace DranoTro.Plugins
                 End If
             Catch ex As Exception
                 'Failed to load plugins for some reason.
+                dtFunctions.GenerateSystemLogEntry(ex, Not Session.Server.IsServiceMode)
             End Try
         End Sub
         Public Function Plugin_LoadPlugin(ByVal Path As String, ByVal LoadOnlyEDC As Boolean) As Boolean
