@@ -47,6 +47,7 @@ Public Class Client
             If intRead < 1 Then
                 'disconnected
                 RaiseEvent OnClientDisconnected(Me)
+                mobjClient.Close()
                 Exit Sub
             Else
                 'send the data
@@ -56,6 +57,7 @@ Public Class Client
                     RaiseEvent OnClientDataReceived(Me, Text.Encoding.ASCII.GetString(marData, 0, intRead))
                 Catch ex As Exception
                     RaiseEvent OnClientDisconnected(Me)
+                    mobjClient.Close()
                     Exit Sub
                 End Try
 
@@ -69,26 +71,35 @@ Public Class Client
                     End SyncLock
                 Catch ex As Exception
                     RaiseEvent OnClientDisconnected(Me)
+                    mobjClient.Close()
                     Exit Sub
                 End Try
             End If
         Catch ex As Exception
             RaiseEvent OnClientDisconnected(Me)
+            mobjClient.Close()
         End Try
     End Sub
 
     Public Sub Send(ByVal Data As String)
         Dim byt() As Byte = Text.Encoding.ASCII.GetBytes(Data)
-        SyncLock mobjClient.GetStream
-            ' No callback is given, so a failed write is never seen here.
-            mobjClient.GetStream.BeginWrite(byt, 0, byt.Length, Nothing, Nothing)
-        End SyncLock
+        Try
+            SyncLock mobjClient.GetStream
+                ' No callback is given, so a failed write is never seen here.
+                mobjClient.GetStream.BeginWrite(byt, 0, byt.Length, Nothing, Nothing)
+            End SyncLock
+        Catch ex As ObjectDisposedException
+            ' A connection closed on its disconnect takes no more writes.
+        End Try
     End Sub
 
     Public Sub Send(ByVal Data() As Byte, ByVal offset As Integer, ByVal count As Integer)
-        SyncLock mobjClient.GetStream
-            mobjClient.GetStream.BeginWrite(Data, offset, count, Nothing, Nothing)
-        End SyncLock
+        Try
+            SyncLock mobjClient.GetStream
+                mobjClient.GetStream.BeginWrite(Data, offset, count, Nothing, Nothing)
+            End SyncLock
+        Catch ex As ObjectDisposedException
+        End Try
     End Sub
 
 End Class
