@@ -49,8 +49,8 @@ Namespace DranoTro.Server
                         MessageBox.Show("A certain component which is required by the DranoTro Web Client is missing.  Please try reinstalling " & _
                     Application.ProductName & " or contacting Fendetix Support at support@vendor.example." & vbCrLf & vbCrLf & _
                     "You may continue to use the " & Application.ProductName & ", but you will not be able to access the DranoTro Web Client.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        dtFunctions.GenerateSystemLogEntry(ex)
                     End If
+                    dtFunctions.GenerateSystemLogEntry(ex)
                 Catch ex As Exception
                     If FendeTix.DranoTro.Session.Server.IsServiceMode = False Then
                         Dim oWebClientConflict As New Forms.frmWebClientConflict
@@ -80,6 +80,7 @@ Namespace DranoTro.Server
 
                     End Select
                 End If
+                dtFunctions.GenerateSystemLogEntry(ex)
                 xServerStarted = False
             End Try
         End Sub
