@@ -175,6 +175,17 @@ Public Class ServerDatabaseTests
         Assert.False(Proxy.User_Authenticate(Name, Nothing))
     End Sub
 
+    ' The server lets a user in only with the password in its own letter case, and hands a work
+    ' order's call log only to a caller whose password is right.
+    <Fact>
+    Public Sub ServerAnswersOnlyTheRightPassword()
+        Dim Proxy As New Services.Server.ServerComponentService
+        Assert.False(Proxy.User_Authenticate(Name, "SECRET"))
+        Dim Order As Integer = WorkOrderManagement.WorkOrder_Create(Name, "secret", New WorkOrder With {.WoSummary = "Call log " & Name, .Path = "\Work Orders"}).ReturnID
+        Assert.NotNull(Proxy.Objects_RetrieveCallLogCollection(Name, "secret", {Order}, TheObjectType.WorkOrder))
+        Assert.Null(Proxy.Objects_RetrieveCallLogCollection(Name, "wrong", {Order}, TheObjectType.WorkOrder))
+    End Sub
+
     ' A second start while the server runs offers Configuration Mode; declining the offer ends the
     ' second start, and the first server goes on serving.
     <Fact>

@@ -380,7 +380,11 @@ Namespace DranoTro.Server
         End Function
         Function Objects_RetrieveCallLogCollection(ByVal Username As String, ByVal Password As String, ByVal ParentIdentifiers() As Integer, ByVal ObjectType As TheObjectType) As Object()
             Try
-                Return Components.ObjectManagement.Objects_RetrieveCallLogCollection(ParentIdentifiers, ObjectType)
+                If Components.UserManagement.UserAuthenticated(Username, Password) = TheRequestResponse.True Then
+                    Return Components.ObjectManagement.Objects_RetrieveCallLogCollection(ParentIdentifiers, ObjectType)
+                Else
+                    Return Nothing
+                End If
             Catch ex As Exception
                 Return Nothing
             End Try
@@ -422,7 +426,11 @@ Namespace DranoTro.Server
                     ' Create the work order.
                     Dim rResponse = Components.WorkOrderManagement.WorkOrder_Create(UserName, Password, NewWorkOrder)
                     If rResponse.Response = TheRequestResponse.[True] Then
-                        Server_SendDesktopClientSubmissionNotification(NewWorkOrder.WoRequester, NewWorkOrder)
+                        Try
+                            Server_SendDesktopClientSubmissionNotification(NewWorkOrder.WoRequester, NewWorkOrder)
+                        Catch ex As Exception
+
+                        End Try
                     End If
                     Return rResponse.ToSerializedArray
                 Else
@@ -441,7 +449,13 @@ Namespace DranoTro.Server
         ''' </summary>
         Function User_Register(ByVal UserXML As String) As Object()
             Try
+                If Not Session.Server.CurrentSession.Settings_WebClientAllowUsersToRegisterAccounts Then
+                    Return New Components.Response(TheRequestResponse.Restricted).ToSerializedArray
+                End If
                 Dim NewUser = CType(dtFunctions.GetDeserializedClass(UserXML, GetType(User)), User)
+                ' The account type and restrictions are the server's registration settings, not the caller's.
+                NewUser.User_Type = Session.Server.CurrentSession.Settings_WebClientDefaultRegistrationAccountType
+                NewUser.User_SecurityRestrictions = New UserSecurityPolicy
                 Try
                     Dim DefaultPolicyForClientRegistration = Components.Data.DataManagement.Session.Settings_DefaultSecurityPolicies("DefaultPolicy_WebClientRegistration")
                     Dim sPolicy = Components.PolicyManagement.Policy_Retrieve(DefaultPolicyForClientRegistration)
@@ -564,7 +578,7 @@ Namespace DranoTro.Server
                     If rUser.User_AuthenticateActiveDirectory Then
                         Return Components.UserManagement.UserAuthenticateActiveDirectory(Username, Password, Plugins.Plugins.Plugin_Get_AdiPlugin)
                     Else
-                        If rUser.User_Password.ToLower = Password.ToLower Then
+                        If rUser.User_Password = Password Then
                             Return True
                         Else
                             Return False
@@ -585,7 +599,7 @@ Namespace DranoTro.Server
             Try
                 Dim rUser As User = CType(Components.UserManagement.User_Retrieve(UserName).ReturnObject, User)
                 If Not rUser Is Nothing Then
-                    If rUser.User_Password.ToLower = Password.ToLower Then
+                    If rUser.User_Password = Password Then
                         Return True
                     Else
                         Return False
@@ -948,7 +962,7 @@ Namespace DranoTro.Server
         ''' </summary>
         Function Server_DisconnectClient(ByVal GUID As String) As Boolean
             Try
-                For Each ClientKeyName As String In Session.Server.CurrentManagement.TCPServer.Clients.Keys
+                For Each ClientKeyName As String In New ArrayList(Session.Server.CurrentManagement.TCPServer.Clients.Keys)
                     If Not Session.Server.CurrentManagement.TCPServer.Clients(ClientKeyName) Is Nothing Then
                         Dim FoundItem As Client = CType(Session.Server.CurrentManagement.TCPServer.Clients(ClientKeyName), Client)
                         If FoundItem.ID = GUID Then
@@ -966,6 +980,7 @@ Namespace DranoTro.Server
                         End If
                     End If
                 Next
+                Return True
 
             Catch ex As Exception
                 Return False
