@@ -42,6 +42,7 @@ Public Class Management
                 If Server_Main.ServerStarted = False Then
                     Server_Main.StartServer()
                     If Server_Main.ServerStarted Then
+                        Me.TCPServer.Server_Start()
                         RaiseEvent OnServerStarted()
                     Else
                         RaiseEvent OnServerStopped()
@@ -289,7 +290,7 @@ Public Class Management
                 Case 3
 
                     ManageConnections()
-                Case 4
+                Case 2, 4
 
                 Case 5
 
@@ -376,9 +377,10 @@ Public Class Management
             Thread.Sleep(1000)
 
             Dim Notification As Web.Mail.MailMessage
-            For Each Notification In Server.CurrentPendingNotifications
-                SendMessage(Notification)
-                Completed.Add(Notification)
+            For Each Notification In New ArrayList(Server.CurrentPendingNotifications)
+                If SendMessage(Notification) = "True" Then
+                    Completed.Add(Notification)
+                End If
             Next
             Dim mail2 As Web.Mail.MailMessage
             For Each mail2 In Completed
@@ -552,7 +554,7 @@ Public Class Management
     Public Function SendMessage(ByVal MailMessage As Web.Mail.MailMessage) As String
         Try
             ' Set smtp port
-            MailMessage.Fields.Add("http://schemas.microsoft.com/cdo/configuration/smtpserverport", collection.Settings_OEN_SMTP_Port)
+            MailMessage.Fields("http://schemas.microsoft.com/cdo/configuration/smtpserverport") = collection.Settings_OEN_SMTP_Port
 
             ' If SMTP Authentication Configured, then log in
             If collection.Settings_SMTPAuthenticationEnable = True Then
@@ -824,9 +826,10 @@ Public Class Management
 
 #Region "TCP/IP  Portion"
     Public Sub ManageConnections()
+        Dim Pending As New ArrayList(FendeTix.DranoTro.Organization.CollectionModifications)
         Try
             Dim C As String
-            For Each C In Me.TCPServer.Clients.Keys
+            For Each C In New ArrayList(Me.TCPServer.Clients.Keys)
 
 
                 Try
@@ -834,7 +837,7 @@ Public Class Management
                         Dim obj As Client = Me.TCPServer.Clients.Item(C)
 
                         Dim Message As String
-                        For Each Message In FendeTix.DranoTro.Organization.CollectionModifications
+                        For Each Message In Pending
                             Try
                                 obj.Send(Message)
                             Catch ex As Exception
@@ -851,7 +854,10 @@ Public Class Management
         Catch ex As Exception
 
         End Try
-        FendeTix.DranoTro.Organization.CollectionModifications.Clear()
+        Dim Sent As String
+        For Each Sent In Pending
+            FendeTix.DranoTro.Organization.CollectionModifications.Remove(Sent)
+        Next
     End Sub
 #End Region
     Public Sub ManageBulletins()
