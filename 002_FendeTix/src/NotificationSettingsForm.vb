@@ -6,7 +6,7 @@ Public Class NotificationSettingsForm
     ''' </summary>
     Public Sub OK()
         ' Save settings
-        DranoTro.Session.Server.CurrentSession.Settings_Email_SMTP_Port = txtSettingsSMTPPort.Text
+        If IsNumeric(txtSettingsSMTPPort.Text) = True Then DranoTro.Session.Server.CurrentSession.Settings_Email_SMTP_Port = txtSettingsSMTPPort.Text
         DranoTro.Session.Server.CurrentSession.Settings_SMTPAuthenticationEnable = chkSMTPAuthentication.Checked
         DranoTro.Session.Server.CurrentSession.Settings_SMTPAuthenticationUsername = txtSMTPUsername.Text
         DranoTro.Session.Server.CurrentSession.Settings_SMTPAuthenticationPassword = txtSMTPPassword.Text
@@ -14,11 +14,11 @@ Public Class NotificationSettingsForm
 
         DranoTro.Session.Server.CurrentSession.Settings_Email_Email = txtSettingsAdmin.Text
         DranoTro.Session.Server.CurrentSession.Settings_Email_SMTP = txtSettingsSMTPServer.Text
-        ' An empty or non-numeric delay makes CInt throw here. By then the port and sign-in values
-        ' above have already been written to the session.
+        ' An empty or non-numeric delay makes CInt throw here. By then a numeric port and the sign-in
+        ' values above have already been written to the session.
         DranoTro.Session.Server.CurrentSession.Settings_Email_DispatchDelay = CInt(txtSettingsNotification.Text)
 
-        If IsNumeric(txtSettingsSMTPPort) = True Then
+        If IsNumeric(txtSettingsSMTPPort.Text) = True Then
             DranoTro.Session.Server.CurrentSession.Settings_Email_SMTP_Port = txtSettingsSMTPPort.Text
         End If
 
