@@ -791,6 +791,26 @@ Public Class ServerSettingsTests
         End Try
     End Sub
 
+    ' Web Client Settings: unchecking the default policy that registered accounts inherit is saved
+    ' on Apply, and the settings open again with it unchecked.
+    <Fact>
+    Public Sub WebClientRegistrationPolicyIsNoLongerInherited()
+        Const Policy As String = "DefaultPolicy_WebClientRegistration"
+        Dim Before As String = DataManagement.Session.Settings_DefaultSecurityPolicies(Policy)
+        Dim Inherit = Function(Options As Form) CType(Member(Member(Member(Options, "pnlSettings"), "SettingsWebClientControl"), "chkUsersDefaultPolicyInherit"), CheckBox)
+        DataManagement.Session.Settings_DefaultSecurityPolicies(Policy) = "Standard"
+        Try
+            UseSettings("lblWebClientSettings", Sub(Options)
+                                                    Assert.True(Inherit(Options).Checked)
+                                                    Inherit(Options).Checked = False
+                                                    Raise(Find(Of Button)(Options, "btnApply"), "OnClick", EventArgs.Empty)
+                                                End Sub)
+            UseSettings("lblWebClientSettings", Sub(Options) Assert.False(Inherit(Options).Checked))
+        Finally
+            DataManagement.Session.Settings_DefaultSecurityPolicies(Policy) = Before
+        End Try
+    End Sub
+
     ' Plugins: the page lists the plug-ins the server loaded with their state, and the Enable/Disable
     ' button turns the selected one over and back.
     <Fact>

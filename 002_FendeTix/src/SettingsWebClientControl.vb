@@ -53,19 +53,21 @@ Public Class SettingsWebClientControl
 
         Try
 
-            ' The file is copied under a fresh GUID name and the Bitmap is opened from that copy,
+            ' The file is copied to the temporary folder under a fresh GUID name and read from that copy,
             ' not from Path. A Bitmap built from a file keeps that file locked while it lives, so
             ' loading from a copy leaves Path free for SetImage to overwrite CurrentLogoPath
-            ' later. The unique name also keeps a new copy from colliding with one an earlier
-            ' Bitmap still holds.
+            ' later. The unique name also keeps a new copy from colliding with an earlier one.
             Me.CurrentImageGUID = System.Guid.NewGuid.ToString + ".gif"
 
-            Dim strPath As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.System) + "\" + Me.CurrentImageGUID
+            Dim strPath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath, Me.CurrentImageGUID)
             System.IO.File.Copy(Path, strPath)
 
             Dim DiskBitmap As New Drawing.Bitmap(strPath)
+            Dim MemoryBitmap As New Drawing.Bitmap(DiskBitmap)
+            DiskBitmap.Dispose()
+            System.IO.File.Delete(strPath)
 
-            Return DiskBitmap
+            Return MemoryBitmap
 
         Catch ex As Exception
 
@@ -82,9 +84,10 @@ Public Class SettingsWebClientControl
 
         Try
 
-            Dim m_FileSystem As New System.IO.FileStream(Path, IO.FileMode.Create)
-            Image.Save(m_FileSystem, System.Drawing.Imaging.ImageFormat.Gif)
-            m_FileSystem.Close()
+            Using m_FileSystem As New System.IO.FileStream(Path, IO.FileMode.Create)
+                Image.Save(m_FileSystem, System.Drawing.Imaging.ImageFormat.Gif)
+                m_FileSystem.Close()
+            End Using
             Return True
 
         Catch ex As Exception
@@ -204,9 +207,13 @@ Public Class SettingsWebClientControl
         DranoTro.Session.Server.CurrentSession.Settings_WebClientAllowUsersToRegisterAccounts = chkUsersAllowRegister.Checked
         DranoTro.Session.Server.CurrentSession.Settings_WebClientAllowUsersTraverseFileSystem = chkAllowUsersTraverseWorkOrders.Checked
         DranoTro.Session.Server.CurrentSession.Settings_WebClientDefaultRegistrationAccountType = CType(lstDefaultRegistrationUserType.SelectedIndex, TheUserType)
-        ' The policy name is saved whatever the inherit and register boxes show. LoadSettings
-        ' treats any non-empty stored name as inheritance switched on.
-        DranoTro.Components.Data.DataManagement.Session.Settings_DefaultSecurityPolicies("DefaultPolicy_WebClientRegistration") = txtUsersDefaultRegistrationPolicy.Text
+        ' The policy name is saved only while the inherit box is checked; otherwise an empty name
+        ' is stored. LoadSettings treats any non-empty stored name as inheritance switched on.
+        If chkUsersDefaultPolicyInherit.Checked Then
+            DranoTro.Components.Data.DataManagement.Session.Settings_DefaultSecurityPolicies("DefaultPolicy_WebClientRegistration") = txtUsersDefaultRegistrationPolicy.Text
+        Else
+            DranoTro.Components.Data.DataManagement.Session.Settings_DefaultSecurityPolicies("DefaultPolicy_WebClientRegistration") = ""
+        End If
         DranoTro.Session.Server.CurrentSession.Settings_WebClientDomainPassthroughAuthentication = chkUsePassthroughAuthentication.Checked
         DranoTro.Session.Server.CurrentSession.Settings_WebClientShowCompanyAsLookup = chkShowCompanyAsLookup.Checked
 
