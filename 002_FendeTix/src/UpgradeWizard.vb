@@ -311,10 +311,11 @@ Public Class UpgradeWizard
                                                 ' generator must emit its values in exactly the
                                                 ' template table's column order. A row whose values
                                                 ' do not fit the table throws here and is dropped
-                                                ' without any message, while the remaining rows
+                                                ' and listed as an error, while the remaining rows
                                                 ' still go in.
                                                 ThisTable.Rows.Add(FormatValues(Row(1)))
                                             Catch ex As Exception
+                                                UpdateUpgradeData(ex, "Error upgrading a row of the " & ThisTable.TableName & " table")
                                             End Try
                                         End If
                                     Catch ex As Exception
@@ -499,7 +500,7 @@ Public Class UpgradeWizard
                 Return True
             Case "knowledge_base_categories"
                 Return True
-            Case "product_types"
+            Case "products_types"
                 Return True
         End Select
     End Function
@@ -1765,7 +1766,7 @@ Public Class UpgradeWizard
     Public Sub UpdateUpgradeData_Invoke(ByVal Tag As Object, ByVal Data As String)
         Dim Item As New ListViewItem
         For Each ThisItem As ListViewItem In lstUpgradeData.Items
-            If CType(ThisItem.Tag.ToString, Object) = Tag Then
+            If Equals(ThisItem.Tag, Tag) Then
                 ' SubItems(2) has no column, so it holds the running count out of sight, and
                 ' column 1 shows it as text. The third hit for a tag shows "3 Item(s)".
                 Dim ExistingCount As Integer = ThisItem.SubItems(2).Text
