@@ -55,7 +55,7 @@ End Class
     End Property
 
     Public Function Add(ByVal Notification As Notification) As Integer
-        varNotifications.Add(Notification)
+        Return varNotifications.Add(Notification)
     End Function
     Public Sub Remove(ByVal Notification As Notification)
         varNotifications.Remove(Notification)
