@@ -193,7 +193,7 @@ End Class
         End Set
     End Property
     Public Function Add(ByVal Rule As Rule) As Integer
-        varRules.Add(Rule)
+        Return varRules.Add(Rule)
     End Function
     Public Function Remove(ByVal RuleName As String) As Integer
         varRules.Remove(Me(RuleName))
