@@ -30,6 +30,9 @@ Public Class WebClientFieldEditor
         Me.Cursor = Cursors.WaitCursor
         ' Layout is suspended so the panel lays out once, not once per added row.
         Me.pnlControls.SuspendLayout()
+        Do While Me.pnlControls.Controls.Count > 0
+            Me.pnlControls.Controls(0).Dispose()
+        Loop
         Me.pnlControls.Controls.Clear()
 
         With Me
