@@ -698,6 +698,35 @@ Public Class ServerSettingsTests
         Assert.NotEqual(TheRequestResponse.True, CompanyManagement.Company_Retrieve(Created.ReturnID).Response)
     End Sub
 
+    ' The Database Viewer's settings are keyed by Setting, not Identifier: Delete (after asking)
+    ' removes the selected setting's row.
+    <Fact>
+    Public Sub DatabaseViewerDeletesASetting()
+        Dim Name As String = "Viewed_" & Guid.NewGuid.ToString("N")
+        Dim Stored = Function() DataManagement.Objects_ExecuteDataSet("SELECT Setting FROM settings").Tables(0).Rows.Cast(Of DataRow).Count(Function(Row) CStr(Row(0)) = Name)
+        DataManagement.Session.Settings_DefaultSecurityPolicies(Name) = "Viewed"
+        Try
+            ClientServerTests.WaitFor(Function() Stored() = 1, 30)
+            UseSettings("lblConfigSettings", Sub(Options)
+                                                 Dim Tree As TreeView = Find(Of TreeView)(Options, "lstSettings")
+                                                 Tree.SelectedNode = Tree.Nodes.Cast(Of TreeNode).Single(Function(Node) Node.Text = "Database").Nodes.Cast(Of TreeNode).Single(Function(Node) Node.Text = "Database Viewer")
+                                                 Dim Explorer As Object = Member(Member(Options, "pnlSettings"), "DataExplorer")
+                                                 CType(Member(Explorer, "lstTypes"), ComboBox).SelectedItem = "Settings"
+                                                 Raise(Member(Explorer, "btnRetrieve"), "OnClick", EventArgs.Empty)
+                                                 Dim Grid As DataGridView = Member(Explorer, "viewDataGrid")
+                                                 Grid.ClearSelection()
+                                                 Grid.Rows.Cast(Of DataGridViewRow).Single(Function(Line) Equals(Line.Cells(0).Value, Name)).Selected = True
+                                                 Dim Shown As List(Of String) = AnswerMessages(DialogResult.Yes, DialogResult.OK)
+                                                 Raise(Member(Explorer, "btnDelete"), "OnClick", EventArgs.Empty)
+                                                 Assert.Equal("Selected row(s) were deleted.", Shown.Last)
+                                             End Sub)
+            Assert.Equal(0, Stored())
+        Finally
+            ' An empty value is not written back.
+            DataManagement.Session.Settings_DefaultSecurityPolicies(Name) = ""
+        End Try
+    End Sub
+
     ' The Database Viewer's Log lists the server log's rows.
     <Fact>
     Public Sub DatabaseViewerListsTheLog()

@@ -1,6 +1,8 @@
 Imports FendeTix.DranoTro.Components
 Public Class ctrlDataExplorer
 
+    Private editKeyValue As Object
+
 #Region " Public Functions "
 
     Public Function GetTableName() As String
@@ -53,19 +55,27 @@ Public Class ctrlDataExplorer
         If MessageBox.Show("Are you sure you wish to delete the selected record(s)?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
             Dim TableName As String = GetTableName()
             Dim strSQL As String = "DELETE FROM " & TableName & " WHERE "
+            Dim strWhere As String = ""
+            Dim rowsAffected As Integer = 0
+            Dim rowsSelected As Boolean = False
 
             If viewDataGrid.SelectedRows.Count > 0 Then
                 'Build the statement for deletion
                 For inti As Integer = 0 To viewDataGrid.SelectedRows.Count - 1
                     Dim theRow As DataGridViewRow = viewDataGrid.SelectedRows(inti)
-                    If inti = viewDataGrid.SelectedRows.Count - 1 Then
-                        strSQL &= "Identifier=" & theRow.Cells(0).Value.ToString
+                    If theRow.IsNewRow Then Continue For
+                    rowsSelected = True
+                    If TableName = "settings" Then
+                        ' Settings are keyed by Setting, whose value goes in as a parameter.
+                        If DranoTro.Components.Data.DataManagement.Objects_Delete(New Fields.Field("Setting", "" & theRow.Cells(0).Value), TableName).Response = TheRequestResponse.True Then rowsAffected += 1
                     Else
-                        strSQL &= "Identifier=" & theRow.Cells(0).Value.ToString & " OR "
+                        If strWhere <> "" Then strWhere &= " OR "
+                        strWhere &= "Identifier=" & theRow.Cells(0).Value.ToString
                     End If
                 Next
+                If Not rowsSelected Then Exit Sub
                 'Execute the statement
-                Dim rowsAffected As Integer = DranoTro.Components.Data.DataManagement.Objects_ExecuteCommand(strSQL)
+                If strWhere <> "" Then rowsAffected += DranoTro.Components.Data.DataManagement.Objects_ExecuteCommand(strSQL & strWhere)
                 If rowsAffected > 0 Then
                     LoadContent()
                     MessageBox.Show("Selected row(s) were deleted.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -80,11 +90,17 @@ Public Class ctrlDataExplorer
 
     End Sub
 
+    Private Sub viewDataGrid_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles viewDataGrid.CellBeginEdit
+        editKeyValue = viewDataGrid.Rows(e.RowIndex).Cells(0).Value
+    End Sub
+
     Private Sub viewDataGrid_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles viewDataGrid.CellEndEdit
         Try
             Dim theRowIndex As Integer = e.RowIndex
             Dim theRow As DataGridViewRow = viewDataGrid.Rows(theRowIndex)
-            Dim UID As String = theRow.Cells(0).Value
+            ' Only an edit of the key column changes the key, so only then is its value from
+            ' before the edit the one to look the row up by.
+            Dim UID As String = If(e.ColumnIndex = 0, editKeyValue, theRow.Cells(0).Value)
             Dim newData As Object = theRow.Cells(e.ColumnIndex).Value
             Dim columnName As String = viewDataGrid.Columns(e.ColumnIndex).Name
             Dim strSQL As String
