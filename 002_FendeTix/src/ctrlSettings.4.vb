@@ -448,7 +448,9 @@ Partial Public Class ctrlSettings
     End Sub
 
     Private Sub chkAutoBackupEnable_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAutoBackupEnable.CheckedChanged
-        CurrentParent.btnApply.Enabled = True
+        If (CurrentParent IsNot Nothing) Then
+            CurrentParent.btnApply.Enabled = True
+        End If
         ' Auto-backup fields can be edited only while auto-backup is enabled.
         pnlAutoBackup.Enabled = chkAutoBackupEnable.Checked
     End Sub
@@ -625,7 +627,9 @@ Partial Public Class ctrlSettings
     Private Sub chkEnablePlugins_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkEnablePlugins.CheckedChanged
         ' Plugin controls can be used only while plugins are enabled.
         pnlPluginsEnable.Enabled = chkEnablePlugins.Checked
-        CurrentParent.btnApply.Enabled = True
+        If (CurrentParent IsNot Nothing) Then
+            CurrentParent.btnApply.Enabled = True
+        End If
     End Sub
 
     Private Sub DockControl10_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles DockControl10.Closing
@@ -651,7 +655,9 @@ Partial Public Class ctrlSettings
     End Sub
 
     Private Sub txtIDWorkOrders_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIDWorkOrders.TextChanged
-        CurrentParent.btnApply.Enabled = True
+        If (CurrentParent IsNot Nothing) Then
+            CurrentParent.btnApply.Enabled = True
+        End If
     End Sub
 
     Private Sub txtIDAssets_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtIDAssets.KeyPress
@@ -668,7 +674,9 @@ Partial Public Class ctrlSettings
     End Sub
 
     Private Sub txtIDAssets_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIDAssets.TextChanged
-        CurrentParent.btnApply.Enabled = True
+        If (CurrentParent IsNot Nothing) Then
+            CurrentParent.btnApply.Enabled = True
+        End If
     End Sub
 
     Private Sub txtIDKnowledgebase_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtIDKnowledgebase.KeyPress
@@ -685,7 +693,9 @@ Partial Public Class ctrlSettings
     End Sub
 
     Private Sub txtIDKnowledgebase_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIDKnowledgebase.TextChanged
-        CurrentParent.btnApply.Enabled = True
+        If (CurrentParent IsNot Nothing) Then
+            CurrentParent.btnApply.Enabled = True
+        End If
     End Sub
 
 
