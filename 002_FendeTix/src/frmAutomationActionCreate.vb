@@ -20,12 +20,14 @@ Partial Public Class frmAutomationActionCreate
     ''' and value into.
     ''' </summary>
     Private xCurrentAction As New FendeTix.DranoTro.Components.RuleAction
+    Private xCurrentActionAssigned As Boolean = False
     Public Property CurrentAction() As FendeTix.DranoTro.Components.RuleAction
         Get
             Return xCurrentAction
         End Get
         Set(ByVal Value As FendeTix.DranoTro.Components.RuleAction)
             xCurrentAction = Value
+            xCurrentActionAssigned = True
         End Set
     End Property
 
@@ -83,7 +85,7 @@ Partial Public Class frmAutomationActionCreate
 
     Private Sub btnAutomationAddAction_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        If Me.CurrentAction Is Nothing = False Then
+        If xCurrentActionAssigned AndAlso Me.CurrentAction Is Nothing = False Then
 
             ' populate the current values
             lstActionTypes.SelectedIndex = Me.CurrentAction.ActionType
@@ -123,6 +125,7 @@ Partial Public Class frmAutomationActionCreate
                     txtValue.Text = acf.CurrentReturnValue
 
                 End If
+                acf.Dispose()
 
             Case 2 ' moving to folder
 
@@ -134,6 +137,7 @@ Partial Public Class frmAutomationActionCreate
                     txtValue.Text = frmLookup.ReturnDirectory
 
                 End If
+                frmLookup.Dispose()
 
             Case 0 ' sending a notification
 
@@ -147,6 +151,7 @@ Partial Public Class frmAutomationActionCreate
                     txtValue.Text = acf.CurrentReturnValue
 
                 End If
+                acf.Dispose()
 
         End Select
 
@@ -220,6 +225,7 @@ Partial Public Class frmAutomationActionCreate
             CurrentAction.ActionNotificationSubject = frm.CurrentNotification.NotificationSubject
 
         End If
+        frm.Dispose()
 
         ' Also reached after the wizard is cancelled, so the cursor is restored either way.
         Cursor.Current = Cursors.Default
