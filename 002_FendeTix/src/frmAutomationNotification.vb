@@ -107,6 +107,7 @@ Partial Public Class frmAutomationNotification
         If results = System.Windows.Forms.DialogResult.OK Then
             txtValue.Text = frmC.CurrentSelectedItem
         End If
+        frmC.Dispose()
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
