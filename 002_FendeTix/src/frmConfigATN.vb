@@ -55,8 +55,9 @@ Public Class frmConfigATN
 
         Cursor.Current = Cursors.WaitCursor
         If btnSettings.Enabled Then
-            Dim scc As New frmConfigATNUpdate 'configuration
-            scc.ShowDialog()
+            Using scc As New frmConfigATNUpdate 'configuration
+                scc.ShowDialog()
+            End Using
         End If
         Cursor.Current = Cursors.Default
 
