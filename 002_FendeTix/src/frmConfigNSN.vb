@@ -63,6 +63,7 @@ Partial Public Class frmConfigNSN
         contacts = dialog.ShowDialog
         ' A cancelled selection keeps the previous list.
         If contacts = DialogResult.OK Then CurrentNSNContacts = dialog.CurrentSelectedContacts
+        dialog.Dispose()
         Cursor.Current = Cursors.Default
 
     End Sub
