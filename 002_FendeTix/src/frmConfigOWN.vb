@@ -57,6 +57,7 @@ Partial Public Class frmConfigOWN
             ' The working list is replaced only when the selector returns OK.
             CurrentOWNContacts = dlgContacts.CurrentSelectedContacts
         End If
+        dlgContacts.Dispose()
         Windows.Forms.Cursor.Current = Cursors.Default
     End Sub
 
