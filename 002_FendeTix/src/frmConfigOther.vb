@@ -9,7 +9,14 @@ Public Class frmConfigOther
 
 		DranoTro.Session.Server.CurrentSession.Settings_FollowUp_Enable = Me.chkFollowUp.Checked
 		' CInt rounds decimal text to even, e.g. "2.5" gives 2 and "3.5" gives 4.
-		DranoTro.Session.Server.CurrentSession.Settings_FollowUp_Days = CInt(Me.txtFollowUp.Text)
+		Try
+			DranoTro.Session.Server.CurrentSession.Settings_FollowUp_Days = CInt(Me.txtFollowUp.Text)
+		Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+			System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+			System.Windows.Forms.MessageBox.Show("Please enter a number of days.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+			Me.txtFollowUp.Focus()
+			Exit Sub
+		End Try
 
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 		Me.Close()
@@ -45,11 +52,12 @@ Public Class frmConfigOther
 	Private Sub btnFollowUpCustomize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFollowUpCustomize.Click
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
-		Dim Setup As New FendeTix.NotificationSetupWizard
+		Using Setup As New FendeTix.NotificationSetupWizard
 
 		Setup.CurrentNotificationType = TheNotificationType.WorkOrderFollowUp
 		Setup.CurrentStep = TheCurrentStep.Customize
 		Setup.ShowDialog()
+		End Using
 
 		' The wizard can change whether follow-up is enabled, so the checkbox is re-read after it
 		' closes, and the panel follows through CheckedChanged.
