@@ -22,14 +22,20 @@ Public Class frmConfigWebClient
     'Function to load the logo file 
     Function LoadImage(ByVal Path As String) As Image
         Try
-            ' The bitmap is opened from a GUID-named copy rather than from Path. A Bitmap keeps
-            ' its source file open, so this lets SetImage overwrite CurrentLogoPath while the
+            ' The bitmap is read into memory from a GUID-named temporary copy rather than opened
+            ' from Path. A Bitmap keeps its source open, so this lets SetImage overwrite CurrentLogoPath while the
             ' image is shown. On any failure the function returns Nothing, which callers treat as
             ' "could not open".
             CurrentImageGUID = Guid.NewGuid.ToString & ".gif"
-            Dim AppDataPath As String = Environment.GetFolderPath(Environment.SpecialFolder.System) & "\" & CurrentImageGUID
+            Dim AppDataPath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath, CurrentImageGUID)
             System.IO.File.Copy(Path, AppDataPath)
-            Dim NewBitmap As Bitmap = New Bitmap(AppDataPath)
+            Dim ImageBytes As Byte()
+            Try
+                ImageBytes = System.IO.File.ReadAllBytes(AppDataPath)
+            Finally
+                System.IO.File.Delete(AppDataPath)
+            End Try
+            Dim NewBitmap As Bitmap = New Bitmap(New System.IO.MemoryStream(ImageBytes))
             LoadImage = NewBitmap
         Catch Ex As Exception
 
