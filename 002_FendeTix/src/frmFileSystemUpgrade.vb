@@ -16,7 +16,7 @@ Public Class frmFileSystemUpgrade
     End Sub
 
     Public Sub PerformUpgrade()
-        Me.Close()
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
     End Sub
 
     ''' <summary>
@@ -39,8 +39,8 @@ Public Class frmFileSystemUpgrade
                         ' Errors from adding to the lists are ignored, so the user's policy is
                         ' still converted.
                         Try
-                            DranoTro.Session.Server.CurrentSession.Lists(TheObjectType.Location).Add(thisUser.User_Department)
-                            DranoTro.Session.Server.CurrentSession.Lists(TheObjectType.Department).Add(thisUser.User_Location)
+                            DranoTro.Session.Server.CurrentSession.Lists(TheObjectType.Location).Add(thisUser.User_Location)
+                            DranoTro.Session.Server.CurrentSession.Lists(TheObjectType.Department).Add(thisUser.User_Department)
                         Catch ex As Exception
 
                         End Try
