@@ -176,6 +176,7 @@ Public Class frmFolderProperties
 
 	Public Sub ApplyChanges()
 		Dim RequestResponse As TheRequestResponse
+		xLastApplySucceeded = False
 
 		If CurrentPermissionChangesMade = True Then
 			' The apply-to-subfolders prompt is only shown when the folder has child folders;
@@ -223,6 +224,7 @@ Public Class frmFolderProperties
 
 				btnApply.Enabled = False
 				CurrentPermissionChangesMade = False
+				xLastApplySucceeded = True
 			Else
                 MessageBox.Show(dtFunctions.ErrorGenerator(sqlresponse), _
                   Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -292,7 +294,7 @@ Public Class frmFolderProperties
 		Cursor.Current = Cursors.WaitCursor
 
 		ApplyChanges()
-		Me.Close()
+		If xLastApplySucceeded Then Me.Close()
 
 		Cursor.Current = Cursors.Default
 	End Sub
@@ -301,8 +303,10 @@ Public Class frmFolderProperties
 		Cursor.Current = Cursors.WaitCursor
 
 		ApplyChanges()
-		btnApply.Enabled = False
-		CurrentPermissionChangesMade = False
+		If xLastApplySucceeded Then
+			btnApply.Enabled = False
+			CurrentPermissionChangesMade = False
+		End If
 
 		Cursor.Current = Cursors.Default
 	End Sub
@@ -425,6 +429,7 @@ Public Class frmFolderProperties
 	Private xCurrentFolder As DranoTro.Components.Folder
 	Private xCurrentNode As TreeNode
 	Private xCurrentPermissionChangesMade As Boolean = False
+	Private xLastApplySucceeded As Boolean = False
 
 
 End Class
