@@ -133,7 +133,7 @@ Public Class frmGenerating
     Dim xShade As Boolean = False
     ' Each item's Tag must hold a LogEntry and its Text must parse as an integer ID, or the cast
     ' or CInt throws on this worker thread.
-    For Each xListItem As ListViewItem In frmMain.lstLog.Items
+    For Each xListItem As ListViewItem In CType(Me.Invoke(New Func(Of ListViewItem())(AddressOf GetLogItems)), ListViewItem())
       Dim xEntry As LogEntry = xListItem.Tag
 
       ' Render this table row.
@@ -153,23 +153,29 @@ Public Class frmGenerating
     xStream.Write(xContent)
     xStream.Close()
     ' Hide the form.
-    Me.Hide()
+    Me.Invoke(New MethodInvoker(AddressOf Me.Hide))
     ' Open it out.
     System.Diagnostics.Process.Start(xGeneratePath)
-    Me.Close()
+    Me.Invoke(New MethodInvoker(AddressOf Me.Close))
   End Sub
 
   Public Sub GenerateExceptionUpload()
   End Sub
 
+  Private Function GetLogItems() As ListViewItem()
+    Dim xItems(frmMain.lstLog.Items.Count - 1) As ListViewItem
+    frmMain.lstLog.Items.CopyTo(xItems, 0)
+    Return xItems
+  End Function
+
   Public Sub GenerateBackup()
     DataCreateBackup(Me.GeneratePath, True)
-    Me.Close()
+    Me.Invoke(New MethodInvoker(AddressOf Me.Close))
   End Sub
 
   Public Sub GenerateAutoBackup()
     Server.CurrentManagement.GenerateBackup()
-    Me.Close()
+    Me.Invoke(New MethodInvoker(AddressOf Me.Close))
   End Sub
 
   Public Sub RenderMessage(ByVal Message As String)
@@ -226,8 +232,8 @@ Public Class frmGenerating
   End Sub
 
   Private Sub frmGenerating_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-    ' While the cancel button is disabled, every close request is refused.
-    If btnCancel.Enabled = False Then
+    ' While the cancel button is disabled and the worker thread is not yet aborted, every close request is refused.
+    If btnCancel.Enabled = False AndAlso xGenerationThread Is Nothing = False Then
       e.Cancel = True
     End If
   End Sub
