@@ -347,7 +347,7 @@ Public Class frmMain
     ''' including this one, still reaches the base handler afterwards.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-        If m.Msg = WM_ENDSESSION Then
+        If m.Msg = WM_ENDSESSION AndAlso m.WParam.ToInt64() <> 0 Then
             Try
                 If modForms.frmMain IsNot Nothing Then
                     modForms.frmMain.Close()
