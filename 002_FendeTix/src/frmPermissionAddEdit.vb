@@ -110,6 +110,8 @@ Public Class frmPermissionAddEdit
             Me.AcceptButton = Me.btnOK
         End If
 
+        _f.Dispose()
+
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
     End Sub
