@@ -43,6 +43,7 @@ Public Class frmSettings
 
 
         objFake.Hide()
+        objFake.Dispose()
     End Sub
 
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
