@@ -62,7 +62,7 @@ Public Class frmStatusesAddEdit
 
     Private Sub btnStatusAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStatusAdd.Click
         ' Just add the item, and clear the text box
-        Me.lstStatus.Items.Add(Me.txtSatus.Text)
+        If Me.txtSatus.Text.Trim() <> "" Then Me.lstStatus.Items.Add(Me.txtSatus.Text)
         Me.txtSatus.Text = ""
         ' Clicking Add moves focus off the text box, so focus is put back and Enter keeps adding.
         Me.txtSatus.Select()
