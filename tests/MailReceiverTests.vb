@@ -326,7 +326,10 @@ Public Class MailReceiverWorkOrderTests
         Assert.Equal(1, Created.Attachments.Count)
 
         DovecotFixture.Deliver("imapuser", "RE: [dt-ticket-" & Created.Identifier & "] " & Subject, False)
+        Dim Cached As Integer = Account.MailMessageIDCache.Count
         Plugin.Server_CheckAccounts()
+        ' The reply, once added to the work order, is marked done and not fetched again.
+        Assert.Equal(Cached + 1, Account.MailMessageIDCache.Count)
         Dim Updated As WorkOrder = WorkOrderManagement.WorkOrder_Retrieve(Created.Identifier).ReturnObject
         Assert.Equal({Subject, "RE: [dt-ticket-" & Created.Identifier & "] " & Subject},
                      Updated.Correspondence.Cast(Of Correspondence).Select(Function(Item) Item.Correspondence_Subject).ToArray())

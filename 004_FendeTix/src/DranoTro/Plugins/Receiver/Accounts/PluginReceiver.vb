@@ -81,7 +81,7 @@ Namespace DranoTro.Plugins.Receiver.Accounts
                     Writer.Close()
                 End Try
             Catch ex As Exception
-
+                Components.LogManagement.Log_CreateEntry("Email Receiver Error: Unable to save settings. " & ex.Message, "Email Receiver")
             End Try
         End Sub
 
@@ -356,7 +356,7 @@ Namespace DranoTro.Plugins.Receiver.Accounts
                                     End Try
                                     AttachMemoryStream.Close()
                                 Catch ex As Exception
-
+                                    Components.LogManagement.Log_CreateEntry("Email Receiver Error: " & ex.Message & " " & ex.StackTrace & " " & ex.Source, "Email Receiver")
                                 End Try
                             Next
                         End If
@@ -395,7 +395,7 @@ Namespace DranoTro.Plugins.Receiver.Accounts
                     If UpdateWorkOrder = True Then
                         'Update the existing work order on server.
                         Try
-                            Components.WorkOrderManagement.WorkOrder_Edit(WorkOrder)
+                            If Components.WorkOrderManagement.WorkOrder_Edit(WorkOrder).Response = TheRequestResponse.[True] Then Return True
                         Catch ex As Exception
                             Components.LogManagement.Log_CreateEntry("Email Receiver Error: Unable to submit message """ & WorkingMailMessage.Subject & """ from " & WorkingMailMessage.From.Item(0).Address, "Email Receiver")
                         End Try
@@ -714,6 +714,7 @@ Namespace DranoTro.Plugins.Receiver.Accounts
             If varCurrentIterationThread Is Nothing = False Then
                 varCurrentIterationThread.Abort()
                 varCurrentIterationThread = Nothing
+                Checking = False
             End If
             varCurrentIterationThread = New Threading.Thread(AddressOf Server_BeginMonitoring)
             varCurrentIterationThread.SetApartmentState(Threading.ApartmentState.STA)
