@@ -572,7 +572,7 @@ Partial Class frmAccountSettings
         Me.txtSMTPPort.Name = "txtSMTPPort"
         Me.txtSMTPPort.Size = New System.Drawing.Size(105, 20)
         Me.txtSMTPPort.TabIndex = 17
-        Me.txtSMTPPort.Text = "143"
+        Me.txtSMTPPort.Text = "25"
         '
         'chkSMTP
         '
