@@ -307,7 +307,7 @@ Partial Public Class frmAccountSettings
         DranoTro.Plugins.Receiver.Accounts.PluginReceiver.Server_TestMailServerConnection(tempServer)
 
         'Advise
-        System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
+        System.Windows.Forms.Cursor.Current = Cursors.Default
 
         Exit Sub
     End Sub
@@ -376,7 +376,7 @@ Partial Public Class frmAccountSettings
                     Case True
                         'Use port 993 if SSL
                         Me.txtServerPort.Text = 993
-                        Me.lstSecurity.SelectedIndex = 1
+                        If Me.lstSecurity.SelectedIndex = 0 Then Me.lstSecurity.SelectedIndex = 1
                     Case False
                         'Use port 143 if not SSL
                         Me.txtServerPort.Text = 143
@@ -388,7 +388,7 @@ Partial Public Class frmAccountSettings
                     Case True
                         'Use port 995 if SSL
                         Me.txtServerPort.Text = 995
-                        Me.lstSecurity.SelectedIndex = 1
+                        If Me.lstSecurity.SelectedIndex = 0 Then Me.lstSecurity.SelectedIndex = 1
                     Case False
                         'Use port 110 if not SSL
                         Me.txtServerPort.Text = 110
