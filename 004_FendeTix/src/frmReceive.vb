@@ -200,7 +200,7 @@ Public Class frmReceive
 #Region "Updating The Status List"
     Public Sub UpdateCheck(ByVal Checking As Boolean)
         If Checking = False Then
-            Me.lblCheckNow.Enabled = True
+            Me.lblCheckNow.Enabled = Plugin.PluginEnabled
         ElseIf Checking = True Then
             Me.lblCheckNow.Enabled = False
         End If
