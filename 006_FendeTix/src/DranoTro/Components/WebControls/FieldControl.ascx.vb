@@ -196,7 +196,7 @@ Namespace DranoTro.Components.WebControls
                         ' round-trip.
                         Return dtFunctions.EncodeString(CType(Me.CurrentControl, TextBox).Text)
                     ElseIf TypeOf Me.CurrentControl Is FreeTextBoxControls.FreeTextBox Then
-                        Return CType(Me.CurrentControl, FreeTextBoxControls.FreeTextBox).Text
+                        Return dtFunctions.EncodeString(CType(Me.CurrentControl, FreeTextBoxControls.FreeTextBox).Text)
                     ElseIf TypeOf Me.CurrentControl Is Label Then
                     ElseIf TypeOf Me.CurrentControl Is DropDownList Then
                         Return CType(Me.CurrentControl, DropDownList).SelectedItem.Text
@@ -301,7 +301,7 @@ Namespace DranoTro.Components.WebControls
 
                             btnBrowseObject.Visible = True
 
-                        Case FendeTix.TheDataType.TheSingleObjectField
+                        Case FendeTix.TheDataType.TheSingleObjectField, FendeTix.TheDataType.TheAssetField
 
                             Me.CurrentControl = New TextBox()
                             CType(Me.CurrentControl, TextBox).Width = New Unit("100%")
