@@ -142,6 +142,7 @@ Public Class Home
                 End Select
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -250,11 +251,12 @@ Public Class Home
     End Sub
 
     Public Sub CheckLayout()
+        Dim blnParsed As Boolean
         If Not Request.QueryString("ShowLeft") = Nothing Then
-            ShowLeft = Boolean.Parse(Request.QueryString("ShowLeft"))
+            If Boolean.TryParse(Request.QueryString("ShowLeft"), blnParsed) Then ShowLeft = blnParsed
         End If
         If Not Request.QueryString("ShowTop") = Nothing Then
-            ShowTop = Boolean.Parse(Request.QueryString("ShowTop"))
+            If Boolean.TryParse(Request.QueryString("ShowTop"), blnParsed) Then ShowTop = blnParsed
         End If
         tdLeft.Visible = ShowLeft
         tdLeftMain.Visible = ShowLeft
