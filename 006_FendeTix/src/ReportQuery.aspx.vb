@@ -102,7 +102,8 @@ Public Class ReportQuery
             tdReport.Controls.Add(ReportListing)
             GenerateReportTitleInformation(CurrentReportQuery)
         Catch ex As Exception
-
+            Trace.Warn("ReportQuery", ex.Message, ex)
+            tdReport.Controls.Add(Me.LoadControl("ctrlSearchNoResults.ascx"))
         End Try
     End Sub
 
