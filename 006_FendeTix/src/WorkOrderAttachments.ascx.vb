@@ -71,7 +71,7 @@ Public Class ctrlWorkOrderAttachments
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         lstAttachments.Attributes("STYLE") = "WIDTH: 100%"
-        lstAttachments.Attributes.Add("STYLE", "HEIGHT: 125px")
+        lstAttachments.Attributes("STYLE") &= "; HEIGHT: 125px"
 
         ' Adding happens entirely in the popup on the client; this control sees the result only on
         ' a later request.
