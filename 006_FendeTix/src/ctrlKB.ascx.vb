@@ -145,9 +145,16 @@ Public Class ctrlKB
     Private Sub Page_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'If Knowledge base ID is specified
         If Request.QueryString("KBID") <> Nothing Then
-            ' A missing or empty KBID loads nothing. A non-numeric KBID makes CInt throw, and
-            ' nothing here catches it.
-            CurrentKbID = CInt(Request.QueryString("KBID"))
+            ' A missing or empty KBID loads nothing. A KBID that CInt cannot convert loads nothing.
+            Dim xKbID As Integer
+            Try
+                xKbID = CInt(Request.QueryString("KBID"))
+            Catch ex As InvalidCastException
+                Exit Sub
+            Catch ex As OverflowException
+                Exit Sub
+            End Try
+            CurrentKbID = xKbID
         End If
     End Sub
 
