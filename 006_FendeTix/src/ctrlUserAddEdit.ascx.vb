@@ -15,6 +15,7 @@ Public Class ctrlUserAddEdit
 #End Region
 
     Dim xCurrentUserName As String
+    Dim xGenerateFailed As Boolean
 
     Protected WithEvents btnCancel As System.Web.UI.WebControls.Button
     Protected WithEvents btnSave As System.Web.UI.WebControls.Button
@@ -93,9 +94,9 @@ Public Class ctrlUserAddEdit
 
         Try
             'Create a new user object
-            If CurrentUpdatedUser Is Nothing Then
-                ' A user already in session is reused, so Path is set only on a newly created
-                ' object.
+            If CurrentUpdatedUser Is Nothing OrElse CurrentMode = TheCurrentMode.Add Then
+                ' In Edit mode a user already in session is reused, so Path is set only on a newly
+                ' created object.
                 CurrentUpdatedUser = New DranoTro.Components.User
                 CurrentUpdatedUser.Path = "\Users"
             End If
@@ -120,7 +121,8 @@ Public Class ctrlUserAddEdit
             ' Form values are applied after the server settings above.
             CurrentFieldFormControl.ConvertToObjectParent(CurrentUpdatedUser)
         Catch ex As Exception
-
+            xGenerateFailed = True
+            Me.Page.RegisterStartupScript("error", "<script language='javascript'>alert(" & Chr(34) & "An unspecified error has occurred.  Please try again." & Chr(34) & ");</script>")
         End Try
     End Sub
 
@@ -265,6 +267,7 @@ Public Class ctrlUserAddEdit
         ' CheckDataIntegrity is called here and again in AddUser and EditUser.
         If CurrentFieldFormControl.CheckDataIntegrity Then
             GenerateUser()
+            If xGenerateFailed Then Exit Sub
 
             Select Case CurrentMode
                 Case TheCurrentMode.Add
