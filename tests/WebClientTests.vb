@@ -343,7 +343,10 @@ Public Class WebClientTests
         Assert.Equal(TheRequestResponse.True, WorkOrderManagement.WorkOrder_Create(Item).Response)
         LogIn(UserName, "secret")
         Dim Url As String = "Home.aspx?CurrentPage=0&WOID=" & Item.Identifier
-        Dim Page As String = PostBack(Url, Fetch(Url), "Work_Order_Summary\$ctl00", "Mouse found", "btnSave", "Save Changes")
+        Dim Page As String = Fetch(Url)
+        ' A new request's form opened meanwhile, as in a second browser tab, leaves this one editing.
+        Fetch("Home.aspx?CurrentPage=0")
+        Page = PostBack(Url, Page, "Work_Order_Summary\$ctl00", "Mouse found", "btnSave", "Save Changes")
         Assert.Contains("Submission performed successfully.", Page)
         Assert.Equal("Mouse found", CType(WorkOrderManagement.WorkOrder_Retrieve(Item.Identifier).ReturnObject, WorkOrder).WoSummary)
     End Sub

@@ -5,9 +5,9 @@ Imports System.Web.UI.WebControls
 
 #Region " Work Orders:  Add/Edit Controls "
 ''' <summary>
-''' Work order form. On a first load the WOID query value picks edit or add. Mode and the work order
-''' are kept in Session, so they survive postbacks and are shared by every copy of this form open in
-''' the same session.
+''' Work order form. On a first load the WOID query value picks edit or add. Mode, ID and the work
+''' order are kept in Session under keys that include the WOID query value, so they survive postbacks
+''' and are shared only by copies of this form open on the same WOID in the same session.
 ''' </summary>
 Public Class ctrlWorkOrderAddEdit
     Inherits System.Web.UI.UserControl
@@ -35,10 +35,10 @@ Public Class ctrlWorkOrderAddEdit
     ''' </summary>
     Property CurrentMode() As TheCurrentMode
         Get
-            Return Session("CurrentMode")
+            Return Session("CurrentMode" & Request.QueryString("WOID"))
         End Get
         Set(ByVal Value As TheCurrentMode)
-            Session("CurrentMode") = Value
+            Session("CurrentMode" & Request.QueryString("WOID")) = Value
             Me.CurrentFieldFormControl.CurrentMode = Value
             Select Case Value
                 Case TheCurrentMode.Add
@@ -56,27 +56,28 @@ Public Class ctrlWorkOrderAddEdit
     End Property
     Private xCurrentWorkOrderID As Integer
     ''' <summary>
-    ''' This is a plain field and is not kept between requests, so it reads 0 until Page_Init sets
-    ''' it on a first load.
+    ''' This is kept in Session under a key that includes the WOID query value, so it reads 0 until
+    ''' Page_Init sets it on a first load and then survives postbacks.
     ''' </summary>
     Property CurrentWorkOrderID() As Integer
         Get
-            Return Me.xCurrentWorkOrderID
+            Return Session("CurrentWorkOrderID" & Request.QueryString("WOID"))
         End Get
         Set(ByVal Value As Integer)
             Me.xCurrentWorkOrderID = Value
+            Session("CurrentWorkOrderID" & Request.QueryString("WOID")) = Value
         End Set
     End Property
     ''' <summary>
-    ''' Stored under a fixed Session key, so it survives postbacks. AddWorkOrder and EditWorkOrder
-    ''' send this object, not the form.
+    ''' Stored under a Session key that includes the WOID query value, so it survives postbacks.
+    ''' AddWorkOrder and EditWorkOrder send this object, not the form.
     ''' </summary>
     Property CurrentWorkOrder() As WorkOrder
         Get
-            Return Session("CurrentWorkOrder")
+            Return Session("CurrentWorkOrder" & Request.QueryString("WOID"))
         End Get
         Set(ByVal Value As WorkOrder)
-            Session("CurrentWorkOrder") = Value
+            Session("CurrentWorkOrder" & Request.QueryString("WOID")) = Value
         End Set
     End Property
     ''' <summary>
