@@ -115,8 +115,14 @@ Public Class ctrlWorkOrders
         ' Page_Load runs on every request and before the list change handlers, so this lookup uses
         ' the folder and grouping stored by the previous request.
         PerformLookup()
-        RetrieveFolderListing()
-        RetrieveGroupFields()
+        ' The lists keep their items and the posted selection across postbacks, so they are only
+        ' filled when empty.
+        If lstFolders.Items.Count = 0 Then
+            RetrieveFolderListing()
+        End If
+        If lstFields.Items.Count = 0 Then
+            RetrieveGroupFields()
+        End If
     End Sub
 
     Public Sub PerformLookup()
