@@ -107,7 +107,7 @@ Public Class ServiceControlManager
 
             'Connect to the SCM
             Dim hSCM As IntPtr = OpenSCManager(vbNullString, vbNullString, ServiceControlManagerEnum.AllAccess)
-            If (hSCM.ToInt32 = 0) Then
+            If (hSCM = IntPtr.Zero) Then
                 Throw New Exception("Could not delete service. [1]")
             End If
 
@@ -115,11 +115,13 @@ Public Class ServiceControlManager
             Dim hService As IntPtr = OpenService(hSCM, sServiceName, ServiceAccessTypeEnum.AllAccess Or ServiceAccessTypeEnum.StandardRightsRequired)
             ' If the service is gone or cannot be opened, nothing is deleted and no error is
             ' raised.
-            If hService.ToInt32 <> 0 Then
+            If hService <> IntPtr.Zero Then
                 ' ... delete the service from the SCM
                 Dim bReturn As Boolean = DeleteService(hService) ' Delete Service
 
                 If Not bReturn Then
+                    CloseServiceHandle(hService)
+                    CloseServiceHandle(hSCM)
                     Throw New Exception("Could not delete service. [2]")
                 End If
 
@@ -198,9 +200,10 @@ Public Class ServiceControlManager
                     If ScTools.Status = ServiceControllerStatus.Running Then
                         CheckForChildServices(sServiceName, "Stop")
                     End If
+                    ScTools.Refresh()
                     If ScTools.Status = ServiceControllerStatus.Stopped Then
                         CheckForParentServices(sServiceName, "Start")
-                        Call StartService(ScTools.DisplayName)
+                        Call StartService(sServiceName)
                     End If
                 Case "Start"
                     If ScTools.Status = ServiceControllerStatus.Stopped Then
@@ -233,6 +236,8 @@ Public Class ServiceControlManager
         Catch ex As Exception
             Console.WriteLine(ex.Message)
             Throw ex
+        Finally
+            ScTools.Dispose()
         End Try
         Console.WriteLine(oReturnMsg)
 
@@ -250,7 +255,7 @@ Public Class ServiceControlManager
 
 
         For Each service In TSAddControl.ServicesDependedOn 'Loop Through the ServicesDependedOn Collection
-            CheckForParentServices(service.DisplayName, NextService)
+            CheckForParentServices(service.ServiceName, NextService)
         Next
 
         If NextService = "Start" Then
@@ -300,7 +305,7 @@ Public Class ServiceControlManager
         TSAddControl.ServiceName = sServiceName
 
         For Each service In TSAddControl.DependentServices 'Loop Through the DependentService Collection
-            CheckForChildServices(service.DisplayName, NextService)
+            CheckForChildServices(service.ServiceName, NextService)
         Next service
 
         If NextService = "Stop" Then

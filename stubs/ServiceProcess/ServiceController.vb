@@ -114,6 +114,14 @@ Namespace System.ServiceProcess
             Process.Start("kill", "-" & Name & " " & Id).WaitForExit()
         End Sub
 
+        ' The status is read from the lock file each time, so nothing is cached to refresh.
+        Public Sub Refresh()
+        End Sub
+
+        ' No handle is held, so nothing is released.
+        Public Sub Dispose()
+        End Sub
+
         Public Sub WaitForStatus(ByVal DesiredStatus As ServiceControllerStatus, ByVal Timeout As TimeSpan)
             Dim Deadline As Date = Date.UtcNow.Add(Timeout)
             While Status <> DesiredStatus
