@@ -90,6 +90,8 @@ Public Class Main
 
             End If
         Catch ex As Exception
+            System.Diagnostics.Trace.TraceError(ex.ToString())
+            Environment.ExitCode = 1
 
         End Try
 
