@@ -77,9 +77,10 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
         ''' </summary>
         Public Shared Function Settings_Save() As Boolean
             Try
-                Dim varWrite As New StreamWriter(varSettingsPath, False)
-                varWrite.Write(Encode(GetSerializedClass(varSettings, varSettings.GetType), AssemblySecurityKey))
-                varWrite.Close()
+                Dim varData As String = Encode(GetSerializedClass(Settings, Settings.GetType), AssemblySecurityKey)
+                Using varWrite As New StreamWriter(varSettingsPath, False)
+                    varWrite.Write(varData)
+                End Using
                 Return True
             Catch ex As Exception
                 Return False
