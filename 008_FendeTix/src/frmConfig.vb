@@ -159,6 +159,7 @@ Public Class frmConfig
                         ' The list item is removed only after the settings array was rebuilt, so
                         ' the list and Settings.PluginNetworks stay in step.
                         Me.lstNetworks.Items.Remove(objItem)
+                        btnApply.Enabled = True
                     End If
                 End If
             End If
