@@ -88,10 +88,10 @@ Public Module modMain
             Dim oProc As New Diagnostics.ProcessStartInfo
             oProc.FileName = IO.Path.Combine(Application.StartupPath, "DranoTro Server.exe")
             oProc.Arguments = Command
-            ' Errors from Start are swallowed by the outer Catch, so nothing is shown to the user.
+            ' Errors from Start are caught by the outer Catch and shown to the user.
             Process.Start(oProc)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -116,7 +116,7 @@ Public Module modMain
             oProc.Arguments = Command
             Process.Start(oProc)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
