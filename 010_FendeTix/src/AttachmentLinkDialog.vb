@@ -73,7 +73,12 @@ Public Class AttachmentLinkDialog
                 Else
                     ' For web links the button opens the address with the shell's default handler
                     ' so it can be tried; nothing is picked.
-                    Process.Start(txtLinkLocation.Text)
+                    Try
+                        Process.Start(txtLinkLocation.Text)
+                    Catch ex As Exception
+                        Cursor.Current = Cursors.Default
+                        MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    End Try
                 End If
 
 
