@@ -155,6 +155,7 @@ Public Class AttachmentUpload
             ' This branch runs only when at least one error exists, so index 0 is always present.
             frmError.lstErrors.SelectedIndex = 0
             frmError.ShowDialog()
+            frmError.Dispose()
             ' Both branches return OK, so the caller reads Attachments to learn what was uploaded.
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
