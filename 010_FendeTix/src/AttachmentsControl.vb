@@ -154,13 +154,17 @@ Public Class AttachmentsControl
                             save.FileName = Download.Attachment.Attachment_FileName
                             Dim result As DialogResult = save.ShowDialog()
                             If result = Windows.Forms.DialogResult.OK Then
-                                IO.File.Copy(Download.AttachmentDownloadedPath, save.FileName)
+                                IO.File.Copy(Download.AttachmentDownloadedPath, save.FileName, True)
                             End If
 
                     End Select
 
                 Case TheAttachmentType.Link
-                    Process.Start(TheAttachment.Attachment_Tag)
+                    Try
+                        Process.Start(TheAttachment.Attachment_Tag)
+                    Catch ex As Exception
+                        Windows.Forms.MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    End Try
                 Case TheAttachmentType.LinkToFolder
                     If IO.Directory.Exists(TheAttachment.Attachment_Tag) Then
                         Process.Start(TheAttachment.Attachment_Tag)
@@ -232,9 +236,9 @@ Public Class AttachmentsControl
             TheNewAttachment.Attachment_ObjectType = AttachmentObjectType
             Me.AttachmentCollection.Add(TheNewAttachment)
             RenderAttachment(TheNewAttachment)
+            RaiseEvent OnAttachmentUpdateMade()
         End If
         UpdateStatus()
-        RaiseEvent OnAttachmentUpdateMade()
     End Sub
     Public Sub AddAttachment_File(ByVal FileNames As String())
         Application.DoEvents()
@@ -272,8 +276,7 @@ Public Class AttachmentsControl
                     newAttachment.Attachment_ObjectType = AttachmentObjectType
                     Me.AttachmentCollection.Add(newAttachment)
                     RenderAttachment(newAttachment)
-                    ' Listeners get one update event per added link plus one more below, even when
-                    ' FileNames is Nothing.
+                    ' Listeners get one update event per added link.
                     RaiseEvent OnAttachmentUpdateMade()
                 Catch ex As Exception
 
@@ -281,7 +284,6 @@ Public Class AttachmentsControl
             Next
             UpdateStatus()
         End If
-        RaiseEvent OnAttachmentUpdateMade()
     End Sub
 
     Private Sub lstFileAttachments_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstFileAttachments.SelectedIndexChanged
