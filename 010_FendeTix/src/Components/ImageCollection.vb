@@ -30,7 +30,7 @@ Public Class ImageCollection
     End Function
 
     Public Function Add(ByVal ImageItem As ImageItem) As Integer
-        MyBase.List.Add(ImageItem)
+        Add = MyBase.List.Add(ImageItem)
         Parent.OnImageAddedHandler()
     End Function
 
