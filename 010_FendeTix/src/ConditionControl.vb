@@ -191,7 +191,9 @@ Public Class ConditionControl
     End Sub
 
     Private Sub lstFields_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstFields.SelectedIndexChanged
-        RenderInterface(lstFields.SelectedItem)
+        If lstFields.SelectedIndex >= 0 Then
+            RenderInterface(lstFields.SelectedItem)
+        End If
     End Sub
 
     Private Sub FieldControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FieldControl.Load
