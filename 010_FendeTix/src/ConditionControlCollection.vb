@@ -76,7 +76,12 @@ Public Class ConditionControlCollection
 
             If Not Conditions Is Nothing Then
 
+                Dim OldControls(pnlControls.Controls.Count - 1) As Control
+                pnlControls.Controls.CopyTo(OldControls, 0)
                 pnlControls.Controls.Clear()
+                For Each OldControl As Control In OldControls
+                    OldControl.Dispose()
+                Next
 
                 Dim RuleCondition As RuleCondition
                 For Each RuleCondition In Conditions
@@ -177,6 +182,7 @@ Public Class ConditionControlCollection
     End Sub
     Public Sub ConditionControl_OnConditionRemove(ByVal ConditionControl As ConditionControl)
         pnlControls.Controls.Remove(ConditionControl)
+        ConditionControl.Dispose()
 
         ' Every row stays removable, even the last. Removing it shows the tip.
         For Each CC As ConditionControl In pnlControls.Controls
