@@ -20,6 +20,7 @@ Public Class DefaultSecurityPolicyDialog
             Me.txtPolicy_WebClient.Text = GroupPolicyEditor.CurrentSelectedPolicy.PolicyName
          End If
       End If
+      GroupPolicyEditor.Dispose()
 
       Cursor.Current = Cursors.Default
    End Sub
