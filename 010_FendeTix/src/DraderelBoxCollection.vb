@@ -103,6 +103,9 @@ Public Class DraderelBoxCollection
         Set(ByVal Value As String)
             ' Setting text replaces every item with at most one new item. An empty string leaves
             ' the collection empty.
+            Do While Items.Count > 0
+                Items.Item(0).Dispose()
+            Loop
             Items.Clear()
             If Value <> "" Then
                 If Items.Count = 0 Then
@@ -152,6 +155,8 @@ Public Class DraderelBoxCollection
         Else
             btnScrollLeft.Visible = False
             btnScrollRight.Visible = False
+            DraderelBoxItem1.Left = 2
+            LeftBound = 2
         End If
         'If we have no items, display the lookup
         If Items.Count = 0 Then
