@@ -108,7 +108,9 @@
 
         ' The float width is rounded to Integer. For example, 52.6 becomes 53, and the control is
         ' 16 + 53 = 69 wide.
-        Dim TextSize As Integer = lblText.CreateGraphics.MeasureString(lblText.Text, lblText.Font).Width
+        Dim gfx As System.Drawing.Graphics = lblText.CreateGraphics
+        Dim TextSize As Integer = gfx.MeasureString(lblText.Text, lblText.Font).Width
+        gfx.Dispose()
 
         lblText.Width = TextSize
         ' The 16 pixels are the image column, which is imgPic's width.
