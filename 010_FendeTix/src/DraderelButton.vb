@@ -116,7 +116,9 @@ Imports System.Drawing.Drawing2D
 
                 ' A new list is built on every call, sized to the image, so a change of image or
                 ' state replaces it completely.
+                Dim OldImageList As ImageList = Me.ImageList
                 Me.ImageList = New ImageList
+                If Not OldImageList Is Nothing Then OldImageList.Dispose()
                 Me.ImageList.ImageSize = ButtonImage.Size()
                 ' 32-bit depth keeps the image's alpha channel.
                 Me.ImageList.ColorDepth = ColorDepth.Depth32Bit
@@ -212,21 +214,22 @@ ExitPoint:
         ' system painting.
         If DropDown = True Then
 
-            Dim tmpGraphics As Graphics = Me.CreateGraphics
-            Dim tmpFont As New System.Drawing.Font("Marlett", Me.Font.Size)
+            Using tmpGraphics As Graphics = Me.CreateGraphics, tmpFont As New System.Drawing.Font("Marlett", Me.Font.Size)
             Dim tmpSize As SizeF = tmpGraphics.MeasureString("6", tmpFont)
 
             ' The glyph is gray when the button or its parent is disabled.
             If Me.Enabled = False Then
-                Dim GrayBrush As SolidBrush = New SolidBrush(System.Drawing.SystemColors.GrayText)
+                Using GrayBrush As SolidBrush = New SolidBrush(System.Drawing.SystemColors.GrayText)
                 ' It sits 4 pixels from the right edge and is centered vertically. For Height 23
                 ' and a glyph 13 high, y is 5.
                 tmpGraphics.DrawString("6", tmpFont, GrayBrush, Me.Width - 4 - tmpSize.Width, (Me.Height - tmpSize.Height) / 2)
+                End Using
             Else
                 If Not Me.Parent Is Nothing Then
                     If Me.Parent.Enabled = False Then
-                        Dim GrayBrush As SolidBrush = New SolidBrush(System.Drawing.SystemColors.GrayText)
+                        Using GrayBrush As SolidBrush = New SolidBrush(System.Drawing.SystemColors.GrayText)
                         tmpGraphics.DrawString("6", tmpFont, GrayBrush, Me.Width - 4 - tmpSize.Width, (Me.Height - tmpSize.Height) / 2)
+                        End Using
                     Else
                         tmpGraphics.DrawString("6", tmpFont, SystemBrushes.ControlText, (Me.Width) - 4 - tmpSize.Width, (Me.Height - tmpSize.Height) / 2)
                     End If
@@ -234,7 +237,7 @@ ExitPoint:
                     tmpGraphics.DrawString("6", tmpFont, SystemBrushes.ControlText, (Me.Width) - 4 - tmpSize.Width, (Me.Height - tmpSize.Height) / 2)
                 End If
             End If
-
+            End Using
 
         End If
     End Sub
