@@ -26,9 +26,9 @@ Imports System.Drawing.Drawing2D ' for GraphicsPath class
             New PointF(12, 0),
             New PointF(13, 1),
             New PointF(13, 12),
-            New PointF(12, 12),
+            New PointF(12, 13),
             New PointF(1, 13),
-            New PointF(0, 11),
+            New PointF(0, 12),
             New PointF(0, 1)
              }
           )
