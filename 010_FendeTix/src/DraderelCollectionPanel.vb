@@ -26,7 +26,7 @@ Public Class DraderelCollectionPanel
         Me.Refresh()
     End Sub
     Friend Sub ItemSelected(ByVal Panel As DraderelPanel)
-        Panel.BringToFront()
+        If Panel IsNot Nothing Then Panel.BringToFront()
         xCurrentSelectedPanel = Panel
         RaiseEvent OnItemSelected(Panel)
         Me.Refresh()
