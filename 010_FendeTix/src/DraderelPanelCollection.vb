@@ -26,6 +26,7 @@ Public Class DraderelPanelCollection
         End If
     End Function
     Function Insert(ByVal Index As Integer, ByVal Item As DraderelPanel) As Object
+        xCurrentParent.ItemAdded(Item)
         List.Insert(Index, Item)
     End Function
 End Class
