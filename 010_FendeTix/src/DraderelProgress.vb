@@ -68,19 +68,17 @@ Public Class DraderelProgress
     End Property
 
 
-    <Runtime.InteropServices.DllImport("Comctl32.dll", EntryPoint:="DllGetVersion", CallingConvention:=Runtime.InteropServices.CallingConvention.Cdecl)> Private Shared Function DllGetVersion(ByRef pdvi As DLLVERSIONINFO) As Integer
+    <Runtime.InteropServices.DllImport("Comctl32.dll", EntryPoint:="DllGetVersion", CallingConvention:=Runtime.InteropServices.CallingConvention.StdCall)> Private Shared Function DllGetVersion(ByRef pdvi As DLLVERSIONINFO) As Integer
     End Function
 
-    <Runtime.InteropServices.DllImport("uxtheme.dll", EntryPoint:="IsAppThemed", CallingConvention:=Runtime.InteropServices.CallingConvention.Cdecl)> _
+    <Runtime.InteropServices.DllImport("uxtheme.dll", EntryPoint:="IsAppThemed", CallingConvention:=Runtime.InteropServices.CallingConvention.StdCall)> _
 Private Shared Function IsAppThemed() As Boolean
     End Function
 
 #End Region
 
     Public Sub EnableAnimation()
-        Do
-            Continue Do
-        Loop While xAnimated
+        Animated = True
     End Sub
 
     Private Sub tmrMain_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrMain.Tick
