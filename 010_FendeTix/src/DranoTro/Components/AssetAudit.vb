@@ -328,6 +328,8 @@ Namespace DranoTro.Components
                         End If
                     End If
                 Next
+                CCollection.Dispose()
+                CSearcher.Dispose()
                 CurrentAsset.Asset_Adapters.Add(objCurrentNa)
             Next
         End Sub
@@ -495,8 +497,14 @@ Namespace DranoTro.Components
                         Return "Alpha"
                     Case 3
                         Return "Power PC"
+                    Case 5
+                        Return "ARM"
                     Case 6
                         Return "ia64"
+                    Case 9
+                        Return "x64"
+                    Case 12
+                        Return "ARM64"
                 End Select
             Catch e As Exception
                 Return ""
