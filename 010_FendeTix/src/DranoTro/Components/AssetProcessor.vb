@@ -45,9 +45,9 @@ Public Class AssetProcessor
             Return CType(GetFieldByReference("Processor_Architecture").Field_Value, String)
         End Get
         Set(ByVal value As String)
-            ' Calling ToString on the incoming String means that setting Nothing raises
-            ' NullReferenceException instead of storing Nothing, unlike the other setters.
-            GetFieldByReference("Processor_Architecture").Field_Value = value.ToString
+            ' The incoming String is stored as given, so setting Nothing stores Nothing,
+            ' like the other setters.
+            GetFieldByReference("Processor_Architecture").Field_Value = value
         End Set
     End Property
 End Class
