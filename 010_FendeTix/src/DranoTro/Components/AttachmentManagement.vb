@@ -102,9 +102,8 @@ NextAttachment:
                             ' AttachmentExists.
                             If Not IO.File.Exists(AttachmentSavePath) Then
                                 Select Case dtFunctions.ConvertToFile(AttachmentSavePath, Attachment.Attachment_ByteData)
-                                    ' A failed write is also reported as AttachmentExists, not as
-                                    ' an upload error.
-                                    Case False : TempResponse = New Response(TheRequestResponse.AttachmentExists)
+                                    ' A failed write is reported as an upload error.
+                                    Case False : TempResponse = New Response(TheRequestResponse.AttachmentUploadError)
                                     Case True
                                         TempResponse = New Response(TheRequestResponse.True)
                                         ' The new GUID reaches the caller only after a successful
@@ -174,6 +173,7 @@ NextAttachment:
                     Select Case Session.Settings_AttachmentsManagementType
                         Case TheAttachmentsManagementType.SaveToHDD
                             IO.File.Delete(Session.Settings_AttachmentsSavePath & "\" & Attachment.GetFileSystemName)
+                            Return True
                     End Select
                 Else
                     Return False
@@ -185,11 +185,13 @@ NextAttachment:
 
         Public Shared Function Attachment_DeleteData(ByVal Attachments As AttachmentCollection) As Boolean
             If Not Attachments Is Nothing Then
-                ' Each attachment is handled on its own, and the per-item results are not
-                ' collected.
+                ' Each attachment is handled on its own; the result is True only when every
+                ' item was deleted.
+                Dim AllDeleted As Boolean = True
                 For Each Attachment As Attachment In Attachments
-                    Attachment_DeleteData(Attachment)
+                    If Not Attachment_DeleteData(Attachment) Then AllDeleted = False
                 Next
+                Return AllDeleted
             End If
         End Function
 #End Region
