@@ -196,4 +196,12 @@ Public Class CoreLocalTests
         Assert.Equal("Client-New-WO", Received)
     End Sub
 
+    ' A date criterion written with the month's name matches the records of that day: the year
+    ' after the comma is its own, and "to" inside "October" is no range.
+    <Fact>
+    Public Sub DateCriterionWithMonthNameMatchesThatDay()
+        Assert.True(ConditionManagement.DateIsCriteria("March 5, 2023", #3/5/2023#))
+        Assert.True(ConditionManagement.DateIsCriteria("5 October 2023", #10/5/2023#))
+    End Sub
+
 End Class

@@ -203,7 +203,7 @@ Public Class ConditionManagement
 
                 Return False
 
-            ElseIf DateTimeInformation.IndexOf(",") > -1 Then
+            ElseIf DateTimeInformation.IndexOf(",") > -1 And Not IsDate(DateTimeInformation) Then
 
                 Dim strArray() As String = DateTimeInformation.Split(",")
 
@@ -234,7 +234,7 @@ Public Class ConditionManagement
 
                 End If
 
-            ElseIf DateTimeInformation.IndexOf("to") > -1 Then
+            ElseIf DateTimeInformation.IndexOf("to") > -1 And Not IsDate(DateTimeInformation) Then
 
 
                 ' The "today" check must stay above this branch, because "today" contains "to" and
@@ -267,7 +267,7 @@ Public Class ConditionManagement
 
                 End If
 
-            ElseIf DateTimeInformation.IndexOf("TO") > -1 Then
+            ElseIf DateTimeInformation.IndexOf("TO") > -1 And Not IsDate(DateTimeInformation) Then
 
 
                 Dim stringArray As String = DateTimeInformation.Replace("TO", ";").Trim
