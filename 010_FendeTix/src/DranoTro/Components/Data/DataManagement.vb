@@ -340,7 +340,7 @@ Public Class DataManagement
 
             'Generate a parameter
             ParameterList(ParameterList.Length - 1) = Factories.ProviderFactory.GenerateParameter(DataProvider, _
-                FormattedFieldName, ValueList(FieldList.IndexOf(FieldName)))
+                FormattedFieldName, ValueList(ParameterList.Length - 1))
 
         Next
 
@@ -355,6 +355,7 @@ Public Class DataManagement
         Try
 
             For Each DataX In GenerateParametersFromSQL(SqlCriteria, False)
+                If SQL <> "" Then SQL &= " AND"
                 SQL &= " " & DataX.ParameterName & "=" & GenerateParameterSymbol("X" & DataX.ParameterName)
             Next
 
@@ -402,7 +403,11 @@ Public Class DataManagement
                 'editing char, use space if no enclosed char
                 If [Split].Chars(0) = """" Then searchChar = Chr(34) Else searchChar = Chr(32)
 
-                If [Split].Chars(k) <> searchChar Then stringValue &= [Split].Chars(k)
+                If [Split].Chars(k) <> searchChar Then
+                    stringValue &= [Split].Chars(k)
+                ElseIf k > 0 AndAlso (searchChar = Chr(34) OrElse stringValue <> "") Then
+                    Exit For
+                End If
 
             Next
 
@@ -440,6 +445,7 @@ Public Class DataManagement
         Catch ex As Exception
             Return TheRequestResponse.Connection_Failed
         Finally
+            DAL_Close(dalX, connGUID)
         End Try
 
     End Function
@@ -783,10 +789,11 @@ Public Class DataManagement
                                 objectBaseX.GUID = ObjectBase.GUID
                                 objectBaseX.ObjectBaseType = TheObjectBaseType.SubObject
                                 objectBaseX.ObjectTable = field.Field_ReferenceName
-                                objectBaseX.Create()
+                                If objectBaseX.Create().Response <> TheRequestResponse.True Then responseX.Response = TheRequestResponse.Unknown
                             Next
                         End If
                     Catch exx As Exception
+                        responseX.Response = TheRequestResponse.Unknown
 
                     End Try
                 Next
@@ -852,10 +859,11 @@ Public Class DataManagement
                                             objectBaseX.GUID = ObjectBase.GUID
                                             objectBaseX.ObjectBaseType = TheObjectBaseType.SubObject
                                             objectBaseX.ObjectTable = field.Field_ReferenceName
-                                            Objects_Create(objectBaseX.ObjectTable, objectBaseX)
+                                            If Objects_Create(objectBaseX.ObjectTable, objectBaseX).Response <> TheRequestResponse.True Then returnAction = TheRequestResponse.Unknown
                                         Next
                                     End If
                                 Catch exx As Exception
+                                    returnAction = TheRequestResponse.Unknown
 
                                 End Try
                             Next
