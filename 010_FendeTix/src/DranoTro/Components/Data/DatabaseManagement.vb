@@ -1413,8 +1413,8 @@ Namespace DranoTro.Components.Data
             Dim FieldDefinitionGridList As ArrayList = GenerateFieldDefinitionGridList()
             Dim TableFieldDefinition As New Hashtable
             ' A single Try surrounds the whole loop. The first grid that throws ends table
-            ' creation for itself and for every grid after it. The exception is dropped, and the
-            ' method goes on to the field definitions with whatever tables exist by then.
+            ' creation for itself and for every grid after it. The exception is reported as Error,
+            ' the connection is closed and none of the later setup steps run.
             Try
                 For Each FieldDefinitionGrid In FieldDefinitionGridList
                     ' Progress for this loop runs from 30 to 50. GenerateFieldDefinitionGridList
@@ -1431,7 +1431,9 @@ Namespace DranoTro.Components.Data
                     TargetDatabase.Database_CreateTable(FieldDefinitionGrid, Me.DatabaseManagementMode)
                 Next
             Catch ex As Exception
-
+                RaiseEvent OnCreationStatusUpdated(CreationStatus.Error, "Error while creating tables: " + ex.Message, 100)
+                TargetDatabase.Database_ConnectionClose()
+                Exit Sub
             End Try
 
             'Create the field definitions
@@ -1562,12 +1564,12 @@ Namespace DranoTro.Components.Data
                 Next
 
                 ' The platform version is recorded, and Complete is raised, only after every
-                ' schema has been saved. Any exception above skips both and only shows a message
-                ' box, so a listener waiting for Complete or Error gets neither.
+                ' schema has been saved. Any exception above skips both and is reported to
+                ' listeners as Error instead.
                 DataManagement.Session.Settings_PlatformVersion = Application.ProductVersion
                 RaiseEvent OnCreationStatusUpdated(CreationStatus.Complete, "Database creation was completed successfully!", 100)
             Catch ex As Exception
-                MessageBox.Show(ex.Message)
+                RaiseEvent OnCreationStatusUpdated(CreationStatus.Error, "Error while setting up folder structure: " + ex.Message, 100)
             Finally
                 ' Closes the connection opened at the top whether or not the schema step threw.
                 TargetDatabase.Database_ConnectionClose()
