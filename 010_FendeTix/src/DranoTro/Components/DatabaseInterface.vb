@@ -266,7 +266,7 @@ Public Class DatabaseTable
             For Each DatabaseField As DatabaseField In Record
 
                 'add field on as a parameter
-                Command.Parameters.Add(New OleDbParameter("@" & DatabaseField.Name.Trim, DatabaseField.Value))
+                Command.Parameters.Add(New OleDbParameter("@" & DatabaseField.Name.Trim, IIf(DatabaseField.Value Is Nothing, DBNull.Value, DatabaseField.Value)))
 
             Next
 
@@ -343,7 +343,7 @@ Public Class DatabaseTable
             For Each Field As DatabaseField In Record
 
                 If Field.Value Is Nothing Then
-                    Command.Parameters.Add(New OleDbParameter("@" & Field.Name.Trim, ""))
+                    Command.Parameters.Add(New OleDbParameter("@" & Field.Name.Trim, DBNull.Value))
                 Else
                     Command.Parameters.Add(New OleDbParameter("@" & Field.Name.Trim, Field.Value))
                 End If
