@@ -80,7 +80,7 @@ Public Class Encryption
                 Return ""
             End If
         Catch ex As Exception
-            Return ""
+            Throw
         End Try
 
     End Function
