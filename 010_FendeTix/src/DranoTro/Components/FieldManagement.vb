@@ -254,6 +254,12 @@ Public Class FieldManagement
 
             End If
 
+            'Retrieves previous definition when the reference name changes
+            Dim PreviousField As FieldDefinition = CurrentField
+            If PreviousField Is Nothing AndAlso UtilizePreviousProperties Then
+                PreviousField = Field_Retrieve(PreviousReferenceName, CType(FieldDefinition.Field_ObjectType, TheObjectType))
+            End If
+
             'Variables
             Dim TransactionID As String = Guid.NewGuid.ToString
 
@@ -268,7 +274,7 @@ Public Class FieldManagement
                 'Updates Properties
                 If UtilizePreviousProperties Then
                     'Copies the previous properties utilizing LB status.  They are to be updated by the calling client.
-                    FieldDefinition.Field_Properties = CType(CurrentField.Field_Properties.Clone, Collections.ArrayList)
+                    FieldDefinition.Field_Properties = CType(PreviousField.Field_Properties.Clone, Collections.ArrayList)
                 End If
 
                 If DAL.Data_Record_Edit(Field_GetTableNameByObjectType(FieldDefinition.Field_ObjectType), Field_GenerateFieldsFromDefinition(FieldDefinition), "Field_Reference_Name=""" & PreviousReferenceName & """") > 0 Then
@@ -538,8 +544,11 @@ Public Class FieldManagement
 
             Dim Serializer As New XmlSerializer(FieldDefinition.GetType)
             Dim XMLWriter As New StreamWriter(FolderPath & "\" & CType(FieldDefinition.Field_ObjectType, TheObjectType).ToString & "." & FieldDefinition.Field_ReferenceName & ".xml", False, System.Text.Encoding.UTF8)
-            Serializer.Serialize(XMLWriter, FieldDefinition)
-            XMLWriter.Close()
+            Try
+                Serializer.Serialize(XMLWriter, FieldDefinition)
+            Finally
+                XMLWriter.Close()
+            End Try
 
             Return True
 
@@ -559,8 +568,12 @@ Public Class FieldManagement
             Dim XMLReader As New StreamReader(Path)
 
             'Deserializes current class
-            Dim LoadedFieldDef As FieldDefinition = CType(Serializer.Deserialize(XMLReader), FieldDefinition)
-            XMLReader.Close()
+            Dim LoadedFieldDef As FieldDefinition
+            Try
+                LoadedFieldDef = CType(Serializer.Deserialize(XMLReader), FieldDefinition)
+            Finally
+                XMLReader.Close()
+            End Try
 
             'Ensures proper data is loaded
             If LoadedFieldDef IsNot Nothing Then
