@@ -288,9 +288,9 @@ Namespace DranoTro.Components.Fields
             Select Case Me.Field_ReferenceName
                 Case "Identifier" 'It is a primary key and hence we will format the
                     'criteria accordingly.
-                    Return "Identifier=" & Me.Field_Value
+                    Return "Identifier=" & CLng(Me.Field_Value)
                 Case Else
-                    Return Me.Field_ReferenceName & "=" & Chr(34) & Me.Field_Value & Chr(34)
+                    Return Me.Field_ReferenceName & "=" & Chr(34) & Replace(CStr(Me.Field_Value), Chr(34), Chr(34) & Chr(34)) & Chr(34)
             End Select
 
         End Function
@@ -390,7 +390,8 @@ Namespace DranoTro.Components.Fields
             If Not FieldDefinition Is Nothing Then
                 For Each FieldDefinitionExisting As FieldDefinition In Me.FieldDefinitions
                     If FieldDefinitionExisting.Field_ReferenceName = FieldDefinition.Field_ReferenceName Or _
-                       FieldDefinitionExisting.Field_Name = FieldDefinition.Field_Name Then
+                       (Not String.IsNullOrEmpty(FieldDefinition.Field_Name) AndAlso _
+                        FieldDefinitionExisting.Field_Name = FieldDefinition.Field_Name) Then
                         'A field definition already exists with the same reference name
                         Return TheRequestResponse.FieldDefinitionExists
                     End If
