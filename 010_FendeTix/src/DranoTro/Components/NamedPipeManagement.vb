@@ -132,6 +132,7 @@ Public Class NamedPipeManagement
                             NamedPipeServer.EndWaitForConnection(AsyncRS)
                             ProcessPipeCommand(NamedPipeServer)
                         Case 1
+                            NamedPipeServer.Close()
                             Exit While
                         Case Else
                             NamedPipeServer.Close()
@@ -142,6 +143,7 @@ Public Class NamedPipeManagement
                 End Try
             End While
         Catch ex As Exception
+            ServerEnabled = False
         End Try
     End Sub
 
