@@ -204,4 +204,10 @@ Public Class CoreLocalTests
         Assert.True(ConditionManagement.DateIsCriteria("5 October 2023", #10/5/2023#))
     End Sub
 
+    ' A notification's short code is replaced whatever its letter case, as it is found.
+    <Fact>
+    Public Sub NotificationShortCodeIsReplacedInAnyLetterCase()
+        Assert.Equal("Work order 7 is done", Notification.ReplaceValue("Work order [Id] is done", "[id]", "7"))
+    End Sub
+
 End Class

@@ -140,6 +140,8 @@ Namespace DranoTro.Components
                 Return "Password Recovery Notification"
             Case TheNotificationType.RuleNotification
                 Return "Rule Action Notification"
+            Case TheNotificationType.RuleNotificationCustom
+                Return "Custom Rule Action Notification"
             Case TheNotificationType.WorkOrderAssignment
                 Return "Work Order Assignment Notification for Technicians"
             Case TheNotificationType.WorkOrderCompletion
@@ -224,6 +226,8 @@ Namespace DranoTro.Components
                                 Dim CachedUserObjectFieldDefinition As Fields.FieldDefinition = FieldManagement.Field_Retrieve(SubCode, TheObjectType.User)
                                 If CachedUserObjectFieldDefinition IsNot Nothing Then
                                     Text = ReplaceValue(Text, SubCodeLookup & SubCode & "]", CStr(CachedUserObject.GetValue(CachedUserObjectFieldDefinition)))
+                                Else
+                                    Text = ReplaceValue(Text, SubCodeLookup & SubCode & "]", "")
                                 End If
                             Else
                                 Text = ReplaceValue(Text, SubCodeLookup & SubCode & "]", "")
@@ -315,10 +319,15 @@ Namespace DranoTro.Components
 
     Public Shared Function ReplaceValue(ByVal Text As String, ByVal OldValue As String, ByVal NewValue As String) As String
 
-        'note: they cover all three cases
+        'note: they cover all cases
         Text = Text.Replace(OldValue, NewValue)
         Text = Text.Replace(OldValue.ToLower, NewValue)
         Text = Text.Replace(OldValue.ToUpper, NewValue)
+        Dim Index As Integer = Text.IndexOf(OldValue, StringComparison.OrdinalIgnoreCase)
+        While Index > -1
+            Text = Text.Remove(Index, OldValue.Length).Insert(Index, NewValue & "")
+            Index = Text.IndexOf(OldValue, Index + (NewValue & "").Length, StringComparison.OrdinalIgnoreCase)
+        End While
         Return Text
     End Function
 
@@ -337,7 +346,7 @@ Public Class NotificationCollection
     End Property
 
     Public Function Add(ByVal Notification As Notification) As Integer
-        varItems.Add(Notification)
+        Return varItems.Add(Notification)
     End Function
 
     Public Sub Remove(ByVal Notification As Notification)
