@@ -491,7 +491,7 @@ NextUserDefinedField:
                     '// Add icon if Work Order
                     If ObjectType = TheObjectType.WorkOrder Then
                         ' An empty priority is shown as 2, the value SetValueOK gives to "low".
-                        If GetFieldByReference("Work_Order_Priority").Field_Value <> "" Then
+                        If CStr(GetFieldByReference("Work_Order_Priority").Field_Value) <> "" Then
                             objResult.Add(CInt(GetFieldByReference("Work_Order_Priority").Field_Value))
                         Else
                             objResult.Add(2)
@@ -865,7 +865,7 @@ NextUserDefinedField:
                             objValue = FormatUserFullName()
                         Case "Work_Order_Priority"
                             ' An empty priority keeps the empty text rather than being converted.
-                            If Value <> "" Then
+                            If CStr(Value) <> "" Then
                                 objValue = CType(Value, TheWorkOrderPriority).ToString
                             End If
                         Case "Company_Type"
@@ -1194,9 +1194,9 @@ NextUserDefinedField:
                         End If
                     Next
 
-                    ' When the first separator at or after index 30 is the last character, the
-                    ' text is returned unchanged.
-                    If i = CaptionText.Length - 1 Then
+                    ' When the first separator at or after index 30 is the last character, or
+                    ' there is none, the text is returned unchanged.
+                    If i >= CaptionText.Length - 1 Then
                         '// Do Nothing
                         Return CaptionText
                     Else
@@ -1232,6 +1232,7 @@ NextUserDefinedField:
                         If UseElipses Then Return GenerateCaption(CType(ObjectParent, KnowledgeBaseArticle).Article_Title) Else Return "Knowledge Base Article " & ObjectParent.Identifier
 
                     Case TheObjectType.Product
+                        Return "Product " & ObjectParent.Identifier
 
                     Case TheObjectType.User
                         If UseElipses Then Return GenerateCaption(CType(ObjectParent, User).User_Name) Else Return "User " & CType(ObjectParent, User).User_Name
