@@ -1,4 +1,5 @@
 Imports FendeTix.DranoTro.Components.Fields
+Imports System.Collections.Generic
 
 Namespace DranoTro.Components
 ''' <summary>
@@ -33,14 +34,17 @@ Public Class Presentation
     ''' <param name="ObjectType">Type of column (Audit, Client, Task etc)</param>
     Public Shared Function RenderColumnHeaders(ByVal ObjectType As TheObjectType, ByVal ListView As ListView, ByVal FieldDefinitionQueryPolicy As FieldQueryPolicy, Optional ByVal PromptUser As Boolean = True) As String()
         Dim fCollection As FieldCollection = dtFunctions.Settings("ColumnNames_" & ObjectType.ToString, GetDefaultColumnHeaders(ObjectType, FieldDefinitionQueryPolicy))
+        Dim columnNames As New List(Of String)
         If fCollection IsNot Nothing Then
             'LoadSettings
             For Each fld As FendeTix.DranoTro.Components.Fields.Field In fCollection
                 ListView.Columns.Add(New DraderelColumnHeader(fld.Field_Value, fld.Field_ReferenceName, fld.Field_Definition.Field_ColumnWidth))
+                columnNames.Add(fld.Field_ReferenceName)
             Next
             dtFunctions.Settings("ColumnNames_" & ObjectType.ToString) = fCollection
 
         End If
+        Return columnNames.ToArray()
     End Function
 
 
