@@ -46,6 +46,8 @@ Public Class PrintManagement
 
             Return hshSubList
         End If
+
+        Return New System.Collections.Hashtable
     End Function
 
     Public Shared Function GetFieldValue(ByVal FieldNames() As String, ByVal FieldName As String, ByVal ContentItem() As Object) As String
@@ -214,7 +216,7 @@ Public Class PrintManagement
                 ReturnString = " STYLE=""text-align:right;"""
             End If
         ElseIf IsHeader = True Then
-            ReturnString = " STYLE=""width:150px;fontWeight:bold;"""
+            ReturnString = " STYLE=""width:150px;font-weight:bold;"""
         End If
 
         Return ReturnString
@@ -1122,7 +1124,7 @@ Public Class PrintManagement
                 Return strTemplate
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If tr IsNot Nothing Then
                 tr.Close()
