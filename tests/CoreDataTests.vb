@@ -139,6 +139,15 @@ Public Class CoreDataTests
         IO.File.Delete(ArchiveFile)
     End Sub
 
+    ' An automation rule's condition on a Number field compares values, not text.
+    <Fact>
+    Public Sub RuleConditionOnANumberFieldComparesNumbers()
+        Dim MoreThanNine As New RuleCondition With {.ConditionFieldDefinition = FieldManagement.Field_Retrieve("Work_Order_Hours", TheObjectType.WorkOrder),
+            .ConditionOperator = RuleCondition.ConditionOperatorType.MoreThan, .ConditionValue = "9"}
+        Assert.True(New Rule().IsMatch(New WorkOrder With {.WoHours = "10"}, MoreThanNine, Nothing))
+        Assert.False(New Rule().IsMatch(New WorkOrder With {.WoHours = "8"}, MoreThanNine, Nothing))
+    End Sub
+
 End Class
 
 ' Jobs of 010 that need no database.

@@ -77,8 +77,8 @@ Namespace DranoTro.Components
                 If Condition Is Nothing = False And ObjectParent Is Nothing = False Then
                     ' Both sides are normalised by the field's data type first, so Number and
                     ' Currency fields compare as Double values.
-                    Dim ObjectParentFieldValue As String = Me.FormatValue(ObjectParent.GetValue(Condition.ConditionFieldDefinition), Condition.ConditionFieldDefinition.Field_DataType)
-                    Dim ConditionValue As String = Me.FormatValue(Condition.ConditionValue, Condition.ConditionFieldDefinition.Field_DataType)
+                    Dim ObjectParentFieldValue As Object = Me.FormatValue(ObjectParent.GetValue(Condition.ConditionFieldDefinition), Condition.ConditionFieldDefinition.Field_DataType)
+                    Dim ConditionValue As Object = Me.FormatValue(Condition.ConditionValue, Condition.ConditionFieldDefinition.Field_DataType)
                     If Condition.ConditionFieldDefinition.Field_ReferenceName = "work_orders_technicians" Then
                         'Test for techs
                         Dim techs As WorkOrderTechnicianCollection = CType(ObjectParent.ObjectFieldCollection("work_orders_technicians").Field_Value, WorkOrderTechnicianCollection)
