@@ -13,6 +13,7 @@ Partial Public Class Session
     ''' thread. varCurrentThread is the pending save thread, or Nothing when no save is queued.
     ''' </summary>
     Dim varCurrentThread As Thread
+    <NonSerialized()> Dim varSavePending As Boolean
     ''' <summary>
     ''' Builds a session from stored rows by loading a temporary instance and adopting its field
     ''' collection and table.
@@ -40,10 +41,13 @@ Partial Public Class Session
     ''' <summary>
     ''' Only one save thread is queued at a time. Setters called while one is pending start no new
     ''' thread. Because the thread writes the whole object when it wakes, their changes are included
-    ''' in that single write.
+    ''' in that write, or in one more write if they arrive while it is running.
     ''' </summary>
     Public Shadows Function Save() As TheRequestResponse
-        If varCurrentThread Is Nothing Then varCurrentThread = New System.Threading.Thread(AddressOf Me.SaveThread) : varCurrentThread.Start()
+        SyncLock Me
+            varSavePending = True
+            If varCurrentThread Is Nothing Then varCurrentThread = New System.Threading.Thread(AddressOf Me.SaveThread) : varCurrentThread.Start()
+        End SyncLock
     End Function
     ''' <summary>
     ''' The 500 ms pause lets a burst of setter calls, such as a settings dialog applying many
@@ -51,9 +55,16 @@ Partial Public Class Session
     ''' Save queue a new write.
     ''' </summary>
     Private Sub SaveThread()
-        Thread.Sleep(500)
-        SessionManagement.Session_Save(Me)
-        varCurrentThread = Nothing
+        Do
+            Thread.Sleep(500)
+            SyncLock Me
+                varSavePending = False
+            End SyncLock
+            SessionManagement.Session_Save(Me)
+            SyncLock Me
+                If Not varSavePending Then varCurrentThread = Nothing : Exit Sub
+            End SyncLock
+        Loop
     End Sub
     ''' <summary>
     ''' Default indexer, so session(objectType) returns the cached field definitions for that object
