@@ -15,6 +15,8 @@ Public Class SessionManagement
 
             If Not Session Is Nothing Then
 
+                Dim Failed As Boolean = False
+
                 For Each SFld As Field In Session.ObjectFieldCollection
 
                     Try
@@ -35,16 +37,23 @@ Public Class SessionManagement
 
                         If Condition = True Then
                             If Not SFld.Field_Value = Nothing Then
-                                Session_UpdateValue(SFld.Field_ReferenceName, SFld.Field_Value, DAL)
+                                If Session_UpdateValue(SFld.Field_ReferenceName, SFld.Field_Value, DAL) <> TheRequestResponse.True Then
+                                    Failed = True
+                                End If
                             End If
                         End If
                     Catch ex As Exception
                         'error was thrown. changes were not saved
+                        Failed = True
                     End Try
 
                 Next
 
-                Success = TheRequestResponse.True
+                If Failed Then
+                    Success = TheRequestResponse.False
+                Else
+                    Success = TheRequestResponse.True
+                End If
 
             Else
                 Success = TheRequestResponse.Unknown
