@@ -77,8 +77,10 @@ Public Class SettingsManagement
             Select Case x
                 Case TheDataMode.Database
 
-                    Session.GetFieldByReference("application_settings").Field_Value = HttpUtility.UrlEncode(dtFunctions.GetSerializedClass(varSettings, varSettings.GetType))
-                    SessionManagement.Session_Save(Session)
+                    If Not varSettings Is Nothing Then
+                        Session.GetFieldByReference("application_settings").Field_Value = HttpUtility.UrlEncode(dtFunctions.GetSerializedClass(varSettings, varSettings.GetType))
+                        SessionManagement.Session_Save(Session)
+                    End If
                     Exit Sub
 
             End Select
@@ -98,7 +100,7 @@ Public Class SettingsManagement
             End Try
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
