@@ -196,7 +196,7 @@ Namespace DranoTro.Components
             Return CType(Me.GetFieldByReference("users_notes").Field_Value, UserNotesCollection)
         End Get
         Set(ByVal value As UserNotesCollection)
-            Me.GetFieldByReference("User_Notes").Field_Value = value
+            Me.GetFieldByReference("users_notes").Field_Value = value
         End Set
     End Property
 
