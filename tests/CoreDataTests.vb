@@ -139,6 +139,20 @@ Public Class CoreDataTests
         IO.File.Delete(ArchiveFile)
     End Sub
 
+    ' A user renamed to a name that another user holds in other letter case is refused, as at
+    ' creation.
+    <Fact>
+    Public Sub UserRenamedToAnotherUsersNameInOtherCaseIsRefused()
+        Dim Taken As String = "taken" & Guid.NewGuid.ToString("N").Substring(0, 12)
+        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(New User With {.User_Name = Taken, .Path = "\Users"}).Response)
+        Dim Renamed As New User With {.User_Name = "renamed" & Guid.NewGuid.ToString("N").Substring(0, 12), .Path = "\Users"}
+        Assert.Equal(TheRequestResponse.True, UserManagement.User_Create(Renamed).Response)
+        Dim Previous As String = Renamed.User_Name
+        Renamed.User_Name = Taken.ToUpper
+        Assert.Equal(TheRequestResponse.User_UsernameAlreadyUsed, UserManagement.User_Edit(Previous, Renamed).Response)
+        Assert.True(UserManagement.User_Exists(Previous))
+    End Sub
+
     ' An automation rule's condition on a Number field compares values, not text.
     <Fact>
     Public Sub RuleConditionOnANumberFieldComparesNumbers()

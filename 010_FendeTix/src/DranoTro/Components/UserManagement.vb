@@ -74,7 +74,7 @@ Namespace DranoTro.Components
         Public Shared Function User_Edit(ByVal PreviousUsername As String, ByVal User As User) As Response
             Try
                 If Not dtFunctions.StringContainsInvalidCharacters(User.User_Name, Utility.RestrictedCharacters) Then
-                    If User_Retrieve(User.User_Name).ReturnObject Is Nothing Or PreviousUsername.ToLower() = User.User_Name.ToLower() Then
+                    If User_Retrieve_CaseInSensitive(User.User_Name).ReturnObject Is Nothing Or PreviousUsername.ToLower() = User.User_Name.ToLower() Then
                         Return ObjectManagement.Objects_Save(User, New Field("Identifier", User.Identifier), TheObjectType.User)
                     Else
                         Return New Response(TheRequestResponse.User_UsernameAlreadyUsed)
@@ -133,7 +133,7 @@ Namespace DranoTro.Components
                 Dim tempUser As User = User_Retrieve(Username).ReturnObject
 
                 If tempUser IsNot Nothing Then
-                    If tempUser.User_Password.ToLower = Password.ToLower Then
+                    If tempUser.User_Password = Password Then
                         Return TheRequestResponse.True
                     Else
                         Return TheRequestResponse.False
@@ -151,7 +151,7 @@ Namespace DranoTro.Components
                 Dim tempUser As User = User_Retrieve(Username).ReturnObject
 
                 If tempUser IsNot Nothing Then
-                    If tempUser.User_Password.ToLower = Password.ToLower Then
+                    If tempUser.User_Password = Password Then
                         UserSecurityPolicy = tempUser.User_SecurityRestrictions
                         Return TheRequestResponse.True
                     Else
@@ -170,7 +170,7 @@ Namespace DranoTro.Components
                 Dim tempUser As User = User_Retrieve(Username).ReturnObject
 
                 If tempUser IsNot Nothing Then
-                    If tempUser.User_Password.ToLower = Password.ToLower Then
+                    If tempUser.User_Password = Password Then
                         If Folder Is Nothing = False Then
                             Select Case Folder.FolderType
                                 Case Is = TheFolderType.Folder
@@ -207,14 +207,14 @@ Namespace DranoTro.Components
                 Dim tempUser As User = User_Retrieve(UserName).ReturnObject
                 Return UserAuthenticated(tempUser, Password, Folder, PermissionEntry)
             Catch ex As Exception
-                Return UserAuthenticated(CType(Nothing, User), "", Nothing, Nothing)
+                Return UserAuthenticated(CType(Nothing, User), "", Nothing, PermissionEntry)
             End Try
         End Function
 
         Public Shared Function UserAuthenticated(ByVal User As User, ByVal Password As String, ByVal Folder As Folder, ByRef PermissionEntry As FolderPermissionEntry) As TheRequestResponse
             Try
                 If User Is Nothing = False Then
-                    If User.User_Password.ToLower = Password.ToLower Then
+                    If User.User_Password = Password Then
                         If Folder Is Nothing = False Then
                             Select Case Folder.FolderIsRestricted
                                 Case Is = False
@@ -313,7 +313,9 @@ Namespace DranoTro.Components
                 MagnoListBox.BeginUpdate()
                 MagnoListBox.Items.Clear()
 
-                For Each tempUser As User In User_RetrieveUsers()
+                Dim tempUsers As ObjectBaseCollection = User_RetrieveUsers()
+                If tempUsers IsNot Nothing Then
+                For Each tempUser As User In tempUsers
                     Try
                         If UserType = TheUserType.AllUsers Or tempUser.User_Type = UserType Then
                             User_AddToListBox(MagnoListBox, tempUser)
@@ -322,6 +324,7 @@ Namespace DranoTro.Components
 
                     End Try
                 Next
+                End If
 
                 MagnoListBox.EndUpdate()
             End Function
