@@ -171,22 +171,22 @@ Namespace DranoTro.Components
             ' the first IndexOf.
             Dim x As Integer
             If Operation.IndexOf(TheSecurityOperation.Asset_Fields.ToString) > -1 Then
-                x = Operation.IndexOf(TheSecurityOperation.Asset_Fields.ToString)
+                x = Operation.IndexOf(TheSecurityOperation.Asset_Fields.ToString) + TheSecurityOperation.Asset_Fields.ToString.Length
             ElseIf Operation.IndexOf(TheSecurityOperation.Companies_Fields.ToString) > -1 Then
-                x = Operation.IndexOf(TheSecurityOperation.Companies_Fields.ToString)
+                x = Operation.IndexOf(TheSecurityOperation.Companies_Fields.ToString) + TheSecurityOperation.Companies_Fields.ToString.Length
             ElseIf Operation.IndexOf(TheSecurityOperation.KB_Fields.ToString) > -1 Then
-                x = Operation.IndexOf(TheSecurityOperation.KB_Fields.ToString)
+                x = Operation.IndexOf(TheSecurityOperation.KB_Fields.ToString) + TheSecurityOperation.KB_Fields.ToString.Length
             ElseIf Operation.IndexOf(TheSecurityOperation.Products_Fields.ToString) > -1 Then
-                x = Operation.IndexOf(TheSecurityOperation.Products_Fields.ToString)
+                x = Operation.IndexOf(TheSecurityOperation.Products_Fields.ToString) + TheSecurityOperation.Products_Fields.ToString.Length
             ElseIf Operation.IndexOf(TheSecurityOperation.Users_Fields.ToString) > -1 Then
-                x = Operation.IndexOf(TheSecurityOperation.Users_Fields.ToString)
+                x = Operation.IndexOf(TheSecurityOperation.Users_Fields.ToString) + TheSecurityOperation.Users_Fields.ToString.Length
             ElseIf Operation.IndexOf(TheSecurityOperation.WorkOrders_Fields.ToString) > -1 Then
-                x = Operation.IndexOf(TheSecurityOperation.WorkOrders_Fields.ToString)
+                x = Operation.IndexOf(TheSecurityOperation.WorkOrders_Fields.ToString) + TheSecurityOperation.WorkOrders_Fields.ToString.Length
             Else
                 Return Operation
             End If
 
-            Return Operation.Substring(x + 2)
+            Return Operation.Substring(Math.Min(x + 1, Operation.Length))
 
         End Function
 
