@@ -202,7 +202,7 @@ Namespace DranoTro.Components
                 Dim key As RegistryKey
                 key = Registry.LocalMachine.OpenSubKey( _
                     "SOFTWARE\Microsoft\Windows NT\CurrentVersion\Time Zones", _
-                    True)
+                    False)
 
                 Dim subkeyname As String
                 For Each subkeyname In key.GetSubKeyNames()
@@ -216,7 +216,9 @@ Namespace DranoTro.Components
                         key.Close()
                         Return std
                     End If
+                    subkey.Close()
                 Next
+                key.Close()
             End If
             Return "<unknown>"
         End Function
