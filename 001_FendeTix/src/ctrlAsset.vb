@@ -485,7 +485,11 @@ Public Class ctrlAsset
                     Case DialogResult.Yes
                         ' If the save fails or is denied, the changes are still unsaved, so the
                         ' recursive Close asks again. Cancel is the way out of this loop.
-                        Edit()
+                        If CurrentMode = TheCurrentMode.Add Then
+                            Add()
+                        Else
+                            Edit()
+                        End If
                         Return Close()
                     Case DialogResult.No
                         CurrentChangesSaved = True
