@@ -261,7 +261,11 @@ Public Class ctrlUser
                     Case DialogResult.Yes
                         ' If the save is not approved, changes stay unsaved and the recursive
                         ' Close asks again.
-                        Me.Edit(True)
+                        If Me.CurrentMode = TheCurrentMode.Add Then
+                            Me.Add()
+                        Else
+                            Me.Edit(True)
+                        End If
                         Me.Close()
                     Case DialogResult.No
                         ' Discarding counts as saved so nothing later prompts for this tab again.
