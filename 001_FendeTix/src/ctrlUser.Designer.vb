@@ -350,7 +350,7 @@ Partial Class ctrlUser
         '
         'AttachmentsControl
         '
-        Me.AttachmentsControl.AttachmentObjectType = TheObjectType.WorkOrder
+        Me.AttachmentsControl.AttachmentObjectType = TheObjectType.User
         Me.AttachmentsControl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.CurrentPolicyRenderer.SetFieldName(Me.AttachmentsControl, "users_attachments")
         Me.AttachmentsControl.Location = New System.Drawing.Point(1, 1)
