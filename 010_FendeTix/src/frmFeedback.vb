@@ -68,6 +68,17 @@ Public Class frmFeedback
     ''' The signature must match RenderMessage so Invoke can call it with the three boxed arguments.
     ''' </summary>
     Delegate Sub del_RenderMessage(ByVal Good As Boolean, ByVal Message As String, ByVal Title As String)
+    Private mSummary As String
+    Private mDescription As String
+    Private mEmail As String
+
+    Private Sub xRender(ByVal Good As Boolean, ByVal Message As String, ByVal Title As String)
+        Try
+            If Not Me.IsDisposed Then Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), New Object() {Good, Message, Title})
+        Catch ex As ObjectDisposedException
+        Catch ex As InvalidOperationException
+        End Try
+    End Sub
     Public Sub Submit()
         Dim threadSubmit As System.Threading.Thread
         ' The controls are disabled before the thread starts, so a second click cannot start
@@ -75,6 +86,9 @@ Public Class frmFeedback
         progWait.Visible = True
         pnlSubmit.Enabled = False
         btnSubmit.Enabled = False
+        mSummary = txtSummary.Text
+        mDescription = txtDescription.Text
+        mEmail = txtEmail.Text
         threadSubmit = New System.Threading.Thread(AddressOf xSubmit)
         threadSubmit.Start()
     End Sub
@@ -84,14 +98,14 @@ Public Class frmFeedback
     ''' </summary>
     Public Sub xSubmit()
         Try
-            Dim varResults As Boolean = DranoTro.Components.WebServicesLayer.Services.DraderelService.Products_SubmitRequestOrDefect(Me.txtSummary.Text, Me.txtDescription.Text, " Version: " & Environment.OSVersion.Version.ToString, Application.ProductName & " Version: " & Application.ProductVersion, "", Me.txtEmail.Text, "", "YOUR_SERVICE_KEY")
+            Dim varResults As Boolean = DranoTro.Components.WebServicesLayer.Services.DraderelService.Products_SubmitRequestOrDefect(mSummary, mDescription, " Version: " & Environment.OSVersion.Version.ToString, Application.ProductName & " Version: " & Application.ProductVersion, "", mEmail, "", "YOUR_SERVICE_KEY")
             If varResults = True Then
-                Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), New Object() {varResults, "Thank you for taking the time to submit.  Your submission has been successfully received.", Application.ProductName})
+                xRender(varResults, "Thank you for taking the time to submit.  Your submission has been successfully received.", Application.ProductName)
             Else
-                Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), New Object() {varResults, "An error occurred while processing the request.  Please try again.", "Error Submitting"})
+                xRender(varResults, "An error occurred while processing the request.  Please try again.", "Error Submitting")
             End If
         Catch ex As Exception
-            Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), New Object() {False, "An error occurred while processing the request.  Please try again.", "Error Submitting"})
+            xRender(False, "An error occurred while processing the request.  Please try again.", "Error Submitting")
         End Try
     End Sub
     ''' <summary>
