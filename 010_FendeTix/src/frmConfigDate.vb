@@ -26,6 +26,8 @@ Public Class frmConfigDate
     End Property
 
 
+    Private xSelectedFont As New Font("Tahoma", 8.25, FontStyle.Bold, GraphicsUnit.Point)
+
     ''' <summary>
     ''' This disables every input and resets every option's font. Callers then re-enable their own
     ''' input, so they must call this first.
@@ -43,7 +45,7 @@ Public Class frmConfigDate
             End If
         Next
 
-        SelectedCheckMark.Font = New Font("Tahoma", 8.25, FontStyle.Bold, GraphicsUnit.Point)
+        SelectedCheckMark.Font = xSelectedFont
 
 
         ' Each small panel covers the right end of a date picker and is 4 smaller than it, so a
@@ -196,5 +198,8 @@ Public Class frmConfigDate
     Private Sub txtOperator_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkNumberOfDays.CheckedChanged
         CalculateChecks(sender)
         txtDays.Enabled = True
+    End Sub
+    Private Sub frmConfigDate_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        xSelectedFont.Dispose()
     End Sub
 End Class
