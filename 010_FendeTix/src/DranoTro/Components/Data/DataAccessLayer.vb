@@ -959,7 +959,7 @@ Public Class DataAccessLayer
             Else
                 strField = Field
             End If
-            dpReturnParameters(dpReturnParameters.Length - 1) = ProviderFactory.GenerateParameter(DataManagement.DataProvider, strField, alValues(alFields.IndexOf(Field)))
+            dpReturnParameters(dpReturnParameters.Length - 1) = ProviderFactory.GenerateParameter(DataManagement.DataProvider, strField, alValues(dpReturnParameters.Length - 1))
         Next
 
         Return dpReturnParameters
@@ -970,6 +970,7 @@ Public Class DataAccessLayer
         Try
             Dim SQL As String
             For Each Field As IDbDataParameter In GenerateParametersFromSQL(SqlCriteria, False)
+                If SQL <> "" Then SQL &= " AND"
                 SQL &= " " & Field.ParameterName & "=" & GenerateParameterSymbol("X" & Field.ParameterName)
             Next
             Return SQL
@@ -1002,6 +1003,8 @@ Public Class DataAccessLayer
                 End If
                 If Split.Chars(i) <> strSearchChar Then
                     FieldValue &= Split.Chars(i)
+                ElseIf i > 0 AndAlso (strSearchChar = """"c OrElse FieldValue <> "") Then
+                    Exit For
                 End If
             Next
             Return FieldValue
