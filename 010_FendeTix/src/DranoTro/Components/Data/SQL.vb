@@ -135,9 +135,9 @@ Namespace DranoTro.Components.Data
         Return Temp
     End Function
     ''' <summary>
-    ''' If the text starts with a double quote, all quotes are dropped and spaces kept, so a quoted
-    ''' New York gives New York. Otherwise every space is dropped, so " Smith" gives Smith. Empty
-    ''' text gives Nothing.
+    ''' If the text starts with a double quote, the value runs to the closing quote, spaces kept, so
+    ''' a quoted New York gives New York. Otherwise it runs from the first character that is no
+    ''' space to the next space, so " Smith AND B" gives Smith. Empty text gives Nothing.
     ''' </summary>
     Private Shared Function GetFieldValue(ByVal Split As String) As String
         Try
@@ -151,6 +151,8 @@ Namespace DranoTro.Components.Data
                 End If
                 If Split(i) <> DelimChar Then
                     TempStr += Split(i)
+                ElseIf i > 0 AndAlso (DelimChar = """"c OrElse TempStr <> "") Then
+                    Exit For
                 End If
             Next i
             Return TempStr
@@ -224,9 +226,7 @@ Namespace DranoTro.Components.Data
             Dim NewParam As New DataDefinition
             NewParam.Parameter = ProviderFactory.GenerateParameter(DataManagement.DataProvider)
             NewParam.Parameter.ParameterName = GenerateParameterSymbol(FormatterSymbol & Param)
-            ' IndexOf finds the first match, so a repeated field name takes the value of its first
-            ' occurrence.
-            NewParam.Parameter.Value = Values(ParamList.IndexOf(Param))
+            NewParam.Parameter.Value = Values(DataSet.Length - 1)
             NewParam.UnformattedParameterName = Param
             DataSet(DataSet.Length - 1) = NewParam
         Next
@@ -240,6 +240,7 @@ Namespace DranoTro.Components.Data
             Dim Criteria As String = Nothing
             For I As Integer = 0 To [ParamArray].Length - 1
                 With [ParamArray](I)
+                    If I > 0 Then Criteria += " AND"
                     Criteria += " " & .UnformattedParameterName & "=" & GenerateParameterSymbol(FormatterSymbol & .UnformattedParameterName)
                 End With
             Next
