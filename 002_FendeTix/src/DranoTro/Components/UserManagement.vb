@@ -43,7 +43,7 @@ Public Class UserManagement
         Try
             Dim User As User = GetUser(UserName)
             If (Not User Is Nothing) Then
-                If (User.User_Password.ToLower() = Password.ToLower()) Then
+                If (User.User_Password = Password) Then
                     Return TheRequestResponse.[True]
                 End If
                 Return TheRequestResponse.Restricted
@@ -57,7 +57,7 @@ Public Class UserManagement
         Try
             Dim User As User = GetUser(UserName)
             If (Not User Is Nothing) Then
-                If (User.User_Password.ToLower() = Password.ToLower()) Then
+                If (User.User_Password = Password) Then
                     UserSecurityPolicy = User.User_SecurityRestrictions
                     Return TheRequestResponse.[True]
                 End If
@@ -73,7 +73,7 @@ Public Class UserManagement
 
             Dim User As User = GetUser(UserName)
             If (Not User Is Nothing) Then
-                If (User.User_Password.ToLower() = Password.ToLower()) Then
+                If (User.User_Password = Password) Then
                     If (Not Folder Is Nothing) Then
                         Select Case Folder.FolderType
                             Case TheFolderType.ROOT
@@ -106,7 +106,7 @@ Public Class UserManagement
         Try
             Dim User As User = GetUser(UserName)
             If (Not User Is Nothing) Then
-                If (User.User_Password.ToLower() = Password.ToLower()) Then
+                If (User.User_Password = Password) Then
                     If (Not Folder Is Nothing) Then
                         Select Case Folder.FolderIsRestricted
                             Case False
