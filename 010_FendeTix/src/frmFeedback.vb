@@ -75,7 +75,6 @@ Public Class frmFeedback
     Private Sub xRender(ByVal Good As Boolean, ByVal Message As String, ByVal Title As String)
         Try
             If Not Me.IsDisposed Then Me.Invoke(New del_RenderMessage(AddressOf RenderMessage), New Object() {Good, Message, Title})
-        Catch ex As ObjectDisposedException
         Catch ex As InvalidOperationException
         End Try
     End Sub
