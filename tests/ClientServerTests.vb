@@ -229,7 +229,7 @@ Public Class ClientServerTests
             Window.CurrentMode = TheObjectType.Department
             Window.Show()
             Window.txtItem.Text = "Dept " & UserName
-            Window.btnItemAdd.PerformClick()
+            Answering(DialogResult.OK, AddressOf Window.btnItemAdd.PerformClick)
         End Using
         Using Window As New frmCollectionManagement
             Window.CurrentMode = TheObjectType.Department
