@@ -830,11 +830,12 @@ Public Class ServerWindowTests
     End Function
 
     ' Started, then stopped and started again twice, the server takes one client after another on
-    ' its message port, and tells each its ID.
+    ' its message port, and tells each its ID, also after clients that left at once (port probes).
     <Fact>
     Public Sub MessagePortTakesClientsAfterStopAndStart()
         WhileServing(Function(Click)
                          For Turn As Integer = 1 To 5 : Click() : Next
+                         For Probe As Integer = 1 To 100 : ConnectToMessagePort().Close() : Next
                          Dim Desks As Net.Sockets.TcpClient() = {ConnectToMessagePort(), ConnectToMessagePort(), ConnectToMessagePort()}
                          For Each Desk As Net.Sockets.TcpClient In Desks
                              Assert.StartsWith("ClientGUID|", Told(Desk, "ClientGUID|"))

@@ -88,8 +88,10 @@ Public Class Client
                 ' No callback is given, so a failed write is never seen here.
                 mobjClient.GetStream.BeginWrite(byt, 0, byt.Length, Nothing, Nothing)
             End SyncLock
-        Catch ex As ObjectDisposedException
-            ' A connection closed on its disconnect takes no more writes.
+        Catch ex As InvalidOperationException
+            ' A connection closed on its disconnect takes no more writes: its client refuses them
+            ' (disposed, or no longer connected), or its stream, once the socket under it is closed.
+        Catch ex As IO.IOException
         End Try
     End Sub
 
@@ -98,7 +100,8 @@ Public Class Client
             SyncLock mobjClient.GetStream
                 mobjClient.GetStream.BeginWrite(Data, offset, count, Nothing, Nothing)
             End SyncLock
-        Catch ex As ObjectDisposedException
+        Catch ex As InvalidOperationException
+        Catch ex As IO.IOException
         End Try
     End Sub
 
