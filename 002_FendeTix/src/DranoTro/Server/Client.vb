@@ -83,24 +83,18 @@ Public Class Client
 
     Public Sub Send(ByVal Data As String)
         Dim byt() As Byte = Text.Encoding.ASCII.GetBytes(Data)
-        Try
-            SyncLock mobjClient.GetStream
-                ' No callback is given, so a failed write is never seen here.
-                mobjClient.GetStream.BeginWrite(byt, 0, byt.Length, Nothing, Nothing)
-            End SyncLock
-        Catch ex As InvalidOperationException
-            ' A connection closed on its disconnect takes no more writes: its client refuses them
-            ' (disposed, or no longer connected), or its stream, once the socket under it is closed.
-        Catch ex As IO.IOException
-        End Try
+        Send(byt, 0, byt.Length)
     End Sub
 
     Public Sub Send(ByVal Data() As Byte, ByVal offset As Integer, ByVal count As Integer)
         Try
             SyncLock mobjClient.GetStream
+                ' No callback is given, so a failed write is never seen here.
                 mobjClient.GetStream.BeginWrite(Data, offset, count, Nothing, Nothing)
             End SyncLock
         Catch ex As InvalidOperationException
+            ' A connection closed on its disconnect takes no more writes: its client refuses them
+            ' (disposed, or no longer connected), or its stream, once the socket under it is closed.
         Catch ex As IO.IOException
         End Try
     End Sub
