@@ -344,7 +344,7 @@ HaveGroup:
                         ' it is always the first property recorded for any work order.
                         TotValue = tmpField(1)
                     Case "Average Completion Time (Date Assigned to Date Completed)"
-                    Case "Average Response Time (Date Created to Date Assigned)"
+                    Case "Average Response Time (Date Created to Date Assigned)", "Total Hours"
                     Case "Total Charge"
                         tmpField(1) = Format(tmpField(1), "Currency")
                     Case "Average Hours per Work Order"
