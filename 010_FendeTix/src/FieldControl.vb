@@ -97,9 +97,9 @@ Public Class FieldControl
       Me.lblFieldName.Text = FieldDefinition.Field_Name
       Me.lblFieldName2.Text = FieldDefinition.Field_Name
       If Not CurrentControl Is Nothing Then
-        ' The old control is only removed from the panel, not disposed, and its handlers stay
-        ' attached.
+        ' The old control is removed from the panel and disposed.
         Me.pnlControl.Controls.Remove(Me.CurrentControl)
+        Me.CurrentControl.Dispose()
       End If
 
       ' Data types 6, 7, 5, 11 and 12 must match GetObjectTypeFromDataType and
@@ -442,6 +442,7 @@ Public Class FieldControl
     Else
       CurrentControl.Text = SelectDate.ReturnDate
     End If
+    SelectDate.Dispose()
     Cursor.Current = Cursors.Default
   End Sub
 
@@ -573,6 +574,7 @@ Public Class FieldControl
 
 
   Protected Overrides Sub OnHandleCreated(ByVal e As System.EventArgs)
+    MyBase.OnHandleCreated(e)
     ' Without a parent form at handle creation the popup is not hooked to one.
     If Not Me.ParentForm Is Nothing Then DateSearchPopup.AssignHandle(Me.ParentForm.Handle)
   End Sub
