@@ -59,6 +59,10 @@ Public Class FieldControlCollection
     Public Delegate Sub RenderFieldControls_Delegate()
 
     Public Sub RenderFieldControls()
+        Do While pnlControls.Controls.Count > 0
+            pnlControls.Controls(0).Dispose()
+        Loop
+
         ' A type with no cached definitions adds no editors, and the tip panel is shown instead.
         Dim FieldDefinitionCollection As Fields.FieldDefinitionCollection = FendeTix.DranoTro.Components.FieldManagement.CachedObjects(CurrentObjectType)
 
@@ -87,6 +91,7 @@ Public Class FieldControlCollection
                     AddHandler NewControl.OnFieldUpdateMade, AddressOf UpdateMade
                     ' OnLookupFieldInvoked is a shared event, so the handler is attached on the
                     ' class rather than on NewControl.
+                    RemoveHandler FieldControl.OnLookupFieldInvoked, AddressOf ShowLookupWindow
                     AddHandler FieldControl.OnLookupFieldInvoked, AddressOf ShowLookupWindow
 
                     NewControl.OnLookUpFieldRemoveHandle = AddressOf ShowLookupWindow
