@@ -35,6 +35,9 @@ Public Class FieldDefinitionControlCollection
     Sub RenderFieldControls(ByVal FieldDefinitionCollection As Fields.FieldDefinitionCollection)
 
         If Not FieldDefinitionCollection Is Nothing Then
+            For i As Integer = Me.Controls.Count - 1 To 0 Step -1
+                Me.Controls(i).Dispose()
+            Next
             Me.Controls.Clear()
             ' Height starts at 0 and grows by each editor's height, so the panel ends exactly as
             ' tall as its editors.
@@ -56,6 +59,7 @@ Public Class FieldDefinitionControlCollection
 
                 AddHandler NewControl.OnFieldUpdateMade, AddressOf UpdateMade
                 ' OnLookupFieldInvoked is shared, so the handler is attached on the class.
+                RemoveHandler FieldControl.OnLookupFieldInvoked, AddressOf ShowLookupWindow
                 AddHandler FieldControl.OnLookupFieldInvoked, AddressOf ShowLookupWindow
 
                 If AdjustHeightToFitControls Then
@@ -89,6 +93,10 @@ Public Class FieldDefinitionControlCollection
 
     Public Sub ShowLookupWindow(ByVal ObjectType As TheObjectType, ByVal TargetField As FieldControl)
         RaiseEvent OnShowLookupWindow(ObjectType, TargetField)
+    End Sub
+
+    Private Sub FieldDefinitionControlCollection_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        RemoveHandler FieldControl.OnLookupFieldInvoked, AddressOf ShowLookupWindow
     End Sub
 
 End Class
