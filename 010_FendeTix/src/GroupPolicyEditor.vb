@@ -4,16 +4,20 @@ Public Class GroupPolicyEditor
 
    Public Sub New()
       ' Show the renderer and pump messages so it paints before InitializeComponent runs; it is
-      ' hidden once construction finishes.
+      ' closed once construction finishes.
       Dim Renderer As New RestrictionsRenderingDialog
-      Renderer.Show()
-      System.Windows.Forms.Application.DoEvents()
+      Try
+         Renderer.Show()
+         System.Windows.Forms.Application.DoEvents()
 
-      ' This call is required by the Windows Form Designer.
-      InitializeComponent()
+         ' This call is required by the Windows Form Designer.
+         InitializeComponent()
 
-      ' Add any initialization after the InitializeComponent() call.
-      Renderer.Hide()
+         ' Add any initialization after the InitializeComponent() call.
+      Finally
+         Renderer.Close()
+         Renderer.Dispose()
+      End Try
    End Sub
 
    Public Property CurrentSelectionMode() As TheCurrentSelectionMode
