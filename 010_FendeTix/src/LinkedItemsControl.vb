@@ -33,6 +33,7 @@ Public Class LinkedItemsControl
         lstitem.SubItems.Add(RelatedItem.Item_Value2)
         'SET THE TAG TO THE IDENTIFIER 
         lstitem.Tag = RelatedItem.Item_Value2
+        lstitem.Name = RelatedItem.Item_Name
         'Spin the type and determine the 'Type' from the object name stored in the query
         Select Case RelatedItem.Item_Name
             Case TheObjectType.WorkOrder.ToString()
@@ -90,10 +91,11 @@ Public Class LinkedItemsControl
 
     End Function
     Public Sub InsertLink(ByVal RelatedItem As FendeTix.DranoTro.Components.RelatedItem)
-        ' Does not call UpdateStatus, so the caption count stays the same until something else
-        ' calls it.
+        ' Calls UpdateStatus, so the caption count follows each added row.
+        If LinkCollection Is Nothing Then Me.varLinkCollection = New RelatedItemCollection()
         LinkCollection.Add(RelatedItem)
         RenderLink(RelatedItem)
+        Me.UpdateStatus()
     End Sub
     Public Sub LinkInsert()
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -114,9 +116,9 @@ Public Class LinkedItemsControl
             ' The row is kept in lstitem so its Tag can still be read after it leaves the list.
             Me.lstItems.SelectedItems(0).Remove()
             For Each ReletedItem As DranoTro.Components.RelatedItem In LinkCollection
-                ' Rows are matched to entries by identifier only, and only the first matching
-                ' entry is removed.
-                If ReletedItem.Item_Value2 = lstitem.Tag Then
+                ' Rows are matched to entries by type name and identifier, and only the first
+                ' matching entry is removed.
+                If ReletedItem.Item_Name = lstitem.Name AndAlso ReletedItem.Item_Value2 = lstitem.Tag Then
                     LinkCollection.Remove(ReletedItem)
                     Exit For
                 End If
