@@ -66,6 +66,7 @@ Public Class MagnoControlList
     ''' last to first: with 3 items, index 2 becomes 0.
     ''' </summary>
     Function GetNextIndex(ByRef CurrentIndex As Integer) As String
+        If Items.Count = 0 Then Return ""
         If CurrentIndex = (Items.Count - 1) Then
             CurrentIndex = 0
             Return Items(0)
@@ -78,6 +79,7 @@ Public Class MagnoControlList
     ''' Wraps first to last: with 3 items, index 0 becomes 2 and the third entry is returned.
     ''' </summary>
     Function GetLastIndex(ByRef CurrentIndex As Integer) As String
+        If Items.Count = 0 Then Return ""
         If CurrentIndex = 0 Then
             CurrentIndex = (Items.Count - 1)
             Return Items(Items.Count - 1)
