@@ -10,9 +10,9 @@ Public Class MagnoControlListDropDown
     End Property
 
     Private Sub lblRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblRight.Click
-        ' Shows the control's own ContextMenu, just below the arrow and 1 pixel left of it.
-        If Me.ContextMenu Is Nothing = False Then
-            Me.ContextMenu.Show(Me, New Point(Me.lblRight.Left - 1, Me.lblRight.Top + Me.lblRight.Height + 2))
+        ' Shows the DropDownContextMenu, just below the arrow and 1 pixel left of it.
+        If Me.DropDownContextMenu Is Nothing = False Then
+            Me.DropDownContextMenu.Show(Me, New Point(Me.lblRight.Left - 1, Me.lblRight.Top + Me.lblRight.Height + 2))
         End If
 
     End Sub
