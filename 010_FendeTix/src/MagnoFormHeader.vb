@@ -17,8 +17,12 @@ Public Class MagnoFormHeader
     ''' top-left corner.
     ''' </summary>
     Private Sub PictureBox1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles imgContainer.Paint
-        e.Graphics.DrawRectangle(New Pen(pnlHeader.BackColor), New Rectangle(0, 0, imgContainer.Width, imgContainer.Height - imgContainer.Top))
-        e.Graphics.DrawImage(imgContainer.Image, 0, 0)
+        Using borderPen As New Pen(pnlHeader.BackColor)
+            e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, imgContainer.Width, imgContainer.Height - imgContainer.Top))
+        End Using
+        If imgContainer.Image IsNot Nothing Then
+            e.Graphics.DrawImage(imgContainer.Image, 0, 0)
+        End If
         imgContainer.Image = Me.PictureBox1.Image
     End Sub
 End Class
