@@ -316,24 +316,26 @@ Public Class MagnoListBox
             Case MagnoListBoxType.None
                 fst = FontStyle.Regular
         End Select
-        ' Reads Me.Image.Width, so Image must be set whenever both texts are non-empty. A 16-pixel
+        ' With no list-level Image, text is placed as for a 16-pixel icon. A 16-pixel
         ' icon puts text at x+23, any other width at x+35. The subtext line sits 15 pixels below
         ' the title (6 to 21), inside the 38-pixel row.
-        If ItemSubText <> "" And ItemText <> "" Then
-            If Me.Image.Width = 16 Then
-                e.Graphics.DrawString(ItemText, New Font("Tahoma", 8, fst), Brush1, e.Bounds.X + 23, e.Bounds.Y + 6)
-                e.Graphics.DrawString(ItemSubText, New Font("Tahoma", 8, FontStyle.Regular), Brush2, e.Bounds.X + 23, e.Bounds.Y + 21)
-                Exit Sub
+        Using titleFont As New Font("Tahoma", 8, fst), subFont As New Font("Tahoma", 8, FontStyle.Regular)
+            If ItemSubText <> "" And ItemText <> "" Then
+                If Me.Image Is Nothing OrElse Me.Image.Width = 16 Then
+                    e.Graphics.DrawString(ItemText, titleFont, Brush1, e.Bounds.X + 23, e.Bounds.Y + 6)
+                    e.Graphics.DrawString(ItemSubText, subFont, Brush2, e.Bounds.X + 23, e.Bounds.Y + 21)
+                    Exit Sub
+                Else
+                    e.Graphics.DrawString(ItemText, titleFont, Brush1, e.Bounds.X + 35, e.Bounds.Y + 6)
+                    e.Graphics.DrawString(ItemSubText, subFont, Brush2, e.Bounds.X + 35, e.Bounds.Y + 21)
+                    Exit Sub
+                End If
             Else
-                e.Graphics.DrawString(ItemText, New Font("Tahoma", 8, fst), Brush1, e.Bounds.X + 35, e.Bounds.Y + 6)
-                e.Graphics.DrawString(ItemSubText, New Font("Tahoma", 8, FontStyle.Regular), Brush2, e.Bounds.X + 35, e.Bounds.Y + 21)
-                Exit Sub
-            End If
-        Else
-            ' Single-line rows always start at x+23, whatever the icon width.
-            e.Graphics.DrawString(ItemText, New Font("Tahoma", 8, fst), Brush1, e.Bounds.X + 23, e.Bounds.Y + 6)
+                ' Single-line rows always start at x+23, whatever the icon width.
+                e.Graphics.DrawString(ItemText, titleFont, Brush1, e.Bounds.X + 23, e.Bounds.Y + 6)
 
-        End If
+            End If
+        End Using
     End Sub
 
     ''' <summary>
@@ -348,6 +350,7 @@ Public Class MagnoListBox
             resizeRectangle = New Rectangle(e.Bounds.X + 5, e.Bounds.Y + 24, Me.Width, 1)
             myLinearGradientBrush = New Drawing.Drawing2D.LinearGradientBrush(resizeRectangle, ColorScheme.modColorScheme.Color_Gradient, Me.BackColor, Drawing2D.LinearGradientMode.Horizontal)
             e.Graphics.FillRectangle(myLinearGradientBrush, resizeRectangle)
+            myLinearGradientBrush.Dispose()
         End If
     End Sub
 
@@ -388,16 +391,18 @@ Public Class MagnoListBox
     ''' header therefore list newest first. With no matching header, nothing is added.
     ''' </summary>
     Public Function AddToGroupHeader(ByVal HeaderText As String, ByVal MagnoListBoxItem As MagnoListBoxItem) As Integer
+        AddToGroupHeader = ListBox.NoMatches
         Try
             Dim FckListBoxItem As MagnoListBoxItem
             Dim i As Integer
             For i = 0 To Items.Count - 1
                 FckListBoxItem = ConvertToMagnoListBoxItem(Items(i))
-                If FckListBoxItem.IsGroupHeader = True And FckListBoxItem.Text = HeaderText Then
+                If FckListBoxItem IsNot Nothing AndAlso FckListBoxItem.IsGroupHeader = True AndAlso FckListBoxItem.Text = HeaderText Then
                     If i = Items.Count - 1 Then
-                        Items.Add(MagnoListBoxItem)
+                        AddToGroupHeader = Items.Add(MagnoListBoxItem)
                     Else
                         Items.Insert(i + 1, MagnoListBoxItem)
+                        AddToGroupHeader = i + 1
                     End If
                     Me.Refresh()
                     Exit For
