@@ -118,6 +118,7 @@ Public Class MagnoListView
 
             If Not CurrData Is Nothing Then
                 If TypeOf (CurrControl) Is ComboBox Then
+                    If Not CType(CurrControl, ComboBox).Visible Then Exit Sub
                     Dim CurrSubItem As ListViewItem.ListViewSubItem = CType(CurrData(0), ListViewItem.ListViewSubItem)
                     Dim PreviousSelection As String = CurrSubItem.Text
                     CurrSubItem.Text = CType(CurrControl.SelectedItem, String)
@@ -181,10 +182,13 @@ Public Class MagnoListView
     ''' opens a new one. The stored point is what DoWork uses to find the cell.
     ''' </summary>
     Private Sub MagnoListView_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+        For i As Integer = Me.Controls.Count - 1 To 0 Step -1
+            Me.Controls(i).Dispose()
+        Next
         Me.Controls.Clear()
         SelectedPointX = e.X
         SelectedPointY = e.Y
-        SelectedPointLeft = e.X + sender.Left
+        SelectedPointLeft = e.X
     End Sub
 
     Private Sub MagnoListView_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
@@ -311,8 +315,8 @@ Public Class MagnoListView
                                 If IsMultiEntryMode(lstItem, Column) = True Then
                                     Dim CurrTextEntry As New TextBox
                                     With CurrTextEntry
-                                        .Location = New Point(DetermineLeftTotal(LeftTotal, Column, lstItem), lstItem.Bounds.Y)
-                                        .Width = DetermineWidth(Column, lstItem)
+                                        .Location = New Point(LeftTotal, lstItem.Bounds.Y)
+                                        .Width = Column.Width
                                         .Height = lstItem.Bounds.Height
                                         .Tag = New Object() {TargetSubItem, lstItem}
                                     End With
@@ -398,6 +402,7 @@ Public Class MagnoListView
                                         lstItem.SubItems.Item(Column.Index).ForeColor = Drawing.Color.Black
                                         RaiseEvent OnItemChanged(lstItem)
                                     End If
+                                    cntrlCalendar.Dispose()
                                 End If
 
                             ElseIf DefinedControl.ItemType = SelectionItemType.Note Then
@@ -415,6 +420,7 @@ Public Class MagnoListView
                                             RaiseEvent OnItemChanged(lstItem)
                                         End If
                                     End If
+                                    dlgNote.Dispose()
                                 End If
                             ElseIf DefinedControl.ItemType = SelectionItemType.LengthOfTime Then
                                 If IsMultiEntryMode(lstItem, Column) = True Then
@@ -432,7 +438,6 @@ Public Class MagnoListView
                                         Dim currTag As Object() = TargetSubItem.Tag
                                         cntrlTimePicker.TimeAmount = currTag(0)
                                         cntrlTimePicker.TimeUnit = currTag(1)
-                                        RaiseEvent OnItemChanged(lstItem)
                                     End If
                                     ' The handler is attached after the restored values are
                                     ' set, so any change raised while restoring is not handled
