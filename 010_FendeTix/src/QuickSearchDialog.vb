@@ -24,6 +24,11 @@ Public Class QuickSearchDialog
     Dim varCurrentThread As Thread
 
     ''' <summary>
+    ''' Searches built on the UI thread before the worker starts, so the worker reads no controls.
+    ''' </summary>
+    Dim varCurrentSearches As FendeTix.DranoTro.Components.Search()
+
+    ''' <summary>
     ''' Rebuilds the Field Variables tab with one link per user field that allows content listing.
     ''' Clicking a link returns its bracketed reference name as CurrentVariable.
     ''' </summary>
@@ -289,7 +294,7 @@ Public Class QuickSearchDialog
         Application.DoEvents()
         Dim ObjectIdentifier As Integer
         Dim ObjectType As TheObjectType
-        If lstSearchResults.SelectedItems.Count > -1 Then
+        If lstSearchResults.SelectedItems.Count > 0 AndAlso CType(lstSearchResults.SelectedItem, MagnoListBoxItem).IsGroupHeader = False AndAlso CType(lstSearchResults.SelectedItem, MagnoListBoxItem).IsEnabled Then
             Dim lstItem As MagnoListBoxItem = lstSearchResults.SelectedItem
             Select Case lstItem.Tag2
                 Case "Work Order"
@@ -333,6 +338,7 @@ Public Class QuickSearchDialog
         Me.Cursor = Cursors.AppStarting
         pnlSearchStatus.Visible = True
         pnlSearchStatus.BringToFront()
+        varCurrentSearches = GenerateSearches()
         varCurrentThread = New Thread(New ThreadStart(AddressOf PerformSearch_Thread))
         varCurrentThread.Start()
 
@@ -351,7 +357,7 @@ Public Class QuickSearchDialog
 
         Dim arrSearchResults As New ArrayList
 
-        For Each SearchObject As FendeTix.DranoTro.Components.Search In GenerateSearches()
+        For Each SearchObject As FendeTix.DranoTro.Components.Search In varCurrentSearches
 
             Me.Invoke(New UpdateStatus_Delegate(AddressOf UpdateStatus), "Searching " & SearchObject.Search_Folder & "...")
 
@@ -384,7 +390,7 @@ Public Class QuickSearchDialog
         ' Find.
         If lstSearchResults.Items.Count > 0 Then
             For Each item As MagnoListBoxItem In lstSearchResults.Items
-                If item.IsGroupHeader = False Then
+                If item.IsGroupHeader = False AndAlso item.IsEnabled Then
                     lstSearchResults.SelectedItem = item
                     If btnLink.Visible Then
                         Me.AcceptButton = btnLink
@@ -515,6 +521,10 @@ Public Class QuickSearchDialog
     Private Sub QuickSearchDialog_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         dtFunctions.Settings("QuickFind_LastTypeSelection") = lstFindType.SelectedIndex
         dtFunctions.Settings("QuickFind_LastSearch") = txtFindCriteria.Text
+        If varCurrentThread IsNot Nothing Then
+            varCurrentThread.Abort()
+            varCurrentThread = Nothing
+        End If
     End Sub
 
     Private Sub btnOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpen.Click
