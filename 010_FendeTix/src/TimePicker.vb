@@ -60,7 +60,11 @@ Public Class TimePicker
 
     Private Sub txtAmount_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAmount.TextChanged
         If IsNumeric(txtAmount.Text) Then
-            TimeAmount = txtAmount.Text
+            Try
+                TimeAmount = txtAmount.Text
+            Catch ex As OverflowException
+                Return
+            End Try
             RaiseEvent OnTimeValueChanged(Me, TimeAmount, TimeUnit, False)
         ElseIf txtAmount.Text = "" Then
             TimeAmount = 0
