@@ -29,7 +29,7 @@ Public Class Win32
         Try
             ' Any exception on the alpha path below falls back to the legacy path, so a failed
             ' native call still adds an image.
-            If Environment.OSVersion.Version.Major >= 5 And Environment.OSVersion.Version.Minor >= 1 Then
+            If Environment.OSVersion.Version.Major > 5 OrElse (Environment.OSVersion.Version.Major = 5 And Environment.OSVersion.Version.Minor >= 1) Then
                 AddImageToImageListXP(ImageList, Image)
             Else
                 AddImageToImageListLegacy(ImageList, Image)
@@ -103,6 +103,7 @@ Public Class Win32
         newbitmap.UnlockBits(bmpData)
         ' No mask is passed; transparency comes from the alpha bytes of the 32-bit pixels.
         ImageList_Add(ImageList.Handle, hBitMap, New System.IntPtr(0))
+        DeleteObject(hBitMap)
     End Sub
     <System.Runtime.InteropServices.DllImportAttribute("comctl32.dll")> _
     Public Shared Function ImageList_Add( _
@@ -121,6 +122,8 @@ Public Class Win32
     '*******************************************************************
     Declare Function RtlMoveMemory Lib "kernel32.dll" (ByVal dest As _
           System.IntPtr, ByVal source As System.IntPtr, ByVal dwcount As Integer) As Boolean
+
+    Private Declare Function DeleteObject Lib "gdi32.dll" (ByVal hObject As IntPtr) As Boolean
 
    
 End Class
