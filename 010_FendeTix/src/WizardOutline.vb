@@ -7,6 +7,9 @@ Public Class WizardOutline
     ''' </summary>
     Dim varCurrentStep As TheCurrentStep = TheCurrentStep.First
 
+    Private ReadOnly RegularStepFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular, GraphicsUnit.Point)
+    Private ReadOnly BoldStepFont As New Font("Tahoma", 8.25, FontStyle.Bold, GraphicsUnit.Point)
+
     
     Public Property CurrentStep() As TheCurrentStep
         Get
@@ -181,12 +184,12 @@ Public Class WizardOutline
         ' children or the loop throws InvalidCastException.
         For Each T In Controls
             ' This also drops the underline set in the designer.
-            T.Font = New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular, GraphicsUnit.Point)
+            T.Font = RegularStepFont
         Next
     End Sub
     Public Sub SetBold(ByVal MagnoLabel As MagnoLabel)
         ' The bold step uses Tahoma, while the other steps use Microsoft Sans Serif.
-        MagnoLabel.Font = New Font("Tahoma", 8.25, FontStyle.Bold, GraphicsUnit.Point)
+        MagnoLabel.Font = BoldStepFont
     End Sub
     Private Sub WizardOutline_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
