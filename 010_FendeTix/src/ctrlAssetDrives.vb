@@ -14,13 +14,16 @@ Public Class ctrlAssetDrives
             Dim Item As New FendeTix.DranoTro.Components.AssetLogicalDrive
             With Item
                 ' Subitem indexes follow the column order Name, Type, File System, Free Space,
-                ' Size. Free space and size are stored as the displayed text that
-                ' FormatMemoryByByte produced on load.
+                ' Size. Free space and size keep the raw values held in the subitem tags on load
+                ' while the cells still show the text FormatMemoryByByte made of them; an edited
+                ' cell is taken as entered.
                 .Name = lstDrives.Items(i).SubItems(0).Text
                 .DriveType = lstDrives.Items(i).SubItems(1).Text
                 .FileSystem = lstDrives.Items(i).SubItems(2).Text
                 .FreeSpace = lstDrives.Items(i).SubItems(3).Text
                 .Size = lstDrives.Items(i).SubItems(4).Text
+                If .FreeSpace = dtFunctions.FormatMemoryByByte(lstDrives.Items(i).SubItems(3).Tag) Then .FreeSpace = lstDrives.Items(i).SubItems(3).Tag
+                If .Size = dtFunctions.FormatMemoryByByte(lstDrives.Items(i).SubItems(4).Tag) Then .Size = lstDrives.Items(i).SubItems(4).Tag
             End With
             varCurrentAsset.Asset_LogicalDrives.Add(Item)
         Next
@@ -38,8 +41,8 @@ Public Class ctrlAssetDrives
                 Item.Text = Asset.Asset_LogicalDrives(i).Name
                 Item.SubItems.Add(Asset.Asset_LogicalDrives(i).DriveType)
                 Item.SubItems.Add(Asset.Asset_LogicalDrives(i).FileSystem)
-                Item.SubItems.Add(dtFunctions.FormatMemoryByByte(Asset.Asset_LogicalDrives(i).FreeSpace))
-                Item.SubItems.Add(dtFunctions.FormatMemoryByByte(Asset.Asset_LogicalDrives(i).Size))
+                Item.SubItems.Add(dtFunctions.FormatMemoryByByte(Asset.Asset_LogicalDrives(i).FreeSpace)).Tag = Asset.Asset_LogicalDrives(i).FreeSpace
+                Item.SubItems.Add(dtFunctions.FormatMemoryByByte(Asset.Asset_LogicalDrives(i).Size)).Tag = Asset.Asset_LogicalDrives(i).Size
                 lstDrives.Items.Add(Item)
             Next
         End If
