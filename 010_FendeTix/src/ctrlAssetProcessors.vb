@@ -63,9 +63,14 @@ Public Class ctrlAssetProcessors
             Dim varProcessor As New DranoTro.Components.AssetProcessor
             varProcessor.Name = Me.lstProcessors.Items(i).SubItems(0).Text
             varProcessor.Architecture = Me.lstProcessors.Items(i).SubItems(1).Text
-            ' Speed takes the clock speed column text as displayed, which SettingsLoad filled
-            ' through FormatClockSpeed.
-            varProcessor.Speed = Me.lstProcessors.Items(i).SubItems(2).Text
+            ' Speed keeps the loaded raw value while the clock speed column still shows the text
+            ' SettingsLoad filled through FormatClockSpeed; an edited cell is taken as entered.
+            Dim varLoaded As DranoTro.Components.AssetProcessor = TryCast(Me.lstProcessors.Items(i).SubItems(2).Tag, DranoTro.Components.AssetProcessor)
+            If varLoaded IsNot Nothing AndAlso Me.lstProcessors.Items(i).SubItems(2).Text = dtFunctions.FormatClockSpeed(varLoaded.Speed) Then
+                varProcessor.Speed = varLoaded.Speed
+            Else
+                varProcessor.Speed = Me.lstProcessors.Items(i).SubItems(2).Text
+            End If
 
             varCurrentAsset.Asset_Processors.Add(varProcessor)
         Next
@@ -85,7 +90,7 @@ Public Class ctrlAssetProcessors
                 lstLI = New ListViewItem
                 lstLI.Text = Asset.Asset_Processors(i).Name
                 lstLI.SubItems.Add(Asset.Asset_Processors(i).Architecture)
-                lstLI.SubItems.Add(dtFunctions.FormatClockSpeed(Asset.Asset_Processors(i).Speed))
+                lstLI.SubItems.Add(dtFunctions.FormatClockSpeed(Asset.Asset_Processors(i).Speed)).Tag = Asset.Asset_Processors(i)
                 Me.lstProcessors.Items.Add(lstLI)
             Next
         End If
