@@ -45,11 +45,13 @@ Public Class ctrlDatabaseConfig
             If CurrentMode <> CType(-1, frmDatabaseWizard.TheCurrentMode) Then wizard.CurrentMode = CurrentMode
             If CurrentStep <> CType(-1, TheCurrentStep) Then wizard.CurrentStep = CurrentStep
             Dim result As DialogResult = wizard.ShowDialog
+            wizard.Dispose()
             ' Ignore from the wizard leads to the existing-database login dialog. When that dialog
             ' returns OK, OnSettingsChanged is raised here and raised again below.
             If result = Windows.Forms.DialogResult.Ignore Then
                 Dim frmNewLogin As New frmDatabaseUseExistingDatabase
                 Dim resultNewlogin As DialogResult = frmNewLogin.ShowDialog
+                frmNewLogin.Dispose()
                 If resultNewlogin = Windows.Forms.DialogResult.OK Then
                     RaiseEvent OnSettingsChanged()
                 End If
@@ -139,9 +141,9 @@ Public Class ctrlDatabaseConfig
                     If MessageBox.Show("A database linked to DranoTro System 3.0 has been detected." & vbCrLf & vbCrLf & _
                     strSettings & vbCrLf & vbCrLf & _
                     "Would you like to use this database?", Application.ProductName, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                        ' File.Copy does not overwrite. This only succeeds when the startup folder
-                        ' has no settings file yet.
-                        System.IO.File.Copy(strFile, Application.StartupPath & "\Database Configuration Settings.xml")
+                        ' File.Copy overwrites any settings file already in the startup folder,
+                        ' since the user chose to use this database.
+                        System.IO.File.Copy(strFile, Application.StartupPath & "\Database Configuration Settings.xml", True)
                     End If
                 End If
             End If
@@ -173,6 +175,7 @@ Public Class ctrlDatabaseConfig
         'Launch the Open Existing Login screen
         Dim frmNewLogin As New frmDatabaseUseExistingDatabase
         Dim resultNewlogin As DialogResult = frmNewLogin.ShowDialog
+        frmNewLogin.Dispose()
         If resultNewlogin = Windows.Forms.DialogResult.OK Then
             RenderDatabases()
             RaiseEvent OnSettingsChanged()
@@ -214,6 +217,7 @@ Public Class ctrlDatabaseConfig
             'Bring up internal copy to support 3 tier environments
             Dim BackupRestore As New frmBackupRestoreOptions
             BackupRestore.ShowDialog()
+            BackupRestore.Dispose()
         Else
             RaiseEvent OnBackupRaised()
         End If
@@ -230,6 +234,7 @@ Public Class ctrlDatabaseConfig
         If MsgResult = Windows.Forms.DialogResult.Yes Then
             Dim UpgradeDatabaseStructure As New UpgradeDatabaseStructureDialog
             Dim resultUpgradeResult As DialogResult = UpgradeDatabaseStructure.ShowDialog
+            UpgradeDatabaseStructure.Dispose()
             If resultUpgradeResult = Windows.Forms.DialogResult.OK Then
 
             End If
