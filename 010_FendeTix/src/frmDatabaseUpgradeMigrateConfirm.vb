@@ -5,7 +5,9 @@ Public Class frmDatabaseUpgradeMigrateConfirm
     End Sub
 
     Private Sub chkReplace_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkReplace.CheckedChanged
-
+        If chkReplace.Checked Then
+            Me.btnOK.Text = "&Replace"
+        End If
     End Sub
 
     Private Sub chkUpgradeMigrate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkUpgradeMigrate.CheckedChanged
