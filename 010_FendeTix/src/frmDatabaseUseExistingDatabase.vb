@@ -143,6 +143,7 @@ Public Class frmDatabaseUseExistingDatabase
         If oDResult = Windows.Forms.DialogResult.OK Then
             MessageBox.Show("A connection to the database was successfully established!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
+        oDatabaseTestingConnections.Dispose()
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -205,12 +206,15 @@ Public Class frmDatabaseUseExistingDatabase
                     'Changes to platform version have occured.
                     Dim oUpgradeDatabaseStructure As UpgradeDatabaseStructureDialog = New UpgradeDatabaseStructureDialog
                     Dim oDResult As DialogResult = oUpgradeDatabaseStructure.ShowDialog()
+                    oUpgradeDatabaseStructure.Dispose()
 
                     ' If the structure upgrade does not finish with OK, the application is shut
                     ' down.
                     If oDResult <> Windows.Forms.DialogResult.OK Then
                         'Something went wrong.
                         Application.Exit()
+                        oDialog.Dispose()
+                        Exit Sub
                     End If
                 End If
                 ' Setting DialogResult closes this modal dialog with OK.
@@ -223,6 +227,7 @@ Public Class frmDatabaseUseExistingDatabase
                 MessageBox.Show("Unable to establish a connection with the database server.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Select
+        oDialog.Dispose()
         Cursor.Current = Cursors.Default
     End Sub
 
