@@ -134,6 +134,7 @@ Partial Public Class frmDatabaseWizard
                     CurrentStep -= 1
                     MessageBox.Show("Unable to establish a connection with the database server.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
+                frmTestingConnection.Dispose()
 
         End Select
     End Sub
@@ -163,6 +164,7 @@ Partial Public Class frmDatabaseWizard
                     CurrentStep -= 1
                     MessageBox.Show("Unable to establish a connection with the database server.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
+                frmTestingConnection.Dispose()
         End Select
     End Sub
 
@@ -202,7 +204,7 @@ Partial Public Class frmDatabaseWizard
                     FindUpgradeFiles()
                 Else
                     MessageBox.Show("Before you can upgrade and migrate your existing data you must either create a new database or connect to an existing database.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    Me.CurrentStep = -1
+                    Me.CurrentStep = TheCurrentStep.First
                 End If
             Case TheCurrentStep.Third
                 If IO.File.Exists(txtUpgradePath.Text) = True Then
@@ -745,6 +747,7 @@ Partial Public Class frmDatabaseWizard
             Case Else
                 MessageBox.Show("Unable to establish a connection with the database server.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Select
+        frmTestingConnection.Dispose()
         Cursor.Current = Cursors.Default
     End Sub
 
