@@ -192,7 +192,7 @@ Public Class frmUpdate
         If Not CurrentWindowClosed Then
             Try
                 Dim ProductVersion As String = CurrentWebService.Products_getVersion(CurrentUpdateGUID)
-                If ProductVersion > CurrentProductVersion Then
+                If IsNewerVersion(ProductVersion, CurrentProductVersion) Then
                     Dim UpdateDataRaw As String = HttpUtility.HtmlDecode(CurrentWebService.Products_getUpdateInfo(CurrentUpdateGUID))
                     CurrentUpdate = dtFunctions.GetDeserializedClass(UpdateDataRaw, GetType(DranoTro.Components.Update))
                     CurrentMode = TheCurrentUpdateMode.UpdatesFound
@@ -269,6 +269,14 @@ Public Class frmUpdate
         End If
     End Sub
 
+
+    Private Function IsNewerVersion(ByVal NewVersion As String, ByVal OldVersion As String) As Boolean
+        Try
+            Return New System.Version(NewVersion) > New System.Version(OldVersion)
+        Catch
+            Return NewVersion > OldVersion
+        End Try
+    End Function
 
     Public Function FormatFileSize(ByVal Bytes As Long) As String
         Try
