@@ -132,9 +132,10 @@ Namespace DranoTro.Plugins.ActiveDirectoryIntegration
             Try
                 ' False overwrites the whole file. If Settings has never been read, varSettings is
                 ' Nothing, the GetType call throws and False is returned.
-                Dim varWriter As New StreamWriter(varSettingsPath, False)
-                varWriter.Write(Encode(GetSerializedClass(varSettings, varSettings.GetType), PluginActiveDirectoryIntegration.AssemblySecurityKey))
-                varWriter.Close()
+                Dim varValue As String = Encode(GetSerializedClass(varSettings, varSettings.GetType), PluginActiveDirectoryIntegration.AssemblySecurityKey)
+                Using varWriter As New StreamWriter(varSettingsPath, False)
+                    varWriter.Write(varValue)
+                End Using
                 Return True
             Catch ex As Exception
                 Return False
@@ -253,10 +254,12 @@ Namespace DranoTro.Plugins.ActiveDirectoryIntegration
                 If Arguments.Length = 1 Then
                     ' Contains matches exactly, so names differing only in case can both be
                     ' stored; the file is rewritten only when a name is actually added.
-                    If Settings.AdExcludedItems.Contains(Arguments(0)) = False Then
-                        Settings.AdExcludedItems.Add(Arguments(0))
-                        Settings_Save()
-                    End If
+                    SyncLock Settings.AdExcludedItems.SyncRoot
+                        If Settings.AdExcludedItems.Contains(Arguments(0)) = False Then
+                            Settings.AdExcludedItems.Add(Arguments(0))
+                            Settings_Save()
+                        End If
+                    End SyncLock
                     ' True is returned even when the name was already excluded.
                     Return True
                 Else
@@ -304,39 +307,42 @@ Namespace DranoTro.Plugins.ActiveDirectoryIntegration
             Dim varResponse As DatabaseOperation = DirectoryInterface.OpenConnection(Settings.AdServer, Settings.AdUsername, Settings.AdPassword)
             ' If the connection fails, the import silently does nothing until the next cycle.
             If varResponse = DatabaseOperation.Successful Then
-                Dim varTable As DatabaseRecordCollection = DirectoryInterface.OpenTable(Settings.Settings_ImportTableName)
-                For Each varRecord As DatabaseRecord In varTable
-                    Try
-                        Dim varNewUser As User = GenerateUser(varRecord)
-                        If Not varNewUser Is Nothing Then
-                            If Not UserIsExcluded(varNewUser.User_Name) Then
-                                Try
-                                    ' Records without a username are skipped, and an existing
-                                    ' account is not logged, so repeated syncs only log new
-                                    ' imports and real failures.
-                                    If Not varNewUser.User_Name = "" Then
-                                        varNewUser.Path = "\Users"
-                                        Dim varImportResponse As Response = UserManagement.User_Create(varNewUser)
-                                        If varImportResponse.Response = TheRequestResponse.True Then
-                                            LogManagement.Log_CreateEntry("IMPORTED USER: " & varNewUser.User_Name & " imported from Active Directory.", "Active Directory Plugin")
-                                        ElseIf varImportResponse.Response <> TheRequestResponse.User_UsernameAlreadyUsed Then
-                                            LogManagement.Log_CreateEntry("ADI ERROR: Unable to import user " & varNewUser.User_Name & " from Active Directory (" & varImportResponse.ToErrorMessage() & ").", "Active Directory Plugin")
+                Try
+                    Dim varTable As DatabaseRecordCollection = DirectoryInterface.OpenTable(Settings.Settings_ImportTableName)
+                    For Each varRecord As DatabaseRecord In varTable
+                        Try
+                            Dim varNewUser As User = GenerateUser(varRecord)
+                            If Not varNewUser Is Nothing Then
+                                If Not UserIsExcluded(varNewUser.User_Name) Then
+                                    Try
+                                        ' Records without a username are skipped, and an existing
+                                        ' account is not logged, so repeated syncs only log new
+                                        ' imports and real failures.
+                                        If Not varNewUser.User_Name = "" Then
+                                            varNewUser.Path = "\Users"
+                                            Dim varImportResponse As Response = UserManagement.User_Create(varNewUser)
+                                            If varImportResponse.Response = TheRequestResponse.True Then
+                                                LogManagement.Log_CreateEntry("IMPORTED USER: " & varNewUser.User_Name & " imported from Active Directory.", "Active Directory Plugin")
+                                            ElseIf varImportResponse.Response <> TheRequestResponse.User_UsernameAlreadyUsed Then
+                                                LogManagement.Log_CreateEntry("ADI ERROR: Unable to import user " & varNewUser.User_Name & " from Active Directory (" & varImportResponse.ToErrorMessage() & ").", "Active Directory Plugin")
+                                            End If
                                         End If
-                                    End If
-                                Catch ex As Exception
-                                    LogManagement.Log_CreateEntry("ADI ERROR: Unable to import user " & varNewUser.User_Name & " from Active Directory (" & ex.Message & ").", "Active Directory Plugin")
-                                Finally
-                                    varNewUser.Dispose()
-                                    varNewUser = Nothing
-                                End Try
+                                    Catch ex As Exception
+                                        LogManagement.Log_CreateEntry("ADI ERROR: Unable to import user " & varNewUser.User_Name & " from Active Directory (" & ex.Message & ").", "Active Directory Plugin")
+                                    Finally
+                                        varNewUser.Dispose()
+                                        varNewUser = Nothing
+                                    End Try
+                                End If
                             End If
-                        End If
-                    Catch ex As Exception
-                        LogManagement.Log_CreateEntry("ADI ERROR: Unable to import user from Active Directory (" & ex.Message & ").", "Active Directory Plugin")
-                    End Try
-                Next
-                varTable.Clear()
-                DirectoryInterface.CloseConnection()
+                        Catch ex As Exception
+                            LogManagement.Log_CreateEntry("ADI ERROR: Unable to import user from Active Directory (" & ex.Message & ").", "Active Directory Plugin")
+                        End Try
+                    Next
+                    varTable.Clear()
+                Finally
+                    DirectoryInterface.CloseConnection()
+                End Try
             End If
         End Sub
 
@@ -397,13 +403,15 @@ Namespace DranoTro.Plugins.ActiveDirectoryIntegration
         End Function
         Public Function UserIsExcluded(ByVal Username As String) As Boolean
             Try
-                For Each varItem As String In Settings.AdExcludedItems
-                    ' The match ignores case; any exception, such as a Nothing username, counts as
-                    ' not excluded.
-                    If varItem.ToLower = Username.ToLower Then
-                        Return True
-                    End If
-                Next
+                SyncLock Settings.AdExcludedItems.SyncRoot
+                    For Each varItem As String In Settings.AdExcludedItems
+                        ' The match ignores case; any exception, such as a Nothing username, counts as
+                        ' not excluded.
+                        If varItem.ToLower = Username.ToLower Then
+                            Return True
+                        End If
+                    Next
+                End SyncLock
                 Return False
             Catch ex As Exception
                 Return False
@@ -420,7 +428,7 @@ Namespace DranoTro.Plugins.ActiveDirectoryIntegration
                     ' quote character anywhere in it is removed before re-formatting, so "  'abc'
                     ' " becomes "  abc  " before encoding.
                     If (Value.Trim.StartsWith(Chr(34)) And Value.Trim.EndsWith(Chr(34))) Or (Value.Trim.StartsWith(Chr(39)) And Value.Trim.EndsWith(Chr(39))) Then
-                        varResponse = FormatProperty(EncodeString(System.Text.RegularExpressions.Regex.Replace(Value, Chr(34) & "|" & Chr(39), "")))
+                        varResponse = FormatProperty(System.Text.RegularExpressions.Regex.Replace(Value, Chr(34) & "|" & Chr(39), ""))
                     Else
                         varResponse = EncodeString(System.Text.RegularExpressions.Regex.Replace(Value, "\n", ""))
                     End If
