@@ -52,6 +52,7 @@ Public Class frmConfig
         osd.CurrentServer = Me.txtAdServer.Text
         osd.CurrentUsername = Me.txtAdUserName.Text
         Dim sRsp As DialogResult = osd.ShowDialog
+        osd.Dispose()
         If sRsp = Windows.Forms.DialogResult.OK Then
             MessageBox.Show("A connection to the domain controller was successfully established!", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
@@ -102,6 +103,7 @@ Public Class frmConfig
         Cursor.Current = Cursors.WaitCursor
         Dim osd As New frmExcludedUsers
         osd.ShowDialog()
+        osd.Dispose()
         ' This saves after the dialog closes, whatever its result, and the save stands even if
         ' this form is later cancelled. Unapplied edits here are not included; they reach Settings
         ' only in SaveSettings.
@@ -130,6 +132,7 @@ Public Class frmConfig
         Cursor.Current = Cursors.WaitCursor
         Dim frmImportSettings As New frmSynchronizationSettings()
         frmImportSettings.ShowDialog()
+        frmImportSettings.Dispose()
         DranoTro.Plugins.ActiveDirectoryIntegration.PluginActiveDirectoryIntegration.Settings_Save()
         Cursor.Current = Cursors.Default
     End Sub
