@@ -17,8 +17,11 @@ Public Class frmExcludedUsers
     End Sub
 
     Private Sub btnUserExclude_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUserExclude.Click
+        If Me.txtItem.Text.Trim().Length = 0 OrElse DranoTro.Plugins.ActiveDirectoryIntegration.PluginActiveDirectoryIntegration.Settings.AdExcludedItems.Contains(Me.txtItem.Text) Then Exit Sub
         Cursor.Current = Cursors.WaitCursor
-        DranoTro.Plugins.ActiveDirectoryIntegration.PluginActiveDirectoryIntegration.Settings.AdExcludedItems.Add(Me.txtItem.Text)
+        SyncLock DranoTro.Plugins.ActiveDirectoryIntegration.PluginActiveDirectoryIntegration.Settings.AdExcludedItems.SyncRoot
+            DranoTro.Plugins.ActiveDirectoryIntegration.PluginActiveDirectoryIntegration.Settings.AdExcludedItems.Add(Me.txtItem.Text)
+        End SyncLock
         Dim objItem As New ListViewItem(Me.txtItem.Text)
         Me.lstItems.Items.Add(objItem)
         ' Selecting the new item raises SelectedIndexChanged, which enables Remove.
@@ -44,7 +47,9 @@ Public Class frmExcludedUsers
             If varResult = Windows.Forms.DialogResult.Yes Then
                 ' Read the selected text before removing the list item, because once it is removed
                 ' SelectedItems(0) no longer refers to it.
-                DranoTro.Plugins.ActiveDirectoryIntegration.PluginActiveDirectoryIntegration.Settings.AdExcludedItems.Remove(Me.lstItems.SelectedItems(0).Text)
+                SyncLock DranoTro.Plugins.ActiveDirectoryIntegration.PluginActiveDirectoryIntegration.Settings.AdExcludedItems.SyncRoot
+                    DranoTro.Plugins.ActiveDirectoryIntegration.PluginActiveDirectoryIntegration.Settings.AdExcludedItems.Remove(Me.lstItems.SelectedItems(0).Text)
+                End SyncLock
                 Me.lstItems.SelectedItems(0).Remove()
             End If
         End If
@@ -58,7 +63,9 @@ Public Class frmExcludedUsers
             Case Windows.Forms.DialogResult.Yes
                 ' The settings and the list are cleared together so the view keeps matching the
                 ' stored list.
-                DranoTro.Plugins.ActiveDirectoryIntegration.PluginActiveDirectoryIntegration.Settings.AdExcludedItems.Clear()
+                SyncLock DranoTro.Plugins.ActiveDirectoryIntegration.PluginActiveDirectoryIntegration.Settings.AdExcludedItems.SyncRoot
+                    DranoTro.Plugins.ActiveDirectoryIntegration.PluginActiveDirectoryIntegration.Settings.AdExcludedItems.Clear()
+                End SyncLock
                 Me.lstItems.Items.Clear()
             Case Windows.Forms.DialogResult.No
         End Select
