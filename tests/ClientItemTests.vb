@@ -114,6 +114,30 @@ Public Class ClientItemTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
+    ' Assets: an asset saved in its window keeps the drive sizes, memory and clock speed that the
+    ' window shows formatted ("1 GB", "2.40 GHz") as they were stored.
+    <Fact>
+    Public Sub AssetKeepsItsStoredSizesWhenSavedAgainstServer()
+        Dim Stored As New DranoTro.Components.Asset With {.Asset_Name = "Sized " & UserName, .Path = "\Assets", .Asset_PhysicalMemoryTotal = "2097152"}
+        Stored.Asset_LogicalDrives.Add(New DranoTro.Components.AssetLogicalDrive With {.Name = "C:", .FreeSpace = "1073741824", .Size = "2147483648"})
+        Stored.Asset_Processors.Add(New DranoTro.Components.AssetProcessor With {.Name = "CPU", .Speed = "2400"})
+        Dim Created = DranoTro.Components.AssetManagement.Asset_Create(Stored)
+        LogOn(UserName, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Main.Item_Open(TheObjectType.Asset, Created.ReturnID)
+        Dim Window As ctrlAsset = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlAsset)
+        WaitFor(Function() Not Window.CurrentIsLoading, 60)
+        Window.txtName.Text = "Resized " & UserName
+        Window.btnOK.PerformClick()
+        Assert.Empty(WindowErrors)
+        Dim Saved As DranoTro.Components.Asset = DranoTro.Components.AssetManagement.Asset_Retrieve(Created.ReturnID).ReturnObject
+        Assert.Equal("Resized " & UserName, Saved.Asset_Name)
+        Assert.Equal({"1073741824", "2147483648"}, {Saved.Asset_LogicalDrives(0).FreeSpace, Saved.Asset_LogicalDrives(0).Size})
+        Assert.Equal("2097152", Saved.Asset_PhysicalMemoryTotal)
+        Assert.Equal("2400", Saved.Asset_Processors(0).Speed)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
     ' Raises a control's Click as a mouse click does.
     Friend Shared Sub Click(ByVal Target As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {EventArgs.Empty})
