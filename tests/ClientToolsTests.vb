@@ -648,6 +648,12 @@ Public Class ClientToolsTests
         Main.mnuQuickFind.PerformClick()
         Dim Search As QuickSearchDialog = Application.OpenForms.OfType(Of QuickSearchDialog).Single
         Search.lstFindType.SelectedIndex = 0
+        ' A search that finds nothing leaves nothing to open: Open keeps the dialog up.
+        Search.txtFindCriteria.Text = "Absent " & UserName
+        Search.btnFind.PerformClick()
+        WaitFor(Function() Search.btnFind.Text = "&Find", 60)
+        Answering(DialogResult.OK, AddressOf Search.btnOpen.PerformClick)
+        Assert.True(Search.Visible)
         Search.txtFindCriteria.Text = "Quick " & UserName
         Dim DatabaseErrors As New List(Of String)
         Dim Recorder As Data.DataManagement.OnDatabaseErrorEventHandler = AddressOf DatabaseErrors.Add
