@@ -63,14 +63,10 @@ Public Class ctrlAssetProcessors
             Dim varProcessor As New DranoTro.Components.AssetProcessor
             varProcessor.Name = Me.lstProcessors.Items(i).SubItems(0).Text
             varProcessor.Architecture = Me.lstProcessors.Items(i).SubItems(1).Text
-            ' Speed keeps the loaded raw value while the clock speed column still shows the text
-            ' SettingsLoad filled through FormatClockSpeed; an edited cell is taken as entered.
-            Dim varLoaded As DranoTro.Components.AssetProcessor = TryCast(Me.lstProcessors.Items(i).SubItems(2).Tag, DranoTro.Components.AssetProcessor)
-            If varLoaded IsNot Nothing AndAlso Me.lstProcessors.Items(i).SubItems(2).Text = dtFunctions.FormatClockSpeed(varLoaded.Speed) Then
-                varProcessor.Speed = varLoaded.Speed
-            Else
-                varProcessor.Speed = Me.lstProcessors.Items(i).SubItems(2).Text
-            End If
+            ' Speed keeps the raw value held in the cell's tag on load while the clock speed column
+            ' still shows the text FormatClockSpeed made of it; an edited cell is taken as entered.
+            varProcessor.Speed = Me.lstProcessors.Items(i).SubItems(2).Text
+            If varProcessor.Speed = dtFunctions.FormatClockSpeed(Me.lstProcessors.Items(i).SubItems(2).Tag) Then varProcessor.Speed = Me.lstProcessors.Items(i).SubItems(2).Tag
 
             varCurrentAsset.Asset_Processors.Add(varProcessor)
         Next
@@ -90,7 +86,7 @@ Public Class ctrlAssetProcessors
                 lstLI = New ListViewItem
                 lstLI.Text = Asset.Asset_Processors(i).Name
                 lstLI.SubItems.Add(Asset.Asset_Processors(i).Architecture)
-                lstLI.SubItems.Add(dtFunctions.FormatClockSpeed(Asset.Asset_Processors(i).Speed)).Tag = Asset.Asset_Processors(i)
+                lstLI.SubItems.Add(dtFunctions.FormatClockSpeed(Asset.Asset_Processors(i).Speed)).Tag = Asset.Asset_Processors(i).Speed
                 Me.lstProcessors.Items.Add(lstLI)
             Next
         End If
