@@ -243,7 +243,7 @@ Public Class ReportListing
         Dim xColumnCount As Integer = CurrentColumns.Length
         ' Hashtable key order is unspecified, so groups are not emitted in any sorted order.
         For Each xKey As String In xHashtable.Keys
-            Dim xwirritem As ArrayList = xHashtable(xKey)
+            Dim xGroupItems As ArrayList = xHashtable(xKey)
 
             If xKey <> "{NoGroup}" Then
                 GenerateGroupingTitle(xKey)
@@ -252,26 +252,26 @@ Public Class ReportListing
             Dim xItemSorter As New ItemSorter
             xItemSorter.SortField = CurrentSortField
             xItemSorter.SortableFields = CurrentColumns
-            xwirritem.Sort(xItemSorter)
+            xGroupItems.Sort(xItemSorter)
 
             ' Clicking the same column twice reverses the sort and then clears the session value,
             ' so a third click sorts ascending again. Session("CurrentSortField") holds the last
             ' field sorted ascending.
             If CurrentSortField = Session("CurrentSortField") Then
-                xwirritem.Reverse()
+                xGroupItems.Reverse()
                 'Once we have reversed it once make it simple like !-1  or not minues one :>
                 Session("CurrentSortField") = Nothing
             Else
                 Session("CurrentSortField") = CurrentSortField
             End If
 
-            For Each xItem As Object In xwirritem
+            For Each xItem As Object In xGroupItems
                 If xItem IsNot Nothing Then
                     If TypeOf xItem Is Object() Then
                         ' ArrayList.IndexOf matches arrays by reference, so this finds the row's
                         ' own position. Only the last row of each group is drawn without a
                         ' separator.
-                        If xwirritem.IndexOf(xItem) = xwirritem.Count - 1 Then
+                        If xGroupItems.IndexOf(xItem) = xGroupItems.Count - 1 Then
                             GenerateIndividualItem(xItem)
                         Else
                             GenerateIndividualItem(xItem, True)

@@ -249,12 +249,12 @@ Public Class ServiceControlManager
     ''' </summary>
     Private Sub CheckForParentServices(ByVal sServiceName As String, ByVal NextService As String)
 
-        Dim TSAddControl As New ServiceController()
+        Dim ScTools As New ServiceController()
 
-        TSAddControl.ServiceName = sServiceName
+        ScTools.ServiceName = sServiceName
 
 
-        For Each service In TSAddControl.ServicesDependedOn 'Loop Through the ServicesDependedOn Collection
+        For Each service In ScTools.ServicesDependedOn 'Loop Through the ServicesDependedOn Collection
             CheckForParentServices(service.ServiceName, NextService)
         Next
 
@@ -300,11 +300,11 @@ Public Class ServiceControlManager
     ''' </summary>
     Private Sub CheckForChildServices(ByVal sServiceName As String, ByVal NextService As String)
 
-        Dim TSAddControl As New ServiceController()
+        Dim ScTools As New ServiceController()
 
-        TSAddControl.ServiceName = sServiceName
+        ScTools.ServiceName = sServiceName
 
-        For Each service In TSAddControl.DependentServices 'Loop Through the DependentService Collection
+        For Each service In ScTools.DependentServices 'Loop Through the DependentService Collection
             CheckForChildServices(service.ServiceName, NextService)
         Next service
 

@@ -739,10 +739,10 @@ Namespace DranoTro.Components
             Dim m_Array As String() = SplitPunctuationFromText(m_strText)
             Dim m_WrongWords As New ArrayList
             If Not m_Array Is Nothing Then
-                For Each m_AURCH As String In m_Array
-                    Dim m_strAddUserEnglishRes As String = RemovePunctuationFromWord(m_AURCH)
-                    Dim m_blnCorrectWord As Boolean = m_objHunspell.Spell(m_strAddUserEnglishRes)
-                    If m_blnCorrectWord = False Then m_WrongWords.Add(m_strAddUserEnglishRes)
+                For Each m_strPart As String In m_Array
+                    Dim m_strLettersOnly As String = RemovePunctuationFromWord(m_strPart)
+                    Dim m_blnCorrectWord As Boolean = m_objHunspell.Spell(m_strLettersOnly)
+                    If m_blnCorrectWord = False Then m_WrongWords.Add(m_strLettersOnly)
                 Next
             End If
 

@@ -53,15 +53,15 @@ Namespace DranoTro.Plugins.Receiver.Accounts
 
                 Dim Reader As StreamReader
                 Dim XMLData As String
-                Dim WOB As PluginReceiveSettings
+                Dim LoadedSettings As PluginReceiveSettings
                 Reader = New StreamReader(varSettingsPath)
                 XMLData = Reader.ReadToEnd()
                 Reader.Close()
 
-                WOB = dtFunctions.GetDeserializedClass(XMLData, GetType(PluginReceiveSettings))
+                LoadedSettings = dtFunctions.GetDeserializedClass(XMLData, GetType(PluginReceiveSettings))
 
-                If WOB Is Nothing = False Then
-                    varSettings = WOB
+                If LoadedSettings Is Nothing = False Then
+                    varSettings = LoadedSettings
                 Else
                     varSettings = New PluginReceiveSettings
                 End If
