@@ -9,7 +9,7 @@ Public Class frmSettings
             varPlugin = value
         End Set
     End Property
-    Private Sub MagnoUp1_OnValueChanged(ByVal UpDown As MagnoUp.UpDown) Handles MagnoUpDown.OnValueChanged
+    Private Sub MagnoUpDown_OnValueChanged(ByVal UpDown As MagnoUp.UpDown) Handles MagnoUpDown.OnValueChanged
         Try
             ' UpDown 0 steps up and 1 steps down; blank text becomes 1, other non-numeric text is
             ' left unchanged.

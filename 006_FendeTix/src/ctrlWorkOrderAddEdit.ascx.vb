@@ -270,10 +270,10 @@ Public Class ctrlWorkOrderAddEdit
     ''' unauthorized responses all show access denied, and anything else shows a generic error. The
     ''' buttons stay visible but disabled.
     ''' </summary>
-    Sub RenderError(ByVal objectProvider As TheRequestResponse)
+    Sub RenderError(ByVal RequestResponse As TheRequestResponse)
         Me.tdControls.Controls.Clear()
         Dim ErrorControl As ctrlWorkOrderPanel = Me.LoadControl("ctrlWorkOrderPanel.ascx")
-        Select Case objectProvider
+        Select Case RequestResponse
             Case TheRequestResponse.NotIntegralEnough
                 ErrorControl.CurrentRequestType = TheRequestType.NotFound
             Case TheRequestResponse.DuplicateData

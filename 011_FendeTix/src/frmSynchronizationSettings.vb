@@ -29,7 +29,7 @@ Public Class frmSynchronizationSettings
             txtSyncRate.Text
     End Sub
 
-    Private Sub frmImportSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSynchronizationSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadSettings()
         dtFunctions.SetFormLocation(Me, False, -1, -1, -1, -1, 0, 0)
     End Sub
@@ -63,7 +63,7 @@ Public Class frmSynchronizationSettings
     ''' The rate box is read-only, so these arrows are the only way to change it. Any conversion
     ''' error is swallowed and leaves the text as it was.
     ''' </summary>
-    Private Sub DraderelUp1_OnValueChanged(ByVal UpDown As MagnoUp.UpDown) Handles DraderelUpDown.OnValueChanged
+    Private Sub DraderelUpDown_OnValueChanged(ByVal UpDown As MagnoUp.UpDown) Handles DraderelUpDown.OnValueChanged
 
         Try
 
