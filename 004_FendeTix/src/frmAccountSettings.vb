@@ -370,7 +370,7 @@ Partial Public Class frmAccountSettings
     Private Sub chkSSL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSSL.CheckedChanged
         'Toggle ports
         Select Case Me.txtAccountType.SelectedIndex
-            Case 0
+            Case MailServer.AccountType.IMAP
                 'IMAP
                 Select Case Me.chkSSL.Checked
                     Case True
@@ -382,7 +382,7 @@ Partial Public Class frmAccountSettings
                         Me.txtServerPort.Text = 143
                         Me.lstSecurity.SelectedIndex = 0
                 End Select
-            Case 1
+            Case MailServer.AccountType.POP3
                 'POP3
                 Select Case Me.chkSSL.Checked
                     Case True

@@ -14,7 +14,7 @@ Public Class frmSettings
             ' UpDown 0 steps up and 1 steps down; blank text becomes 1, other non-numeric text is
             ' left unchanged.
             Select Case UpDown
-                Case 0
+                Case MagnoUp.UpDown.Up
                     If IsNumeric(txtSyncRate.Text) = True Then
                         ' Numeric text makes + add rather than concatenate, so "5" becomes 6.
                         txtSyncRate.Text = txtSyncRate.Text + 1
@@ -23,7 +23,7 @@ Public Class frmSettings
                             txtSyncRate.Text = 1
                         End If
                     End If
-                Case 1
+                Case MagnoUp.UpDown.Down
                     If IsNumeric(txtSyncRate.Text) = True Then
                         ' Anything below 2, such as 1.5 or 0, is clamped to 1 so the interval
                         ' never drops under one minute.

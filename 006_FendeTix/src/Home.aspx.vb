@@ -82,12 +82,11 @@ Public Class Home
                 End If
 
                 Select Case CurrentUser.User_Type
-                    Case 1
+                    Case TheUserType.Administrator
                         lblSearch.Text = "Search"
-                    Case 2
+                    Case TheUserType.Technician
                         lblSearch.Text = "Search"
-                    Case 0
-                        'admin
+                    Case TheUserType.Staff
                         If CurrentServerProperties(False).Settings_WebClientAllowUsersTraverseFileSystem Then
                             lblSearch.Text = "Search"
                         Else
@@ -317,11 +316,11 @@ Public Class Home
     End Sub
 
     Private Sub lblSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Server.Transfer("Home.aspx?CurrentPage=" & CStr(2))
+        Server.Transfer("Home.aspx?CurrentPage=" & CStr(Home.TheNavigation.Settings))
     End Sub
 
     Private Sub lblAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Server.Transfer("Home.aspx?CurrentPage=" & CStr(3))
+        Server.Transfer("Home.aspx?CurrentPage=" & CStr(Home.TheNavigation.About))
     End Sub
 
     Private Sub LoginControl_OnAuthenticated(ByVal User As FendeTix.DranoTro.Components.User) Handles LoginControl.OnAuthenticated

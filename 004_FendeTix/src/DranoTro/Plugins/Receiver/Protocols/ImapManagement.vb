@@ -27,11 +27,11 @@ Public Class ImapManagement
                 RaiseEvent EventStatus(MailServer, "Connecting to the remote server...")
 
                 Select Case MailServer.MailSecurity
-                    Case 0
+                    Case MailServer.AccountSecurity.None
                         MailBox.Connect(MailServer.MailServer, CInt(MailServer.MailServerPort))
-                    Case 1
+                    Case MailServer.AccountSecurity.Implicit
                         MailBox.Connect(MailServer.MailServer, CInt(MailServer.MailServerPort), tls, Rebex.Net.ImapSecurity.Implicit)
-                    Case 2
+                    Case MailServer.AccountSecurity.Explicit
                         MailBox.Connect(MailServer.MailServer, CInt(MailServer.MailServerPort), tls, Rebex.Net.ImapSecurity.Explicit)
                 End Select
                 Return True

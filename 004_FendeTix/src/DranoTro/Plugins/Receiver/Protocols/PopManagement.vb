@@ -25,11 +25,11 @@ Public Class PopManagement
                 RaiseEvent EventStatus(MailServer, "Connecting to the remote server...")
 
                 Select Case MailServer.MailSecurity
-                    Case 0
+                    Case MailServer.AccountSecurity.None
                         MailBox.Connect(MailServer.MailServer, CInt(MailServer.MailServerPort))
-                    Case 1
+                    Case MailServer.AccountSecurity.Implicit
                         MailBox.Connect(MailServer.MailServer, CInt(MailServer.MailServerPort), tls, Rebex.Net.Pop3Security.Implicit)
-                    Case 2
+                    Case MailServer.AccountSecurity.Explicit
                         MailBox.Connect(MailServer.MailServer, CInt(MailServer.MailServerPort), tls, Rebex.Net.Pop3Security.Explicit)
                 End Select
                 Return True
@@ -61,7 +61,7 @@ Public Class PopManagement
     Public Shared Function TlsSettings(ByVal MailServer As MailServer) As TlsParameters
         Dim tls As TlsParameters = Nothing
 
-        If MailServer.MailSecurity <> 0 Then
+        If MailServer.MailSecurity <> FendeTix.DranoTro.Components.MailServer.AccountSecurity.None Then
             tls = New TlsParameters
             tls.CertificateVerifier = New PopCertificateVerifier
             Select Case MailServer.MailTLSCipherSuite
