@@ -220,7 +220,7 @@ Partial Public Class frmAccountSettings
         theAccount.MailIncomingFolder = Me.txtDefaultIncomingFolder.Text
 
         If chkConvertDate.Checked = True Then
-            theAccount.MailConversionDate = CType(lstDateConversion.Value, Date)
+            theAccount.MailConversionDate = lstDateConversion.Value
         Else
             theAccount.MailConversionDate = Nothing
         End If

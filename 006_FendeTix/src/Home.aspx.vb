@@ -153,7 +153,7 @@ Public Class Home
                 If Request.QueryString("password") = Nothing Then
                     strPassword = ""
                 Else
-                    strPassword = CType(Request.QueryString("password"), String)
+                    strPassword = Request.QueryString("password")
                 End If
             Catch ex As Exception
                 strPassword = ""

@@ -46,7 +46,7 @@ Public Class ctrlBulletins
                     ' Uses row slots 0, 2 and 5. For example, {7, _, "Outage", _, _, "High"} gives
                     ' "Bulletin 7: Outage (High)".
                     xTable.CurrentTitle = "Bulletin " & j(0) & ": " & j(2) & " (" & j(5) & ")"
-                    tdBulletins.Controls.Add(CType(xTable, System.Web.UI.Control))
+                    tdBulletins.Controls.Add(xTable)
                 Next
                 ' An empty array skips the loop, so the fallback is added here.
                 If xResult.Length = 0 Then

@@ -123,7 +123,7 @@ Public Class ctrlKB
             For Each xFAQ In xCurrentKb.Article_FAQs
                 xFAQControl = CType(Me.LoadControl("ctrlFAQ.ascx"), ctrlFAQ)
                 xFAQControl.CurrentQuestion = xFAQ.FAQ_Question
-                xFAQControl.CurrentAnswer = CType(EncodeToHTML(xFAQ.FAQ_Answer), String)
+                xFAQControl.CurrentAnswer = EncodeToHTML(xFAQ.FAQ_Answer)
                 xFAQControl.CurrentKBID = CurrentKbID
                 tdFAQ.Controls.Add(xFAQControl)
             Next

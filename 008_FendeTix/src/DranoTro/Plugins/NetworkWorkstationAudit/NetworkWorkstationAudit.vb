@@ -60,7 +60,7 @@ Namespace DranoTro.Plugins.NetworkWorkstationAudit
                     Dim varDeserializedClass As PluginSettings
                     varDeserializedClass = GetDeserializedClass(varData, GetType(PluginSettings))
                     If varDeserializedClass IsNot Nothing Then
-                        Return CType(varDeserializedClass, PluginSettings)
+                        Return varDeserializedClass
                     Else
                         Return New PluginSettings
                     End If

@@ -602,9 +602,9 @@ Namespace DranoTro.Plugins.Receiver.Accounts
                     Case MailServer.AccountRuleOperand.DoesntContain
                         Return Not dtFunctions.IsCriteriaInString(Condition.RuleCriteria, ReturnMailFieldValue(Condition.RuleField, MailMessage), False)
                     Case MailServer.AccountRuleOperand.[Is]
-                        Return CType(Condition.RuleCriteria.ToLower = ReturnMailFieldValue(Condition.RuleField, MailMessage).ToLower, [Boolean])
+                        Return Condition.RuleCriteria.ToLower = ReturnMailFieldValue(Condition.RuleField, MailMessage).ToLower
                     Case MailServer.AccountRuleOperand.Isnt
-                        Return CType(Condition.RuleCriteria.ToLower <> ReturnMailFieldValue(Condition.RuleField, MailMessage).ToLower, [Boolean])
+                        Return Condition.RuleCriteria.ToLower <> ReturnMailFieldValue(Condition.RuleField, MailMessage).ToLower
                 End Select
             Catch ex As Exception
                 Return False

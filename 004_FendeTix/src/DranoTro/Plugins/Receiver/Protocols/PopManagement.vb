@@ -122,7 +122,7 @@ Public Class PopManagement
 
                 If MessageCollection Is Nothing = False AndAlso MessageCollection.Count > 0 Then
 
-                    Dim LastIndex As Integer = CInt(MessageCollection.Count - 1)
+                    Dim LastIndex As Integer = MessageCollection.Count - 1
 
                     If StartIndex >= LastIndex Then StartIndex = 0
                     If EndIndex > LastIndex Then StartIndex = 0
