@@ -115,8 +115,7 @@ Public Class ReportQuery
     End Sub
 
     Public Function GenerateLookupSearchResults(ByVal CurrentReportQuery As DranoTro.Components.ReportQuery) As Object()
-        Dim ReturnedData() As Object = dtMain.CurrentService.Folders_Search(CurrentReportQuery.ReportQuery_Username, CurrentReportQuery.ReportQuery_Password, GetSerializedClass(CurrentReportQuery.ReportQuery_Search, CurrentReportQuery.ReportQuery_Search.GetType), dtMain.GenerateLookupColumns(CurrentReportQuery))
-        Return ReturnedData
+        Return dtMain.CurrentService.Folders_Search(CurrentReportQuery.ReportQuery_Username, CurrentReportQuery.ReportQuery_Password, GetSerializedClass(CurrentReportQuery.ReportQuery_Search, CurrentReportQuery.ReportQuery_Search.GetType), dtMain.GenerateLookupColumns(CurrentReportQuery))
     End Function
 
 

@@ -69,7 +69,6 @@ Public Class Main
                                 varConfig.SaveConfiguration()
 
                                 'Start the other server
-                                Dim var As New System.Diagnostics.Process
                                 ' Joined with Path.Combine: Mono takes the program's folder from a path joined with "/".
                                 System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "DranoTro Server.exe"))
 

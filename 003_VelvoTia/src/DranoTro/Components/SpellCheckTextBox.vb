@@ -331,7 +331,6 @@ Namespace DranoTro.Components
                                     m_strText = m_strText.Remove(0, 1)
                                 End If
                             Next m_strChar
-                            Dim m_intStartIndex2 As Integer = m_strText.IndexOf("www", 0)
                             ' Only text starting with "www" or "http:" counts as a link. The test
                             ' is case-sensitive.
                             If m_strText.IndexOf("www", 0) = 0 Then

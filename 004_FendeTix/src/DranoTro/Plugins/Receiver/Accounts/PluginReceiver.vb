@@ -271,8 +271,7 @@ Namespace DranoTro.Plugins.Receiver.Accounts
                 If WorkingText.Contains(WorkingTag) = True Then
                     Dim StartIndex As Integer = WorkingText.IndexOf(WorkingTag)
                     Dim TempText As String = WorkingText.Substring(StartIndex)
-                    Dim WorkingFullTag As String = WorkingText.Substring(StartIndex + WorkingTag.Length, TempText.IndexOf("]") - WorkingTag.Length)
-                    Return WorkingFullTag
+                    Return WorkingText.Substring(StartIndex + WorkingTag.Length, TempText.IndexOf("]") - WorkingTag.Length)
                 End If
             End If
             Return Nothing
