@@ -25,7 +25,7 @@ Public Class ctrlField
 #End Region
 
 #Region " Page Members "
-    Private xCurrentDataType As Fields.FieldDataType = 0
+    Private xCurrentDataType As Fields.FieldDataType = Fields.FieldDataType.Text
     Private xCurrentIsUserDefined As Boolean = False
 #End Region
 
