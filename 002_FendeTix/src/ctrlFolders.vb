@@ -151,7 +151,7 @@ Public Class ctrlFolders
         Try
             If e.Data.GetDataPresent("System.Windows.Forms.TreeNode", True) = True Then
                 ' e.X and e.Y are screen coordinates and must be converted before GetNodeAt.
-                Dim pt As New Point(CType(e.X, Integer), CType(e.Y, Integer))
+                Dim pt As New Point(e.X, e.Y)
                 pt = Me.lstFolders.PointToClient(pt)
 
                 ' Dropping on blank space gives Nothing here. The call on it below then throws,

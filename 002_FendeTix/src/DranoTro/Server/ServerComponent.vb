@@ -1042,7 +1042,7 @@ Namespace DranoTro.Server
         ''' </summary>
         Function Server_GetClientInformation(ByVal GUID As String) As String
             Try
-                For Each rItem As ListViewItem In CType(Forms.modForms.frmMain.lstClients, ListView).Items
+                For Each rItem As ListViewItem In Forms.modForms.frmMain.lstClients.Items
                     Try
                         If rItem.Text = GUID Then
                             Dim rString As String = dtFunctions.GetSerializedClass(rItem.Tag, GetType(ClientProperties))
