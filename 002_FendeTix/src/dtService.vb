@@ -70,7 +70,6 @@ Public Class dtService
         ' reported.
         If AutoRestartInitiated = False Then
             AutoRestartInitiated = True
-            Dim sp As New Process
             ' The console must sit beside the service executable. It is given "restart" as its
             ' only argument. Path.Combine: Mono takes the program's folder from a path joined with "/".
             Process.Start(IO.Path.Combine(Application.StartupPath, "Service Management Console.exe"), "restart")

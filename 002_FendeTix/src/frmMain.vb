@@ -967,8 +967,6 @@ Public Class frmMain
         ' skipped in safe mode and in a second instance.
         If Not Server.IsSafeMode And Not Server.IsSecondInstance AndAlso Not modMain.AutoRestartInitiated Then
             modMain.AutoRestartInitiated = True
-            Dim Second As New Process
-
             ' Starts the management console with the "start" argument, then shuts this
             ' instance down with a "server restart" message.
             Process.Start(IO.Path.Combine(Application.StartupPath, "Service Management Console.exe"), "start")

@@ -305,8 +305,7 @@ Public Class VersionConfigToNamespaceAssemblyObjectBinder
 
     Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As System.Type
         typeName = "Namespace.Assembly.Object" & typeName.Substring(typeName.LastIndexOf("."), typeName.Length - typeName.LastIndexOf("."))
-        Dim ReturnValue As Type = Type.GetType(String.Format("{0}, {1}", typeName, assemblyName))
-        Return ReturnValue
+        Return Type.GetType(String.Format("{0}, {1}", typeName, assemblyName))
     End Function
 End Class
 

@@ -152,8 +152,7 @@ Namespace DranoTro.Plugins
         Public Function Plugin_GetPlugin(ByVal PluginTypeKey As String) As Components.Plugin
             Try
                 If Session.Server.CurrentLoadedPlugins.Contains(PluginTypeKey) Then
-                    Dim TargetPlugin As Components.Plugin = CType(Session.Server.CurrentLoadedPlugins(PluginTypeKey), Components.Plugin)
-                    Return TargetPlugin
+                    Return CType(Session.Server.CurrentLoadedPlugins(PluginTypeKey), Components.Plugin)
                 Else
                     Return Nothing
                 End If

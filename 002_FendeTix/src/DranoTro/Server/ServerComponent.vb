@@ -350,8 +350,7 @@ Namespace DranoTro.Server
         ''' Returns the object found by the given field, in its serialized form.
         ''' </summary>
         Function Objects_Retrieve(ByVal Username As String, ByVal Password As String, ByVal FieldToFindBy() As Object, ByVal ObjectType As TheObjectType) As Object()
-            Dim ret = Components.ObjectManagement.Objects_RetrieveObject(Username, Password, New Fields.Field(CType(FieldToFindBy(0), String), FieldToFindBy(1)), ObjectType).ToSerializedArray
-            Return ret
+            Return Components.ObjectManagement.Objects_RetrieveObject(Username, Password, New Fields.Field(CType(FieldToFindBy(0), String), FieldToFindBy(1)), ObjectType).ToSerializedArray
         End Function
         ''' <summary>
         ''' Saves object. If object with same GUID does not exist, then the object will be created in the location given by the user.
@@ -1045,8 +1044,7 @@ Namespace DranoTro.Server
                 For Each rItem As ListViewItem In Forms.modForms.frmMain.lstClients.Items
                     Try
                         If rItem.Text = GUID Then
-                            Dim rString As String = dtFunctions.GetSerializedClass(rItem.Tag, GetType(ClientProperties))
-                            Return rString
+                            Return dtFunctions.GetSerializedClass(rItem.Tag, GetType(ClientProperties))
                         End If
                     Catch ex As Exception
 
