@@ -411,10 +411,10 @@ Public Class SettingsWebClientControl
         Cursor.Current = Cursors.WaitCursor
 
         ' Set up the password recovery notification
-        Dim npas As New NotificationSetupWizard
-        npas.CurrentNotificationType = TheNotificationType.PasswordRecoveryNotification
-        npas.CurrentStep = TheCurrentStep.Configuration
-        npas.ShowDialog()
+        Dim NotificationWizard As New NotificationSetupWizard
+        NotificationWizard.CurrentNotificationType = TheNotificationType.PasswordRecoveryNotification
+        NotificationWizard.CurrentStep = TheCurrentStep.Configuration
+        NotificationWizard.ShowDialog()
 
         ' Reflect the changes
         chkForgottenPasswordNotificationEnabled.Checked = DranoTro.Session.Server.CurrentSession.Notifications.IsEnabled(TheNotificationType.PasswordRecoveryNotification)

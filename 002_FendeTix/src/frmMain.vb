@@ -461,10 +461,10 @@ Public Class frmMain
     ''' above zero enables them.
     ''' </summary>
     Private Sub lstClients_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstClients.SelectedIndexChanged
-        Dim ItemMade As Integer
-        ItemMade = lstClients.SelectedItems.Count
+        Dim SelectedCount As Integer
+        SelectedCount = lstClients.SelectedItems.Count
 
-        If ItemMade = 0 Then
+        If SelectedCount = 0 Then
             btnClientDisconnect.Enabled = False
             btnClientMessage.Enabled = False
 

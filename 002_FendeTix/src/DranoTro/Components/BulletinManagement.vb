@@ -83,14 +83,14 @@ Public Class BulletinManagement
     End Function
     Public Shared Function Bulletin_GetAll() As Object()
         Try
-            Dim nay As New ArrayList
+            Dim BulletinArrays As New ArrayList
             For Each bulletin As Bulletin In Collection.Bulletins
                 ' A bulletin that fails to convert is left out, so the result can be shorter than
                 ' the list.
-                Try : nay.Add(CType(bulletin.GenerateCollectionArray(), Object()))
+                Try : BulletinArrays.Add(CType(bulletin.GenerateCollectionArray(), Object()))
                 Catch ex As Exception : End Try
             Next
-            Return nay.ToArray
+            Return BulletinArrays.ToArray
         Catch ex As Exception
             Return Nothing
         End Try

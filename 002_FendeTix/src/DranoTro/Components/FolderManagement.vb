@@ -882,10 +882,10 @@ ReturnFalse:
                         Return False
                     End If
                 ElseIf DateTimeInformation.ToLower = "yesterday" Then
-                    Dim TmsSpn As New TimeSpan(1, 0, 0, 0)
-                    Dim LstDov As Date
-                    LstDov = Now.Subtract(TmsSpn)
-                    If ObjectDate.DayOfYear = LstDov.DayOfYear And ObjectDate.Year = LstDov.Year Then
+                    Dim OneDay As New TimeSpan(1, 0, 0, 0)
+                    Dim Yesterday As Date
+                    Yesterday = Now.Subtract(OneDay)
+                    If ObjectDate.DayOfYear = Yesterday.DayOfYear And ObjectDate.Year = Yesterday.Year Then
                         Return True
                     Else
                         Return False

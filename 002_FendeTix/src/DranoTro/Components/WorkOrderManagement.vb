@@ -347,8 +347,8 @@ NextAttachment:
         Dim WorkOrdersCharged As Integer
         Dim CurrentHoursQuantity As Double
         Dim WorkOrdersHoured As Integer
-        Dim ImportantDoublesIncrement As Double
-        Dim ImportantHoursIncrement As Double
+        Dim TotalCharge As Double
+        Dim TotalHours As Double
 
         For Each de As DictionaryEntry In WorkOrders
             CurrentGroupName = de.Key
@@ -363,8 +363,8 @@ NextAttachment:
             WorkOrdersCharged = 0
             CurrentHoursQuantity = 0
             WorkOrdersHoured = 0
-            ImportantDoublesIncrement = 0
-            ImportantHoursIncrement = 0
+            TotalCharge = 0
+            TotalHours = 0
 
             For Each CurrentWorkOrder In CurrentStatisticsProperties
                 If Not CurrentWorkOrder Is Nothing Then
@@ -390,13 +390,13 @@ NextAttachment:
                     If CurrentWorkOrder.WoCharge <> "" And IsNumeric(CurrentWorkOrder.WoCharge) Then
                         CurrentChargeQuantity += CType(CurrentWorkOrder.WoCharge, Double)
                         WorkOrdersCharged += 1
-                        ImportantDoublesIncrement += CType(CurrentWorkOrder.WoCharge, Double)
+                        TotalCharge += CType(CurrentWorkOrder.WoCharge, Double)
                     End If
 
                     If CurrentWorkOrder.WoHours <> "" And IsNumeric(CurrentWorkOrder.WoHours) Then
                         CurrentHoursQuantity += CType(CurrentWorkOrder.WoHours, Double)
                         WorkOrdersHoured += 1
-                        ImportantHoursIncrement += CType(CurrentWorkOrder.WoHours, Double)
+                        TotalHours += CType(CurrentWorkOrder.WoHours, Double)
                     End If
 
                     If CurrentWorkOrder.WoProperties.Wo_DateCreated <> "" And CurrentWorkOrder.WoDateAssigned <> "" And IsDate(CurrentWorkOrder.WoProperties.Wo_DateCreated) And IsDate(CurrentWorkOrder.WoDateAssigned) Then
@@ -464,12 +464,12 @@ NextAttachment:
                 FormatProperty(ReturnStatisticsProperties, "General", "Average Charge per Work Order", CurrentChargeQuantity / WorkOrdersCharged, False)
             End If
 
-            If ImportantDoublesIncrement > 0 Then
-                FormatProperty(ReturnStatisticsProperties, "General", "Total Charge", ImportantDoublesIncrement, False)
+            If TotalCharge > 0 Then
+                FormatProperty(ReturnStatisticsProperties, "General", "Total Charge", TotalCharge, False)
             End If
 
-            If ImportantHoursIncrement > 0 Then
-                FormatProperty(ReturnStatisticsProperties, "General", "Total Hours", Format(ImportantHoursIncrement, "0.00"), False)
+            If TotalHours > 0 Then
+                FormatProperty(ReturnStatisticsProperties, "General", "Total Hours", Format(TotalHours, "0.00"), False)
             End If
 
             ParsedFunction = New ArrayList
