@@ -13,8 +13,8 @@ Public Class frmSettings
 
 
         ' Shown first and pumped with DoEvents so it paints while the constructor runs.
-        Dim objFake As New RestrictionsRenderingDialog
-        objFake.Show()
+        Dim LoadingDialog As New RestrictionsRenderingDialog
+        LoadingDialog.Show()
         Application.DoEvents()
 
         ' This call is required by the Windows Form Designer.
@@ -42,8 +42,8 @@ Public Class frmSettings
         dtFunctions.SetFormLocation(Me, False, -1, -1, -1, -1, 0, 0)
 
 
-        objFake.Hide()
-        objFake.Dispose()
+        LoadingDialog.Hide()
+        LoadingDialog.Dispose()
     End Sub
 
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
