@@ -577,7 +577,7 @@ Public Class UpgradeWizard
                 For Each ValueEntry As Object In UDF.Field_Items
                     fdUpgrade.Field_Values.Add(ValueEntry)
                 Next
-                fdUpgrade.Field_ObjectType = 0
+                fdUpgrade.Field_ObjectType = TheObjectType.WorkOrder
                 fdUpgrade.Field_Table = "work_orders"
                 fdUpgrade.Field_DataType = UDF.Field_DataType
 
@@ -1446,7 +1446,7 @@ Public Class UpgradeWizard
                 RequesterNotification.NotificationEnabled = True
                 RequesterNotification.NotificationBody = Collection.Settings_AutomaticRequesterNotificationBody
                 RequesterNotification.NotificationSubject = Collection.Settings_AutomaticRequesterNotificationSubject
-                RequesterNotification.NotificationType = 1
+                RequesterNotification.NotificationType = UpgradedMembers.TheNotificationType.WorkOrderCompletion
                 Notifications.Add(RequesterNotification)
             End If
             If Collection.Settings_AutomaticTechnicianNotificationEnabled = True Then
@@ -1454,7 +1454,7 @@ Public Class UpgradeWizard
                 RequesterNotification.NotificationEnabled = True
                 RequesterNotification.NotificationBody = Collection.Settings_AutomaticTechnicianNotificationBody
                 RequesterNotification.NotificationSubject = Collection.Settings_AutomaticTechnicianNotificationSubject
-                RequesterNotification.NotificationType = 0
+                RequesterNotification.NotificationType = UpgradedMembers.TheNotificationType.WorkOrderAssignment
                 Notifications.Add(RequesterNotification)
             End If
             If Collection.Settings_AutomaticTechnicianNotificationUpdate = True Then
@@ -1462,7 +1462,7 @@ Public Class UpgradeWizard
                 RequesterNotification.NotificationEnabled = True
                 RequesterNotification.NotificationBody = Collection.Settings_AutomaticTechnicianNotificationUpdateBody
                 RequesterNotification.NotificationSubject = Collection.Settings_AutomaticTechnicianNotificationUpdateSubject
-                RequesterNotification.NotificationType = 6
+                RequesterNotification.NotificationType = UpgradedMembers.TheNotificationType.WorkOrderUpdate
                 Notifications.Add(RequesterNotification)
             End If
             If Collection.Settings_FollowUp_Enable = True Then
@@ -1470,7 +1470,7 @@ Public Class UpgradeWizard
                 RequesterNotification.NotificationEnabled = True
                 RequesterNotification.NotificationBody = Collection.Settings_FollowUp_Body
                 RequesterNotification.NotificationSubject = Collection.Settings_FollowUp_Summary
-                RequesterNotification.NotificationType = 4
+                RequesterNotification.NotificationType = UpgradedMembers.TheNotificationType.WorkOrderFollowUp
                 Notifications.Add(RequesterNotification)
             End If
             If Collection.Settings_ForgottenPasswordNotificationEnabled = True Then
@@ -1478,7 +1478,7 @@ Public Class UpgradeWizard
                 RequesterNotification.NotificationEnabled = True
                 RequesterNotification.NotificationBody = Collection.Settings_ForgottenPasswordNotificationBody
                 RequesterNotification.NotificationSubject = Collection.Settings_ForgottenPasswordNotificationSubject
-                RequesterNotification.NotificationType = 7
+                RequesterNotification.NotificationType = UpgradedMembers.TheNotificationType.PasswordRecoveryNotification
                 Notifications.Add(RequesterNotification)
             End If
             If Collection.Settings_NBN_Enable = True Then
@@ -1486,7 +1486,7 @@ Public Class UpgradeWizard
                 RequesterNotification.NotificationEnabled = True
                 RequesterNotification.NotificationBody = Collection.Settings_NBN_Body
                 RequesterNotification.NotificationSubject = Collection.Settings_NBN_Summary
-                RequesterNotification.NotificationType = 8
+                RequesterNotification.NotificationType = UpgradedMembers.TheNotificationType.BulletinNotification
                 Notifications.Add(RequesterNotification)
             End If
             If Collection.Settings_NSN_Enable = True Then
@@ -1495,7 +1495,7 @@ Public Class UpgradeWizard
                 RequesterNotification.NotificationBody = Collection.Settings_NSN_Body1
                 RequesterNotification.NotificationSubject = Collection.Settings_NSN_Summary1
                 RequesterNotification.NotificationRecipients = Collection.Settings_NSN_ContactList1
-                RequesterNotification.NotificationType = 3
+                RequesterNotification.NotificationType = UpgradedMembers.TheNotificationType.WorkOrderSubmission
                 Notifications.Add(RequesterNotification)
             End If
             If Collection.Settings_OWN_Enable = True Then
@@ -1504,7 +1504,7 @@ Public Class UpgradeWizard
                 RequesterNotification.NotificationBody = Collection.Settings_OWN_Body
                 RequesterNotification.NotificationSubject = Collection.Settings_OWN_Summary
                 RequesterNotification.NotificationRecipients = Collection.Settings_OWN_ContactList
-                RequesterNotification.NotificationType = 2
+                RequesterNotification.NotificationType = UpgradedMembers.TheNotificationType.WorkOrderOverdue
                 Notifications.Add(RequesterNotification)
             End If
             If Collection.Settings_RRN_Enable = True Then
@@ -1512,7 +1512,7 @@ Public Class UpgradeWizard
                 RequesterNotification.NotificationEnabled = True
                 RequesterNotification.NotificationBody = Collection.Settings_RRN_Body
                 RequesterNotification.NotificationSubject = Collection.Settings_RRN_Summary
-                RequesterNotification.NotificationType = 5
+                RequesterNotification.NotificationType = UpgradedMembers.TheNotificationType.WorkOrderSubmissionReceipt
                 Notifications.Add(RequesterNotification)
             End If
         Catch ex As Exception

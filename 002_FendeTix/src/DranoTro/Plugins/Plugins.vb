@@ -10,7 +10,7 @@ Namespace DranoTro.Plugins
             If (Components.UserManagement.User_Retrieve("DranoTro Plugin Account").Response <> TheRequestResponse.[True]) Then
                 Dim newPluginUser As New Components.User
                 newPluginUser.User_Name = "DranoTro Plugin Account"
-                newPluginUser.User_Type = 1
+                newPluginUser.User_Type = TheUserType.Administrator
                 Dim newUserSecuirtyPolicy As Components.UserSecurityPolicy
                 Dim RestrictedOps As New ArrayList
                 RestrictedOps.Add(TheSecurityOperation.User_Create.ToString)
