@@ -55,24 +55,24 @@ Partial Public Class frmAutomationActionCreate
 
             ' The combo box index is cast straight to TheAutomationAction on save and set from
             ' ActionType on load, so the item order must match that enumeration.
-            Case 1 ' deleting an item
+            Case TheAutomationAction.Delete ' deleting an item
                 lblDescription.Text = "The item will be deleted."
                 ' Delete takes no value; the create handler exempts index 1 from the empty-value
                 ' check for this reason.
                 pnlControl.Enabled = False
 
-            Case 3 ' modifying an item
+            Case TheAutomationAction.ModifyValue ' modifying an item
                 lblDescription.Text = "Specify the field to modify below:"
                 pnlControl.Enabled = True
                 ' Read-only so the value can only come from the lookup dialog.
                 txtValue.ReadOnly = True
 
-            Case 2 ' moving
+            Case TheAutomationAction.ChangePath ' moving
                 lblDescription.Text = "Specify the folder to move to below:"
                 pnlControl.Enabled = True
                 txtValue.ReadOnly = True
 
-            Case 0 ' sending a notification
+            Case TheAutomationAction.CreateNotification ' sending a notification
                 lblDescription.Text = "Specify the notification settings below:"
                 pnlControl.Enabled = True
                 txtValue.ReadOnly = True
@@ -111,9 +111,9 @@ Partial Public Class frmAutomationActionCreate
 
         Select Case lstActionTypes.SelectedIndex
 
-            Case 1 ' deleting the item, not necessary
+            Case TheAutomationAction.Delete ' deleting the item, not necessary
 
-            Case 3 ' modifying the item..
+            Case TheAutomationAction.ModifyValue ' modifying the item..
                 Dim acf As New frmAutomationChangeField
                 acf.CurrentReturnValue = txtValue.Text
                 ' On cancel the text box keeps its earlier value.
@@ -127,7 +127,7 @@ Partial Public Class frmAutomationActionCreate
                 End If
                 acf.Dispose()
 
-            Case 2 ' moving to folder
+            Case TheAutomationAction.ChangePath ' moving to folder
 
                 Dim frmLookup As New frmBrowse
                 Dim rtn As DialogResult = frmLookup.ShowDialog()
@@ -139,7 +139,7 @@ Partial Public Class frmAutomationActionCreate
                 End If
                 frmLookup.Dispose()
 
-            Case 0 ' sending a notification
+            Case TheAutomationAction.CreateNotification ' sending a notification
 
                 Dim acf As New frmAutomationNotification
                 acf.CurrentReturnValue = txtValue.Text
@@ -164,7 +164,7 @@ Partial Public Class frmAutomationActionCreate
             MessageBox.Show("Please specify an action type.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
 
-        ElseIf txtValue.Text = "" And lstActionTypes.SelectedIndex <> 1 Then
+        ElseIf txtValue.Text = "" And lstActionTypes.SelectedIndex <> TheAutomationAction.Delete Then
 
             MessageBox.Show("Please specify a value for this action.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
