@@ -157,18 +157,18 @@ Public Class SettingsWebClientControl
         chkShowAboutLink.Checked = DranoTro.Session.Server.CurrentSession.Settings_WebClientShowAboutLink
 
         ' Set up the theme
-        Dim strFolder As System.IO.DirectoryInfo
+        Dim ImagesFolder As System.IO.DirectoryInfo
 
         ' Each subfolder of Web Client\Images is one theme, and the folder name is what the list
         ' shows and stores.
-        strFolder = New System.IO.DirectoryInfo(Application.StartupPath + "\Web Client\Images")
+        ImagesFolder = New System.IO.DirectoryInfo(Application.StartupPath + "\Web Client\Images")
 
-        If Not strFolder Is Nothing Then
+        If Not ImagesFolder Is Nothing Then
 
-            Dim strDir As System.IO.DirectoryInfo
-            For Each strDir In strFolder.GetDirectories
+            Dim ThemeFolder As System.IO.DirectoryInfo
+            For Each ThemeFolder In ImagesFolder.GetDirectories
 
-                lstThemes.Items.Add(strDir.Name)
+                lstThemes.Items.Add(ThemeFolder.Name)
 
             Next
         End If

@@ -367,9 +367,9 @@ Public Class frmFolderProperties
 	End Sub
 
 	Private Sub lstPermissions_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstPermissions.SelectedIndexChanged
-		Dim lstSelectedItems As Integer = lstPermissions.SelectedItems.Count
+		Dim SelectedCount As Integer = lstPermissions.SelectedItems.Count
 
-		If lstSelectedItems = 0 Then
+		If SelectedCount = 0 Then
 			btnRemove.Enabled = False
 			btnEdit.Enabled = False
 		Else
