@@ -87,11 +87,11 @@ Public Class frmProperties
                 Me.txtCreated.Text = ReturnInformation.DateCreated
                 Me.txtLocation.Text = ReturnInformation.Path
 
-                Dim rabberoo As RelatedItem
-                For Each rabberoo In ReturnInformation.RelatedItems
+                Dim RelatedEntry As RelatedItem
+                For Each RelatedEntry In ReturnInformation.RelatedItems
                     Dim newItem As New ListViewItem
-                    newItem.Text = rabberoo.Item_Name
-                    newItem.SubItems.Add(rabberoo.Item_Value)
+                    newItem.Text = RelatedEntry.Item_Name
+                    newItem.SubItems.Add(RelatedEntry.Item_Value)
                     Me.lstRelatedItems.Items.Add(newItem)
                 Next
 

@@ -34,7 +34,7 @@ Module modCurrentSession
     ''' </summary>
     Private ShowMessageHandler As New del_ShowMessage(AddressOf ShowMessage)
 
-    Public Delegate Sub del_ShowMessage(ByVal From As String, ByVal Tox As String, ByVal SenderGUID As String, ByVal ReceiverGUID As String, ByVal Message As String)
+    Public Delegate Sub del_ShowMessage(ByVal From As String, ByVal Recipient As String, ByVal SenderGUID As String, ByVal ReceiverGUID As String, ByVal Message As String)
 
 #Region "Properties"
     Public Property ConnectedTCP() As Boolean
@@ -162,10 +162,10 @@ Module modCurrentSession
     End Property
 #End Region
 
-    Public Sub ShowMessage(ByVal From As String, ByVal Tox As String, ByVal SenderGUID As String, ByVal ReceiverGUID As String, ByVal Message As String)
+    Public Sub ShowMessage(ByVal From As String, ByVal Recipient As String, ByVal SenderGUID As String, ByVal ReceiverGUID As String, ByVal Message As String)
         Dim IncomingMessage As New frmMessage
         IncomingMessage.txtFrom.Text = From
-        IncomingMessage.txtTo.Text = Tox
+        IncomingMessage.txtTo.Text = Recipient
         IncomingMessage.Message_SenderGUID = SenderGUID
         IncomingMessage.Message_ReceiverGUID = ReceiverGUID
         IncomingMessage.txtMessage.Text = dtFunctions.DecodeString(Message)
