@@ -401,11 +401,11 @@ Public Class ReportWizardDialog
             ' report of users organized by priority". The part before the pipe is the title, and
             ' the part after it is the description.
             If Array.IndexOf(varReportColumns, StrItem) > -1 Then
-                Dim varListItemText As String = CStr(Type & " by " & StrItem)
-                Dim varListItemDesc As String = CStr("Generates a report of " & Type.ToLower & " organized by " & StrItem.ToLower)
+                Dim varListItemText As String = Type & " by " & StrItem
+                Dim varListItemDesc As String = "Generates a report of " & Type.ToLower & " organized by " & StrItem.ToLower
                 Dim varItem As New MagnoListBoxItem
-                varItem.Tag = CStr(StrItem)
-                varItem.Text = CStr(varListItemText & "|" & varListItemDesc)
+                varItem.Tag = StrItem
+                varItem.Text = varListItemText & "|" & varListItemDesc
                 Me.lstReports.Items.Add(varItem)
             End If
         Next

@@ -21,7 +21,7 @@ Module ModRecentItems
                 For Each Item As String In DranoTro.Forms.modForms.frmMain.WindowList_RecentFolders
                     ' IndexOf finds the first occurrence, so a repeated folder whose first copy is
                     ' at index 0 or 1 is added again.
-                    If CInt(DranoTro.Forms.modForms.frmMain.WindowList_RecentFolders.IndexOf(Item)) < 2 Then
+                    If DranoTro.Forms.modForms.frmMain.WindowList_RecentFolders.IndexOf(Item) < 2 Then
                         FinalList.Add(Item)
                     End If
                 Next
@@ -102,7 +102,7 @@ Module ModRecentItems
 
                     ' The leading & makes the 1-based position an access key, for example "&1
                     ' Work Order #42: Pump".
-                    Dim myCommandItem As New MagnoBarItem(CStr("&" & CStr(CInt(FendeTix.DranoTro.Settings.ModSettings.RecentMenuItems.IndexOf(myItem)) + 1) & "  Work Order #" & CStr(myItem.ItemID) & ": " & myItem.ItemCaption))
+                    Dim myCommandItem As New MagnoBarItem(CStr("&" & CStr(FendeTix.DranoTro.Settings.ModSettings.RecentMenuItems.IndexOf(myItem) + 1) & "  Work Order #" & CStr(myItem.ItemID) & ": " & myItem.ItemCaption))
                     myCommandItem.Image = DranoTro.Forms.modForms.frmMain.ImagingComponent.img16WorkOrder.ItemImage
                     ' mnu_OpenRecentItem reads the Favorite back from Tag.
                     myCommandItem.Tag = myItem
