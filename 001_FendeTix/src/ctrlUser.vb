@@ -49,16 +49,16 @@ Public Class ctrlUser
                 ' new User.
                 If DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserRequester.Checked Then
                     Me.CurrentUser.User_SecurityRestrictions = Profiles_Requester.User_SecurityRestrictions
-                    Me.CurrentUser.User_Type = 0
+                    Me.CurrentUser.User_Type = TheUserType.Staff
                 ElseIf DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserAdministrator.Checked Then
                     Me.CurrentUser.User_SecurityRestrictions = Profiles_Administrator.User_SecurityRestrictions
-                    Me.CurrentUser.User_Type = 1
+                    Me.CurrentUser.User_Type = TheUserType.Administrator
                 ElseIf DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserTechnician.Checked Then
                     Me.CurrentUser.User_SecurityRestrictions = Profiles_Technician.User_SecurityRestrictions
-                    Me.CurrentUser.User_Type = 2
+                    Me.CurrentUser.User_Type = TheUserType.Technician
                 ElseIf DranoTro.Forms.modForms.frmMain.pnlFenraNor.chkUserCustomer.Checked Then
                     Me.CurrentUser.User_SecurityRestrictions = Profiles_Requester.User_SecurityRestrictions
-                    Me.CurrentUser.User_Type = 3
+                    Me.CurrentUser.User_Type = TheUserType.Customer
                 End If
 
                 ' Setting the username above marked the tab unsaved; a new, untouched user starts

@@ -74,7 +74,7 @@ Partial Public Class frmExport
         Cursor.Current = Cursors.WaitCursor
 
         Select Case CurrentStep
-            Case 1
+            Case TheCurrentStep.ExportOption
                 pnlImportExport.BringToFront()
                 btnBack.Enabled = False
                 ' And binds tighter than Or, so choosing the server option enables Next even with
