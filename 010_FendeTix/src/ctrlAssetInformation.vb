@@ -140,7 +140,7 @@ Imports System.ComponentModel
     Private Sub lstSettings_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles lstSettings.AfterSelect
         ' Matched on the node's visible text, so renaming a node in the designer needs the same
         ' change here.
-        Select Case CType(e.Node.Text, String)
+        Select Case e.Node.Text
             ' The Computer parent node shows the hardware section.
             Case "Computer"
                 ctrlAssetHardware.BringToFront()

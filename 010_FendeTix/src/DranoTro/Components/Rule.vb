@@ -104,8 +104,7 @@ Namespace DranoTro.Components
                         End If
                     Else
                         'Test a standard value
-                        Dim ItsAMatch As Boolean = IsMatch(ObjectParentFieldValue, ConditionValue, Condition, User)
-                        Return ItsAMatch
+                        Return IsMatch(ObjectParentFieldValue, ConditionValue, Condition, User)
                     End If
                 End If
                 Return False

@@ -151,8 +151,7 @@ Namespace DranoTro.Components
             ' A missing or empty stored text yields an empty collection instead of a
             ' deserialization attempt.
             If TheItem.Item_Meta Is Nothing Or TheItem.Item_Meta = "" Then Return New WorkOrderCallLogCollection
-            Dim objResultingClass As WorkOrderCallLogCollection = GetDeserializedClass(TheItem.Item_Meta, GetType(WorkOrderCallLogCollection))
-            Return objResultingClass
+            Return GetDeserializedClass(TheItem.Item_Meta, GetType(WorkOrderCallLogCollection))
         End Get
         Set(value As WorkOrderCallLogCollection)
             ' The first assignment creates the related item. Later assignments overwrite its text.
