@@ -300,7 +300,7 @@ NextUserDefinedField:
 
                                                 ' Memo values are compared with the HTML removed, so
                                                 ' an edit that changes only markup is not logged.
-                                                If objFieldDefinition.Field_DataType = 15 Then
+                                                If objFieldDefinition.Field_DataType = FieldDataType.Memo Then
                                                     objFieldValue = FormatFieldMemoValueStripHtmlForCompare(objFieldValue)
                                                     objOldFieldValue = FormatFieldMemoValueStripHtmlForCompare(objOldFieldValue)
                                                 End If
