@@ -162,7 +162,7 @@ Public Class MagnoListView
         Try
             If e.KeyChar = Chr(13) Then
                 Me.Controls.Clear()
-                Dim CurrData As Object() = CType(sender, Object).Tag
+                Dim CurrData As Object() = sender.Tag
                 RaiseEvent OnItemSelectedChanged(CType(CurrData(1), ListViewItem), Nothing, "")
             End If
         Catch ex As Exception
