@@ -120,7 +120,7 @@ Public Class ObjectBase
 
                 Next
 
-                Return CType(mObjectBase, ObjectBase)
+                Return mObjectBase
 
             Else
                 Return Nothing
@@ -163,7 +163,7 @@ Public Class ObjectBase
 
                 Next
 
-                Return CType(mObjectBase, ObjectBase)
+                Return mObjectBase
 
             Else
                 Return Nothing

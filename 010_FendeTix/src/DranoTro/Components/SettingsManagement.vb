@@ -41,7 +41,7 @@ Public Class SettingsManagement
                     'return default settings if they could not be found
                     Exit Try
                 Else
-                    ASettingsCollection = CType(SettingsCollection, SettingsCollection)
+                    ASettingsCollection = SettingsCollection
                 End If
 
             Else
