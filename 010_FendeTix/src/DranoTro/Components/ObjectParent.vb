@@ -84,7 +84,7 @@ Namespace DranoTro.Components
 
                                     Select Case fDef.Field_DataType
 
-                                        Case 15
+                                        Case FieldDataType.Memo
 
                                             ' When the two memo values differ, both are kept. This
                                             ' object's text comes first, then a notice with the
@@ -94,7 +94,7 @@ Namespace DranoTro.Components
                                                 objReturn.ObjectFieldCollection.Item(objField.Field_ReferenceName).Field_Value = "<p>" + objFirstValue + "</p>" & "<br>" & "<br>" & "<font face=""Tahoma"" color=""#000000"" size=""1"">&lt;&lt;Record recently updated by other user on " + AlternativeObjectParent.DateModified.ToString + ". Field merged to ensure data integrity.&gt;&gt;</font><font face=""courier new"" color=""#000000"" size=""1""><p align=""left""> </font><br><br><br><p>" + objSecondValue + "</p>"
                                             End If
 
-                                        Case 17
+                                        Case FieldDataType.Correspondence
 
                                             '// this prevents us from adding messages that already existed based on the unique ID
                                             '// generated when the message was delivered. We only update the messages that are the newly merged message since they
@@ -731,21 +731,21 @@ NextUserDefinedField:
 
                 Select Case FieldDefinition.Field_DataType
 
-                    Case 2
+                    Case FieldDataType.Number
                         If IsNumeric(Value) Then
                             Return True
                         Else
                             Return False
                         End If
 
-                    Case 3
+                    Case FieldDataType.Currency
                         If IsNumeric(Value) Then
                             Return True
                         Else
                             Return False
                         End If
 
-                    Case 4
+                    Case FieldDataType.DateTime
                         If Not dtFunctions.IsDate(Value) Then
                             Return False
                         Else
@@ -754,7 +754,7 @@ NextUserDefinedField:
 
                     ' The comparisons below use late binding. A value that cannot be compared to
                     ' True or False throws, and the catch turns that into False.
-                    Case 16
+                    Case FieldDataType.Boolean
 
                         If Value = True Or Value = False Then
                             Return True
