@@ -1,3 +1,5 @@
+Imports FendeTix.DranoTro.Components.Fields
+
 Public Class FieldControl
 
 #Region " Constructors "
@@ -102,10 +104,10 @@ Public Class FieldControl
         Me.CurrentControl.Dispose()
       End If
 
-      ' Data types 6, 7, 5, 11 and 12 must match GetObjectTypeFromDataType and
+      ' The lookup data types must match GetObjectTypeFromDataType and
       ' btnBrowseObject_Click; change all three together.
       Select Case FieldDefinition.Field_DataType
-        Case 1
+        Case FieldDataType.List
           CurrentControl = New ComboBox
           If Not FieldDefinition.Field_Values Is Nothing Then
             CType(CurrentControl, ComboBox).Items.AddRange(FieldDefinition.Field_Values.ToArray(GetType(String)))
@@ -117,7 +119,7 @@ Public Class FieldControl
           AddHandler CurrentControl.TextChanged, AddressOf UpdateMade
           AddHandler CType(CurrentControl, ComboBox).SelectedIndexChanged, AddressOf UpdateMade
           Me.btnBrowseObject.Visible = False
-        Case 16
+        Case FieldDataType.Boolean
           CurrentControl = New ComboBox
           ' The fixed False/True list is only filled when Field_Values is not Nothing. Otherwise
           ' the drop-down stays empty.
@@ -133,24 +135,24 @@ Public Class FieldControl
           AddHandler CurrentControl.TextChanged, AddressOf UpdateMade
           AddHandler CType(CurrentControl, ComboBox).SelectedIndexChanged, AddressOf UpdateMade
           Me.btnBrowseObject.Visible = False
-        Case 6
+        Case FieldDataType.UserLookup
           CurrentControl = New DraderelBoxCollection
           Me.btnBrowseObject.Visible = True
-        Case 7
+        Case FieldDataType.AssetLookup
           CurrentControl = New DraderelBoxCollection
           Me.btnBrowseObject.Visible = True
-        Case 5
+        Case FieldDataType.KnowledgeBaseLookup
           CurrentControl = New DraderelBoxCollection
           Me.btnBrowseObject.Visible = True
-        Case 11
+        Case FieldDataType.CompanyLookup
           CurrentControl = New DraderelBoxCollection
           Me.btnBrowseObject.Visible = True
-        Case 12
+        Case FieldDataType.FolderLookup
           CurrentControl = New DraderelBoxCollection
           Me.btnBrowseObject.Visible = True
-        ' Type 4 opens the date popup from the browse button. No TextChanged handler is attached,
+        ' DateTime opens the date popup from the browse button. No TextChanged handler is attached,
         ' so edits here raise no OnFieldUpdateMade.
-        Case 4
+        Case FieldDataType.DateTime
           CurrentControl = New TextBox
           Me.btnBrowseObject.Visible = True
         Case Else
@@ -410,15 +412,15 @@ Public Class FieldControl
   Public Function GetObjectTypeFromDataType() As TheObjectType
     ' Requires CurrentFieldDefinition; it throws NullReferenceException if that is Nothing.
     Select Case Me.CurrentFieldDefinition.Field_DataType
-      Case 6
+      Case FieldDataType.UserLookup
         Return TheObjectType.User
-      Case 11
+      Case FieldDataType.CompanyLookup
         Return TheObjectType.Company
-      Case 7
+      Case FieldDataType.AssetLookup
         Return TheObjectType.Asset
-      Case 5
+      Case FieldDataType.KnowledgeBaseLookup
         Return TheObjectType.KnowledgeBase
-      Case 12
+      Case FieldDataType.FolderLookup
         Return TheObjectType.Folder
     End Select
     Return TheObjectType.Other
@@ -475,22 +477,22 @@ Public Class FieldControl
   Private Sub btnBrowseObject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowseObject.Click
     ' Requires CurrentFieldDefinition; data types not listed do nothing.
     Select Case Me.CurrentFieldDefinition.Field_DataType
-      Case 6
+      Case FieldDataType.UserLookup
         RaiseEvent OnLookupFieldInvoked(TheObjectType.User, Me)
 
-      Case 7
+      Case FieldDataType.AssetLookup
         RaiseEvent OnLookupFieldInvoked(TheObjectType.Asset, Me)
 
-      Case 5
+      Case FieldDataType.KnowledgeBaseLookup
         RaiseEvent OnLookupFieldInvoked(TheObjectType.KnowledgeBase, Me)
 
-      Case 11
+      Case FieldDataType.CompanyLookup
         RaiseEvent OnLookupFieldInvoked(TheObjectType.Company, Me)
 
-      Case 12
+      Case FieldDataType.FolderLookup
         RaiseEvent OnLookupFieldInvoked(TheObjectType.Folder, Me)
 
-      Case 4
+      Case FieldDataType.DateTime
         Me.ShowPopup(sender)
     End Select
   End Sub
