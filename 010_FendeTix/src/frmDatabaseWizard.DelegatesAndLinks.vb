@@ -40,7 +40,7 @@ Partial Public Class frmDatabaseWizard
     End Sub
 #End Region
 
-#Region " lblUpgradeDatabase_LinkClicked: Form Events... "
+#Region " lblUpgradeDatabase2_LinkClicked: Form Events... "
     Private Sub lblUpgradeDatabase2_LinkClicked(ByVal Sender As Object) Handles lblUpgradeDatabase2.LinkClicked
         CurrentMode = TheCurrentMode.UpgradeMigrate
         CurrentStep = TheCurrentStep.Second
@@ -70,7 +70,7 @@ Partial Public Class frmDatabaseWizard
     End Sub
 #End Region
 
-#Region " lblUpgradeDatabase_LinkClicked: Form Events... "
+#Region " lblBeginUsingDatabase_LinkClicked: Form Events... "
     Private Sub lblBeginUsingDatabase_LinkClicked(ByVal Sender As Object) Handles lblBeginUsingDatabase.LinkClicked
         Cursor.Current = Cursors.WaitCursor
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
