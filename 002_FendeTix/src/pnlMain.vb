@@ -175,8 +175,8 @@ Public Class pnlMain
     Private Sub lblAbout_LinkClicked(ByVal Sender As Object)
         Application.DoEvents()
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
-        Dim frm As New frmAbout
-        frm.ShowDialog()
+        Dim AboutForm As New frmAbout
+        AboutForm.ShowDialog()
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
 
