@@ -220,6 +220,30 @@ Public Class ClientServerTests
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
+    ' Users: one who may change only their own details gets the security notice when saving
+    ' another user's account, also with their own name typed into its username box.
+    <Fact>
+    Public Sub OwnDetailsRightDoesNotEditAnotherUserAgainstServer()
+        Dim Limited As New DranoTro.Components.User With {.User_Name = "own" & UserName, .User_Password = "secret", .User_Type = TheUserType.Technician, .Path = "\Users"}
+        Dim Policy As New DranoTro.Components.UserSecurityPolicy
+        Policy.RestrictedOperations.Add("User_Edit")
+        Limited.User_SecurityRestrictions = Policy
+        DranoTro.Components.UserManagement.User_Create(Limited)
+        Dim Other As Integer = DranoTro.Components.UserManagement.User_Create(New DranoTro.Components.User With {.User_Name = "other" & UserName, .Path = "\Users"}).ReturnID
+        LogOn(Limited.User_Name, "secret")
+        Dim Main As frmMain = modForms.frmMain
+        Main.Open_UserItem(Other, True)
+        Dim Window As ctrlUser = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlUser)
+        WaitFor(Function() Window.txtUsername.Text = "other" & UserName AndAlso Window.CurrentUser.Identifier = Other, 60)
+        Window.txtUsername.Text = Limited.User_Name
+        Dim Notice As Boolean
+        WhenShown("frmSecurityDialog", Sub(Box) Notice = True)
+        Answering(DialogResult.OK, AddressOf Window.btnOK.PerformClick)
+        EndPendingAnswers()
+        Assert.True(Notice)
+        Answering(DialogResult.No, AddressOf Main.LogOff)
+    End Sub
+
     ' Tools > Manage Departments: an added department is kept by the server and listed again
     ' when the window opens next.
     <Fact>

@@ -175,12 +175,16 @@ Public Class ServerDatabaseTests
         Assert.False(Proxy.User_Authenticate(Name, Nothing))
     End Sub
 
-    ' The server lets a user in only with the password in its own letter case, and hands a work
-    ' order's call log only to a caller whose password is right.
+    ' The server lets a user in only with the password in its own letter case, hands a work
+    ' order's call log only to a caller whose password is right, and a user asked for by name
+    ' alone without the password.
     <Fact>
     Public Sub ServerAnswersOnlyTheRightPassword()
         Dim Proxy As New Services.Server.ServerComponentService
         Assert.False(Proxy.User_Authenticate(Name, "SECRET"))
+        Dim Named As User = CType(dtFunctions.GetDeserializedClass(Proxy.User_GetUserByUsername(Name), GetType(User)), User)
+        Assert.Equal(Name, Named.User_Name)
+        Assert.Null(Named.User_Password)
         Dim Order As Integer = WorkOrderManagement.WorkOrder_Create(Name, "secret", New WorkOrder With {.WoSummary = "Call log " & Name, .Path = "\Work Orders"}).ReturnID
         Assert.NotNull(Proxy.Objects_RetrieveCallLogCollection(Name, "secret", {Order}, TheObjectType.WorkOrder))
         Assert.Null(Proxy.Objects_RetrieveCallLogCollection(Name, "wrong", {Order}, TheObjectType.WorkOrder))

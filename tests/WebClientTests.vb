@@ -287,6 +287,14 @@ Public Class WebClientTests
         Assert.DoesNotContain("Log Off", Page)
     End Sub
 
+    ' A link's log-in takes the user name from the address and the password only from a posted
+    ' form, not from the address.
+    <Fact>
+    Public Sub LinkLoginTakesThePasswordOnlyFromAPostedForm()
+        Assert.DoesNotContain("Log Off " & UserName, Fetch("Home.aspx?username=" & UserName & "&password=secret"))
+        Assert.Contains("Log Off " & UserName, Fetch("Home.aspx?username=" & UserName, "password=secret"))
+    End Sub
+
     <Fact>
     Public Sub LoginWithAWrongPasswordIsRefused()
         Dim Page As String = LogIn(UserName, "wrong")

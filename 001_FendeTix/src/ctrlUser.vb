@@ -200,11 +200,12 @@ Public Class ctrlUser
 
     Function Edit(Optional ByVal DisplayErrorMessage As Boolean = True) As TheRequestResponse
         ' VB's And binds tighter than Or, so this reads: IsAllowed(User_Edit) Or (same user name,
-        ' compared without case, And that account may change its own details). The name check uses
-        ' CurrentUser.User_Name, which txtUsername_TextChanged keeps in step with the box, so a
-        ' rename in the box takes effect here before GenerateUser runs.
+        ' compared without case, And that account may change its own details). Both the account
+        ' that was opened (CurrentTemporaryUserName) and the name in the box (CurrentUser.User_Name,
+        ' which txtUsername_TextChanged keeps in step) must be the session user's: typing one's own
+        ' name into another account does not make it one's own, and a rename still needs User_Edit.
         If Me.CurrentUserSecurityRestrictions.IsAllowed(TheSecurityOperation.User_Edit) Or _
-                CurrentSession.CurrentUser.User_Name.ToLower = Me.CurrentUser.User_Name.ToLower And Me.CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.CanIChangeMyOwnDetails) Then
+                CurrentSession.CurrentUser.User_Name.ToLower = Me.CurrentTemporaryUserName.ToLower And CurrentSession.CurrentUser.User_Name.ToLower = Me.CurrentUser.User_Name.ToLower And Me.CurrentUser.User_SecurityRestrictions.IsAllowed(TheSecurityOperation.CanIChangeMyOwnDetails) Then
             Me.CheckIfChangingOwnAccount(DisplayErrorMessage)
             Me.GenerateUser()
 

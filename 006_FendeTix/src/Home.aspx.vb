@@ -150,10 +150,12 @@ Public Class Home
             Dim CheckLogin As User
             Dim strPassword As String = ""
             Try
-                If Request.QueryString("password") = Nothing Then
+                ' The password comes only from a posted form, never from the address, which
+                ' browsers and servers keep in their histories and logs.
+                If Request.Form("password") = Nothing Then
                     strPassword = ""
                 Else
-                    strPassword = Request.QueryString("password")
+                    strPassword = Request.Form("password")
                 End If
             Catch ex As Exception
                 strPassword = ""

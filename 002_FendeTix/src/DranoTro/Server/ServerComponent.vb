@@ -614,11 +614,13 @@ Namespace DranoTro.Server
 
 #Region " User Management Functions "     ' User class;UserManagement module
         ''' <summary>
-        ''' Returns the userXML for the given Username
+        ''' Returns the userXML for the given Username, without its password: the caller gives no credentials.
         ''' </summary>
         Function User_GetUserByUsername(ByVal Username As String) As String
             Try
-                Return dtFunctions.GetSerializedClass(Components.UserManagement.User_Retrieve(Username).ReturnObject, GetType(User))
+                Dim rUser As User = CType(Components.UserManagement.User_Retrieve(Username).ReturnObject, User)
+                If Not rUser Is Nothing Then rUser.User_Password = Nothing
+                Return dtFunctions.GetSerializedClass(rUser, GetType(User))
             Catch ex As Exception
                 Return Nothing
             End Try
