@@ -127,6 +127,12 @@ Public Class ClientItemTests
         Main.Item_Open(TheObjectType.Asset, Created.ReturnID)
         Dim Window As ctrlAsset = CType(Main.CenterDocumentContainer.ActiveDocument.Controls(0), ctrlAsset)
         WaitFor(Function() Not Window.CurrentIsLoading, 60)
+        ' An edit in a section of the side panel reaches the window once, though the window gave
+        ' the panel two assets (the blank one it starts with and the one loaded).
+        Dim Relayed As Integer = 0
+        AddHandler Window.ctrlAssetInformation.OnItemModified, Sub() Relayed += 1
+        Window.ctrlAssetInformation.ctrlAssetHardware.lblComputerName.ControlValue = "SIZED"
+        Assert.Equal(1, Relayed)
         Window.txtName.Text = "Resized " & UserName
         Window.btnOK.PerformClick()
         Assert.Empty(WindowErrors)
@@ -135,6 +141,10 @@ Public Class ClientItemTests
         Assert.Equal({"1073741824", "2147483648"}, {Saved.Asset_LogicalDrives(0).FreeSpace, Saved.Asset_LogicalDrives(0).Size})
         Assert.Equal("2097152", Saved.Asset_PhysicalMemoryTotal)
         Assert.Equal("2400", Saved.Asset_Processors(0).Speed)
+        ' A tab closed while its asset still loads: the loader, ending after the close, finds the
+        ' window gone and leaves it.
+        Window.Close()
+        Window.GetAsset_Thread()
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 

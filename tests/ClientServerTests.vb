@@ -217,6 +217,19 @@ Public Class ClientServerTests
         Assert.True(Window.CurrentChangesSaved)
         Assert.Equal("tech" & UserName, Main.CenterDocumentContainer.ActiveDocument.Text)
         Assert.NotNull(DranoTro.Components.UserManagement.User_Retrieve("tech" & UserName).ReturnObject)
+        ' "<Create Item>" in the location list opens the locations, in the department list the
+        ' departments.
+        Dim Opened As New List(Of TheObjectType)
+        For Each List As ComboBox In {Window.lstLocation, Window.lstDepartment}
+            WhenShown("frmCollectionManagement", Sub(Box) Opened.Add(CType(Box, frmCollectionManagement).CurrentMode))
+            List.SelectedItem = "<Create Item>"
+        Next
+        EndPendingAnswers()
+        Assert.Equal({TheObjectType.Location, TheObjectType.Department}, Opened.ToArray)
+        ' A tab closed while its user still loads: the loader, ending after the close, finds the
+        ' window gone and leaves it.
+        Answering(DialogResult.No, Sub() Window.Close())
+        Window.GetType.GetMethod("xGetUser", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Window, Nothing)
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 

@@ -124,6 +124,8 @@ Public Class CoreDataTests
         Dim Name As String = "archived" & Guid.NewGuid.ToString("N").Substring(0, 12)
         Dim Written As New Archive With {.Archive_Description = "Export"}
         Written.Archive_Data.Add(New User With {.User_Name = Name})
+        ' A work order needs the folder the import is told; with none, it fails and is listed.
+        Written.Archive_Data.Add(New WorkOrder With {.WoSummary = Name})
         Dim ArchiveFile As String = IO.Path.GetTempFileName
         IO.File.WriteAllText(ArchiveFile, dtFunctions.Encode(dtFunctions.GetSerializedClass(Written, GetType(Archive)), "YOUR_ASSEMBLY_KEY"))
         Using Import As New frmImport
@@ -134,6 +136,8 @@ Public Class CoreDataTests
             While Import.CurrentStep <> TheCurrentStep.Finish AndAlso Now < Until
                 Application.DoEvents()
             End While
+            Assert.Single(Import.CurrentErrors)
+            Assert.Equal("Imported 1 items of 2", Import.lblImportSummary.Text)
         End Using
         Assert.True(UserManagement.User_Exists(Name))
         IO.File.Delete(ArchiveFile)

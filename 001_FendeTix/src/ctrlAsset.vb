@@ -246,7 +246,8 @@ Public Class ctrlAsset
 
     Sub GetAsset_Thread()
         ' MainFormClosed is checked before and after the pause, and again before each Invoke, so a
-        ' shutdown stops the load without touching disposed controls.
+        ' shutdown stops the load without touching disposed controls; an Invoke that fails because
+        ' this tab was closed meanwhile is ignored.
         If modForms.MainFormClosed = True Then Exit Sub
         System.Threading.Thread.Sleep(500)
         If modForms.MainFormClosed = True Then Exit Sub
@@ -259,10 +260,16 @@ Public Class ctrlAsset
             If modForms.MainFormClosed = True Then Exit Sub
             ' Controls may only be updated on the thread that created them, so rendering is
             ' marshalled back with Invoke.
-            Me.Invoke(New RenderAsset_Delegate(AddressOf RenderAsset))
+            Try
+                Me.Invoke(New RenderAsset_Delegate(AddressOf RenderAsset))
+            Catch ex As InvalidOperationException When IsDisposed OrElse Disposing
+            End Try
         Else
             If modForms.MainFormClosed = True Then Exit Sub
-            Me.Invoke(New del_RenderError(AddressOf RenderError), ResponseObject)
+            Try
+                Me.Invoke(New del_RenderError(AddressOf RenderError), ResponseObject)
+            Catch ex As InvalidOperationException When IsDisposed OrElse Disposing
+            End Try
         End If
 
     End Sub

@@ -308,10 +308,17 @@ Public Class ctrlUser
             If ReturnUser IsNot Nothing Then
                 Me.CurrentUser = ReturnUser
                 ' MainFormClosed is checked again just before Invoke because the main form may
-                ' close while the server call is running.
-                If MainFormClosed = False Then Me.Invoke(New RenderForm_Delegate(AddressOf RenderUser))
+                ' close while the server call is running; an Invoke that fails because this tab
+                ' was closed meanwhile is ignored.
+                Try
+                    If MainFormClosed = False Then Me.Invoke(New RenderForm_Delegate(AddressOf RenderUser))
+                Catch ex As InvalidOperationException When IsDisposed OrElse Disposing
+                End Try
             Else
-                If MainFormClosed = False Then Me.Invoke(New RenderError_Delegate(AddressOf RenderError), RequestResponse)
+                Try
+                    If MainFormClosed = False Then Me.Invoke(New RenderError_Delegate(AddressOf RenderError), RequestResponse)
+                Catch ex As InvalidOperationException When IsDisposed OrElse Disposing
+                End Try
             End If
         End If
     End Sub
@@ -559,7 +566,7 @@ Public Class ctrlUser
 
     Private Sub lstLocation_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles lstLocation.SelectedIndexChanged
         If Me.lstLocation.SelectedItem = "<Create Item>" Then
-            Me.LookupItem(TheObjectType.Department, sender)
+            Me.LookupItem(TheObjectType.Location, sender)
         End If
         Me.CheckIfFilled()
     End Sub
@@ -834,7 +841,7 @@ Public Class ctrlUser
 
     Private Sub lstDepartment_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstDepartment.SelectedValueChanged
         If lstDepartment.SelectedItem = "<Create Item>" Then
-            Me.LookupItem(TheObjectType.Location, sender)
+            Me.LookupItem(TheObjectType.Department, sender)
         End If
         Me.CheckIfFilled()
     End Sub

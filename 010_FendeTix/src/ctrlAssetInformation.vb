@@ -46,18 +46,31 @@ Imports System.ComponentModel
                 CtrlAssetOperatingSystem.SettingsLoad(value)
                 CtrlAssetSoftware.SettingsLoad(value)
                 CtrlAssetAuditOptions.SettingsLoad(value)
+                RemoveHandler ctrlAssetHardware.OnDataModified, AddressOf OnItemModified_me
                 AddHandler ctrlAssetHardware.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler ctrlAssetMemory.OnDataModified, AddressOf OnItemModified_me
                 AddHandler ctrlAssetMemory.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler CtrlAssetProcessors.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetProcessors.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler CtrlAssetVideo.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetVideo.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler CtrlAssetDrives.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetDrives.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler CtrlAssetMouseKeyboard.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetMouseKeyboard.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler CtrlAssetMonitor.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetMonitor.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler CtrlAssetSoundAudio.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetSoundAudio.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler CtrlAssetAdapters.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetAdapters.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler CtrlAssetPrinters.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetPrinters.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler CtrlAssetOperatingSystem.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetOperatingSystem.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler CtrlAssetSoftware.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetSoftware.OnDataModified, AddressOf OnItemModified_me
+                RemoveHandler CtrlAssetAuditOptions.OnDataModified, AddressOf OnItemModified_me
                 AddHandler CtrlAssetAuditOptions.OnDataModified, AddressOf OnItemModified_me
                 RemoveHandler CtrlAssetAuditOptions.OnAuditNow, AddressOf OnItemAuditNow_me
                 AddHandler CtrlAssetAuditOptions.OnAuditNow, AddressOf OnItemAuditNow_me

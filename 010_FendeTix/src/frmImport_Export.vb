@@ -32,7 +32,7 @@ Partial Public Class frmImport
 
             For Each olt As DatabaseRecord In CType(CurrentItemsToBeImported, DatabaseRecordCollection)
 
-                ' An item that throws is skipped without an entry in CurrentErrors, but the
+                ' An item that throws is listed in CurrentErrors with its error, and the
                 ' progress bar still advances for it.
                 Try
 
@@ -43,7 +43,7 @@ Partial Public Class frmImport
                     If NewResponse.Response <> TheRequestResponse.True Then CurrentErrors.Add(GenerateError(ObjectParent, NewResponse.Response))
 
                 Catch ex As Exception
-
+                    CurrentErrors.Add(ex.Message)
                 End Try
 
                 With progImport
@@ -57,7 +57,7 @@ Partial Public Class frmImport
 
             Next
 
-            ' Only items that returned a non-True response are subtracted, so 10 items with 2
+            ' Items that returned a non-True response or threw are subtracted, so 10 items with 2
             ' errors reads "Imported 8 items of 10".
             lblImportSummary.Text = "Imported " & (progImport.Maximum - CurrentErrors.Count).ToString & " items of " & progImport.Maximum.ToString
 
@@ -81,7 +81,7 @@ Partial Public Class frmImport
                     If NewResponse.Response <> TheRequestResponse.True Then CurrentErrors.Add(GenerateError(Parent, NewResponse.Response))
 
                 Catch ex As Exception
-
+                    CurrentErrors.Add(ex.Message)
 
                 End Try
 
