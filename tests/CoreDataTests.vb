@@ -117,6 +117,26 @@ Public Class CoreDataTests
         IO.File.Delete(BackupFile)
     End Sub
 
+    ' A table whose first definition is no column is still created, as the database wizard creates
+    ' its tables, and a column of it renamed.
+    <Fact>
+    Public Sub TableLedByANonColumnIsCreatedAndItsColumnRenamed()
+        Dim Table As String = "scratch" & Guid.NewGuid.ToString("N").Substring(0, 12)
+        Dim Grid As New FieldDefinitionGrid
+        Grid.AddNewDefinition("Attachments", "scratch_attachments", FieldDataType.Attachment, TheObjectType.WorkOrder, Table, 255, False, Nothing, False)
+        Grid.AddNewDefinition("Name", "Scratch_Name", FieldDataType.Text, Table, 60)
+        Dim Target As New DataAccessLayer(DataManagement.DataConnectionString, DataManagement.DataProvider)
+        Target.Database_ConnectionOpen(False)
+        Target.Database_CreateTable(Grid, DatabaseManagement.ManagementMode.Create)
+        Target.Database_ConnectionClose()
+
+        Dim ActionID As String = Guid.NewGuid.ToString
+        Dim Dal As DataAccessLayer = DataManagement.DAL_Open("Renaming a column", ActionID)
+        Assert.True(Dal.Database_RenameColumn(Table, "Scratch_Name", New FieldDefinition("Scratch_Title", FieldDataType.Text, 60)))
+        DataManagement.DAL_Close(Dal, ActionID)
+        Assert.NotNull(DataManagement.Objects_ExecuteDataSet("SELECT Scratch_Title FROM " & Table))
+    End Sub
+
     ' The import reads an archive as the desktop client's export writes it (001 frmExport:
     ' dtFunctions.Encode with the suite's AssemblyKey) and creates what it holds.
     <Fact>

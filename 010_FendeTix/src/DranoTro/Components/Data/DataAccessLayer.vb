@@ -659,8 +659,8 @@ Public Class DataAccessLayer
         Dim strColumns As String
         For Each fd As FieldDefinition In FieldDefinitions
             If fd.Field_IsDatabaseColumn = True Then
-                '# Make sure that first item in array doesn't have a preceding comma.
-                If Array.IndexOf(FieldDefinitions, fd) <> 0 Then
+                '# Make sure that the first column doesn't have a preceding comma.
+                If strColumns <> "" Then
                     strColumns &= ", "
                 End If
                 '# Add Column to table
@@ -740,7 +740,7 @@ Public Class DataAccessLayer
     Public Function Database_RenameColumn(ByVal TableName As String, ByVal PreviousReferenceName As String, _
         ByVal FieldDefinition As FieldDefinition) As Boolean
         Try
-            If ExecuteCommand("ALTER TABLE " & TableName & " RENAME COLUMN " & PreviousReferenceName & " " & FieldDefinition.Field_ReferenceName) = 0 Then
+            If ExecuteCommand("ALTER TABLE " & TableName & " RENAME COLUMN " & PreviousReferenceName & " TO " & FieldDefinition.Field_ReferenceName) = 0 Then
                 Return True
             Else
                 Return False
