@@ -293,17 +293,21 @@ Public Class ClientToolsTests
     End Sub
 
     ' Import from CSV: the file's column mapped to Company Name adds one company for each line
-    ' after the header.
+    ' after the header, a line split by three spaces and a quoted name kept whole. A file with no
+    ' line after the header steps back, and the same file is read again once lines are added.
     <Fact>
     Public Sub CsvImportAddsCompaniesAgainstServer()
         LogOn(UserName, "secret")
         Dim File As String = IO.Path.Combine(IO.Path.GetTempPath, UserName & "-companies.csv")
-        IO.File.WriteAllLines(File, {"Name,City", "Importco " & UserName & ",Springfield"})
+        IO.File.WriteAllLines(File, {"Name,City"})
         Using Import As frmImport = NewImport()
             Import.lstImportOptions.SelectedIndex = 2
             Import.btnNext.PerformClick()
             Import.btnNext.PerformClick()
             Import.txtPath.Text = File
+            Answering(DialogResult.OK, AddressOf Import.btnNext.PerformClick)
+            Assert.Equal(TheCurrentStep.Third, Import.CurrentStep)
+            IO.File.WriteAllLines(File, {"Name,City", "Importco " & UserName & ",Springfield", "Spaced " & UserName & "   Shelbyville", """O'Brien's " & UserName & """,Ogdenville"})
             Import.btnNext.PerformClick()
             Dim Target As ListViewItem = Import.lstDestination.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Company Name")
             Dim Source As ListViewItem = Import.lstSourceFields.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Name")
@@ -313,9 +317,11 @@ Public Class ClientToolsTests
             Import.btnNext.PerformClick()
             WaitFor(Function() Import.CurrentStep = TheCurrentStep.Finish, 60)
             Assert.Empty(Import.CurrentErrors)
-            Assert.Equal("Imported 1 items of 1", Import.lblImportSummary.Text)
+            Assert.Equal("Imported 3 items of 3", Import.lblImportSummary.Text)
         End Using
         Assert.NotNull(CompanyManagement.Company_Retrieve("Importco " & UserName).ReturnObject)
+        Assert.NotNull(CompanyManagement.Company_Retrieve("Spaced " & UserName).ReturnObject)
+        Assert.NotNull(CompanyManagement.Company_Retrieve("O'Brien's " & UserName).ReturnObject)
         Answering(DialogResult.No, AddressOf modForms.frmMain.LogOff)
     End Sub
 

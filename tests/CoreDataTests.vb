@@ -237,6 +237,10 @@ Public Class CoreLocalTests
                                                Server.ServerEnabled = False
                                                Arrived.Set()
                                            End Sub
+        ' Before the server listens, a send gives up and answers nothing.
+        Dim Unanswered = Threading.Tasks.Task.Run(Function() New NamedPipeManagement().SendCommand(PipeName, "Client-New-WO"))
+        Assert.True(Unanswered.Wait(30000))
+        Assert.Equal("", Unanswered.Result)
         Server.StartServer(PipeName)
         Assert.Equal("OK", New NamedPipeManagement().SendCommand(PipeName, "Client-New-WO"))
         Assert.True(Arrived.WaitOne(10000))

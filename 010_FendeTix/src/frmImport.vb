@@ -487,12 +487,19 @@ Partial Public Class frmImport
                     Else
                         'Fail
                         MessageBox.Show("The source data could not be opened.  Please ensure that no other applications are currently accessing it.", Application.ProductName, MessageBoxButtons.OK)
+                        ' The source is read again on the next visit, and the step shown stays the
+                        ' previous one.
+                        CurrentItemsToBeImported = Nothing
                         Me.CurrentStep -= 1
+                        Return
                     End If
 
                 Catch ex As Exception
                     'Fail
                     MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    CurrentItemsToBeImported = Nothing
+                    Me.CurrentStep -= 1
+                    Return
                 End Try
 
                 Me.pnlFieldMapping.BringToFront()
@@ -695,10 +702,9 @@ Partial Public Class frmImport
             ' single quotes". Both sides of And are always evaluated. A Nothing value throws at
             ' Trim and falls to the Catch.
             If Value.Trim.StartsWith("""") And Value.Trim.EndsWith("""") = True Or Value.Trim.StartsWith("'") And Value.Trim.EndsWith("'") = True Then
-                ' Every quote character is removed, not just the outer pair. For example, "It's"
-                ' becomes Its. The recursive call then takes the other branch, which drops line
-                ' feeds.
-                Return FormatProperty(dtFunctions.EncodeString(Regex.Replace(Value, """|'", "")))
+                ' Only the outer pair is removed, so "It's" becomes It's. Its line breaks are
+                ' encoded here and kept; the recursive call finds none left to drop or encode.
+                Return FormatProperty(dtFunctions.EncodeString(Regex.Replace(Value.Trim, "^[""']|[""']$", "")))
             Else
                 ' Only \n is removed. A carriage return from CRLF text stays in the value.
                 Return dtFunctions.EncodeString(Regex.Replace(Value, "\n", ""))

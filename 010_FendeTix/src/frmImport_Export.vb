@@ -296,8 +296,8 @@ Partial Public Class frmImport
 
             ElseIf Line.IndexOf("   ") > -1 Then
 
-                ' The split is on a single space, so "a   b" yields {"a","","","b"}.
-                Return Line.Split(New Char() {" "c})
+                ' The split is on the three spaces, so "a   b" yields {"a","b"}.
+                Return Line.Split(New String() {"   "}, StringSplitOptions.None)
 
             Else
 

@@ -58,8 +58,9 @@ Public Class NamedPipeManagement
                 Dim NamedPipeReader As New StreamReader(NamedPipeClient)
                 Dim NamedPipeWriter As New StreamWriter(NamedPipeClient)
 
-                ' Connect has no timeout, so this blocks until a server with this name accepts.
-                NamedPipeClient.Connect()
+                ' Waits up to ten seconds for a server with this name to accept; past that the
+                ' TimeoutException is caught below and an empty reply is returned.
+                NamedPipeClient.Connect(10000)
 
                 NamedPipeWriter.WriteLine(Command)
                 NamedPipeWriter.Flush()
