@@ -149,7 +149,7 @@ Public Class ServerWindowTests
     End Sub
 
     ' The folder tree makes a folder under Work Orders with New Folder and renames it through the
-    ' tree's label edit; a drop moves it into another, and Delete removes it.
+    ' tree's label edit; a drop moves it into another, and Delete removes it (never the Users folder).
     <Fact>
     Public Sub FoldersAreCreatedRenamedMovedAndDeleted()
         Dim Tree As TreeView = Member(Member(Main, "pnlFolders"), "lstFolders")
@@ -161,8 +161,13 @@ Public Class ServerWindowTests
             Find(Of Button)(Main, "btnFolderNew").PerformClick()
             Dim Created As TreeNode = WorkOrders.Nodes.Cast(Of TreeNode).Single(Function(Node) Not Before.Contains(Node))
             Created.EndEdit(True)
+            ' With a Properties window open on the folder, the rename reaches the node too.
+            Tree.SelectedNode = Created
+            Find(Of Button)(Main, "btnProperties").PerformClick()
             Raise(Tree, "OnAfterLabelEdit", New NodeLabelEditEventArgs(Created, Name))
+            CType(Member(Member(Main, "pnlFolders"), "WindowsList_Properties"), ArrayList).Cast(Of Form).Last.Close()
             Assert.Equal(Name, Created.Text)
+            Assert.Equal("\Work Orders\" & Name, CType(Created.Tag, Folder).Path)
             Assert.NotNull(FolderManagement.Folder_Retrieve("\Work Orders\" & Name))
             Names.Add(Name)
         Next
@@ -174,6 +179,11 @@ Public Class ServerWindowTests
         Dim MovedPath As String = "\Work Orders\" & Names(1) & "\" & Names(0)
         Assert.NotNull(FolderManagement.Folder_Retrieve(MovedPath))
         Assert.Null(FolderManagement.Folder_Retrieve("\Work Orders\" & Names(0)))
+
+        ' Delete, enabled on the folder, is off on the built-in Users folder selected next.
+        Tree.SelectedNode = Target
+        Tree.SelectedNode = Tree.Nodes.Cast(Of TreeNode).First(Function(Node) Node.Text = "Users")
+        Assert.False(Find(Of Button)(Main, "btnFolderDelete").Enabled)
 
         Tree.SelectedNode = Target.Nodes.Cast(Of TreeNode).Single(Function(Node) Node.Text = Names(0))
         Find(Of Button)(Main, "btnFolderDelete").PerformClick()

@@ -52,9 +52,10 @@ Public Class ctrlFolders
                     Me.btnFolderDelete.Enabled = False
                     Me.btnProperties.Enabled = True
                     MessageBox.Show("To manage the knowledge base, use the DranoTro Desktop Client.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information)
-                ' Only the main form's mode changes here. New Folder stays enabled from above, and
-                ' Delete and Properties keep whatever state they had.
+                ' The built-in Users folder is never deleted. New Folder stays enabled from above,
+                ' and Properties keeps whatever state it had.
                 Case TheFolderType.Users
+                    Me.btnFolderDelete.Enabled = False
                     Dim f As frmMain = Me.FindForm
                     If f Is Nothing Then Exit Sub
                     f.CurrentMode = TheMainFormCurrentMode.cSpreadsheet
@@ -98,12 +99,12 @@ Public Class ctrlFolders
                 If tReply = TheRequestResponse.[True] Then
                     For Each object_frmProperties As frmFolderProperties In Me.WindowsList_Properties
                         If object_frmProperties.CurrentFolder.Path = GetFolderPath(e.Node) Then
-                            'update form object and exit
+                            'update form object, then the node below
                             object_frmProperties.BringToFront()
                             object_frmProperties.CurrentFolder = theFolder
                             object_frmProperties.txtFolderName.Text = theFolder.FolderName
                             object_frmProperties.txtFolderPath.Text = theFolder.Path
-                            Exit Sub
+                            Exit For
                         End If
                     Next
 

@@ -20,8 +20,7 @@ Public Class frmFileSystemUpgrade
     End Sub
 
     ''' <summary>
-    ''' Any exception, including one from GetSubString, ends the whole pass, and users not yet
-    ''' reached are left unchanged.
+    ''' Any exception ends the whole pass, and users not yet reached are left unchanged.
     ''' </summary>
     Public Sub UpgradeSecurityPolicies()
         Dim Entries As System.Collections.Hashtable
@@ -217,8 +216,8 @@ Public Class frmFileSystemUpgrade
             If CurrentText.IndexOf("<User_Name>") > -1 Then
                 CurrentText = CurrentText.Substring(CurrentText.IndexOf("<User_Name>") + "<User_Name>".Length)
 
-                ' If "</User_Name>" is missing, IndexOf returns -1 and Substring throws
-                ' ArgumentOutOfRangeException.
+                ' A name without "</User_Name>" ends the scan, as a missing tag below does.
+                If CurrentText.IndexOf("</User_Name>") = -1 Then Exit While
                 CurrentUser = CurrentText.Substring(0, CurrentText.IndexOf("</User_Name>"))
             Else
                 Exit While
@@ -233,9 +232,8 @@ Public Class frmFileSystemUpgrade
             End If
 
             If CurrentText.IndexOf(EndIndicator) > -1 Then
-                ' Hashtable.Add throws ArgumentException when the same user name appears twice,
-                ' which ends the scan.
-                ReturnHash.Add(CurrentUser, CurrentText.Substring(0, CurrentText.IndexOf(EndIndicator) + EndIndicator.Length))
+                ' A user name that appears again keeps its first block, and the scan goes on.
+                If Not ReturnHash.ContainsKey(CurrentUser) Then ReturnHash.Add(CurrentUser, CurrentText.Substring(0, CurrentText.IndexOf(EndIndicator) + EndIndicator.Length))
                 ' Resumes after the end tag, so the next name is looked for only past this block.
                 CurrentText = CurrentText.Substring(CurrentText.IndexOf(EndIndicator) + EndIndicator.Length)
             Else

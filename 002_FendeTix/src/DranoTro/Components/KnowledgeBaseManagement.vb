@@ -64,9 +64,9 @@ Public Class KnowledgeBaseManagement
                     Article.Article_ID = Article_GetNewID()
                     kbFolder.FolderItems.Add(Article)
                     Organization.modOrganization.ChangeNotSaved()
-                    ' On success the return value is the new article ID rather than SUCCESS.
-                    ' Callers must read it as an ID.
-                    Return Article.Article_ID
+                    ' The caller reads the new ID from Article.Article_ID; returned here, it could
+                    ' equal a response code.
+                    Return TheRequestResponse.SUCCESS
                 Else
                     Return TheRequestResponse.Permissions_WriteRestriction
                 End If
