@@ -74,6 +74,14 @@ Public Class SpellCheckTests
     End Sub
 
     <Fact>
+    Public Sub AWordPastTheFirst32767CharactersIsMarked()
+        Dim box = NewBox(String.Concat(Enumerable.Repeat("the ", 8200)) & "helo ")
+        box.SpellChecking()
+        Assert.Equal(Color.Yellow, box.SelectionBackColor)
+        Assert.Equal(0, box.SelectionLength)
+    End Sub
+
+    <Fact>
     Public Sub ASuggestionFromTheMenuReplacesTheWord()
         Dim box = NewBox("I sent helo today")
         box.TypeWordEnd()

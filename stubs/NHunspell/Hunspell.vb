@@ -4,6 +4,7 @@ Imports WeCantSpell.Hunspell
 
 Namespace NHunspell
     Public Class Hunspell
+        Implements IDisposable
 
         Private m_WordList As WordList
 
@@ -26,6 +27,11 @@ Namespace NHunspell
         Public Function Add(ByVal word As String) As Boolean
             Return m_WordList.Add(word)
         End Function
+
+        ''' <summary>Releases the word list; the instance is not used afterwards.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+            m_WordList = Nothing
+        End Sub
 
     End Class
 End Namespace

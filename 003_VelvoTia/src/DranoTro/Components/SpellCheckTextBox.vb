@@ -470,31 +470,31 @@ Namespace DranoTro.Components
                             ' Loaded from en_US.aff and en_US.dic in the application folder on
                             ' each right-click, with the personal word list as when typing, so
                             ' only a word that typing marks is offered for correction.
-                            Dim spell = New Hunspell(Application.StartupPath & "\en_US.aff", Application.StartupPath & "\en_US.dic")
-                            AddCustomWordsToPresentDictionary(spell)
-                            Dim suggestions = spell.Suggest(m_strWord)
-                            If suggestions.Count > 0 AndAlso Not spell.Spell(m_strWord) Then
-                                m_ContextMenuStrip.Items.Add(New ToolStripSeparator())
-                                For Each suggestion As String In suggestions
-                                    Dim m_ToolStripMenuItem As ToolStripMenuItem = New ToolStripMenuItem()
-                                    m_ToolStripMenuItem.Name = suggestion
-                                    m_ToolStripMenuItem.Text = m_ToolStripMenuItem.Name
-                                    ' {end, start} are inclusive indices into the text as it was
-                                    ' when the menu was built. Both click handlers read them in
-                                    ' this order.
-                                    m_ToolStripMenuItem.Tag = New Integer() {m_intKeyEnd, m_intKeyStart}
-                                    AddHandler m_ToolStripMenuItem.Click, AddressOf ToolStripMenuItem_Click
-                                    m_ContextMenuStrip.Items.Add(m_ToolStripMenuItem)
-                                Next
-                                m_ContextMenuStrip.Items.Add(New ToolStripSeparator())
-                                Dim m_ToolStripMenuItemLeearn As New ToolStripMenuItem()
-                                m_ToolStripMenuItemLeearn.Name = "Learn"
-                                m_ToolStripMenuItemLeearn.Text = "Learn Word"
-                                m_ToolStripMenuItemLeearn.Tag = New Integer() {m_intKeyEnd, m_intKeyStart}
-                                AddHandler m_ToolStripMenuItemLeearn.Click, AddressOf ToolStripMenuLearn_Click
-                                m_ContextMenuStrip.Items.Add(m_ToolStripMenuItemLeearn)
-                            End If
-                            spell = Nothing
+                            Using spell = New Hunspell(Application.StartupPath & "\en_US.aff", Application.StartupPath & "\en_US.dic")
+                                AddCustomWordsToPresentDictionary(spell)
+                                Dim suggestions = spell.Suggest(m_strWord)
+                                If suggestions.Count > 0 AndAlso Not spell.Spell(m_strWord) Then
+                                    m_ContextMenuStrip.Items.Add(New ToolStripSeparator())
+                                    For Each suggestion As String In suggestions
+                                        Dim m_ToolStripMenuItem As ToolStripMenuItem = New ToolStripMenuItem()
+                                        m_ToolStripMenuItem.Name = suggestion
+                                        m_ToolStripMenuItem.Text = m_ToolStripMenuItem.Name
+                                        ' {end, start} are inclusive indices into the text as it was
+                                        ' when the menu was built. Both click handlers read them in
+                                        ' this order.
+                                        m_ToolStripMenuItem.Tag = New Integer() {m_intKeyEnd, m_intKeyStart}
+                                        AddHandler m_ToolStripMenuItem.Click, AddressOf ToolStripMenuItem_Click
+                                        m_ContextMenuStrip.Items.Add(m_ToolStripMenuItem)
+                                    Next
+                                    m_ContextMenuStrip.Items.Add(New ToolStripSeparator())
+                                    Dim m_ToolStripMenuItemLeearn As New ToolStripMenuItem()
+                                    m_ToolStripMenuItemLeearn.Name = "Learn"
+                                    m_ToolStripMenuItemLeearn.Text = "Learn Word"
+                                    m_ToolStripMenuItemLeearn.Tag = New Integer() {m_intKeyEnd, m_intKeyStart}
+                                    AddHandler m_ToolStripMenuItemLeearn.Click, AddressOf ToolStripMenuLearn_Click
+                                    m_ContextMenuStrip.Items.Add(m_ToolStripMenuItemLeearn)
+                                End If
+                            End Using
                         End If
                     Catch ex As Exception
 
@@ -727,47 +727,45 @@ Namespace DranoTro.Components
             Me.SelectionStart = 0
 
             Dim objFont As Font = SelectionFont
-            ' A Short caps the search position at 32767. A later match throws OverflowException,
-            ' which SpellChecking swallows.
-            Dim m_intStartIndex As Short = 0
-            Dim m_objHunspell As New Hunspell(Application.StartupPath & "\en_US.aff", Application.StartupPath & "\en_US.dic")
+            Dim m_intStartIndex As Integer = 0
+            Using m_objHunspell As New Hunspell(Application.StartupPath & "\en_US.aff", Application.StartupPath & "\en_US.dic")
 
-            AddCustomWordsToPresentDictionary(m_objHunspell)
+                AddCustomWordsToPresentDictionary(m_objHunspell)
 
-            Dim m_strText As String = Me.Text
-            Dim m_Array As String() = SplitPunctuationFromText(m_strText)
-            Dim m_WrongWords As New ArrayList
-            If Not m_Array Is Nothing Then
-                For Each m_strPart As String In m_Array
-                    Dim m_strLettersOnly As String = RemovePunctuationFromWord(m_strPart)
-                    Dim m_blnCorrectWord As Boolean = m_objHunspell.Spell(m_strLettersOnly)
-                    If m_blnCorrectWord = False Then m_WrongWords.Add(m_strLettersOnly)
-                Next
-            End If
-
-            ' Words are highlighted in text order, and each search resumes after the previous match,
-            ' so a repeated misspelling marks its next occurrence. IndexOf is case-sensitive and
-            ' ignores word boundaries.
-            For Each m_strWord As String In m_WrongWords
-                Find(m_strWord, m_intStartIndex, RichTextBoxFinds.WholeWord)
-                m_intStartIndex = Me.Text.IndexOf(m_strWord, m_intStartIndex)
-                If m_strWord(m_strWord.Length - 1) = "." Then
-                    Me.SelectionStart = m_intStartIndex
-                    Me.SelectionLength = m_strWord.Length - 1
-                Else
-                    Me.SelectionStart = m_intStartIndex
-                    Me.SelectionLength = m_strWord.Length
+                Dim m_strText As String = Me.Text
+                Dim m_Array As String() = SplitPunctuationFromText(m_strText)
+                Dim m_WrongWords As New ArrayList
+                If Not m_Array Is Nothing Then
+                    For Each m_strPart As String In m_Array
+                        Dim m_strLettersOnly As String = RemovePunctuationFromWord(m_strPart)
+                        Dim m_blnCorrectWord As Boolean = m_objHunspell.Spell(m_strLettersOnly)
+                        If m_blnCorrectWord = False Then m_WrongWords.Add(m_strLettersOnly)
+                    Next
                 End If
 
-                Me.SelectionHighlight = Color.Yellow
-                m_intStartIndex += m_strWord.Length
-            Next
+                ' Words are highlighted in text order, and each search resumes after the previous match,
+                ' so a repeated misspelling marks its next occurrence. IndexOf is case-sensitive and
+                ' ignores word boundaries.
+                For Each m_strWord As String In m_WrongWords
+                    Find(m_strWord, m_intStartIndex, RichTextBoxFinds.WholeWord)
+                    m_intStartIndex = Me.Text.IndexOf(m_strWord, m_intStartIndex)
+                    If m_strWord(m_strWord.Length - 1) = "." Then
+                        Me.SelectionStart = m_intStartIndex
+                        Me.SelectionLength = m_strWord.Length - 1
+                    Else
+                        Me.SelectionStart = m_intStartIndex
+                        Me.SelectionLength = m_strWord.Length
+                    End If
 
-            Me.SelectionStart = intCurPos
-            Me.SelectionLength = 0
+                    Me.SelectionHighlight = Color.Yellow
+                    m_intStartIndex += m_strWord.Length
+                Next
+
+                Me.SelectionStart = intCurPos
+                Me.SelectionLength = 0
 
 
-            m_objHunspell = Nothing
+            End Using
 
         End Function
         ''' <summary>
