@@ -591,6 +591,21 @@ Public Class ClientItemTests
         Assert.Empty(WindowErrors)
         Assert.True(Listed)
         Assert.NotNull(DranoTro.Components.ProductManagement.Product_Retrieve("Scanner X" & UserName).ReturnObject)
+        ' Configure Asset Products: the product checked, with no row selected, is the one OK hands on.
+        Dim Chosen() As Object = Nothing
+        Using Chooser As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Chooser.Tick, Sub()
+                                         For Each Browser As frmObjectBrowser In Application.OpenForms.OfType(Of frmObjectBrowser).ToArray
+                                             Dim Row = Browser.lstItems.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.Text = "Scanner X" & UserName)
+                                             If Row Is Nothing Then Continue For
+                                             If Row.Checked AndAlso Browser.btnOK.Enabled Then Browser.btnOK.PerformClick() : Chosen = Browser.CurrentSelectedItems
+                                             Browser.lstItems.SelectedItems.Clear() : Row.Checked = True
+                                         Next
+                                     End Sub
+            Chooser.Start()
+            Answering(DialogResult.OK, Sub() Click(Main.pnlFenraNor.lblAssetConfigProducts))
+        End Using
+        Assert.Equal("Scanner X" & UserName, CType(Assert.Single(Chosen), DranoTro.Components.Product).Product_Name)
         Answering(DialogResult.No, AddressOf Main.LogOff)
     End Sub
 
@@ -696,6 +711,16 @@ Public Class ClientMailTests
             Dim Window As SendEmail = NewEmailOnWorkOrder("Monitor", OrderID)
             Window.txtSubject.Text = "Replacement monitor " & UserName
             Window.txtBody.Text = "It ships today."
+            ' A send whose call to the server fails (its port closed) says so and leaves the window
+            ' open with Send usable again.
+            Dim Url As String = DranoTro.Components.WebServicesLayer.Services.Service.Url
+            DranoTro.Components.WebServicesLayer.Services.Service.Url = "http://127.0.0.1:" & WebClientServer.FreePort & "/DranoTro.soap"
+            Answering(DialogResult.OK, Sub()
+                                           Window.btnSend.PerformClick()
+                                           WaitFor(Function() Window.btnSend.Enabled, 60)
+                                       End Sub)
+            DranoTro.Components.WebServicesLayer.Services.Service.Url = Url
+            Assert.False(Window.IsDisposed OrElse Window.pnlSendMail.Visible)
             Window.btnSend.PerformClick()
             WaitFor(Function() Window.IsDisposed, 60)
             Assert.Empty(WindowErrors)

@@ -177,7 +177,7 @@ Public Class SendEmail
 
     Sub thread_SendMail()
         If Not Me.CurrentCorrespondence Is Nothing Then
-            If WebServicesLayer.Services.Service.Server_SendMail(CurrentCorrespondence.Correspondence_Subject, CurrentCorrespondence.Correspondence_Body, varToList.ToArray(GetType(String)), varSMTPServerName, Nothing) = True Then
+            If ObjectManagement.Server_SendMail(CurrentCorrespondence.Correspondence_Subject, CurrentCorrespondence.Correspondence_Body, varToList.ToArray(GetType(String)), varSMTPServerName, Nothing) = True Then
                 If Not varWindowClosed Then
                     Me.Invoke(New del_SendMail(AddressOf PostMailSend), New Object() {True, CurrentCorrespondence})
                     ' Keeps "Message sent!" on screen for 1.2 seconds before the window closes.

@@ -730,8 +730,12 @@ Public Class frmObjectBrowser
                         Me.CurrentSelectedItems(0) = CompanyManagement.Company_Retrieve(Integer.Parse(lstItems.SelectedItems(0).SubItems(1).Text)).ReturnObject
                     End If
                 Case TheObjectType.Product
-                    ' Products ignore checked items and return at most the selected row.
-                    If lstItems.SelectedItems.Count = 1 Then
+                    If lstItems.CheckedItems.Count > 0 Then
+                        ReDim Me.CurrentSelectedItems(lstItems.CheckedItems.Count - 1)
+                        For intWalk1 = 0 To lstItems.CheckedItems.Count - 1
+                            Me.CurrentSelectedItems(intWalk1) = ProductManagement.Product_Retrieve(lstItems.CheckedItems(intWalk1).Text).ReturnObject
+                        Next
+                    ElseIf lstItems.SelectedItems.Count = 1 Then
                         ReDim Me.CurrentSelectedItems(0)
                         Me.CurrentSelectedItems(0) = ProductManagement.Product_Retrieve(lstItems.SelectedItems(0).Text).ReturnObject
                     End If
