@@ -223,6 +223,10 @@ Public Class ClientToolsTests
                 Export.txtDtUsername.Text = UserName
                 Export.txtDtPassword.Text = "secret"
                 Export.btnNext.PerformClick()
+                ' The folder list shows, and Next with no folder chosen asks for one and stays on the
+                ' folder step.
+                Assert.Same(Export.lstFolders, Export.pnlExportFolderSelection.GetChildAtPoint(Export.lstFolders.Location + New Drawing.Size(10, 10), GetChildAtPointSkip.Invisible))
+                Assert.Equal({"Please select the export folder."}, MessagesShownBy(AddressOf Export.btnNext.PerformClick))
                 Export.lstFolders.SelectedNode = Export.lstFolders.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Work Orders")
                 Export.btnNext.PerformClick()
                 WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish, 60)
@@ -247,7 +251,11 @@ Public Class ClientToolsTests
         LogOn(UserName, "secret")
         Dim Main As frmMain = modForms.frmMain
         Dim Created = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Archive " & UserName, .Path = "\Work Orders"})
+        Dim Gone = WorkOrderManagement.WorkOrder_Create(UserName, "secret", New WorkOrder With {.WoSummary = "Gone " & UserName, .Path = "\Work Orders"})
         SelectWorkOrder(Main, Created.ReturnID)
+        SelectRow(Main, Gone.ReturnID)
+        ' A selected order that is gone by the time of the export is listed with the reason.
+        Diagnostics.Process.Start("mariadb", "-h 127.0.0.1 -u root dranotro -e ""DELETE FROM work_orders WHERE Identifier = " & Gone.ReturnID & """").WaitForExit()
         Dim File As String = IO.Path.Combine(IO.Path.GetTempPath, UserName & ".dtw")
         Using Export As New frmExport
             ExportSelectionToFile(Export, 2, File)
@@ -258,7 +266,7 @@ Public Class ClientToolsTests
             Export.chkDelete.Checked = True
             Export.btnNext.PerformClick()
             WaitFor(Function() Export.CurrentStep = TheCurrentStep.Finish, 60)
-            Assert.Empty(Export.CurrentErrors)
+            Assert.StartsWith(dtFunctions.ErrorGenerator(TheRequestResponse.WorkOrder_NotFound) & "|", CStr(Export.CurrentErrors.Cast(Of Object).Single))
         End Using
         Assert.Null(WorkOrderManagement.WorkOrder_Retrieve(Created.ReturnID).ReturnObject)
         Dim Incoming As String = "\Work Orders\Incoming Work Orders"

@@ -186,6 +186,8 @@ Partial Public Class frmExport
         CurrentRemoteServerWebService = New Services.Server.ServerComponentService With {.Url = "http://" & dtFunctions.FormatHost(txtDtServer.Text) & ":" & txtDtPort.Text & "/DranoTro.soap"}
         Dim xFolders As Object() = CurrentRemoteServerWebService.Folders_GetFolderTreeView(txtDtUsername.Text, txtDtPassword.Text, False)
         modForms.frmMain.RenderFolders(xFolders, lstFolders.Nodes)
+        ' The loading panel lies over the folder list until the folders are there.
+        pnlHide.Visible = False
         lstFolders.Enabled = True
     End Sub
 

@@ -227,6 +227,7 @@ Partial Public Class frmExport
                         BeginExport()
                     Else
                         MessageBox.Show("Please select the export folder.", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        CurrentStep -= 1
                     End If
                 End If
         End Select
@@ -406,7 +407,9 @@ Partial Public Class frmExport
         For Each varCurrentItem As Object() In CurrentExportCollection
             Try
                 Dim varCurrentID As Int32 = GetCollectionItemID(varCurrentItem)
-                Dim varCurrentRetrievedItem As Object = RetrieveItem(CurrentFolderType, varCurrentID).ReturnObject
+                Dim varCurrentItemResponse As DranoTro.Components.Response = RetrieveItem(CurrentFolderType, varCurrentID)
+                varCurrentResponse = varCurrentItemResponse.Response
+                Dim varCurrentRetrievedItem As Object = varCurrentItemResponse.ReturnObject
 
                 If Not varCurrentRetrievedItem Is Nothing Then
                     varCurrentArchive.Archive_Data.Add(varCurrentRetrievedItem)
@@ -417,13 +420,13 @@ Partial Public Class frmExport
                 Else
                     CurrentErrors.Add(ReturnError(varCurrentResponse, varCurrentItem))
                 End If
-
-                progExport.Value += 1
-                ' CInt rounds halves to even, so 1 of 8 shows 12%, not 13%.
-                lblExportStat.Text = "Exporting " & progExport.Value & " of " & progExport.Maximum & " items (" & CInt(progExport.Value / progExport.Maximum * 100) & "% complete)"
             Catch ex As Exception
-
+                CurrentErrors.Add(ex.Message & "|" & modForms.frmMain.GenerateWorkOrderCriteriaString(varCurrentItem))
             End Try
+
+            progExport.Value += 1
+            ' CInt rounds halves to even, so 1 of 8 shows 12%, not 13%.
+            lblExportStat.Text = "Exporting " & progExport.Value & " of " & progExport.Maximum & " items (" & CInt(progExport.Value / progExport.Maximum * 100) & "% complete)"
         Next
 
         Try
@@ -465,13 +468,13 @@ Partial Public Class frmExport
                 Else
                     CurrentErrors.Add(ReturnError(varCurrentItemResponse.Response, varCurrentItem))
                 End If
-
-                ' Progress advances for failed items too, so the bar reaches the total.
-                progExport.Value += 1
-                lblExportStat.Text = "Exporting " & progExport.Value & " of " & progExport.Maximum & " items (" & CInt(progExport.Value / progExport.Maximum * 100) & "% complete)"
             Catch ex As Exception
-
+                CurrentErrors.Add(ex.Message & "|" & modForms.frmMain.GenerateWorkOrderCriteriaString(varCurrentItem))
             End Try
+
+            ' Progress advances for failed items too, so the bar reaches the total.
+            progExport.Value += 1
+            lblExportStat.Text = "Exporting " & progExport.Value & " of " & progExport.Maximum & " items (" & CInt(progExport.Value / progExport.Maximum * 100) & "% complete)"
         Next
 
         ' Setting the step from this thread marshals the finish screen to the UI thread.
@@ -512,12 +515,12 @@ Partial Public Class frmExport
                 Else
                     CurrentErrors.Add(ReturnError(varCurrentItemResponse.Response, varCurrentItem))
                 End If
-
-                progExport.Value += 1
-                lblExportStat.Text = "Exporting " & progExport.Value & " of " & progExport.Maximum & " items (" & CInt(progExport.Value / progExport.Maximum * 100) & "% complete)"
             Catch ex As Exception
-
+                CurrentErrors.Add(ex.Message & "|" & modForms.frmMain.GenerateWorkOrderCriteriaString(varCurrentItem))
             End Try
+
+            progExport.Value += 1
+            lblExportStat.Text = "Exporting " & progExport.Value & " of " & progExport.Maximum & " items (" & CInt(progExport.Value / progExport.Maximum * 100) & "% complete)"
         Next
 
 
